@@ -1,0 +1,66 @@
+Public Class frmCalander
+    Private Sub txtadmin_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtoccasion.TextChanged
+
+    End Sub
+
+    Private Sub Butsave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Butsave.Click
+        ' The two blank entries in the year list read as "" and fail this check.
+        If cmbacademicyr.Text = "" Or txtoccasion.Text = "" Then
+            MessageLabel.Text = "All Fields Should be Filled"
+        Else
+            Dim o
+            myCmd = New OleDb.OleDbCommand("insert into hlist(hdate,occasion,acayear) values(?,?,?)", myCon)
+            ' The time part is dropped so the stored value matches the datevalue comparison used
+            ' when deleting.
+            myCmd.Parameters.Add("@hdate", OleDb.OleDbType.Date).Value = dtholiday.Value.Date
+            myCmd.Parameters.AddWithValue("@occasion", txtoccasion.Text)
+            myCmd.Parameters.AddWithValue("@acayear", cmbacademicyr.Text)
+            o = myCmd.ExecuteNonQuery
+            ' The list is reloaded only when exactly one row was inserted, but the total below is
+            ' always recomputed.
+            If o = 1 Then
+                txtoccasion.Text = ""
+                Items_Add_Query("select hdate,occasion from hlist where acayear='" & cmbacademicyr.Text & "'", ListView1, 0, ControlNameAddEnum.ListView, 1)
+            End If
+            txtnoh.Text = Val(ListView1.Items.Count)
+        End If
+
+    End Sub
+
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        If cmbacademicyr.Text = "" Then
+            MessageLabel.Text = "Please Fill Academic Year"
+        Else
+            Items_Add_Query("select hdate,occasion from hlist where acayear='" & cmbacademicyr.Text & "'", ListView1, 0, ControlNameAddEnum.ListView, 1)
+
+            txtnoh.Text = Val(ListView1.Items.Count)
+        End If
+    End Sub
+
+    Private Sub ButExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButExit.Click
+        Me.Close()
+    End Sub
+
+    Private Sub DeleteToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DeleteToolStripMenuItem.Click
+        myReader.Close()
+        Dim o
+        If ListView1.SelectedItems.Count > 0 AndAlso Not IsDBNull(ListView1.SelectedItems(0).Text) Then
+            If MsgBox("You Are Going To Delete Record.Do You Want To Continue..?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
+                ' Rows are matched by date alone, not by academic year, so every holiday on that
+                ' date is removed; if more than one row goes, o is not 1 and the list and total
+                ' are not refreshed.
+                myCmd = New OleDb.OleDbCommand("delete from hlist where hdate=datevalue(?)", myCon)
+                myCmd.Parameters.AddWithValue("@hdate", ListView1.SelectedItems(0).Text)
+                o = myCmd.ExecuteNonQuery
+                If o = 1 Then
+                    Items_Add_Query("select hdate,occasion from hlist where acayear='" & cmbacademicyr.Text & "'", ListView1, 0, ControlNameAddEnum.ListView, 1)
+                    txtnoh.Text = Val(ListView1.Items.Count)
+                End If
+            End If
+        End If
+    End Sub
+
+    Private Sub frmCalander_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        cmbacademicyr.Text = acadamicyear
+    End Sub
+End Class
