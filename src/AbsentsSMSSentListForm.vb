@@ -1,4 +1,4 @@
-Imports SMS_ClassLibrary.MobileSMSClass
+Imports STUDENTMANAGEMENTSYSTEM.MobileSMSClass
 
 Public Class AbsentsSMSSentListForm
 

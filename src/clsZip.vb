@@ -1,4 +1,4 @@
-Imports ICSharpCode.SharpZipLib.Checksums
+Imports ICSharpCode.SharpZipLib.Checksum
 Imports ICSharpCode.SharpZipLib.Zip
 Imports System.IO
 Public Class clsZip
@@ -6,7 +6,7 @@ Public Class clsZip
     Public Shared Sub ZipIT(ByVal sSourceDir As String, ByVal sFileName As String)
         ' Only files directly in the folder are zipped, not subfolders.
         Dim psaFileNames As String() = System.IO.Directory.GetFiles(sSourceDir)
-        Dim objCrc32 As New ICSharpCode.SharpZipLib.Checksums.Crc32()
+        Dim objCrc32 As New ICSharpCode.SharpZipLib.Checksum.Crc32()
         Dim strmZipOutputStream As ZipOutputStream
         Dim strFile As String
         strmZipOutputStream = _

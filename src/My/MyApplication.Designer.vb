@@ -17,7 +17,7 @@ Namespace My
         
         <Global.System.Diagnostics.DebuggerStepThroughAttribute()>  _
         Protected Overrides Sub OnCreateMainForm()
-            Me.MainForm = Global.STUDENTMANAGEMENTSYSTEM.SerialKeyPremiumForm
+            Me.MainForm = Global.STUDENTMANAGEMENTSYSTEM.SerialKeyForm
         End Sub
     End Class
 End Namespace
