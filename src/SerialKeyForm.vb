@@ -45,7 +45,7 @@ Public Class SerialKeyForm
     End Sub
 
     Private Sub SerialKeyForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim Volume As String = GetVolumeSerial(Environment.GetFolderPath(Environment.SpecialFolder.System).Substring(0, 1))
+        Dim Volume As String = GetVolumeSerial((Sys_path & "C").Substring(0, 1))
         Dim Mykey_Value = GetProductKeyByVolume(Volume)
         ProductKeyTextBox.Text = Mykey_Value
         ProductKeyTextBox.Tag = Volume

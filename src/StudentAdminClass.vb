@@ -916,10 +916,14 @@ Public Class StudentAdminClass
                         Student.last_name = myReader("last_name").ToString
                         Student.gender = myReader("gender").ToString
                         Student.dob = Convert.ToDateTime(myReader("dob"))
+                        Student.grp = myReader("grp").ToString
+                        Student.yea = myReader("yea").ToString
+                        Student.sec = myReader("sec").ToString
                         Student.medium = myReader("medium").ToString
                         Student.category = myReader("category").ToString
                         Student.idmarks1 = myReader("idmarks1").ToString
                         Student.idmarks2 = myReader("idmarks2").ToString
+                        Student.effect_date = Convert.ToDateTime(myReader("effect_date"))
                         Student.caste = myReader("caste").ToString
                         Student.religion = myReader("religion").ToString
                         Student.nationality = myReader("nationality").ToString

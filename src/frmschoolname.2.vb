@@ -168,7 +168,7 @@ Partial Public Class frmschoolname
         Me.Close()
     End Sub
 
-    Private Sub Button8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button8.Click
         If Not myLogins.HasChanges Then
             MessageLabel.Text = "Invalid Changes"
             Exit Sub
@@ -185,7 +185,7 @@ Partial Public Class frmschoolname
 
     End Sub
 
-    Private Sub Button11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button11.Click
         Me.Close()
     End Sub
 

@@ -1,5 +1,18 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class frmschoolname
     Inherits System.Windows.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing AndAlso components IsNot Nothing Then
+            components.Dispose()
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
 
     'NOTE: The following procedure is required by the Windows Form Designer
     'It can be modified using the Windows Form Designer.  
@@ -57,7 +70,17 @@ Partial Class frmschoolname
         Me.Button4 = New System.Windows.Forms.Button
         Me.Button3 = New System.Windows.Forms.Button
         Me.Button2 = New System.Windows.Forms.Button
+        Me.TabPage3 = New System.Windows.Forms.TabPage
         Me.TabPage4 = New System.Windows.Forms.TabPage
+        Me.TabPage5 = New System.Windows.Forms.TabPage
+        Me.MarksGradeDataGridView = New System.Windows.Forms.DataGridView
+        Me.DataGridViewTextBoxColumn7 = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.DataGridViewTextBoxColumn8 = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.DataGridViewTextBoxColumn9 = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.Button8 = New System.Windows.Forms.Button
+        Me.Button11 = New System.Windows.Forms.Button
+        Me.TabPage6 = New System.Windows.Forms.TabPage
+        Me.TabPage7 = New System.Windows.Forms.TabPage
         Me.txtacdyr = New System.Windows.Forms.ComboBox
         Me.DateTimePicker2 = New System.Windows.Forms.DateTimePicker
         Me.DateTimePicker1 = New System.Windows.Forms.DateTimePicker
@@ -165,7 +188,12 @@ Partial Class frmschoolname
         CType(Me.ClassDataGridView, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.ContextMenuStrip2.SuspendLayout()
         Me.ContextMenuStrip1.SuspendLayout()
+        Me.TabPage3.SuspendLayout()
         Me.TabPage4.SuspendLayout()
+        Me.TabPage5.SuspendLayout()
+        CType(Me.MarksGradeDataGridView, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.TabPage6.SuspendLayout()
+        Me.TabPage7.SuspendLayout()
         Me.ContextMenuStrip6.SuspendLayout()
         CType(Me.SubjectListDataGridView, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SubjectsContextMenuStrip.SuspendLayout()
@@ -347,7 +375,11 @@ Partial Class frmschoolname
         '
         Me.TabControl1.Controls.Add(Me.TabPage1)
         Me.TabControl1.Controls.Add(Me.TabPage2)
+        Me.TabControl1.Controls.Add(Me.TabPage3)
         Me.TabControl1.Controls.Add(Me.TabPage4)
+        Me.TabControl1.Controls.Add(Me.TabPage5)
+        Me.TabControl1.Controls.Add(Me.TabPage6)
+        Me.TabControl1.Controls.Add(Me.TabPage7)
         Me.TabControl1.Location = New System.Drawing.Point(7, 19)
         Me.TabControl1.Name = "TabControl1"
         Me.TabControl1.SelectedIndex = 0
@@ -734,6 +766,23 @@ Partial Class frmschoolname
         Me.Button2.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         Me.Button2.Visible = False
         '
+        'TabPage3
+        '
+        Me.TabPage3.BackColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.TabPage3.Controls.Add(Me.SubjectListDataGridView)
+        Me.TabPage3.Controls.Add(Me.SaveSubjectButton)
+        Me.TabPage3.Controls.Add(Me.SubjectTextBox)
+        Me.TabPage3.Controls.Add(Me.ShortNameTextBox)
+        Me.TabPage3.Controls.Add(Me.SubjectsListView)
+        Me.TabPage3.Controls.Add(Me.Label7)
+        Me.TabPage3.Location = New System.Drawing.Point(4, 22)
+        Me.TabPage3.Name = "TabPage3"
+        Me.TabPage3.Padding = New System.Windows.Forms.Padding(3)
+        Me.TabPage3.Size = New System.Drawing.Size(608, 376)
+        Me.TabPage3.TabIndex = 2
+        Me.TabPage3.Text = "SUBJECTS"
+        Me.TabPage3.UseVisualStyleBackColor = True
+        '
         'TabPage4
         '
         Me.TabPage4.BackColor = System.Drawing.SystemColors.ActiveCaptionText
@@ -855,16 +904,155 @@ Partial Class frmschoolname
         Me.Button7.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         Me.Button7.UseVisualStyleBackColor = True
         '
+        'TabPage5
+        '
+        Me.TabPage5.BackColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.TabPage5.Controls.Add(Me.MarksGradeDataGridView)
+        Me.TabPage5.Controls.Add(Me.Button8)
+        Me.TabPage5.Controls.Add(Me.Button11)
+        Me.TabPage5.Location = New System.Drawing.Point(4, 22)
+        Me.TabPage5.Name = "TabPage5"
+        Me.TabPage5.Padding = New System.Windows.Forms.Padding(3)
+        Me.TabPage5.Size = New System.Drawing.Size(608, 376)
+        Me.TabPage5.TabIndex = 4
+        Me.TabPage5.Text = "GRADES"
+        Me.TabPage5.UseVisualStyleBackColor = True
+        '
+        'MarksGradeDataGridView
+        '
+        Me.MarksGradeDataGridView.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
+        Me.MarksGradeDataGridView.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.DataGridViewTextBoxColumn7, Me.DataGridViewTextBoxColumn8, Me.DataGridViewTextBoxColumn9})
+        Me.MarksGradeDataGridView.Location = New System.Drawing.Point(10, 22)
+        Me.MarksGradeDataGridView.Name = "MarksGradeDataGridView"
+        Me.MarksGradeDataGridView.RowHeadersWidth = 21
+        Me.MarksGradeDataGridView.Size = New System.Drawing.Size(262, 299)
+        Me.MarksGradeDataGridView.TabIndex = 0
+        '
+        'DataGridViewTextBoxColumn7
+        '
+        Me.DataGridViewTextBoxColumn7.DataPropertyName = "MARKSPERfrom"
+        Me.DataGridViewTextBoxColumn7.HeaderText = "MARKS PERCENT FROM"
+        Me.DataGridViewTextBoxColumn7.Name = "DataGridViewTextBoxColumn7"
+        Me.DataGridViewTextBoxColumn7.Width = 80
+        '
+        'DataGridViewTextBoxColumn8
+        '
+        Me.DataGridViewTextBoxColumn8.DataPropertyName = "marksperto"
+        Me.DataGridViewTextBoxColumn8.HeaderText = "MARKS PERCENT TO"
+        Me.DataGridViewTextBoxColumn8.Name = "DataGridViewTextBoxColumn8"
+        Me.DataGridViewTextBoxColumn8.Width = 80
+        '
+        'DataGridViewTextBoxColumn9
+        '
+        Me.DataGridViewTextBoxColumn9.DataPropertyName = "GRAD"
+        Me.DataGridViewTextBoxColumn9.HeaderText = "GRADE"
+        Me.DataGridViewTextBoxColumn9.Name = "DataGridViewTextBoxColumn9"
+        Me.DataGridViewTextBoxColumn9.Width = 60
+        '
+        'Button8
+        '
+        Me.Button8.FlatAppearance.BorderSize = 0
+        Me.Button8.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Button8.ForeColor = System.Drawing.Color.Black
+        Me.Button8.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.Button8.ImageIndex = 0
+        Me.Button8.ImageList = Me.ImageList1
+        Me.Button8.Location = New System.Drawing.Point(10, 329)
+        Me.Button8.Name = "Button8"
+        Me.Button8.Size = New System.Drawing.Size(64, 22)
+        Me.Button8.TabIndex = 1
+        Me.Button8.Text = "&SAVE"
+        Me.Button8.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.Button8.UseVisualStyleBackColor = True
+        '
+        'Button11
+        '
+        Me.Button11.FlatAppearance.BorderSize = 0
+        Me.Button11.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Button11.ForeColor = System.Drawing.Color.Black
+        Me.Button11.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.Button11.ImageIndex = 4
+        Me.Button11.ImageList = Me.ImageList1
+        Me.Button11.Location = New System.Drawing.Point(206, 329)
+        Me.Button11.Name = "Button11"
+        Me.Button11.Size = New System.Drawing.Size(66, 22)
+        Me.Button11.TabIndex = 2
+        Me.Button11.Text = "E&XIT"
+        Me.Button11.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.Button11.UseVisualStyleBackColor = True
+        '
+        'TabPage6
+        '
+        Me.TabPage6.BackColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.TabPage6.Controls.Add(Me.Label12)
+        Me.TabPage6.Controls.Add(Me.cmbmedium)
+        Me.TabPage6.Controls.Add(Me.Label6)
+        Me.TabPage6.Controls.Add(Me.cmbyear)
+        Me.TabPage6.Controls.Add(Me.ClassSubjectCheckAllLinkLabel)
+        Me.TabPage6.Controls.Add(Me.ClassSubjectsListView)
+        Me.TabPage6.Controls.Add(Me.MoveCheckedButton)
+        Me.TabPage6.Controls.Add(Me.MoveAllButton)
+        Me.TabPage6.Controls.Add(Me.Label8)
+        Me.TabPage6.Controls.Add(Me.SaveAsClassesListView)
+        Me.TabPage6.Controls.Add(Me.SubjectsDataGridView)
+        Me.TabPage6.Controls.Add(Me.ButSubject)
+        Me.TabPage6.Controls.Add(Me.Button9)
+        Me.TabPage6.Location = New System.Drawing.Point(4, 22)
+        Me.TabPage6.Name = "TabPage6"
+        Me.TabPage6.Padding = New System.Windows.Forms.Padding(3)
+        Me.TabPage6.Size = New System.Drawing.Size(608, 376)
+        Me.TabPage6.TabIndex = 5
+        Me.TabPage6.Text = "CLASS SUBJECTS"
+        Me.TabPage6.UseVisualStyleBackColor = True
+        '
+        'TabPage7
+        '
+        Me.TabPage7.BackColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.TabPage7.Controls.Add(Me.Label21)
+        Me.TabPage7.Controls.Add(Me.MediumComboBox)
+        Me.TabPage7.Controls.Add(Me.Label20)
+        Me.TabPage7.Controls.Add(Me.ClassComboBox)
+        Me.TabPage7.Controls.Add(Me.Label15)
+        Me.TabPage7.Controls.Add(Me.ExamNameTextBox)
+        Me.TabPage7.Controls.Add(Me.Label9)
+        Me.TabPage7.Controls.Add(Me.MaxMarksTextBox)
+        Me.TabPage7.Controls.Add(Me.GradesDataGridView)
+        Me.TabPage7.Controls.Add(Me.CopyToLabel)
+        Me.TabPage7.Controls.Add(Me.SaveAsClasses2ListView)
+        Me.TabPage7.Controls.Add(Me.SaveExamTypesButton)
+        Me.TabPage7.Controls.Add(Me.ClearExamNamesButton)
+        Me.TabPage7.Controls.Add(Me.ExamsDeleteButton)
+        Me.TabPage7.Controls.Add(Me.ExamsDataGridView)
+        Me.TabPage7.Controls.Add(Me.Label18)
+        Me.TabPage7.Controls.Add(Me.YearETComboBox)
+        Me.TabPage7.Controls.Add(Me.Label19)
+        Me.TabPage7.Controls.Add(Me.ExamTypeTextBox)
+        Me.TabPage7.Controls.Add(Me.Button12)
+        Me.TabPage7.Controls.Add(Me.Button13)
+        Me.TabPage7.Controls.Add(Me.Button14)
+        Me.TabPage7.Controls.Add(Me.ExamTypesListView)
+        Me.TabPage7.Controls.Add(Me.Label17)
+        Me.TabPage7.Controls.Add(Me.MediumETComboBox)
+        Me.TabPage7.Controls.Add(Me.Label16)
+        Me.TabPage7.Controls.Add(Me.ClassETComboBox)
+        Me.TabPage7.Location = New System.Drawing.Point(4, 22)
+        Me.TabPage7.Name = "TabPage7"
+        Me.TabPage7.Padding = New System.Windows.Forms.Padding(3)
+        Me.TabPage7.Size = New System.Drawing.Size(608, 376)
+        Me.TabPage7.TabIndex = 6
+        Me.TabPage7.Text = "EXAM NAMES"
+        Me.TabPage7.UseVisualStyleBackColor = True
+        '
         'SubjectListDataGridView
         '
         Me.SubjectListDataGridView.AllowUserToDeleteRows = False
         Me.SubjectListDataGridView.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.SubjectListDataGridView.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.DataGridViewTextBoxColumn6, Me.ShortName1})
         Me.SubjectListDataGridView.ContextMenuStrip = Me.SubjectsContextMenuStrip
-        Me.SubjectListDataGridView.Location = New System.Drawing.Point(199, 478)
+        Me.SubjectListDataGridView.Location = New System.Drawing.Point(10, 22)
         Me.SubjectListDataGridView.Name = "SubjectListDataGridView"
         Me.SubjectListDataGridView.RowHeadersWidth = 21
-        Me.SubjectListDataGridView.Size = New System.Drawing.Size(302, 304)
+        Me.SubjectListDataGridView.Size = New System.Drawing.Size(302, 299)
         Me.SubjectListDataGridView.TabIndex = 0
         '
         'DataGridViewTextBoxColumn6
@@ -947,7 +1135,7 @@ Partial Class frmschoolname
         Me.SaveSubjectButton.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.SaveSubjectButton.ImageIndex = 0
         Me.SaveSubjectButton.ImageList = Me.ImageList1
-        Me.SaveSubjectButton.Location = New System.Drawing.Point(98, 478)
+        Me.SaveSubjectButton.Location = New System.Drawing.Point(10, 329)
         Me.SaveSubjectButton.Name = "SaveSubjectButton"
         Me.SaveSubjectButton.Size = New System.Drawing.Size(64, 22)
         Me.SaveSubjectButton.TabIndex = 1
@@ -960,9 +1148,9 @@ Partial Class frmschoolname
         Me.SaveAsClassesListView.CheckBoxes = True
         Me.SaveAsClassesListView.Columns.AddRange(New System.Windows.Forms.ColumnHeader() {Me.ColumnHeader16})
         Me.SaveAsClassesListView.HeaderStyle = System.Windows.Forms.ColumnHeaderStyle.None
-        Me.SaveAsClassesListView.Location = New System.Drawing.Point(419, 665)
+        Me.SaveAsClassesListView.Location = New System.Drawing.Point(10, 259)
         Me.SaveAsClassesListView.Name = "SaveAsClassesListView"
-        Me.SaveAsClassesListView.Size = New System.Drawing.Size(144, 114)
+        Me.SaveAsClassesListView.Size = New System.Drawing.Size(144, 100)
         Me.SaveAsClassesListView.TabIndex = 9
         Me.SaveAsClassesListView.UseCompatibleStateImageBehavior = False
         Me.SaveAsClassesListView.View = System.Windows.Forms.View.Details
@@ -978,7 +1166,7 @@ Partial Class frmschoolname
         Me.Label8.BackColor = System.Drawing.Color.Transparent
         Me.Label8.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label8.ForeColor = System.Drawing.Color.Black
-        Me.Label8.Location = New System.Drawing.Point(416, 649)
+        Me.Label8.Location = New System.Drawing.Point(10, 243)
         Me.Label8.Name = "Label8"
         Me.Label8.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me.Label8.Size = New System.Drawing.Size(89, 13)
@@ -992,7 +1180,7 @@ Partial Class frmschoolname
         Me.MoveAllButton.ForeColor = System.Drawing.Color.Black
         Me.MoveAllButton.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.MoveAllButton.ImageIndex = 0
-        Me.MoveAllButton.Location = New System.Drawing.Point(569, 564)
+        Me.MoveAllButton.Location = New System.Drawing.Point(160, 118)
         Me.MoveAllButton.Name = "MoveAllButton"
         Me.MoveAllButton.Size = New System.Drawing.Size(28, 22)
         Me.MoveAllButton.TabIndex = 7
@@ -1007,7 +1195,7 @@ Partial Class frmschoolname
         Me.MoveCheckedButton.ForeColor = System.Drawing.Color.Black
         Me.MoveCheckedButton.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.MoveCheckedButton.ImageIndex = 0
-        Me.MoveCheckedButton.Location = New System.Drawing.Point(569, 536)
+        Me.MoveCheckedButton.Location = New System.Drawing.Point(160, 90)
         Me.MoveCheckedButton.Name = "MoveCheckedButton"
         Me.MoveCheckedButton.Size = New System.Drawing.Size(28, 22)
         Me.MoveCheckedButton.TabIndex = 6
@@ -1022,7 +1210,7 @@ Partial Class frmschoolname
         Me.SubjectsDataGridView.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.SubjectsDataGridView.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.cls_id, Me.subject, Me.ShortName, Me.PassMarks, Me.MaxMarks, Me.orderNo, Me.IncInPer, Me.nopweek, Me.priority, Me.id1})
         Me.SubjectsDataGridView.ContextMenuStrip = Me.ClassSubjectsContextMenuStrip
-        Me.SubjectsDataGridView.Location = New System.Drawing.Point(606, 502)
+        Me.SubjectsDataGridView.Location = New System.Drawing.Point(194, 40)
         Me.SubjectsDataGridView.Name = "SubjectsDataGridView"
         Me.SubjectsDataGridView.RowHeadersWidth = 21
         Me.SubjectsDataGridView.Size = New System.Drawing.Size(396, 251)
@@ -1123,7 +1311,7 @@ Partial Class frmschoolname
         Me.ClassSubjectsListView.CheckBoxes = True
         Me.ClassSubjectsListView.Columns.AddRange(New System.Windows.Forms.ColumnHeader() {Me.ColumnHeader20, Me.ColumnHeader21})
         Me.ClassSubjectsListView.HeaderStyle = System.Windows.Forms.ColumnHeaderStyle.None
-        Me.ClassSubjectsListView.Location = New System.Drawing.Point(419, 502)
+        Me.ClassSubjectsListView.Location = New System.Drawing.Point(10, 56)
         Me.ClassSubjectsListView.Name = "ClassSubjectsListView"
         Me.ClassSubjectsListView.Size = New System.Drawing.Size(144, 179)
         Me.ClassSubjectsListView.TabIndex = 5
@@ -1143,7 +1331,7 @@ Partial Class frmschoolname
         'ClassSubjectCheckAllLinkLabel
         '
         Me.ClassSubjectCheckAllLinkLabel.AutoSize = True
-        Me.ClassSubjectCheckAllLinkLabel.Location = New System.Drawing.Point(416, 486)
+        Me.ClassSubjectCheckAllLinkLabel.Location = New System.Drawing.Point(10, 40)
         Me.ClassSubjectCheckAllLinkLabel.Name = "ClassSubjectCheckAllLinkLabel"
         Me.ClassSubjectCheckAllLinkLabel.Size = New System.Drawing.Size(52, 13)
         Me.ClassSubjectCheckAllLinkLabel.TabIndex = 4
@@ -1170,7 +1358,7 @@ Partial Class frmschoolname
         Me.Button9.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.Button9.ImageIndex = 4
         Me.Button9.ImageList = Me.ImageList1
-        Me.Button9.Location = New System.Drawing.Point(676, 724)
+        Me.Button9.Location = New System.Drawing.Point(264, 297)
         Me.Button9.Name = "Button9"
         Me.Button9.Size = New System.Drawing.Size(66, 22)
         Me.Button9.TabIndex = 12
@@ -1199,7 +1387,7 @@ Partial Class frmschoolname
         Me.ButSubject.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.ButSubject.ImageIndex = 0
         Me.ButSubject.ImageList = Me.ImageList1
-        Me.ButSubject.Location = New System.Drawing.Point(606, 724)
+        Me.ButSubject.Location = New System.Drawing.Point(194, 297)
         Me.ButSubject.Name = "ButSubject"
         Me.ButSubject.Size = New System.Drawing.Size(64, 22)
         Me.ButSubject.TabIndex = 11
@@ -1211,7 +1399,7 @@ Partial Class frmschoolname
         '
         Me.cmbyear.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cmbyear.Items.AddRange(New Object() {"", "Ist Year", "IInd Year"})
-        Me.cmbyear.Location = New System.Drawing.Point(653, 424)
+        Me.cmbyear.Location = New System.Drawing.Point(240, 10)
         Me.cmbyear.Name = "cmbyear"
         Me.cmbyear.Size = New System.Drawing.Size(124, 21)
         Me.cmbyear.TabIndex = 3
@@ -1222,7 +1410,7 @@ Partial Class frmschoolname
         Me.Label6.BackColor = System.Drawing.Color.Transparent
         Me.Label6.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label6.ForeColor = System.Drawing.Color.Black
-        Me.Label6.Location = New System.Drawing.Point(615, 468)
+        Me.Label6.Location = New System.Drawing.Point(200, 13)
         Me.Label6.Name = "Label6"
         Me.Label6.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me.Label6.Size = New System.Drawing.Size(32, 13)
@@ -1233,7 +1421,7 @@ Partial Class frmschoolname
         '
         Me.cmbmedium.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cmbmedium.Items.AddRange(New Object() {"ENGLISH", "TELUGU", "HINDI", ""})
-        Me.cmbmedium.Location = New System.Drawing.Point(473, 465)
+        Me.cmbmedium.Location = New System.Drawing.Point(60, 10)
         Me.cmbmedium.Name = "cmbmedium"
         Me.cmbmedium.Size = New System.Drawing.Size(124, 21)
         Me.cmbmedium.TabIndex = 1
@@ -1244,7 +1432,7 @@ Partial Class frmschoolname
         Me.Label12.BackColor = System.Drawing.Color.Transparent
         Me.Label12.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label12.ForeColor = System.Drawing.Color.Black
-        Me.Label12.Location = New System.Drawing.Point(416, 427)
+        Me.Label12.Location = New System.Drawing.Point(10, 13)
         Me.Label12.Name = "Label12"
         Me.Label12.Size = New System.Drawing.Size(44, 13)
         Me.Label12.TabIndex = 0
@@ -1255,7 +1443,7 @@ Partial Class frmschoolname
         Me.SaveAsClasses2ListView.CheckBoxes = True
         Me.SaveAsClasses2ListView.Columns.AddRange(New System.Windows.Forms.ColumnHeader() {Me.ColumnHeader17})
         Me.SaveAsClasses2ListView.HeaderStyle = System.Windows.Forms.ColumnHeaderStyle.None
-        Me.SaveAsClasses2ListView.Location = New System.Drawing.Point(450, 703)
+        Me.SaveAsClasses2ListView.Location = New System.Drawing.Point(10, 266)
         Me.SaveAsClasses2ListView.Name = "SaveAsClasses2ListView"
         Me.SaveAsClasses2ListView.Size = New System.Drawing.Size(144, 56)
         Me.SaveAsClasses2ListView.TabIndex = 10
@@ -1273,7 +1461,7 @@ Partial Class frmschoolname
         Me.CopyToLabel.BackColor = System.Drawing.Color.Transparent
         Me.CopyToLabel.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.CopyToLabel.ForeColor = System.Drawing.Color.Black
-        Me.CopyToLabel.Location = New System.Drawing.Point(447, 687)
+        Me.CopyToLabel.Location = New System.Drawing.Point(10, 250)
         Me.CopyToLabel.Name = "CopyToLabel"
         Me.CopyToLabel.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me.CopyToLabel.Size = New System.Drawing.Size(89, 13)
@@ -1283,7 +1471,7 @@ Partial Class frmschoolname
         'MaxMarksTextBox
         '
         Me.MaxMarksTextBox.AllowDecimal = False
-        Me.MaxMarksTextBox.Location = New System.Drawing.Point(524, 515)
+        Me.MaxMarksTextBox.Location = New System.Drawing.Point(90, 90)
         Me.MaxMarksTextBox.Name = "MaxMarksTextBox"
         Me.MaxMarksTextBox.Size = New System.Drawing.Size(124, 20)
         Me.MaxMarksTextBox.TabIndex = 7
@@ -1294,7 +1482,7 @@ Partial Class frmschoolname
         Me.Label9.BackColor = System.Drawing.Color.Transparent
         Me.Label9.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label9.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.Label9.Location = New System.Drawing.Point(447, 516)
+        Me.Label9.Location = New System.Drawing.Point(10, 92)
         Me.Label9.Name = "Label9"
         Me.Label9.Size = New System.Drawing.Size(71, 15)
         Me.Label9.TabIndex = 6
@@ -1304,7 +1492,7 @@ Partial Class frmschoolname
         '
         Me.MediumComboBox.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.MediumComboBox.Items.AddRange(New Object() {"ENGLISH", "TELUGU", "HINDI", ""})
-        Me.MediumComboBox.Location = New System.Drawing.Point(524, 464)
+        Me.MediumComboBox.Location = New System.Drawing.Point(90, 10)
         Me.MediumComboBox.Name = "MediumComboBox"
         Me.MediumComboBox.Size = New System.Drawing.Size(124, 21)
         Me.MediumComboBox.TabIndex = 1
@@ -1315,7 +1503,7 @@ Partial Class frmschoolname
         Me.Label21.BackColor = System.Drawing.Color.Transparent
         Me.Label21.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label21.ForeColor = System.Drawing.Color.Black
-        Me.Label21.Location = New System.Drawing.Point(447, 473)
+        Me.Label21.Location = New System.Drawing.Point(10, 13)
         Me.Label21.Name = "Label21"
         Me.Label21.Size = New System.Drawing.Size(44, 13)
         Me.Label21.TabIndex = 0
@@ -1323,7 +1511,7 @@ Partial Class frmschoolname
         '
         'ExamsDeleteButton
         '
-        Me.ExamsDeleteButton.Location = New System.Drawing.Point(588, 765)
+        Me.ExamsDeleteButton.Location = New System.Drawing.Point(148, 330)
         Me.ExamsDeleteButton.Name = "ExamsDeleteButton"
         Me.ExamsDeleteButton.Size = New System.Drawing.Size(63, 23)
         Me.ExamsDeleteButton.TabIndex = 13
@@ -1337,7 +1525,7 @@ Partial Class frmschoolname
         Me.ExamsDataGridView.AllowUserToDeleteRows = False
         Me.ExamsDataGridView.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.ExamsDataGridView.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.id, Me.examName, Me.MaxMarks1, Me.EditBut})
-        Me.ExamsDataGridView.Location = New System.Drawing.Point(728, 462)
+        Me.ExamsDataGridView.Location = New System.Drawing.Point(285, 10)
         Me.ExamsDataGridView.Name = "ExamsDataGridView"
         Me.ExamsDataGridView.ReadOnly = True
         Me.ExamsDataGridView.RowHeadersWidth = 21
@@ -1380,7 +1568,7 @@ Partial Class frmschoolname
         '
         'ClearExamNamesButton
         '
-        Me.ClearExamNamesButton.Location = New System.Drawing.Point(519, 765)
+        Me.ClearExamNamesButton.Location = New System.Drawing.Point(79, 330)
         Me.ClearExamNamesButton.Name = "ClearExamNamesButton"
         Me.ClearExamNamesButton.Size = New System.Drawing.Size(63, 23)
         Me.ClearExamNamesButton.TabIndex = 12
@@ -1389,7 +1577,7 @@ Partial Class frmschoolname
         '
         'SaveExamTypesButton
         '
-        Me.SaveExamTypesButton.Location = New System.Drawing.Point(450, 765)
+        Me.SaveExamTypesButton.Location = New System.Drawing.Point(10, 330)
         Me.SaveExamTypesButton.Name = "SaveExamTypesButton"
         Me.SaveExamTypesButton.Size = New System.Drawing.Size(63, 23)
         Me.SaveExamTypesButton.TabIndex = 11
@@ -1400,7 +1588,7 @@ Partial Class frmschoolname
         '
         Me.GradesDataGridView.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.GradesDataGridView.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.DataGridViewTextBoxColumn1, Me.DataGridViewTextBoxColumn2, Me.DataGridViewTextBoxColumn4})
-        Me.GradesDataGridView.Location = New System.Drawing.Point(450, 549)
+        Me.GradesDataGridView.Location = New System.Drawing.Point(10, 118)
         Me.GradesDataGridView.Name = "GradesDataGridView"
         Me.GradesDataGridView.RowHeadersVisible = False
         Me.GradesDataGridView.Size = New System.Drawing.Size(228, 126)
@@ -1430,7 +1618,7 @@ Partial Class frmschoolname
         'ClassComboBox
         '
         Me.ClassComboBox.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.ClassComboBox.Location = New System.Drawing.Point(524, 493)
+        Me.ClassComboBox.Location = New System.Drawing.Point(90, 37)
         Me.ClassComboBox.Name = "ClassComboBox"
         Me.ClassComboBox.Size = New System.Drawing.Size(124, 21)
         Me.ClassComboBox.TabIndex = 3
@@ -1441,7 +1629,7 @@ Partial Class frmschoolname
         Me.Label20.BackColor = System.Drawing.Color.Transparent
         Me.Label20.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label20.ForeColor = System.Drawing.Color.Black
-        Me.Label20.Location = New System.Drawing.Point(447, 496)
+        Me.Label20.Location = New System.Drawing.Point(10, 40)
         Me.Label20.Name = "Label20"
         Me.Label20.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me.Label20.Size = New System.Drawing.Size(32, 13)
@@ -1450,7 +1638,7 @@ Partial Class frmschoolname
         '
         'ExamNameTextBox
         '
-        Me.ExamNameTextBox.Location = New System.Drawing.Point(524, 523)
+        Me.ExamNameTextBox.Location = New System.Drawing.Point(90, 64)
         Me.ExamNameTextBox.Name = "ExamNameTextBox"
         Me.ExamNameTextBox.Size = New System.Drawing.Size(182, 20)
         Me.ExamNameTextBox.TabIndex = 5
@@ -1461,7 +1649,7 @@ Partial Class frmschoolname
         Me.Label15.BackColor = System.Drawing.Color.Transparent
         Me.Label15.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label15.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.Label15.Location = New System.Drawing.Point(447, 524)
+        Me.Label15.Location = New System.Drawing.Point(10, 66)
         Me.Label15.Name = "Label15"
         Me.Label15.Size = New System.Drawing.Size(79, 15)
         Me.Label15.TabIndex = 4
@@ -1661,53 +1849,7 @@ Partial Class frmschoolname
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.Color.FromArgb(CType(CType(251, Byte), Integer), CType(CType(252, Byte), Integer), CType(CType(244, Byte), Integer))
         Me.ClientSize = New System.Drawing.Size(630, 452)
-        Me.Controls.Add(Me.SaveAsClasses2ListView)
-        Me.Controls.Add(Me.SaveAsClassesListView)
-        Me.Controls.Add(Me.CopyToLabel)
-        Me.Controls.Add(Me.SaveSubjectButton)
-        Me.Controls.Add(Me.MaxMarksTextBox)
-        Me.Controls.Add(Me.Label8)
-        Me.Controls.Add(Me.Label9)
-        Me.Controls.Add(Me.Label7)
-        Me.Controls.Add(Me.MediumComboBox)
-        Me.Controls.Add(Me.ShortNameTextBox)
-        Me.Controls.Add(Me.Label21)
-        Me.Controls.Add(Me.ExamsDeleteButton)
-        Me.Controls.Add(Me.MoveAllButton)
-        Me.Controls.Add(Me.ExamsDataGridView)
-        Me.Controls.Add(Me.SubjectListDataGridView)
-        Me.Controls.Add(Me.ClearExamNamesButton)
-        Me.Controls.Add(Me.MoveCheckedButton)
-        Me.Controls.Add(Me.SaveExamTypesButton)
-        Me.Controls.Add(Me.SubjectTextBox)
-        Me.Controls.Add(Me.GradesDataGridView)
-        Me.Controls.Add(Me.SubjectsDataGridView)
-        Me.Controls.Add(Me.ClassComboBox)
-        Me.Controls.Add(Me.SubjectsListView)
-        Me.Controls.Add(Me.Label20)
-        Me.Controls.Add(Me.ClassSubjectsListView)
-        Me.Controls.Add(Me.ExamNameTextBox)
-        Me.Controls.Add(Me.cmbmedium)
-        Me.Controls.Add(Me.Label15)
-        Me.Controls.Add(Me.ClassSubjectCheckAllLinkLabel)
-        Me.Controls.Add(Me.Button14)
-        Me.Controls.Add(Me.Label6)
-        Me.Controls.Add(Me.Button13)
-        Me.Controls.Add(Me.cmbyear)
-        Me.Controls.Add(Me.ExamTypesListView)
-        Me.Controls.Add(Me.ButSubject)
-        Me.Controls.Add(Me.Button12)
-        Me.Controls.Add(Me.Button9)
-        Me.Controls.Add(Me.ExamTypeTextBox)
-        Me.Controls.Add(Me.YearETComboBox)
-        Me.Controls.Add(Me.Label19)
-        Me.Controls.Add(Me.Label18)
-        Me.Controls.Add(Me.ClassETComboBox)
-        Me.Controls.Add(Me.MediumETComboBox)
-        Me.Controls.Add(Me.Label16)
-        Me.Controls.Add(Me.Label17)
         Me.Controls.Add(Me.MessageLabel)
-        Me.Controls.Add(Me.Label12)
         Me.Controls.Add(Me.TabControl1)
         Me.DoubleBuffered = True
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
@@ -1730,7 +1872,13 @@ Partial Class frmschoolname
         CType(Me.ClassDataGridView, System.ComponentModel.ISupportInitialize).EndInit()
         Me.ContextMenuStrip2.ResumeLayout(False)
         Me.ContextMenuStrip1.ResumeLayout(False)
+        Me.TabPage3.ResumeLayout(False)
         Me.TabPage4.ResumeLayout(False)
+        Me.TabPage5.ResumeLayout(False)
+        CType(Me.MarksGradeDataGridView, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.TabPage6.ResumeLayout(False)
+        Me.TabPage7.ResumeLayout(False)
+        Me.TabPage7.PerformLayout()
         Me.ContextMenuStrip6.ResumeLayout(False)
         CType(Me.SubjectListDataGridView, System.ComponentModel.ISupportInitialize).EndInit()
         Me.SubjectsContextMenuStrip.ResumeLayout(False)
@@ -1745,4 +1893,80 @@ Partial Class frmschoolname
         Me.PerformLayout()
 
     End Sub
+    Friend WithEvents ButSave As System.Windows.Forms.Button
+    Friend WithEvents ImageList1 As System.Windows.Forms.ImageList
+    Friend WithEvents Button1 As System.Windows.Forms.Button
+    Friend WithEvents TabControl1 As System.Windows.Forms.TabControl
+    Friend WithEvents TabPage1 As System.Windows.Forms.TabPage
+    Friend WithEvents txtSCHOOL As System.Windows.Forms.TextBox
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents txtadd As System.Windows.Forms.TextBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents txtadd1 As System.Windows.Forms.TextBox
+    Friend WithEvents txtplace As System.Windows.Forms.TextBox
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents txtphone As System.Windows.Forms.TextBox
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents txtemail As System.Windows.Forms.TextBox
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents txtmedium As System.Windows.Forms.TextBox
+    Friend WithEvents ListView7 As System.Windows.Forms.ListView
+    Friend WithEvents ColumnHeader8 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ContextMenuStrip5 As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents ToolStripMenuItem4 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Button6 As System.Windows.Forms.Button
+    Friend WithEvents TabPage2 As System.Windows.Forms.TabPage
+    Friend WithEvents ContextMenuStrip3 As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents ToolStripMenuItem2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ContextMenuStrip2 As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents ToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Button5 As System.Windows.Forms.Button
+    Friend WithEvents txtsec As System.Windows.Forms.TextBox
+    Friend WithEvents txtyear As System.Windows.Forms.TextBox
+    Friend WithEvents ListView3 As System.Windows.Forms.ListView
+    Friend WithEvents ColumnHeader2 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ListView2 As System.Windows.Forms.ListView
+    Friend WithEvents ColumnHeader1 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents txtgrp As System.Windows.Forms.TextBox
+    Friend WithEvents ListView1 As System.Windows.Forms.ListView
+    Friend WithEvents ColumnHeader3 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ContextMenuStrip1 As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents DeleteToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Button4 As System.Windows.Forms.Button
+    Friend WithEvents Button3 As System.Windows.Forms.Button
+    Friend WithEvents Button2 As System.Windows.Forms.Button
+    Friend WithEvents TabPage3 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage4 As System.Windows.Forms.TabPage
+    Friend WithEvents txtacdyr As System.Windows.Forms.ComboBox
+    Friend WithEvents DateTimePicker2 As System.Windows.Forms.DateTimePicker
+    Friend WithEvents DateTimePicker1 As System.Windows.Forms.DateTimePicker
+    Friend WithEvents Button10 As System.Windows.Forms.Button
+    Friend WithEvents ListView6 As System.Windows.Forms.ListView
+    Friend WithEvents ColumnHeader6 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader4 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader9 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ContextMenuStrip6 As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents ToolStripMenuItem5 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Button7 As System.Windows.Forms.Button
+    Friend WithEvents TabPage5 As System.Windows.Forms.TabPage
+    Friend WithEvents MarksGradeDataGridView As System.Windows.Forms.DataGridView
+    Friend WithEvents DataGridViewTextBoxColumn7 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn8 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn9 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Button8 As System.Windows.Forms.Button
+    Friend WithEvents Button11 As System.Windows.Forms.Button
+    Friend WithEvents TabPage6 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage7 As System.Windows.Forms.TabPage
+    Friend WithEvents ContextMenuStrip4 As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents ToolStripMenuItem3 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Button9 As System.Windows.Forms.Button
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents ButSubject As System.Windows.Forms.Button
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents ExamTypeTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents Label19 As System.Windows.Forms.Label
+    Friend WithEvents ClassETComboBox As System.Windows.Forms.ComboBox
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents MessageLabel As System.Windows.Forms.Label
 End Class

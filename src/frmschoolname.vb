@@ -25,6 +25,10 @@ Partial Public Class frmschoolname
     Friend WithEvents ShortName1 As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents DataGridViewTextBoxColumn3 As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents DataGridViewTextBoxColumn5 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Dim myCls, mySec, myLogins, mySubjectLists As DataSet
+    Dim myAdapter As OleDbDataAdapter
+    Dim myGrades As DataTable
+    Dim ExamPKId, pk_et_id As Integer
 
     Private Sub ButSave_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButSave.Click
 
@@ -55,7 +59,7 @@ Partial Public Class frmschoolname
         End If
 
     End Sub
-    Private Sub frmschoolname_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs)
+    Private Sub frmschoolname_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         If m_FirstLogin = True Then
             Me.Hide()
             Application.DoEvents()
@@ -64,7 +68,7 @@ Partial Public Class frmschoolname
         End If
     End Sub
 
-    Private Sub frmschoolname_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
+    Private Sub frmschoolname_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         If m_FirstLogin = True Then
             myCmd = New OleDbCommand("select * from schoolname", myCon)
             myReader = myCmd.ExecuteReader
@@ -93,7 +97,7 @@ Partial Public Class frmschoolname
         End If
     End Sub
 
-    Private Sub frmschoolname_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub frmschoolname_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         txtSCHOOL.Text = SchoolInfo.SchoolName
         txtadd.Text = SchoolInfo.Address1
         txtadd1.Text = SchoolInfo.Address2
@@ -122,6 +126,8 @@ Partial Public Class frmschoolname
         myLogins = New DataSet
         myAdapter = New OleDbDataAdapter("Select * from marksgrade", myCon)
         myAdapter.Fill(myLogins)
+        MarksGradeDataGridView.AutoGenerateColumns = False
+        MarksGradeDataGridView.DataSource = myLogins.Tables(0)
 
         YearETComboBox.Items.Add(acadamicyear)
         YearETComboBox.Text = acadamicyear

@@ -9,6 +9,7 @@ Module modCommon
     Public m_ImageSel As Boolean = False
     Public m_SavedImage As Bitmap = Nothing
     Public m_ValidSerialKey As Boolean = False
+    Public m_FirstLogin As Boolean = False
     Public LaserPrint As Boolean = False
     Public ReceiptNoEnable As Boolean = False
     Public TotalsBackColor As Color = Color.IndianRed

@@ -1,0 +1,78 @@
+''' <summary>
+''' The main menu after login: one entry for each form that no other form opens, under its area.
+''' </summary>
+Public Class MainMenuForm
+
+    Private Sub MainMenuForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Me.Text = SchoolInfo.SchoolName & " - " & acadamicyear & " - " & m_LoginUser
+        DataTablePrint.StatusLabel = StatusLabel
+        DataTablePrint.StatusProgressBar = StatusProgressBar
+        MenuStrip1.Renderer = New BaseRender
+        AddMenu("Setup", "Settings", GetType(frmschoolname), "Religions", GetType(ReligionForm), "Restore Backup", GetType(RestoreForm))
+        If UCase(m_LoginUser) = UCase("admin") Then AddMenu("Setup", "Users", GetType(frmUsers))
+        AddMenu("Admissions", "Change Admission Numbers", GetType(AdminNochangeForm), "Sections and Roll Numbers", GetType(SectionRollNoAllotmentForm), _
+                "Year End Process", GetType(frmPromotion), "Course Completed List", GetType(frmCC), "Admission Reports", GetType(AdmissionReportsForm), _
+                "Class Wise Strength", GetType(ClassWiseStrengthForm), "Birthday List", GetType(frmBirthdaylist), "Student Performance", GetType(frmStufeeTransView))
+        AddMenu("Certificates", "Study Certificate", GetType(Study), "Transfer Certificate", GetType(TC), "Conduct Certificate", GetType(Conduct), "Withdrawals", GetType(frmWithDrawal))
+        AddMenu("Fees", "Student Fee Structure", GetType(frmClassFeeConcessionMasterNew), "Class Fee Concession", GetType(ClassFeeConcessionMasterForm), _
+                "Fee Settings", GetType(FeeSettingsForm), "Student Receipts", GetType(FeeTransViewForm), "Fee Collections", GetType(frmFeeTransView), _
+                "Daily Collection", GetType(FeeDailyTransForm), "Class Wise Dues", GetType(ClassWiseStudentDuesForm), "Consolidated Fee", GetType(ConsolidatedFeeForm), _
+                "Fee Report", GetType(frmFeeReport), "Fee Due Slips", GetType(frmFeeDueSlip))
+        AddMenu("Attendance", "Attendance Entry", GetType(frmAttendance), "Attendance By Class", GetType(AttendanceByClassForm), _
+                "Attendance By Student", GetType(AttendanceByStudentForm), "Today Absents", GetType(TodayAbsentsForm), _
+                "Attendance Between Dates", GetType(frmAttendanceView), "Holidays List", GetType(frmCalander))
+        AddMenu("Marks", "Marks View", GetType(MarksEntryViewForm), "Marks Grades", GetType(MarksGradesForm), "Progress Cards", GetType(MarksProgressCardForm), _
+                "Exam Entry", GetType(frmExamEntry), "Marks Entry", GetType(frmMarksEntry), "Progress Reports", GetType(frmProgressView))
+        AddMenu("SMS / E-mail", "SMS Templates", GetType(MobileSMSSettingsForm), "E-mail Accounts", GetType(EmailSettingsForm), "SMS Sent List", GetType(AbsentsSMSSentListForm))
+        AddMenu("Stores", "Units", GetType(UnitsForm), "Item Groups", GetType(ItemGroupsForm), "Items", GetType(ItemMasterForm), "Suppliers", GetType(SupplierMasterForm), _
+                "Purchase", GetType(PurchaseForm), "Purchase Reports", GetType(PurchaseReportsForm), "Stores Issue", GetType(StoresForm))
+        AddMenu("Accounts", "Over Heads", GetType(OverHeadsForm), "Heads", GetType(HeadsForm), "Sub Heads", GetType(SubHeadsForm), "Receipt", GetType(ReceiptForm), _
+                "Payment", GetType(PaymentForm), "Journal", GetType(JVForm), "Contra", GetType(ContraForm), "Day Book", GetType(DayBookForm), "Ledger", GetType(LedgerForm))
+        AddMenu("Payroll", "Employees", GetType(EmployeeEntryForm), "Employee Attendance", GetType(EmployeeAttendanceForm), _
+                "Attendance By Employee", GetType(EmployeeAttendanceByIdForm), "Attendance Report", GetType(EmployeeAttendanceReportForm), _
+                "Employee Holidays", GetType(EmployeeHolidaysForm), "Salaries", GetType(EmployeeSalaryForm))
+        AddMenu("Transport", "Routes", GetType(RouteMasterForm), "Points", GetType(PointMasterForm))
+        AddMenu("Reports", "Report Viewer", GetType(ReportViewerForm))
+        Dim ExitItem As New ToolStripMenuItem("Exit")
+        AddHandler ExitItem.Click, AddressOf ExitItem_Click
+        MenuStrip1.Items.Add(ExitItem)
+    End Sub
+
+    ''' <summary>
+    ''' Items holds caption and form type pairs; they go under the area's menu, made on first use.
+    ''' </summary>
+    Private Sub AddMenu(ByVal Area As String, ByVal ParamArray Items() As Object)
+        Dim AreaItem As ToolStripMenuItem = Nothing
+        For Each mi As ToolStripMenuItem In MenuStrip1.Items
+            If mi.Text = Area Then AreaItem = mi
+        Next
+        If AreaItem Is Nothing Then
+            AreaItem = New ToolStripMenuItem(Area)
+            MenuStrip1.Items.Add(AreaItem)
+        End If
+        For i As Integer = 0 To Items.Length - 1 Step 2
+            Dim Item As New ToolStripMenuItem(CStr(Items(i)))
+            Item.Tag = Items(i + 1)
+            AddHandler Item.Click, AddressOf FormItem_Click
+            AreaItem.DropDownItems.Add(Item)
+        Next
+    End Sub
+
+    Private Sub FormItem_Click(ByVal sender As Object, ByVal e As EventArgs)
+        Try
+            Dim frm As Form = CType(Activator.CreateInstance(CType(CType(sender, ToolStripMenuItem).Tag, Type)), Form)
+            frm.Show()
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
+        End Try
+    End Sub
+
+    Private Sub ExitItem_Click(ByVal sender As Object, ByVal e As EventArgs)
+        Application.Exit()
+    End Sub
+
+    Private Sub MainMenuForm_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+        ' The licence form stays hidden as the main form, so closing the menu ends the program.
+        Application.Exit()
+    End Sub
+End Class
