@@ -285,14 +285,14 @@ Partial Class frmAdminRegister
         Me.Label1.Text = "Admission No"
         Me.Label1.Location = New System.Drawing.Point(8, 25)
         Me.Label1.Name = "Label1"
-        Me.Label1.Size = New System.Drawing.Size(100, 16)
+        Me.Label1.Size = New System.Drawing.Size(110, 16)
         Me.Label1.TabIndex = 0
         '
         'AdminNoTextBox
         '
-        Me.AdminNoTextBox.Location = New System.Drawing.Point(112, 22)
+        Me.AdminNoTextBox.Location = New System.Drawing.Point(122, 22)
         Me.AdminNoTextBox.Name = "AdminNoTextBox"
-        Me.AdminNoTextBox.Size = New System.Drawing.Size(140, 22)
+        Me.AdminNoTextBox.Size = New System.Drawing.Size(134, 22)
         Me.AdminNoTextBox.TabIndex = 1
         '
         'Label2
@@ -301,16 +301,16 @@ Partial Class frmAdminRegister
         Me.Label2.Text = "Admission Date"
         Me.Label2.Location = New System.Drawing.Point(8, 51)
         Me.Label2.Name = "Label2"
-        Me.Label2.Size = New System.Drawing.Size(100, 16)
+        Me.Label2.Size = New System.Drawing.Size(110, 16)
         Me.Label2.TabIndex = 0
         '
         'AdminDateTimePicker
         '
         Me.AdminDateTimePicker.CustomFormat = "dd/MM/yyyy"
         Me.AdminDateTimePicker.Format = System.Windows.Forms.DateTimePickerFormat.Custom
-        Me.AdminDateTimePicker.Location = New System.Drawing.Point(112, 48)
+        Me.AdminDateTimePicker.Location = New System.Drawing.Point(122, 48)
         Me.AdminDateTimePicker.Name = "AdminDateTimePicker"
-        Me.AdminDateTimePicker.Size = New System.Drawing.Size(140, 22)
+        Me.AdminDateTimePicker.Size = New System.Drawing.Size(134, 22)
         Me.AdminDateTimePicker.TabIndex = 2
         '
         'Label3
@@ -319,15 +319,15 @@ Partial Class frmAdminRegister
         Me.Label3.Text = "Academic Year"
         Me.Label3.Location = New System.Drawing.Point(8, 77)
         Me.Label3.Name = "Label3"
-        Me.Label3.Size = New System.Drawing.Size(100, 16)
+        Me.Label3.Size = New System.Drawing.Size(110, 16)
         Me.Label3.TabIndex = 0
         '
         'AcademicYearComboBox
         '
         Me.AcademicYearComboBox.FormattingEnabled = True
-        Me.AcademicYearComboBox.Location = New System.Drawing.Point(112, 74)
+        Me.AcademicYearComboBox.Location = New System.Drawing.Point(122, 74)
         Me.AcademicYearComboBox.Name = "AcademicYearComboBox"
-        Me.AcademicYearComboBox.Size = New System.Drawing.Size(140, 22)
+        Me.AcademicYearComboBox.Size = New System.Drawing.Size(134, 22)
         Me.AcademicYearComboBox.TabIndex = 3
         '
         'Label4
@@ -336,15 +336,15 @@ Partial Class frmAdminRegister
         Me.Label4.Text = "Admission For"
         Me.Label4.Location = New System.Drawing.Point(8, 103)
         Me.Label4.Name = "Label4"
-        Me.Label4.Size = New System.Drawing.Size(100, 16)
+        Me.Label4.Size = New System.Drawing.Size(110, 16)
         Me.Label4.TabIndex = 0
         '
         'AdmissionForComboBox
         '
         Me.AdmissionForComboBox.FormattingEnabled = True
-        Me.AdmissionForComboBox.Location = New System.Drawing.Point(112, 100)
+        Me.AdmissionForComboBox.Location = New System.Drawing.Point(122, 100)
         Me.AdmissionForComboBox.Name = "AdmissionForComboBox"
-        Me.AdmissionForComboBox.Size = New System.Drawing.Size(140, 22)
+        Me.AdmissionForComboBox.Size = New System.Drawing.Size(134, 22)
         Me.AdmissionForComboBox.TabIndex = 4
         '
         'Label5
@@ -353,15 +353,15 @@ Partial Class frmAdminRegister
         Me.Label5.Text = "Joined Class"
         Me.Label5.Location = New System.Drawing.Point(8, 129)
         Me.Label5.Name = "Label5"
-        Me.Label5.Size = New System.Drawing.Size(100, 16)
+        Me.Label5.Size = New System.Drawing.Size(110, 16)
         Me.Label5.TabIndex = 0
         '
         'JoinedClassComboBox
         '
         Me.JoinedClassComboBox.FormattingEnabled = True
-        Me.JoinedClassComboBox.Location = New System.Drawing.Point(112, 126)
+        Me.JoinedClassComboBox.Location = New System.Drawing.Point(122, 126)
         Me.JoinedClassComboBox.Name = "JoinedClassComboBox"
-        Me.JoinedClassComboBox.Size = New System.Drawing.Size(140, 22)
+        Me.JoinedClassComboBox.Size = New System.Drawing.Size(134, 22)
         Me.JoinedClassComboBox.TabIndex = 5
         '
         'Label6
@@ -370,15 +370,15 @@ Partial Class frmAdminRegister
         Me.Label6.Text = "Class"
         Me.Label6.Location = New System.Drawing.Point(8, 155)
         Me.Label6.Name = "Label6"
-        Me.Label6.Size = New System.Drawing.Size(100, 16)
+        Me.Label6.Size = New System.Drawing.Size(110, 16)
         Me.Label6.TabIndex = 0
         '
         'ClassComboBox
         '
         Me.ClassComboBox.FormattingEnabled = True
-        Me.ClassComboBox.Location = New System.Drawing.Point(112, 152)
+        Me.ClassComboBox.Location = New System.Drawing.Point(122, 152)
         Me.ClassComboBox.Name = "ClassComboBox"
-        Me.ClassComboBox.Size = New System.Drawing.Size(140, 22)
+        Me.ClassComboBox.Size = New System.Drawing.Size(134, 22)
         Me.ClassComboBox.TabIndex = 6
         '
         'Label7
@@ -387,15 +387,15 @@ Partial Class frmAdminRegister
         Me.Label7.Text = "Section"
         Me.Label7.Location = New System.Drawing.Point(8, 181)
         Me.Label7.Name = "Label7"
-        Me.Label7.Size = New System.Drawing.Size(100, 16)
+        Me.Label7.Size = New System.Drawing.Size(110, 16)
         Me.Label7.TabIndex = 0
         '
         'SectionComboBox
         '
         Me.SectionComboBox.FormattingEnabled = True
-        Me.SectionComboBox.Location = New System.Drawing.Point(112, 178)
+        Me.SectionComboBox.Location = New System.Drawing.Point(122, 178)
         Me.SectionComboBox.Name = "SectionComboBox"
-        Me.SectionComboBox.Size = New System.Drawing.Size(140, 22)
+        Me.SectionComboBox.Size = New System.Drawing.Size(134, 22)
         Me.SectionComboBox.TabIndex = 7
         '
         'Label8
@@ -404,15 +404,15 @@ Partial Class frmAdminRegister
         Me.Label8.Text = "Group"
         Me.Label8.Location = New System.Drawing.Point(8, 207)
         Me.Label8.Name = "Label8"
-        Me.Label8.Size = New System.Drawing.Size(100, 16)
+        Me.Label8.Size = New System.Drawing.Size(110, 16)
         Me.Label8.TabIndex = 0
         '
         'GroupComboBox
         '
         Me.GroupComboBox.FormattingEnabled = True
-        Me.GroupComboBox.Location = New System.Drawing.Point(112, 204)
+        Me.GroupComboBox.Location = New System.Drawing.Point(122, 204)
         Me.GroupComboBox.Name = "GroupComboBox"
-        Me.GroupComboBox.Size = New System.Drawing.Size(140, 22)
+        Me.GroupComboBox.Size = New System.Drawing.Size(134, 22)
         Me.GroupComboBox.TabIndex = 8
         '
         'Label9
@@ -421,14 +421,14 @@ Partial Class frmAdminRegister
         Me.Label9.Text = "Roll No"
         Me.Label9.Location = New System.Drawing.Point(8, 233)
         Me.Label9.Name = "Label9"
-        Me.Label9.Size = New System.Drawing.Size(100, 16)
+        Me.Label9.Size = New System.Drawing.Size(110, 16)
         Me.Label9.TabIndex = 0
         '
         'RollNoTextBox
         '
-        Me.RollNoTextBox.Location = New System.Drawing.Point(112, 230)
+        Me.RollNoTextBox.Location = New System.Drawing.Point(122, 230)
         Me.RollNoTextBox.Name = "RollNoTextBox"
-        Me.RollNoTextBox.Size = New System.Drawing.Size(140, 22)
+        Me.RollNoTextBox.Size = New System.Drawing.Size(134, 22)
         Me.RollNoTextBox.TabIndex = 9
         '
         'Label10
@@ -437,15 +437,15 @@ Partial Class frmAdminRegister
         Me.Label10.Text = "Medium"
         Me.Label10.Location = New System.Drawing.Point(8, 259)
         Me.Label10.Name = "Label10"
-        Me.Label10.Size = New System.Drawing.Size(100, 16)
+        Me.Label10.Size = New System.Drawing.Size(110, 16)
         Me.Label10.TabIndex = 0
         '
         'MediumComboBox
         '
         Me.MediumComboBox.FormattingEnabled = True
-        Me.MediumComboBox.Location = New System.Drawing.Point(112, 256)
+        Me.MediumComboBox.Location = New System.Drawing.Point(122, 256)
         Me.MediumComboBox.Name = "MediumComboBox"
-        Me.MediumComboBox.Size = New System.Drawing.Size(140, 22)
+        Me.MediumComboBox.Size = New System.Drawing.Size(134, 22)
         Me.MediumComboBox.TabIndex = 10
         '
         'Label11
@@ -454,7 +454,7 @@ Partial Class frmAdminRegister
         Me.Label11.Text = "Category"
         Me.Label11.Location = New System.Drawing.Point(8, 285)
         Me.Label11.Name = "Label11"
-        Me.Label11.Size = New System.Drawing.Size(100, 16)
+        Me.Label11.Size = New System.Drawing.Size(110, 16)
         Me.Label11.TabIndex = 0
         '
         'CategoryComboBox
@@ -462,9 +462,9 @@ Partial Class frmAdminRegister
         Me.CategoryComboBox.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.CategoryComboBox.FormattingEnabled = True
         Me.CategoryComboBox.Items.AddRange(New Object() {"DayScholar", "Residential"})
-        Me.CategoryComboBox.Location = New System.Drawing.Point(112, 282)
+        Me.CategoryComboBox.Location = New System.Drawing.Point(122, 282)
         Me.CategoryComboBox.Name = "CategoryComboBox"
-        Me.CategoryComboBox.Size = New System.Drawing.Size(140, 22)
+        Me.CategoryComboBox.Size = New System.Drawing.Size(134, 22)
         Me.CategoryComboBox.TabIndex = 11
         '
         'Label12
@@ -473,14 +473,14 @@ Partial Class frmAdminRegister
         Me.Label12.Text = "First Name"
         Me.Label12.Location = New System.Drawing.Point(258, 25)
         Me.Label12.Name = "Label12"
-        Me.Label12.Size = New System.Drawing.Size(100, 16)
+        Me.Label12.Size = New System.Drawing.Size(110, 16)
         Me.Label12.TabIndex = 0
         '
         'FirstNameTextBox
         '
-        Me.FirstNameTextBox.Location = New System.Drawing.Point(362, 22)
+        Me.FirstNameTextBox.Location = New System.Drawing.Point(372, 22)
         Me.FirstNameTextBox.Name = "FirstNameTextBox"
-        Me.FirstNameTextBox.Size = New System.Drawing.Size(140, 22)
+        Me.FirstNameTextBox.Size = New System.Drawing.Size(134, 22)
         Me.FirstNameTextBox.TabIndex = 12
         '
         'Label13
@@ -489,14 +489,14 @@ Partial Class frmAdminRegister
         Me.Label13.Text = "Middle Name"
         Me.Label13.Location = New System.Drawing.Point(258, 51)
         Me.Label13.Name = "Label13"
-        Me.Label13.Size = New System.Drawing.Size(100, 16)
+        Me.Label13.Size = New System.Drawing.Size(110, 16)
         Me.Label13.TabIndex = 0
         '
         'MiddleNameTextBox
         '
-        Me.MiddleNameTextBox.Location = New System.Drawing.Point(362, 48)
+        Me.MiddleNameTextBox.Location = New System.Drawing.Point(372, 48)
         Me.MiddleNameTextBox.Name = "MiddleNameTextBox"
-        Me.MiddleNameTextBox.Size = New System.Drawing.Size(140, 22)
+        Me.MiddleNameTextBox.Size = New System.Drawing.Size(134, 22)
         Me.MiddleNameTextBox.TabIndex = 13
         '
         'Label14
@@ -505,14 +505,14 @@ Partial Class frmAdminRegister
         Me.Label14.Text = "Last Name"
         Me.Label14.Location = New System.Drawing.Point(258, 77)
         Me.Label14.Name = "Label14"
-        Me.Label14.Size = New System.Drawing.Size(100, 16)
+        Me.Label14.Size = New System.Drawing.Size(110, 16)
         Me.Label14.TabIndex = 0
         '
         'LastNameTextBox
         '
-        Me.LastNameTextBox.Location = New System.Drawing.Point(362, 74)
+        Me.LastNameTextBox.Location = New System.Drawing.Point(372, 74)
         Me.LastNameTextBox.Name = "LastNameTextBox"
-        Me.LastNameTextBox.Size = New System.Drawing.Size(140, 22)
+        Me.LastNameTextBox.Size = New System.Drawing.Size(134, 22)
         Me.LastNameTextBox.TabIndex = 14
         '
         'Label15
@@ -521,7 +521,7 @@ Partial Class frmAdminRegister
         Me.Label15.Text = "Gender"
         Me.Label15.Location = New System.Drawing.Point(258, 103)
         Me.Label15.Name = "Label15"
-        Me.Label15.Size = New System.Drawing.Size(100, 16)
+        Me.Label15.Size = New System.Drawing.Size(110, 16)
         Me.Label15.TabIndex = 0
         '
         'GenderComboBox
@@ -529,9 +529,9 @@ Partial Class frmAdminRegister
         Me.GenderComboBox.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.GenderComboBox.FormattingEnabled = True
         Me.GenderComboBox.Items.AddRange(New Object() {"Male", "Female"})
-        Me.GenderComboBox.Location = New System.Drawing.Point(362, 100)
+        Me.GenderComboBox.Location = New System.Drawing.Point(372, 100)
         Me.GenderComboBox.Name = "GenderComboBox"
-        Me.GenderComboBox.Size = New System.Drawing.Size(140, 22)
+        Me.GenderComboBox.Size = New System.Drawing.Size(134, 22)
         Me.GenderComboBox.TabIndex = 15
         '
         'Label16
@@ -540,16 +540,16 @@ Partial Class frmAdminRegister
         Me.Label16.Text = "Date of Birth"
         Me.Label16.Location = New System.Drawing.Point(258, 129)
         Me.Label16.Name = "Label16"
-        Me.Label16.Size = New System.Drawing.Size(100, 16)
+        Me.Label16.Size = New System.Drawing.Size(110, 16)
         Me.Label16.TabIndex = 0
         '
         'DOBDateTimePicker
         '
         Me.DOBDateTimePicker.CustomFormat = "dd/MM/yyyy"
         Me.DOBDateTimePicker.Format = System.Windows.Forms.DateTimePickerFormat.Custom
-        Me.DOBDateTimePicker.Location = New System.Drawing.Point(362, 126)
+        Me.DOBDateTimePicker.Location = New System.Drawing.Point(372, 126)
         Me.DOBDateTimePicker.Name = "DOBDateTimePicker"
-        Me.DOBDateTimePicker.Size = New System.Drawing.Size(140, 22)
+        Me.DOBDateTimePicker.Size = New System.Drawing.Size(134, 22)
         Me.DOBDateTimePicker.TabIndex = 16
         '
         'Label17
@@ -558,16 +558,16 @@ Partial Class frmAdminRegister
         Me.Label17.Text = "Effect Date"
         Me.Label17.Location = New System.Drawing.Point(258, 155)
         Me.Label17.Name = "Label17"
-        Me.Label17.Size = New System.Drawing.Size(100, 16)
+        Me.Label17.Size = New System.Drawing.Size(110, 16)
         Me.Label17.TabIndex = 0
         '
         'EffectDateTimePicker
         '
         Me.EffectDateTimePicker.CustomFormat = "dd/MM/yyyy"
         Me.EffectDateTimePicker.Format = System.Windows.Forms.DateTimePickerFormat.Custom
-        Me.EffectDateTimePicker.Location = New System.Drawing.Point(362, 152)
+        Me.EffectDateTimePicker.Location = New System.Drawing.Point(372, 152)
         Me.EffectDateTimePicker.Name = "EffectDateTimePicker"
-        Me.EffectDateTimePicker.Size = New System.Drawing.Size(140, 22)
+        Me.EffectDateTimePicker.Size = New System.Drawing.Size(134, 22)
         Me.EffectDateTimePicker.TabIndex = 17
         '
         'Label18
@@ -576,15 +576,15 @@ Partial Class frmAdminRegister
         Me.Label18.Text = "Religion"
         Me.Label18.Location = New System.Drawing.Point(258, 181)
         Me.Label18.Name = "Label18"
-        Me.Label18.Size = New System.Drawing.Size(100, 16)
+        Me.Label18.Size = New System.Drawing.Size(110, 16)
         Me.Label18.TabIndex = 0
         '
         'ReligionComboBox
         '
         Me.ReligionComboBox.FormattingEnabled = True
-        Me.ReligionComboBox.Location = New System.Drawing.Point(362, 178)
+        Me.ReligionComboBox.Location = New System.Drawing.Point(372, 178)
         Me.ReligionComboBox.Name = "ReligionComboBox"
-        Me.ReligionComboBox.Size = New System.Drawing.Size(140, 22)
+        Me.ReligionComboBox.Size = New System.Drawing.Size(134, 22)
         Me.ReligionComboBox.TabIndex = 18
         '
         'Label19
@@ -593,14 +593,14 @@ Partial Class frmAdminRegister
         Me.Label19.Text = "Caste"
         Me.Label19.Location = New System.Drawing.Point(258, 207)
         Me.Label19.Name = "Label19"
-        Me.Label19.Size = New System.Drawing.Size(100, 16)
+        Me.Label19.Size = New System.Drawing.Size(110, 16)
         Me.Label19.TabIndex = 0
         '
         'CasteTextBox
         '
-        Me.CasteTextBox.Location = New System.Drawing.Point(362, 204)
+        Me.CasteTextBox.Location = New System.Drawing.Point(372, 204)
         Me.CasteTextBox.Name = "CasteTextBox"
-        Me.CasteTextBox.Size = New System.Drawing.Size(140, 22)
+        Me.CasteTextBox.Size = New System.Drawing.Size(134, 22)
         Me.CasteTextBox.TabIndex = 19
         '
         'Label20
@@ -609,15 +609,15 @@ Partial Class frmAdminRegister
         Me.Label20.Text = "Caste Category"
         Me.Label20.Location = New System.Drawing.Point(258, 233)
         Me.Label20.Name = "Label20"
-        Me.Label20.Size = New System.Drawing.Size(100, 16)
+        Me.Label20.Size = New System.Drawing.Size(110, 16)
         Me.Label20.TabIndex = 0
         '
         'CasteCategoryComboBox
         '
         Me.CasteCategoryComboBox.FormattingEnabled = True
-        Me.CasteCategoryComboBox.Location = New System.Drawing.Point(362, 230)
+        Me.CasteCategoryComboBox.Location = New System.Drawing.Point(372, 230)
         Me.CasteCategoryComboBox.Name = "CasteCategoryComboBox"
-        Me.CasteCategoryComboBox.Size = New System.Drawing.Size(140, 22)
+        Me.CasteCategoryComboBox.Size = New System.Drawing.Size(134, 22)
         Me.CasteCategoryComboBox.TabIndex = 20
         '
         'Label21
@@ -626,14 +626,14 @@ Partial Class frmAdminRegister
         Me.Label21.Text = "Hostel Id"
         Me.Label21.Location = New System.Drawing.Point(258, 259)
         Me.Label21.Name = "Label21"
-        Me.Label21.Size = New System.Drawing.Size(100, 16)
+        Me.Label21.Size = New System.Drawing.Size(110, 16)
         Me.Label21.TabIndex = 0
         '
         'HostelIdTextBox
         '
-        Me.HostelIdTextBox.Location = New System.Drawing.Point(362, 256)
+        Me.HostelIdTextBox.Location = New System.Drawing.Point(372, 256)
         Me.HostelIdTextBox.Name = "HostelIdTextBox"
-        Me.HostelIdTextBox.Size = New System.Drawing.Size(140, 22)
+        Me.HostelIdTextBox.Size = New System.Drawing.Size(134, 22)
         Me.HostelIdTextBox.TabIndex = 21
         '
         'Label22
@@ -642,14 +642,14 @@ Partial Class frmAdminRegister
         Me.Label22.Text = "Previous School"
         Me.Label22.Location = New System.Drawing.Point(258, 285)
         Me.Label22.Name = "Label22"
-        Me.Label22.Size = New System.Drawing.Size(100, 16)
+        Me.Label22.Size = New System.Drawing.Size(110, 16)
         Me.Label22.TabIndex = 0
         '
         'PreSchoolTextBox
         '
-        Me.PreSchoolTextBox.Location = New System.Drawing.Point(362, 282)
+        Me.PreSchoolTextBox.Location = New System.Drawing.Point(372, 282)
         Me.PreSchoolTextBox.Name = "PreSchoolTextBox"
-        Me.PreSchoolTextBox.Size = New System.Drawing.Size(140, 22)
+        Me.PreSchoolTextBox.Size = New System.Drawing.Size(134, 22)
         Me.PreSchoolTextBox.TabIndex = 22
         '
         'Label23
@@ -658,15 +658,15 @@ Partial Class frmAdminRegister
         Me.Label23.Text = "Address"
         Me.Label23.Location = New System.Drawing.Point(508, 25)
         Me.Label23.Name = "Label23"
-        Me.Label23.Size = New System.Drawing.Size(100, 16)
+        Me.Label23.Size = New System.Drawing.Size(110, 16)
         Me.Label23.TabIndex = 0
         '
         'AddressTextBox
         '
         Me.AddressTextBox.Multiline = True
-        Me.AddressTextBox.Location = New System.Drawing.Point(612, 22)
+        Me.AddressTextBox.Location = New System.Drawing.Point(622, 22)
         Me.AddressTextBox.Name = "AddressTextBox"
-        Me.AddressTextBox.Size = New System.Drawing.Size(140, 48)
+        Me.AddressTextBox.Size = New System.Drawing.Size(134, 48)
         Me.AddressTextBox.TabIndex = 23
         '
         'Label24
@@ -675,14 +675,14 @@ Partial Class frmAdminRegister
         Me.Label24.Text = "City"
         Me.Label24.Location = New System.Drawing.Point(508, 77)
         Me.Label24.Name = "Label24"
-        Me.Label24.Size = New System.Drawing.Size(100, 16)
+        Me.Label24.Size = New System.Drawing.Size(110, 16)
         Me.Label24.TabIndex = 0
         '
         'CityTextBox
         '
-        Me.CityTextBox.Location = New System.Drawing.Point(612, 74)
+        Me.CityTextBox.Location = New System.Drawing.Point(622, 74)
         Me.CityTextBox.Name = "CityTextBox"
-        Me.CityTextBox.Size = New System.Drawing.Size(140, 22)
+        Me.CityTextBox.Size = New System.Drawing.Size(134, 22)
         Me.CityTextBox.TabIndex = 24
         '
         'Label25
@@ -691,14 +691,14 @@ Partial Class frmAdminRegister
         Me.Label25.Text = "State"
         Me.Label25.Location = New System.Drawing.Point(508, 103)
         Me.Label25.Name = "Label25"
-        Me.Label25.Size = New System.Drawing.Size(100, 16)
+        Me.Label25.Size = New System.Drawing.Size(110, 16)
         Me.Label25.TabIndex = 0
         '
         'StateTextBox
         '
-        Me.StateTextBox.Location = New System.Drawing.Point(612, 100)
+        Me.StateTextBox.Location = New System.Drawing.Point(622, 100)
         Me.StateTextBox.Name = "StateTextBox"
-        Me.StateTextBox.Size = New System.Drawing.Size(140, 22)
+        Me.StateTextBox.Size = New System.Drawing.Size(134, 22)
         Me.StateTextBox.TabIndex = 25
         '
         'Label26
@@ -707,14 +707,14 @@ Partial Class frmAdminRegister
         Me.Label26.Text = "Country"
         Me.Label26.Location = New System.Drawing.Point(508, 129)
         Me.Label26.Name = "Label26"
-        Me.Label26.Size = New System.Drawing.Size(100, 16)
+        Me.Label26.Size = New System.Drawing.Size(110, 16)
         Me.Label26.TabIndex = 0
         '
         'CountryTextBox
         '
-        Me.CountryTextBox.Location = New System.Drawing.Point(612, 126)
+        Me.CountryTextBox.Location = New System.Drawing.Point(622, 126)
         Me.CountryTextBox.Name = "CountryTextBox"
-        Me.CountryTextBox.Size = New System.Drawing.Size(140, 22)
+        Me.CountryTextBox.Size = New System.Drawing.Size(134, 22)
         Me.CountryTextBox.TabIndex = 26
         '
         'Label27
@@ -723,14 +723,14 @@ Partial Class frmAdminRegister
         Me.Label27.Text = "Phone"
         Me.Label27.Location = New System.Drawing.Point(508, 155)
         Me.Label27.Name = "Label27"
-        Me.Label27.Size = New System.Drawing.Size(100, 16)
+        Me.Label27.Size = New System.Drawing.Size(110, 16)
         Me.Label27.TabIndex = 0
         '
         'PhoneTextBox
         '
-        Me.PhoneTextBox.Location = New System.Drawing.Point(612, 152)
+        Me.PhoneTextBox.Location = New System.Drawing.Point(622, 152)
         Me.PhoneTextBox.Name = "PhoneTextBox"
-        Me.PhoneTextBox.Size = New System.Drawing.Size(140, 22)
+        Me.PhoneTextBox.Size = New System.Drawing.Size(134, 22)
         Me.PhoneTextBox.TabIndex = 27
         '
         'Label28
@@ -739,14 +739,14 @@ Partial Class frmAdminRegister
         Me.Label28.Text = "Mobile"
         Me.Label28.Location = New System.Drawing.Point(508, 181)
         Me.Label28.Name = "Label28"
-        Me.Label28.Size = New System.Drawing.Size(100, 16)
+        Me.Label28.Size = New System.Drawing.Size(110, 16)
         Me.Label28.TabIndex = 0
         '
         'MobileTextBox
         '
-        Me.MobileTextBox.Location = New System.Drawing.Point(612, 178)
+        Me.MobileTextBox.Location = New System.Drawing.Point(622, 178)
         Me.MobileTextBox.Name = "MobileTextBox"
-        Me.MobileTextBox.Size = New System.Drawing.Size(140, 22)
+        Me.MobileTextBox.Size = New System.Drawing.Size(134, 22)
         Me.MobileTextBox.TabIndex = 28
         '
         'Label29
@@ -755,14 +755,14 @@ Partial Class frmAdminRegister
         Me.Label29.Text = "E-mail"
         Me.Label29.Location = New System.Drawing.Point(508, 207)
         Me.Label29.Name = "Label29"
-        Me.Label29.Size = New System.Drawing.Size(100, 16)
+        Me.Label29.Size = New System.Drawing.Size(110, 16)
         Me.Label29.TabIndex = 0
         '
         'EmailTextBox
         '
-        Me.EmailTextBox.Location = New System.Drawing.Point(612, 204)
+        Me.EmailTextBox.Location = New System.Drawing.Point(622, 204)
         Me.EmailTextBox.Name = "EmailTextBox"
-        Me.EmailTextBox.Size = New System.Drawing.Size(140, 22)
+        Me.EmailTextBox.Size = New System.Drawing.Size(134, 22)
         Me.EmailTextBox.TabIndex = 29
         '
         'Label30
@@ -771,14 +771,14 @@ Partial Class frmAdminRegister
         Me.Label30.Text = "Id Marks 1"
         Me.Label30.Location = New System.Drawing.Point(508, 233)
         Me.Label30.Name = "Label30"
-        Me.Label30.Size = New System.Drawing.Size(100, 16)
+        Me.Label30.Size = New System.Drawing.Size(110, 16)
         Me.Label30.TabIndex = 0
         '
         'IdMarks1TextBox
         '
-        Me.IdMarks1TextBox.Location = New System.Drawing.Point(612, 230)
+        Me.IdMarks1TextBox.Location = New System.Drawing.Point(622, 230)
         Me.IdMarks1TextBox.Name = "IdMarks1TextBox"
-        Me.IdMarks1TextBox.Size = New System.Drawing.Size(140, 22)
+        Me.IdMarks1TextBox.Size = New System.Drawing.Size(134, 22)
         Me.IdMarks1TextBox.TabIndex = 30
         '
         'Label31
@@ -787,14 +787,14 @@ Partial Class frmAdminRegister
         Me.Label31.Text = "Id Marks 2"
         Me.Label31.Location = New System.Drawing.Point(508, 259)
         Me.Label31.Name = "Label31"
-        Me.Label31.Size = New System.Drawing.Size(100, 16)
+        Me.Label31.Size = New System.Drawing.Size(110, 16)
         Me.Label31.TabIndex = 0
         '
         'IdMarks2TextBox
         '
-        Me.IdMarks2TextBox.Location = New System.Drawing.Point(612, 256)
+        Me.IdMarks2TextBox.Location = New System.Drawing.Point(622, 256)
         Me.IdMarks2TextBox.Name = "IdMarks2TextBox"
-        Me.IdMarks2TextBox.Size = New System.Drawing.Size(140, 22)
+        Me.IdMarks2TextBox.Size = New System.Drawing.Size(134, 22)
         Me.IdMarks2TextBox.TabIndex = 31
         '
         'Label32
@@ -813,14 +813,14 @@ Partial Class frmAdminRegister
         Me.Label33.Text = "Name"
         Me.Label33.Location = New System.Drawing.Point(8, 51)
         Me.Label33.Name = "Label33"
-        Me.Label33.Size = New System.Drawing.Size(100, 16)
+        Me.Label33.Size = New System.Drawing.Size(110, 16)
         Me.Label33.TabIndex = 0
         '
         'FatNameTextBox
         '
-        Me.FatNameTextBox.Location = New System.Drawing.Point(112, 48)
+        Me.FatNameTextBox.Location = New System.Drawing.Point(122, 48)
         Me.FatNameTextBox.Name = "FatNameTextBox"
-        Me.FatNameTextBox.Size = New System.Drawing.Size(140, 22)
+        Me.FatNameTextBox.Size = New System.Drawing.Size(134, 22)
         Me.FatNameTextBox.TabIndex = 32
         '
         'Label34
@@ -829,14 +829,14 @@ Partial Class frmAdminRegister
         Me.Label34.Text = "Qualification"
         Me.Label34.Location = New System.Drawing.Point(8, 77)
         Me.Label34.Name = "Label34"
-        Me.Label34.Size = New System.Drawing.Size(100, 16)
+        Me.Label34.Size = New System.Drawing.Size(110, 16)
         Me.Label34.TabIndex = 0
         '
         'FatQualificationTextBox
         '
-        Me.FatQualificationTextBox.Location = New System.Drawing.Point(112, 74)
+        Me.FatQualificationTextBox.Location = New System.Drawing.Point(122, 74)
         Me.FatQualificationTextBox.Name = "FatQualificationTextBox"
-        Me.FatQualificationTextBox.Size = New System.Drawing.Size(140, 22)
+        Me.FatQualificationTextBox.Size = New System.Drawing.Size(134, 22)
         Me.FatQualificationTextBox.TabIndex = 33
         '
         'Label35
@@ -845,14 +845,14 @@ Partial Class frmAdminRegister
         Me.Label35.Text = "Occupation"
         Me.Label35.Location = New System.Drawing.Point(8, 103)
         Me.Label35.Name = "Label35"
-        Me.Label35.Size = New System.Drawing.Size(100, 16)
+        Me.Label35.Size = New System.Drawing.Size(110, 16)
         Me.Label35.TabIndex = 0
         '
         'FatOccupationTextBox
         '
-        Me.FatOccupationTextBox.Location = New System.Drawing.Point(112, 100)
+        Me.FatOccupationTextBox.Location = New System.Drawing.Point(122, 100)
         Me.FatOccupationTextBox.Name = "FatOccupationTextBox"
-        Me.FatOccupationTextBox.Size = New System.Drawing.Size(140, 22)
+        Me.FatOccupationTextBox.Size = New System.Drawing.Size(134, 22)
         Me.FatOccupationTextBox.TabIndex = 34
         '
         'Label36
@@ -861,14 +861,14 @@ Partial Class frmAdminRegister
         Me.Label36.Text = "Phone"
         Me.Label36.Location = New System.Drawing.Point(8, 129)
         Me.Label36.Name = "Label36"
-        Me.Label36.Size = New System.Drawing.Size(100, 16)
+        Me.Label36.Size = New System.Drawing.Size(110, 16)
         Me.Label36.TabIndex = 0
         '
         'FatPhoneTextBox
         '
-        Me.FatPhoneTextBox.Location = New System.Drawing.Point(112, 126)
+        Me.FatPhoneTextBox.Location = New System.Drawing.Point(122, 126)
         Me.FatPhoneTextBox.Name = "FatPhoneTextBox"
-        Me.FatPhoneTextBox.Size = New System.Drawing.Size(140, 22)
+        Me.FatPhoneTextBox.Size = New System.Drawing.Size(134, 22)
         Me.FatPhoneTextBox.TabIndex = 35
         '
         'Label37
@@ -877,14 +877,14 @@ Partial Class frmAdminRegister
         Me.Label37.Text = "Mobile"
         Me.Label37.Location = New System.Drawing.Point(8, 155)
         Me.Label37.Name = "Label37"
-        Me.Label37.Size = New System.Drawing.Size(100, 16)
+        Me.Label37.Size = New System.Drawing.Size(110, 16)
         Me.Label37.TabIndex = 0
         '
         'FatMobileTextBox
         '
-        Me.FatMobileTextBox.Location = New System.Drawing.Point(112, 152)
+        Me.FatMobileTextBox.Location = New System.Drawing.Point(122, 152)
         Me.FatMobileTextBox.Name = "FatMobileTextBox"
-        Me.FatMobileTextBox.Size = New System.Drawing.Size(140, 22)
+        Me.FatMobileTextBox.Size = New System.Drawing.Size(134, 22)
         Me.FatMobileTextBox.TabIndex = 36
         '
         'Label38
@@ -893,14 +893,14 @@ Partial Class frmAdminRegister
         Me.Label38.Text = "E-mail"
         Me.Label38.Location = New System.Drawing.Point(8, 181)
         Me.Label38.Name = "Label38"
-        Me.Label38.Size = New System.Drawing.Size(100, 16)
+        Me.Label38.Size = New System.Drawing.Size(110, 16)
         Me.Label38.TabIndex = 0
         '
         'FatEmailTextBox
         '
-        Me.FatEmailTextBox.Location = New System.Drawing.Point(112, 178)
+        Me.FatEmailTextBox.Location = New System.Drawing.Point(122, 178)
         Me.FatEmailTextBox.Name = "FatEmailTextBox"
-        Me.FatEmailTextBox.Size = New System.Drawing.Size(140, 22)
+        Me.FatEmailTextBox.Size = New System.Drawing.Size(134, 22)
         Me.FatEmailTextBox.TabIndex = 37
         '
         'Label39
@@ -909,14 +909,14 @@ Partial Class frmAdminRegister
         Me.Label39.Text = "Annual Income"
         Me.Label39.Location = New System.Drawing.Point(8, 207)
         Me.Label39.Name = "Label39"
-        Me.Label39.Size = New System.Drawing.Size(100, 16)
+        Me.Label39.Size = New System.Drawing.Size(110, 16)
         Me.Label39.TabIndex = 0
         '
         'FatIncomeTextBox
         '
-        Me.FatIncomeTextBox.Location = New System.Drawing.Point(112, 204)
+        Me.FatIncomeTextBox.Location = New System.Drawing.Point(122, 204)
         Me.FatIncomeTextBox.Name = "FatIncomeTextBox"
-        Me.FatIncomeTextBox.Size = New System.Drawing.Size(140, 22)
+        Me.FatIncomeTextBox.Size = New System.Drawing.Size(134, 22)
         Me.FatIncomeTextBox.TabIndex = 38
         '
         'Label40
@@ -935,14 +935,14 @@ Partial Class frmAdminRegister
         Me.Label41.Text = "Name"
         Me.Label41.Location = New System.Drawing.Point(258, 51)
         Me.Label41.Name = "Label41"
-        Me.Label41.Size = New System.Drawing.Size(100, 16)
+        Me.Label41.Size = New System.Drawing.Size(110, 16)
         Me.Label41.TabIndex = 0
         '
         'MotNameTextBox
         '
-        Me.MotNameTextBox.Location = New System.Drawing.Point(362, 48)
+        Me.MotNameTextBox.Location = New System.Drawing.Point(372, 48)
         Me.MotNameTextBox.Name = "MotNameTextBox"
-        Me.MotNameTextBox.Size = New System.Drawing.Size(140, 22)
+        Me.MotNameTextBox.Size = New System.Drawing.Size(134, 22)
         Me.MotNameTextBox.TabIndex = 39
         '
         'Label42
@@ -951,14 +951,14 @@ Partial Class frmAdminRegister
         Me.Label42.Text = "Qualification"
         Me.Label42.Location = New System.Drawing.Point(258, 77)
         Me.Label42.Name = "Label42"
-        Me.Label42.Size = New System.Drawing.Size(100, 16)
+        Me.Label42.Size = New System.Drawing.Size(110, 16)
         Me.Label42.TabIndex = 0
         '
         'MotQualificationTextBox
         '
-        Me.MotQualificationTextBox.Location = New System.Drawing.Point(362, 74)
+        Me.MotQualificationTextBox.Location = New System.Drawing.Point(372, 74)
         Me.MotQualificationTextBox.Name = "MotQualificationTextBox"
-        Me.MotQualificationTextBox.Size = New System.Drawing.Size(140, 22)
+        Me.MotQualificationTextBox.Size = New System.Drawing.Size(134, 22)
         Me.MotQualificationTextBox.TabIndex = 40
         '
         'Label43
@@ -967,14 +967,14 @@ Partial Class frmAdminRegister
         Me.Label43.Text = "Occupation"
         Me.Label43.Location = New System.Drawing.Point(258, 103)
         Me.Label43.Name = "Label43"
-        Me.Label43.Size = New System.Drawing.Size(100, 16)
+        Me.Label43.Size = New System.Drawing.Size(110, 16)
         Me.Label43.TabIndex = 0
         '
         'MotOccupationTextBox
         '
-        Me.MotOccupationTextBox.Location = New System.Drawing.Point(362, 100)
+        Me.MotOccupationTextBox.Location = New System.Drawing.Point(372, 100)
         Me.MotOccupationTextBox.Name = "MotOccupationTextBox"
-        Me.MotOccupationTextBox.Size = New System.Drawing.Size(140, 22)
+        Me.MotOccupationTextBox.Size = New System.Drawing.Size(134, 22)
         Me.MotOccupationTextBox.TabIndex = 41
         '
         'Label44
@@ -983,14 +983,14 @@ Partial Class frmAdminRegister
         Me.Label44.Text = "Phone"
         Me.Label44.Location = New System.Drawing.Point(258, 129)
         Me.Label44.Name = "Label44"
-        Me.Label44.Size = New System.Drawing.Size(100, 16)
+        Me.Label44.Size = New System.Drawing.Size(110, 16)
         Me.Label44.TabIndex = 0
         '
         'MotPhoneTextBox
         '
-        Me.MotPhoneTextBox.Location = New System.Drawing.Point(362, 126)
+        Me.MotPhoneTextBox.Location = New System.Drawing.Point(372, 126)
         Me.MotPhoneTextBox.Name = "MotPhoneTextBox"
-        Me.MotPhoneTextBox.Size = New System.Drawing.Size(140, 22)
+        Me.MotPhoneTextBox.Size = New System.Drawing.Size(134, 22)
         Me.MotPhoneTextBox.TabIndex = 42
         '
         'Label45
@@ -999,14 +999,14 @@ Partial Class frmAdminRegister
         Me.Label45.Text = "Mobile"
         Me.Label45.Location = New System.Drawing.Point(258, 155)
         Me.Label45.Name = "Label45"
-        Me.Label45.Size = New System.Drawing.Size(100, 16)
+        Me.Label45.Size = New System.Drawing.Size(110, 16)
         Me.Label45.TabIndex = 0
         '
         'MotMobileTextBox
         '
-        Me.MotMobileTextBox.Location = New System.Drawing.Point(362, 152)
+        Me.MotMobileTextBox.Location = New System.Drawing.Point(372, 152)
         Me.MotMobileTextBox.Name = "MotMobileTextBox"
-        Me.MotMobileTextBox.Size = New System.Drawing.Size(140, 22)
+        Me.MotMobileTextBox.Size = New System.Drawing.Size(134, 22)
         Me.MotMobileTextBox.TabIndex = 43
         '
         'Label46
@@ -1015,14 +1015,14 @@ Partial Class frmAdminRegister
         Me.Label46.Text = "E-mail"
         Me.Label46.Location = New System.Drawing.Point(258, 181)
         Me.Label46.Name = "Label46"
-        Me.Label46.Size = New System.Drawing.Size(100, 16)
+        Me.Label46.Size = New System.Drawing.Size(110, 16)
         Me.Label46.TabIndex = 0
         '
         'MotEmailTextBox
         '
-        Me.MotEmailTextBox.Location = New System.Drawing.Point(362, 178)
+        Me.MotEmailTextBox.Location = New System.Drawing.Point(372, 178)
         Me.MotEmailTextBox.Name = "MotEmailTextBox"
-        Me.MotEmailTextBox.Size = New System.Drawing.Size(140, 22)
+        Me.MotEmailTextBox.Size = New System.Drawing.Size(134, 22)
         Me.MotEmailTextBox.TabIndex = 44
         '
         'Label47
@@ -1031,14 +1031,14 @@ Partial Class frmAdminRegister
         Me.Label47.Text = "Annual Income"
         Me.Label47.Location = New System.Drawing.Point(258, 207)
         Me.Label47.Name = "Label47"
-        Me.Label47.Size = New System.Drawing.Size(100, 16)
+        Me.Label47.Size = New System.Drawing.Size(110, 16)
         Me.Label47.TabIndex = 0
         '
         'MotIncomeTextBox
         '
-        Me.MotIncomeTextBox.Location = New System.Drawing.Point(362, 204)
+        Me.MotIncomeTextBox.Location = New System.Drawing.Point(372, 204)
         Me.MotIncomeTextBox.Name = "MotIncomeTextBox"
-        Me.MotIncomeTextBox.Size = New System.Drawing.Size(140, 22)
+        Me.MotIncomeTextBox.Size = New System.Drawing.Size(134, 22)
         Me.MotIncomeTextBox.TabIndex = 45
         '
         'Label48
@@ -1057,14 +1057,14 @@ Partial Class frmAdminRegister
         Me.Label49.Text = "Name"
         Me.Label49.Location = New System.Drawing.Point(508, 51)
         Me.Label49.Name = "Label49"
-        Me.Label49.Size = New System.Drawing.Size(100, 16)
+        Me.Label49.Size = New System.Drawing.Size(110, 16)
         Me.Label49.TabIndex = 0
         '
         'GuaNameTextBox
         '
-        Me.GuaNameTextBox.Location = New System.Drawing.Point(612, 48)
+        Me.GuaNameTextBox.Location = New System.Drawing.Point(622, 48)
         Me.GuaNameTextBox.Name = "GuaNameTextBox"
-        Me.GuaNameTextBox.Size = New System.Drawing.Size(140, 22)
+        Me.GuaNameTextBox.Size = New System.Drawing.Size(134, 22)
         Me.GuaNameTextBox.TabIndex = 46
         '
         'Label50
@@ -1073,14 +1073,14 @@ Partial Class frmAdminRegister
         Me.Label50.Text = "Relationship"
         Me.Label50.Location = New System.Drawing.Point(508, 77)
         Me.Label50.Name = "Label50"
-        Me.Label50.Size = New System.Drawing.Size(100, 16)
+        Me.Label50.Size = New System.Drawing.Size(110, 16)
         Me.Label50.TabIndex = 0
         '
         'GuaRelationshipTextBox
         '
-        Me.GuaRelationshipTextBox.Location = New System.Drawing.Point(612, 74)
+        Me.GuaRelationshipTextBox.Location = New System.Drawing.Point(622, 74)
         Me.GuaRelationshipTextBox.Name = "GuaRelationshipTextBox"
-        Me.GuaRelationshipTextBox.Size = New System.Drawing.Size(140, 22)
+        Me.GuaRelationshipTextBox.Size = New System.Drawing.Size(134, 22)
         Me.GuaRelationshipTextBox.TabIndex = 47
         '
         'Label51
@@ -1089,14 +1089,14 @@ Partial Class frmAdminRegister
         Me.Label51.Text = "Qualification"
         Me.Label51.Location = New System.Drawing.Point(508, 103)
         Me.Label51.Name = "Label51"
-        Me.Label51.Size = New System.Drawing.Size(100, 16)
+        Me.Label51.Size = New System.Drawing.Size(110, 16)
         Me.Label51.TabIndex = 0
         '
         'GuaQualificationTextBox
         '
-        Me.GuaQualificationTextBox.Location = New System.Drawing.Point(612, 100)
+        Me.GuaQualificationTextBox.Location = New System.Drawing.Point(622, 100)
         Me.GuaQualificationTextBox.Name = "GuaQualificationTextBox"
-        Me.GuaQualificationTextBox.Size = New System.Drawing.Size(140, 22)
+        Me.GuaQualificationTextBox.Size = New System.Drawing.Size(134, 22)
         Me.GuaQualificationTextBox.TabIndex = 48
         '
         'Label52
@@ -1105,14 +1105,14 @@ Partial Class frmAdminRegister
         Me.Label52.Text = "Occupation"
         Me.Label52.Location = New System.Drawing.Point(508, 129)
         Me.Label52.Name = "Label52"
-        Me.Label52.Size = New System.Drawing.Size(100, 16)
+        Me.Label52.Size = New System.Drawing.Size(110, 16)
         Me.Label52.TabIndex = 0
         '
         'GuaOccupationTextBox
         '
-        Me.GuaOccupationTextBox.Location = New System.Drawing.Point(612, 126)
+        Me.GuaOccupationTextBox.Location = New System.Drawing.Point(622, 126)
         Me.GuaOccupationTextBox.Name = "GuaOccupationTextBox"
-        Me.GuaOccupationTextBox.Size = New System.Drawing.Size(140, 22)
+        Me.GuaOccupationTextBox.Size = New System.Drawing.Size(134, 22)
         Me.GuaOccupationTextBox.TabIndex = 49
         '
         'Label53
@@ -1121,14 +1121,14 @@ Partial Class frmAdminRegister
         Me.Label53.Text = "Phone"
         Me.Label53.Location = New System.Drawing.Point(508, 155)
         Me.Label53.Name = "Label53"
-        Me.Label53.Size = New System.Drawing.Size(100, 16)
+        Me.Label53.Size = New System.Drawing.Size(110, 16)
         Me.Label53.TabIndex = 0
         '
         'GuaPhoneTextBox
         '
-        Me.GuaPhoneTextBox.Location = New System.Drawing.Point(612, 152)
+        Me.GuaPhoneTextBox.Location = New System.Drawing.Point(622, 152)
         Me.GuaPhoneTextBox.Name = "GuaPhoneTextBox"
-        Me.GuaPhoneTextBox.Size = New System.Drawing.Size(140, 22)
+        Me.GuaPhoneTextBox.Size = New System.Drawing.Size(134, 22)
         Me.GuaPhoneTextBox.TabIndex = 50
         '
         'Label54
@@ -1137,14 +1137,14 @@ Partial Class frmAdminRegister
         Me.Label54.Text = "Mobile"
         Me.Label54.Location = New System.Drawing.Point(508, 181)
         Me.Label54.Name = "Label54"
-        Me.Label54.Size = New System.Drawing.Size(100, 16)
+        Me.Label54.Size = New System.Drawing.Size(110, 16)
         Me.Label54.TabIndex = 0
         '
         'GuaMobileTextBox
         '
-        Me.GuaMobileTextBox.Location = New System.Drawing.Point(612, 178)
+        Me.GuaMobileTextBox.Location = New System.Drawing.Point(622, 178)
         Me.GuaMobileTextBox.Name = "GuaMobileTextBox"
-        Me.GuaMobileTextBox.Size = New System.Drawing.Size(140, 22)
+        Me.GuaMobileTextBox.Size = New System.Drawing.Size(134, 22)
         Me.GuaMobileTextBox.TabIndex = 51
         '
         'picPhoto
