@@ -1,0 +1,66 @@
+''' <summary>The start: licence form, trial limit, login and its rights.</summary>
+Public Class LoginTests
+
+    <Fact>
+    Public Sub LicenceFormShowsTheProductKeyOfThisMachine()
+        FreshDatabase()
+        Dim licence As New SerialKeyForm
+        licence.Show()
+        Assert.Equal(GetProductKeyByVolume(CStr(licence.ProductKeyTextBox.Tag)), licence.ProductKeyTextBox.Text)
+        Assert.NotEqual("", licence.ProductKeyTextBox.Text)
+        licence.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub LoginRefusesEmptyAndWrongPasswordThenSetsRights()
+        FreshDatabase()
+        Dim login As frmlogin = Trial()
+        Assert.Equal("2026-27", login.cmbAcademicYear.Text)
+        login.txtUserId.Text = "admin"
+        login.ButLogin.PerformClick()
+        Assert.Equal("User Id, Password and Academic Year should be filled", login.MessageLabel.Text)
+        login.txtPassword.Text = "wrong"
+        login.ButLogin.PerformClick()
+        Assert.Equal("Invalid User Id or Password", login.MessageLabel.Text)
+        Assert.Null(m_LoginUser)
+        login.txtPassword.Text = "admin"
+        login.ButLogin.PerformClick()
+        Assert.Equal("admin", m_LoginUser)
+        Assert.Equal("2026-27", acadamicyear)
+        Assert.Equal("Yes", P_AttnEntry)
+        Assert.Equal("Yes", P_AccountsDelete)
+        ' A trial copy does not save admission changes ("You can not save trail version").
+        Assert.Equal("No", P_AdmnEntry)
+        Assert.Single(Application.OpenForms.OfType(Of MainMenuForm)())
+        Assert.NotNull(myReader)
+    End Sub
+
+    <Fact>
+    Public Sub LoginTakesTheUsersPrintAndReceiptOptions()
+        FreshDatabase()
+        IO.File.WriteAllText(AppFile("LInfo.xml"), "<NewDataSet><LInfo><UserId>admin</UserId><ReceiptNo>Enable</ReceiptNo><PrintType>Window</PrintType></LInfo></NewDataSet>")
+        LaserPrint = False : ReceiptNoEnable = False
+        Dim login As frmlogin = Trial()
+        login.txtUserId.Text = "admin" : login.txtPassword.Text = "admin"
+        login.ButLogin.PerformClick()
+        Assert.True(LaserPrint)
+        Assert.True(ReceiptNoEnable)
+        LaserPrint = False : ReceiptNoEnable = False
+    End Sub
+
+    <Fact>
+    Public Sub MainMenuShowsUsersToAdminOnly()
+        Dim menu As MainMenuForm = StartAsAdmin()
+        Dim users As frmUsers = OpenFromMenu(Of frmUsers)(menu, "Setup", "Users")
+        Assert.Equal("admin", users.DataGridView1.Rows(0).Cells(0).Value)
+        ' A second user, saved through frmUsers, logs in without the Users entry.
+        CType(users.DataGridView1.DataSource, DataTable).Rows.Add("clerk", "pw")
+        users.ButSave.PerformClick()
+        Assert.Equal("Data Saved", users.MessageLabel.Text)
+        Dim clerkMenu As MainMenuForm = Login("clerk", "pw")
+        Dim setup As ToolStripMenuItem = clerkMenu.MenuStrip1.Items.Cast(Of ToolStripMenuItem)().First(Function(i) i.Text = "Setup")
+        Assert.DoesNotContain(setup.DropDownItems.Cast(Of ToolStripItem)(), Function(i) i.Text = "Users")
+        Assert.Equal("", P_FeeEntry)
+    End Sub
+
+End Class

@@ -1,0 +1,53 @@
+Imports System.IO
+''' <summary>
+''' Starts the program as a user does: a fresh database made from SMGS.sql, the licence form's
+''' Trial button and the login. Tests run one at a time (one collection).
+''' </summary>
+Module TestSupport
+
+    Public Function AppFile(ByVal name As String) As String
+        Return Path.Combine(Application.StartupPath, name)
+    End Function
+
+    ''' <summary>Closes what a test left open and removes the database, so that the next connection makes it anew.</summary>
+    Public Sub FreshDatabase(Optional ByVal FirstLogin As String = "N")
+        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToArray()
+            If Not TypeOf f Is frmlogin Then f.Dispose()
+        Next
+        If myCon.State <> ConnectionState.Closed Then myCon.Close()
+        File.Delete(AppFile("SMGS.mdb"))
+        File.Delete(AppFile("LInfo.xml"))
+        File.WriteAllText(AppFile("Settings.xml"), "<NewDataSet><Data><FirstLogin>" & FirstLogin & "</FirstLogin></Data></NewDataSet>")
+        m_LoginUser = Nothing
+    End Sub
+
+    ''' <summary>The licence form's Trial button; gives the login form it opens.</summary>
+    Public Function Trial() As frmlogin
+        Dim licence As New SerialKeyForm
+        licence.Show()
+        licence.RTB_10.PerformClick()
+        Return Application.OpenForms.OfType(Of frmlogin)().Last()
+    End Function
+
+    ''' <summary>Trial and login on the database as it is: gives the main menu.</summary>
+    Public Function Login(ByVal user As String, ByVal password As String) As MainMenuForm
+        Dim loginForm As frmlogin = Trial()
+        loginForm.txtUserId.Text = user
+        loginForm.txtPassword.Text = password
+        loginForm.ButLogin.PerformClick()
+        Return Application.OpenForms.OfType(Of MainMenuForm)().Last()
+    End Function
+
+    ''' <summary>Fresh database, Trial, login as admin: gives the main menu.</summary>
+    Public Function StartAsAdmin() As MainMenuForm
+        FreshDatabase()
+        Return Login("admin", "admin")
+    End Function
+
+    ''' <summary>Clicks the main menu's entry and gives the form it opened.</summary>
+    Public Function OpenFromMenu(Of T As Form)(ByVal menu As MainMenuForm, ByVal area As String, ByVal caption As String) As T
+        Dim areaItem As ToolStripMenuItem = menu.MenuStrip1.Items.Cast(Of ToolStripMenuItem)().First(Function(i) i.Text = area)
+        areaItem.DropDownItems.Cast(Of ToolStripItem)().First(Function(i) i.Text = caption).PerformClick()
+        Return Application.OpenForms.OfType(Of T)().Last()
+    End Function
+End Module
