@@ -64,3 +64,25 @@ Public Class LoginTests
     End Sub
 
 End Class
+
+''' <summary>The licence form's activation: a made-up key is refused, and nothing is written.</summary>
+Public Class LicenceTests
+
+    <Fact>
+    Public Sub ActivateRefusesAMadeUpKey()
+        FreshDatabase()
+        Dim licence As New SerialKeyForm
+        licence.Show()
+        licence.CDNoTextBox.Text = "1"
+        licence.SchoolNameTextBox.Text = "My School"
+        licence.SerialKeyTextBox.Text = "12345"
+        Assert.Equal({"Invalid Serial Key"}, Answering(Sub() licence.RTB_9.PerformClick()))
+        licence.SerialKeyTextBox.Text = "9876543210123456:ABCDEFGHIJKLMNOP"
+        Dim texts As List(Of String) = Answering(Sub() licence.RTB_9.PerformClick())
+        Assert.Single(texts)
+        Assert.StartsWith("Invalid", texts(0))
+        Assert.False(m_ValidSerialKey)
+        Assert.Empty(Application.OpenForms.OfType(Of frmlogin)())
+        licence.Dispose()
+    End Sub
+End Class

@@ -50,4 +50,29 @@ Module TestSupport
         areaItem.DropDownItems.Cast(Of ToolStripItem)().First(Function(i) i.Text = caption).PerformClick()
         Return Application.OpenForms.OfType(Of T)().Last()
     End Function
+
+    ''' <summary>
+    ''' Runs the action, answering each message box it shows (OK, or the given answer), and gives
+    ''' the boxes' texts in order.
+    ''' </summary>
+    Public Function Answering(ByVal action As Action, Optional ByVal answer As DialogResult = DialogResult.OK) As List(Of String)
+        Dim texts As New List(Of String)
+        Dim t As New Timer With {.Interval = 50}
+        AddHandler t.Tick, Sub()
+                               For Each f As Form In Application.OpenForms.Cast(Of Form)().ToArray()
+                                   If f.GetType().Name = "MessageBoxForm" AndAlso f.Visible AndAlso f.DialogResult = DialogResult.None Then
+                                       texts.Add(CStr(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)))
+                                       f.DialogResult = answer
+                                   End If
+                               Next
+                           End Sub
+        t.Start()
+        Try
+            action()
+        Finally
+            t.Stop()
+            t.Dispose()
+        End Try
+        Return texts
+    End Function
 End Module
