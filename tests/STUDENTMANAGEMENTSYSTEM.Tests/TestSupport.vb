@@ -75,4 +75,21 @@ Module TestSupport
         End Try
         Return texts
     End Function
+
+    ''' <summary>
+    ''' A command on the program's shared connection, with its values bound in order. (Tests can't
+    ''' name OleDbCommand: the program's stand-in and System.Data both declare it.)
+    ''' </summary>
+    Public Function Sql(ByVal text As String, ByVal ParamArray values() As Object) As Common.DbCommand
+        If myCon.State = ConnectionState.Closed Then myCon.Open()
+        Dim cmd As Common.DbCommand = myCon.CreateCommand()
+        cmd.CommandText = text
+        For Each v As Object In values
+            Dim p As Common.DbParameter = cmd.CreateParameter()
+            p.ParameterName = "@p" & cmd.Parameters.Count
+            p.Value = v
+            cmd.Parameters.Add(p)
+        Next
+        Return cmd
+    End Function
 End Module
