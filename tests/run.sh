@@ -9,7 +9,7 @@ cp -r ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net472/. "$out/"
 cd "$out"
 rm -f SMGS.mdb
 set +e
-LANG=en_GB.UTF-8 MONO_IOMAP=all mono xunit.console.exe STUDENTMANAGEMENTSYSTEM.Tests.dll -parallel none -noshadow "$@" | tee xunit-out.txt
+LANG=en_GB.UTF-8 MONO_IOMAP=all mono xunit.console.exe STUDENTMANAGEMENTSYSTEM.Tests.dll -parallel none -noshadow -noappdomain "$@" | tee xunit-out.txt
 rc=${PIPESTATUS[0]}
 set -e
 awk '/Total: /{gsub(",","");for(i=1;i<=NF;i++){if($i=="Total:")t=$(i+1);if($i=="Errors:")e=$(i+1);if($i=="Failed:")f=$(i+1);if($i=="Skipped:")s=$(i+1)}} END{printf "%d passed, %d failed, %d skipped\n", t-f-s-e, f+e, s}' xunit-out.txt

@@ -86,3 +86,56 @@ Public Class LicenceTests
         licence.Dispose()
     End Sub
 End Class
+
+''' <summary>
+''' The trial ends the program above six students. The licence form runs End, so this drives the
+''' program as a process of its own (xdotool finds its windows by their controls' texts).
+''' </summary>
+Public Class TrialLimitTests
+
+    Private Shared Function XDo(ByVal args As String) As String
+        Dim p As Object = StartProcess("xdotool", args, True)
+        Dim output As String = p.StandardOutput.ReadToEnd()
+        p.WaitForExit()
+        Return output.Trim()
+    End Function
+
+    Private Shared Function Windows(ByVal name As String) As String()
+        Return XDo("search --onlyvisible --name ""^" & name & "$""").Split({vbLf}, StringSplitOptions.RemoveEmptyEntries)
+    End Function
+
+    ''' <summary>Waits for a window of that name that was not there before.</summary>
+    Private Shared Function NewWindow(ByVal name As String, ByVal before As String()) As String
+        For i As Integer = 1 To 100
+            Dim id As String = Windows(name).Except(before).FirstOrDefault()
+            If id IsNot Nothing Then Return id
+            Threading.Thread.Sleep(200)
+        Next
+        Return Nothing
+    End Function
+
+    Private Shared Sub Click(ByVal id As String)
+        XDo("mousemove --window " & id & " 5 5 click 1")
+    End Sub
+
+    <Fact>
+    Public Sub TrialEndsTheProgramAboveSixStudents()
+        FreshDatabase()
+        For i As Integer = 1 To 7
+            Sql("insert into Adm_CurrentStudent (admin_no1, first_name, status) values (?, 'S', 'A')", "A" & i).ExecuteNonQuery()
+        Next
+        myCon.Close()
+        Dim skipButtons As String() = Windows("Skip")
+        Dim program As Object = StartProcess("mono", "STUDENTMANAGEMENTSYSTEM.exe")
+        Try
+            Dim skip As String = NewWindow("Skip", skipButtons)
+            Dim okButtons As String() = Windows("OK")
+            Click(skip)
+            Click(NewWindow("OK", okButtons))
+            ' The login would keep the program running.
+            Assert.True(program.WaitForExit(20000))
+        Finally
+            If Not program.HasExited Then program.Kill()
+        End Try
+    End Sub
+End Class

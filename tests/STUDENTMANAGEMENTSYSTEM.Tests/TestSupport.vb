@@ -92,4 +92,14 @@ Module TestSupport
         Next
         Return cmd
     End Function
+
+    ''' <summary>
+    ''' Starts a program through the framework's own Process type (the program declares a stand-in
+    ''' of that name, so tests can't name it); the result is used late-bound.
+    ''' </summary>
+    Public Function StartProcess(ByVal file As String, ByVal args As String, Optional ByVal redirectOutput As Boolean = False) As Object
+        Dim info As New ProcessStartInfo(file, args) With {.UseShellExecute = False, .RedirectStandardOutput = redirectOutput, .WorkingDirectory = Application.StartupPath}
+        Dim real As Type = GetType(ProcessStartInfo).Assembly.GetType("System.Diagnostics.Process")
+        Return real.GetMethod("Start", {GetType(ProcessStartInfo)}).Invoke(Nothing, {info})
+    End Function
 End Module
