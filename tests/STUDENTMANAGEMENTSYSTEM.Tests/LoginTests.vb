@@ -85,6 +85,27 @@ Public Class LicenceTests
         Assert.Empty(Application.OpenForms.OfType(Of frmlogin)())
         licence.Dispose()
     End Sub
+
+    <Fact>
+    Public Sub GetKeyOnlineShowsTheServersRefusal()
+        FreshDatabase()
+        Dim server As Object = StartProcess("mono", IO.Path.GetFullPath(AppFile("../../../../../stubs/ActivationServer/bin/Debug/net48/ActivationServer.exe")) & " 8089")
+        Try
+            Threading.Thread.Sleep(1500)
+            Environment.SetEnvironmentVariable("http_proxy", "http://127.0.0.1:8089")
+            Dim licence As New SerialKeyForm
+            licence.Show()
+            licence.CDNoTextBox.Text = "1"
+            licence.SchoolNameTextBox.Text = "My School"
+            Dim texts As List(Of String) = Answering(Sub() GetType(LinkLabel).GetMethod("OnLinkClicked", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(licence.LinkLabel1, {New LinkLabelLinkClickedEventArgs(licence.LinkLabel1.Links(0))}))
+            Assert.Single(texts)
+            Assert.Contains("refused", texts(0))
+            Assert.Equal("", licence.SerialKeyTextBox.Text)
+            licence.Dispose()
+        Finally
+            server.Kill()
+        End Try
+    End Sub
 End Class
 
 ''' <summary>
