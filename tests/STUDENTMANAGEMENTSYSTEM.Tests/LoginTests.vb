@@ -49,6 +49,50 @@ Public Class LoginTests
     End Sub
 
     <Fact>
+    Public Sub FirstLoginAsksForTheSchoolAndGradesThenUsers()
+        FreshDatabase("Y")
+        Dim login As frmlogin = Trial()
+        login.txtUserId.Text = "admin"
+        login.txtPassword.Text = "admin"
+        Dim users As Integer = 0
+        ' Act as the user on the modal windows that the login opens: the settings form, then the
+        ' users form that opens as it closes (message boxes are answered by Answering's timer).
+        Dim onSchool As New Timer With {.Interval = 100}
+        AddHandler onSchool.Tick, Sub()
+                                      Dim school As frmschoolname = Application.OpenForms.OfType(Of frmschoolname)().FirstOrDefault(Function(f) f.Visible)
+                                      If school Is Nothing Then Exit Sub
+                                      onSchool.Stop()
+                                      school.Close()
+                                      school.txtadd.Text = "1 Main Road"
+                                      school.txtplace.Text = "Town"
+                                      school.ButSave.PerformClick()
+                                      school.Close()
+                                      Dim grades As DataTable = CType(school.MarksGradeDataGridView.DataSource, DataTable)
+                                      Dim grade As DataRow = grades.NewRow()
+                                      grade("MARKSPERfrom") = 0 : grade("marksperto") = 100 : grade("GRAD") = "A"
+                                      grades.Rows.Add(grade)
+                                      school.Button8.PerformClick()
+                                      school.Close()
+                                  End Sub
+        Dim onUsers As New Timer With {.Interval = 100}
+        AddHandler onUsers.Tick, Sub()
+                                     For Each f As frmUsers In Application.OpenForms.OfType(Of frmUsers)().Where(Function(u) u.Visible).ToArray()
+                                         users += 1
+                                         f.Close()
+                                     Next
+                                 End Sub
+        onSchool.Start()
+        onUsers.Start()
+        Dim seen As List(Of String) = Answering(Sub() login.ButLogin.PerformClick())
+        onUsers.Stop()
+        Assert.Equal(1, users)
+        Assert.Equal({"School Name and Address is required.", "Marks Grades required."}, seen)
+        Assert.Equal("1 Main Road", SchoolInfo.Address1)
+        Assert.Contains("<FirstLogin>N</FirstLogin>", IO.File.ReadAllText(AppFile("Settings.xml")))
+        Assert.Single(Application.OpenForms.OfType(Of MainMenuForm)())
+    End Sub
+
+    <Fact>
     Public Sub MainMenuShowsUsersToAdminOnly()
         Dim menu As MainMenuForm = StartAsAdmin()
         Dim users As frmUsers = OpenFromMenu(Of frmUsers)(menu, "Setup", "Users")
