@@ -10,7 +10,7 @@ Public Class MainMenuForm
         MenuStrip1.Renderer = New BaseRender
         AddMenu("Setup", "Settings", GetType(frmschoolname), "Religions", GetType(ReligionForm), "Restore Backup", GetType(RestoreForm))
         If UCase(m_LoginUser) = UCase("admin") Then AddMenu("Setup", "Users", GetType(frmUsers))
-        AddMenu("Admissions", "Change Admission Numbers", GetType(AdminNochangeForm), "Sections and Roll Numbers", GetType(SectionRollNoAllotmentForm), _
+        AddMenu("Admissions", "Admission Register", GetType(frmAdminRegister), "Change Admission Numbers", GetType(AdminNochangeForm), "Sections and Roll Numbers", GetType(SectionRollNoAllotmentForm), _
                 "Year End Process", GetType(frmPromotion), "Course Completed List", GetType(frmCC), "Admission Reports", GetType(AdmissionReportsForm), _
                 "Class Wise Strength", GetType(ClassWiseStrengthForm), "Birthday List", GetType(frmBirthdaylist), "Student Performance", GetType(frmStufeeTransView))
         AddMenu("Certificates", "Study Certificate", GetType(Study), "Transfer Certificate", GetType(TC), "Conduct Certificate", GetType(Conduct), "Withdrawals", GetType(frmWithDrawal))

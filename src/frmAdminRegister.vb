@@ -147,7 +147,6 @@ Public Class frmAdminRegister
     End Sub
 
     Private Sub ModifyButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ModifyButton.Click
-        If P_AdmnEdit <> "Yes" Then MessageBox.Show("You can not save trail version.", "", MessageBoxButtons.OK, MessageBoxIcon.Information) : Exit Sub
         Dim Response As String = NullCheck()
         If Response <> String.Empty Then
             MessageLabel.Text = Response
@@ -160,7 +159,6 @@ Public Class frmAdminRegister
     End Sub
 
     Private Sub DeleteButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DeleteButton.Click
-        If P_AdmnDelete <> "Yes" Then MessageBox.Show("You can not save trail version.", "", MessageBoxButtons.OK, MessageBoxIcon.Information) : Exit Sub
         If MessageBox.Show("Delete the admission of " & AdminNoTextBox.Text & "?", "", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
             If StudentAdminClass.Delete(m_AdminNo, AdminNoTextBox.Text) > 0 Then
                 ClearControls()

@@ -7,7 +7,11 @@ dotnet build tests/STUDENTMANAGEMENTSYSTEM.Tests -nologo -v q
 out=tests/STUDENTMANAGEMENTSYSTEM.Tests/bin/Debug/net48
 cp -r ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net472/. "$out/"
 cd "$out"
-rm -f SMGS.mdb
+rm -f SMGS.mdb desktop.log
+# The desktop's document viewer and printer are hosts: here they only log what the program hands them.
+mkdir -p desktop-bin
+for cmd in xdg-open lp; do printf '#!/bin/sh\necho "%s $*" >> "%s/desktop.log"\n' "$cmd" "$PWD" > desktop-bin/$cmd; chmod +x desktop-bin/$cmd; done
+export PATH="$PWD/desktop-bin:$PATH"
 set +e
 LANG=en_GB.UTF-8 MONO_IOMAP=all mono xunit.console.exe STUDENTMANAGEMENTSYSTEM.Tests.dll -parallel none -noshadow -noappdomain "$@" | tee xunit-out.txt
 rc=${PIPESTATUS[0]}
