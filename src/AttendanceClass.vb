@@ -57,7 +57,8 @@ Public Class AttendanceClass
 
     ''' <summary>
     ''' Saves the rows GetStudents returned (after editing), each upserted on admin_no and tDate.
-    ''' A DBNull AM, PM or Remarks is stored as an empty string.
+    ''' A DBNull AM, PM or Remarks is stored as an empty string. A student absent in either half
+    ''' also gets the day's row in attendance, which the older reports read.
     ''' </summary>
     Public Shared Function InsertGroupData(ByVal Students As DataTable) As Integer
         Dim result As Integer
@@ -94,23 +95,43 @@ Public Class AttendanceClass
                     myCommand.Parameters.AddWithValue("@Id", Convert.ToInt32(testobj))
                 End If
                 result += myCommand.ExecuteNonQuery()
+
+                ' The older reports (frmAttendanceView, frmStufeeTransView) read the day's absence
+                ' from attendance: DAY, AM or PM.
+                myCommand = New OleDbCommand("Delete from attendance Where adminno=@adminno and tdate=@tdate", myCon)
+                myCommand.Parameters.AddWithValue("@adminno", Convert.ToInt32(dr("admin_no")))
+                myCommand.Parameters.AddWithValue("@tdate", tDate)
+                myCommand.ExecuteNonQuery()
+                If AM = "N" Or PM = "N" Then
+                    myCommand = New OleDbCommand("Insert into attendance(adminno, tdate, absent) values(@adminno, @tdate, @absent)", myCon)
+                    myCommand.Parameters.AddWithValue("@adminno", Convert.ToInt32(dr("admin_no")))
+                    myCommand.Parameters.AddWithValue("@tdate", tDate)
+                    myCommand.Parameters.AddWithValue("@absent", If(AM = PM, "DAY", If(AM = "N", "AM", "PM")))
+                    myCommand.ExecuteNonQuery()
+                End If
             Next
         End Using
         Return result
     End Function
 
     ''' <summary>
-    ''' Deletes the class and section's attendance for one date; returns the number of rows deleted.
+    ''' Deletes the class and section's attendance for one date, with its absences in attendance;
+    ''' returns the number of Student_Attendance rows deleted.
     ''' </summary>
     Public Shared Function Delete(ByVal CurrentDate As Date, ByVal Cls As String, ByVal Sec As String, ByVal AcademicYear As String) As Integer
         Using myCon As OleDbConnection = ConnectionClass.GetConnection()
-            Dim myCommand As New OleDbCommand("Delete from Student_Attendance Where tDate=@tDate and cls=@cls and sec=@sec and academicyear=@academicyear", myCon)
-            myCommand.Parameters.AddWithValue("@tDate", CurrentDate.Date)
-            myCommand.Parameters.AddWithValue("@cls", Cls)
-            myCommand.Parameters.AddWithValue("@sec", Sec)
-            myCommand.Parameters.AddWithValue("@academicyear", AcademicYear)
             myCon.Open()
-            Return myCommand.ExecuteNonQuery()
+            Dim myCommand As OleDbCommand
+            For Each Sql As String In New String() {"Delete from attendance Where tdate=@tDate and adminno in (Select admin_no from Student_Attendance Where tDate=@tDate2 and cls=@cls and sec=@sec and academicyear=@academicyear)", _
+                                                     "Delete from Student_Attendance Where tDate=@tDate and cls=@cls and sec=@sec and academicyear=@academicyear"}
+                myCommand = New OleDbCommand(Sql, myCon)
+                myCommand.Parameters.AddWithValue("@tDate", CurrentDate.Date)
+                If Sql.Contains("@tDate2") Then myCommand.Parameters.AddWithValue("@tDate2", CurrentDate.Date)
+                myCommand.Parameters.AddWithValue("@cls", Cls)
+                myCommand.Parameters.AddWithValue("@sec", Sec)
+                myCommand.Parameters.AddWithValue("@academicyear", AcademicYear)
+                Delete = myCommand.ExecuteNonQuery()
+            Next
         End Using
     End Function
 

@@ -275,6 +275,7 @@ Public Class ClassFeeConcessionMasterForm
                    MessageBoxIcon.Exclamation) = Windows.Forms.DialogResult.Yes Then
             Dim MyObj As New FeeParticularsConcessionClass_Properties
             MyObj.ID = InstsDataGridView.CurrentRow.Cells(3).Value
+            FeeParticularsConcessionClass.DeleteByInstallment(MyObj)
             ViewFeeTypeData()
         End If
     End Sub

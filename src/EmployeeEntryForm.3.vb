@@ -190,6 +190,11 @@ Partial Public Class EmployeeEntryForm
 
     Private Sub RefreshControls() 'Clears Controls and sets the form to default state
         ControlsClass.ClearControls(Me)
+        ' ClearControls unbinds both grids; the next employee starts with empty tables, not the saved rows.
+        ExperiencesData = EmployeeClass.GetDummyExperiences
+        PrevExpDetailsDataGridView.DataSource = ExperiencesData
+        IncrementsData = EmployeeClass.GetDummyIncrements
+        IncrementsDataGridView.DataSource = IncrementsData
         MessageLabel.Text = ""
         SaveButton.Text = "&Save"
         ClearButton.Text = "&Clear"

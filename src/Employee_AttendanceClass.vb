@@ -257,7 +257,7 @@ Public Class Employee_AttendanceClass
 
     ''' <summary>
     ''' Deletes the header and employee rows for one date inside one transaction. If either delete
-    ''' throws, Commit is never reached and nothing is committed.
+    ''' throws, Commit is never reached and nothing is committed. Returns the employee rows deleted.
     ''' </summary>
     Public Shared Function Delete(ByVal CurrentDate As Date) As Integer
         Using myCon As OleDbConnection = ConnectionClass.GetConnection()
@@ -275,6 +275,7 @@ Public Class Employee_AttendanceClass
             updateattendance = myCommand.ExecuteNonQuery()
 
             trans.Commit()
+            Return updateattendance
         End Using
     End Function
 

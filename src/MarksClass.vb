@@ -635,6 +635,8 @@ Public Class MarksClass
             ds.Tables("Students").Columns.Add("Grade", GetType(String))
             ds.Tables("Students").Columns.Add("SecRank", GetType(String))
             ds.Tables("Students").Columns.Add("ClsRank", GetType(String))
+            ' The progress card screen and its printout show and sort by Rank: the class rank.
+            ds.Tables("Students").Columns.Add("Rank", GetType(String), "ClsRank")
             Dim FoundRecords() As DataRow
             Dim Total, Per, MaxMarksObtained As Double
             Dim subTotal As Double

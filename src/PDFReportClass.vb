@@ -26,7 +26,9 @@ Public Class PDFReportClass
         End If
 
         ' FileMode.Create replaces any earlier Report.pdf, so each run overwrites the last report.
-        PdfWriter.GetInstance(PDFDocument, New FileStream(System.Windows.Forms.Application.StartupPath & "\Report.pdf", FileMode.Create))
+        ' The iTextSharp build used here leaves the stream it writes to open, so it is closed after the document.
+        Dim ReportFile As New FileStream(System.Windows.Forms.Application.StartupPath & "\Report.pdf", FileMode.Create)
+        PdfWriter.GetInstance(PDFDocument, ReportFile)
         PDFDocument.Open()
 
         'ADD FOOTER WITH PAGE NO
@@ -193,6 +195,7 @@ Public Class PDFReportClass
         ' The file is complete only after Close, so this must come before the print process
         ' starts.
         PDFDocument.Close()
+        ReportFile.Close()
 
         Dim process As New System.Diagnostics.Process()
         process.StartInfo.FileName = System.Windows.Forms.Application.StartupPath & "\Report.pdf"

@@ -40,7 +40,8 @@ CREATE TABLE Adm_CurrentStudent (
     status TEXT COLLATE NOCASE,
     Photo BLOB,
     joinedclass TEXT COLLATE NOCASE,
-    studentname TEXT COLLATE NOCASE,
+    -- Legacy full name, read by the old fee and performance forms; the admission now stores its parts.
+    studentname TEXT COLLATE NOCASE GENERATED ALWAYS AS (first_name || ' ' || IFNULL(middle_name, '') || ' ' || last_name),
     transport TEXT COLLATE NOCASE
 );
 
@@ -162,6 +163,9 @@ CREATE TABLE Adm_ClassFee_Concession (
     academicyear TEXT COLLATE NOCASE,
     adminNo LONG
 );
+-- fee_transaction.ParticularId names a row of Adm_classfeemaster or of Adm_ClassFee_Concession,
+-- and the fee queries join it to both: the two tables' IDs must never meet.
+INSERT INTO sqlite_sequence (name, seq) VALUES ('Adm_ClassFee_Concession', 1000000000);
 
 CREATE TABLE FeeMasterAccounts (
     ID INTEGER PRIMARY KEY AUTOINCREMENT,
@@ -746,6 +750,9 @@ VALUES ('admin', 'admin', 'Yes', 'Yes', 'Yes', 'Yes', 'Yes', 'Yes', 'Yes',
     'Yes', 'Yes', 'Yes', 'Yes', 'Yes', 'Yes', 'Yes', 'Yes', 'Yes');
 
 INSERT INTO ACADEMIC (ACADEMIC, STDATE, EDDATE) VALUES ('2026-27', '2026-04-01 00:00:00', '2027-03-31 00:00:00');
+
+-- The one group: settings offer no way to add groups, and class subjects default to GRP 'Gen'.
+INSERT INTO grp (grp) VALUES ('Gen');
 
 -- First receipt number and one of the formats FeeSettingsForm offers.
 INSERT INTO feereceiptype (feereceiptype, receiptFormat) VALUES (1, 'Month-Day-ReceiptNo');

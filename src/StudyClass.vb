@@ -12,8 +12,9 @@ Public Class StudyClass
         Dim pdfDoc As New Document(PageSize.A4, 50, 50, 50, 50)
         ' FileMode.Create truncates any earlier Report.pdf. If another program still holds that
         ' file open, creating the stream fails before anything is written.
-        Dim writer As PdfWriter = PdfWriter.GetInstance(pdfDoc, New _
-            FileStream(Application.StartupPath & "\Report.pdf", FileMode.Create))
+        ' The iTextSharp build used here leaves the stream it writes to open, so it is closed after the document.
+        Dim ReportFile As New FileStream(Application.StartupPath & "\Report.pdf", FileMode.Create)
+        Dim writer As PdfWriter = PdfWriter.GetInstance(pdfDoc, ReportFile)
 
         ' open the document for writing
         pdfDoc.Open()
@@ -40,7 +41,7 @@ Public Class StudyClass
         Sl.SpacingAfter = 10
         pdfDoc.Add(Sl)
 
-        Dim Heading0 As New Paragraph("STUDY CERTIFICATE", FontFactory.GetFont("Helvetica", 10, iTextSharp.text.Font.BOLD))
+        Dim Heading0 As New Paragraph(If(Duplicate, "STUDY CERTIFICATE (Duplicate)", "STUDY CERTIFICATE"), FontFactory.GetFont("Helvetica", 10, iTextSharp.text.Font.BOLD))
         Heading0.SetAlignment("center")
         pdfDoc.Add(Heading0)
 
@@ -113,6 +114,7 @@ Public Class StudyClass
         ' Close must come before Process.Start, so the file on disk is complete when the viewer
         ' opens it.
         pdfDoc.Close()
+        ReportFile.Close()
 
         System.Diagnostics.Process.Start(Application.StartupPath & "\Report.pdf")
     End Sub

@@ -24,7 +24,9 @@ Public Class TCClass
         Dim doc As New Document(PageSize.A4, 25, 25, 25, 25)
         ' FileMode.Create overwrites the Report.pdf from the previous run. If another program
         ' still holds that file open, opening the stream fails before anything is drawn.
-        PdfWriter.GetInstance(doc, New FileStream(Application.StartupPath + "\Report.pdf", FileMode.Create))
+        ' The iTextSharp build used here leaves the stream it writes to open, so it is closed after the document.
+        Dim ReportFile As New FileStream(Application.StartupPath + "\Report.pdf", FileMode.Create)
+        PdfWriter.GetInstance(doc, ReportFile)
         doc.Open()
         Dim School_Name As New Paragraph(SchoolInfo.SchoolName, FontFactory.GetFont("Helvetica", 16, Font.BOLD))
         School_Name.SetAlignment("center")
@@ -162,6 +164,7 @@ Public Class TCClass
         doc.Add(table2)
         ' Close must come before Process.Start, or the viewer would get an unfinished file.
         doc.Close()
+        ReportFile.Close()
         System.Diagnostics.Process.Start(Application.StartupPath + "\Report.pdf")
     End Sub
 End Class

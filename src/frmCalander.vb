@@ -4,7 +4,7 @@ Public Class frmCalander
     End Sub
 
     Private Sub Butsave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Butsave.Click
-        ' The two blank entries in the year list read as "" and fail this check.
+        ' The blank entry at the top of the year list reads as "" and fails this check.
         If cmbacademicyr.Text = "" Or txtoccasion.Text = "" Then
             MessageLabel.Text = "All Fields Should be Filled"
         Else
@@ -61,6 +61,7 @@ Public Class frmCalander
     End Sub
 
     Private Sub frmCalander_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Items_Add_Query("select ACADEMIC from ACADEMIC", cmbacademicyr, 0, ControlNameAddEnum.ComboBox, 1)
         cmbacademicyr.Text = acadamicyear
     End Sub
 End Class

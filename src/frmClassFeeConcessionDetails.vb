@@ -23,19 +23,14 @@ Public Class frmClassFeeConcessionDetails
     End Sub
 
     Private Sub DeleteToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DeleteToolStripMenuItem.Click
-        Dim msg As FeeParticularsClass_Properties
+        Dim msg As FeeParticularsConcessionClass_Properties
 
         If MessageBox.Show("Are you sure you want to delete", "Confirmation!", MessageBoxButtons.YesNo, MessageBoxIcon.Warning) = Windows.Forms.DialogResult.Yes Then
-            msg = New FeeParticularsClass_Properties
-            msg.grp = "No"
-            msg.classfor = ClassName
-            msg.medium = Medium
-            msg.academicyear = acadamicyear
-            msg.feeId = FeeId
-            ' Deletes by instalment number within class, medium, year and fee, not by the row Id.
-            msg.instno = InstsDataGridView.CurrentRow.Cells(0).Value
+            msg = New FeeParticularsConcessionClass_Properties
+            ' The student's own instalment, by the hidden row Id as in UserDeletingRow.
+            msg.ID = InstsDataGridView.CurrentRow.Cells(3).Value
 
-            If FeeParticularsClass.DeleteByInstallment(msg) > 0 Then
+            If FeeParticularsConcessionClass.DeleteByInstallment(msg) > 0 Then
                 frmClassFeeDetails_Load(Nothing, Nothing)
             End If
         End If

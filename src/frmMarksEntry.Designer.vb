@@ -102,7 +102,6 @@ Partial Class frmMarksEntry
         Me.Butshow.Text = "SHOW"
         Me.Butshow.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         Me.Butshow.UseVisualStyleBackColor = True
-        Me.Butshow.Visible = False
         '
         'CMBCLASS
         '
@@ -245,7 +244,6 @@ Partial Class frmMarksEntry
         'txtmaxmarks
         '
         Me.txtmaxmarks.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.txtmaxmarks.Enabled = False
         Me.txtmaxmarks.Location = New System.Drawing.Point(300, 74)
         Me.txtmaxmarks.MaxLength = 75
         Me.txtmaxmarks.Name = "txtmaxmarks"

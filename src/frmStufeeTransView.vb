@@ -41,6 +41,7 @@ Public Class frmStufeeTransView
         End If
     End Sub
     Private Sub frmStufeeTransView_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Items_Add_Query("select ACADEMIC from ACADEMIC", cmbacademicyr, 0, ControlNameAddEnum.ComboBox, 1)
         cmbacademicyr.Text = acadamicyear
     End Sub
     'fees view of the students

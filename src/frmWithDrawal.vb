@@ -137,8 +137,9 @@ Errhand:
 
         If Not IsDBNull(ListView3.SelectedItems.Item(0).Text) Then
             txtissuedt.Value = CDate(myListItems.Text)
-            ' Details fills the form but keeps ButEdit hidden.
-            ButEdit.Visible = False
+            ' Details fills the form and shows ButEdit, which saves the change.
+            ButEdit.Visible = True
+            ButSave.Visible = False
         Else
             Exit Sub
         End If

@@ -134,8 +134,7 @@ Partial Public Class frmschoolname
 
 #Region " Classes "
     Private Sub TabControl1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TabControl1.SelectedIndexChanged
-        ' Classes and sections are reloaded every time tab 1 is shown, so edits made elsewhere
-        ' appear. Other tabs load nothing here.
+        ' Each tab's lists are reloaded every time it is shown, so edits made elsewhere appear.
         If TabControl1.SelectedIndex = 0 Then
             Exit Sub
         ElseIf TabControl1.SelectedIndex = 1 Then
@@ -148,6 +147,18 @@ Partial Public Class frmschoolname
 
             SectionDataGridView.AutoGenerateColumns = False
             SectionDataGridView.DataSource = mySec.Tables(0)
+        ElseIf TabControl1.SelectedIndex = 2 Then
+            mySubjectLists = SubjectListClass.GetSubjectLists
+            SubjectListDataGridView.AutoGenerateColumns = False
+            SubjectListDataGridView.DataSource = mySubjectLists.Tables(0)
+            FillSubjectsListView()
+        ElseIf TabControl1.SelectedIndex = 5 Then
+            Items_Add_Query("select MEDIUM from MEDIUM", cmbmedium, 0, Mod_Main.ControlNameAddEnum.ComboBox, 1)
+            Items_Add_Query("select cls from cls", cmbyear, 0, Mod_Main.ControlNameAddEnum.ComboBox, 1)
+        ElseIf TabControl1.SelectedIndex = 6 Then
+            Items_Add_Query("select MEDIUM from MEDIUM", MediumComboBox, 0, Mod_Main.ControlNameAddEnum.ComboBox, 1)
+            Items_Add_Query("select cls from cls", ClassComboBox, 0, Mod_Main.ControlNameAddEnum.ComboBox, 1)
+            ClearExamNamesButton_Click(Nothing, Nothing)
         End If
     End Sub
 
@@ -196,7 +207,7 @@ Partial Public Class frmschoolname
     End Sub
 
     Private Sub YearETComboBox_SelectionChangeCommitted(ByVal sender As Object, ByVal e As System.EventArgs) Handles YearETComboBox.SelectionChangeCommitted
-
+        Items_Add_Query("select id, exam_list from exam_list", ExamTypesListView, 0, Mod_Main.ControlNameAddEnum.ListView, 1)
     End Sub
 
     Private Sub Button12_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button12.Click
@@ -596,7 +607,7 @@ Partial Public Class frmschoolname
         ' orderNo counts from 1 in checked order on each click, so a second move starts again at
         ' 1. New subjects default to pass marks 35 and are included in the percentage ("Y").
         Dim i As Integer = 1
-        For Each li As ListViewItem In ClassSubjectsListView.CheckedItems
+        For Each li As ListViewItem In ClassSubjectsListView.CheckedItems.Cast(Of ListViewItem).ToArray()
             li.Remove()
             Dim dr As DataRow
             dr = mySubjects.NewRow

@@ -14,7 +14,8 @@ Partial Public Class frmschoolname
             ' Order numbers follow list order, starting at 1: three subjects get 1, 2 and 3.
             Dim i As Integer = 1
             Dim newrowz As DataRow
-            For Each lvi As ListViewItem In Me.ClassSubjectsListView.Items
+            ' A copy of the list is walked (as Windows' ListView does), so removing items skips none.
+            For Each lvi As ListViewItem In Me.ClassSubjectsListView.Items.Cast(Of ListViewItem).ToArray()
                 lvi.Remove()
                 newrowz = mySubjects.NewRow
                 newrowz("YR") = cmbyear.Text

@@ -1,0 +1,481 @@
+Imports System.Reflection
+''' <summary>
+''' Attendance and marks, each job from its form on data entered through the program: class VI-A
+''' of the English medium with four students (admission numbers 101-104, roll numbers 1-4).
+''' </summary>
+Public Class AttendanceMarksTests
+
+    ' Three school days ending today, with the Sunday before the last one left out.
+    Private Shared ReadOnly Day3 As Date = Date.Today
+    Private Shared ReadOnly Day2 As Date = If(Day3.AddDays(-1).DayOfWeek = DayOfWeek.Sunday, Day3.AddDays(-2), Day3.AddDays(-1))
+    Private Shared ReadOnly Day1 As Date = If(Day2.AddDays(-1).DayOfWeek = DayOfWeek.Sunday, Day2.AddDays(-2), Day2.AddDays(-1))
+
+    ''' <summary>Fresh school: medium English (frmschoolname), classes VI and VII, section A (ClsClass), four students in VI-A.</summary>
+    Private Shared Function NewSchool() As MainMenuForm
+        Dim menu As MainMenuForm = StartAsAdmin()
+        Dim settings As frmschoolname = OpenFromMenu(Of frmschoolname)(menu, "Setup", "Settings")
+        settings.txtmedium.Text = "English"
+        settings.Button6.PerformClick()
+        settings.Close()
+        Dim classes As DataSet = ClsClass.GetClasses()
+        classes.Tables(0).Rows.Add("VI")
+        classes.Tables(0).Rows.Add("VII")
+        ClsClass.SaveClasses(classes)
+        Dim sections As DataSet = ClsClass.GetSections()
+        sections.Tables(0).Rows.Add("A")
+        ClsClass.SaveSections(sections)
+        Dim names() As String = {"Anu", "Babu", "Chitra", "Dev"}
+        For i As Integer = 0 To 3
+            Dim st As New StudentAdminClass_Properties
+            st.admin_no1 = CStr(101 + i) : st.first_name = names(i) : st.academicyear = acadamicyear
+            st.Admission_For = "VI" : st.joinedclass = "VI" : st.yea = "VI" : st.sec = "A" : st.grp = "Gen"
+            st.medium = "English" : st.status = "A" : st.rollNo = i + 1 : st.admindate = Day1 : st.dob = New Date(2015, 6, 1)
+            st.Photo = New Byte() {} : st.Email = "" : st.Mobile = ""
+            StudentAdminClass.Insert(st)
+        Next
+        Return menu
+    End Function
+
+    ''' <summary>Runs action; every dialog that opens meanwhile (message box or form) is given to answer.</summary>
+    Private Shared Sub Answering(ByVal answer As Action(Of Form), ByVal action As Action)
+        Dim before As Form() = Application.OpenForms.Cast(Of Form)().ToArray()
+        Dim seen As New List(Of Form)
+        Dim t As New Timer With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               For Each f As Form In Application.OpenForms.Cast(Of Form)().ToArray()
+                                   If f.Modal AndAlso Not before.Contains(f) AndAlso Not seen.Contains(f) Then seen.Add(f) : answer(f)
+                               Next
+                           End Sub
+        t.Start()
+        Try
+            action()
+        Finally
+            t.Dispose()
+        End Try
+    End Sub
+
+    Private Shared Sub Yes(ByVal action As Action)
+        Answering(Sub(f) f.DialogResult = DialogResult.Yes, action)
+    End Sub
+
+    ''' <summary>Raises a control's protected event method, as the user's click or pick does.</summary>
+    Private Shared Sub Raise(ByVal target As Object, ByVal method As String, ByVal args As EventArgs)
+        target.GetType().GetMethod(method, BindingFlags.Instance Or BindingFlags.NonPublic, Nothing, New Type() {args.GetType()}, Nothing).Invoke(target, New Object() {args})
+    End Sub
+
+    ''' <summary>Picks an item of a combo box as the user does (its Show button is hidden).</summary>
+    Private Shared Sub Pick(ByVal combo As ComboBox, ByVal text As String)
+        combo.Text = text
+        Raise(combo, "OnSelectionChangeCommitted", EventArgs.Empty)
+    End Sub
+
+    ''' <summary>Marks one day for VI-A in frmAttendance: the listed admission numbers absent AM, PM.</summary>
+    Private Shared Sub MarkDay(ByVal menu As MainMenuForm, ByVal day As Date, ByVal absentAM() As String, ByVal absentPM() As String)
+        Dim f As frmAttendance = OpenFromMenu(Of frmAttendance)(menu, "Attendance", "Attendance Entry")
+        f.MediumComboBox.Text = "English" : f.ClassComboBox.Text = "VI" : f.SectionComboBox.Text = "A"
+        f.tDateTimePicker.Value = day
+        Pick(f.SectionComboBox, "A")
+        Dim dt As DataTable = CType(f.StudentsDataGridView.DataSource, DataTable)
+        For Each dr As DataRow In dt.Rows
+            If absentAM.Contains(CStr(dr("admin_no1"))) Then dr("AM") = "N"
+            If absentPM.Contains(CStr(dr("admin_no1"))) Then dr("PM") = "N"
+        Next
+        Yes(Sub() f.ButSave.PerformClick())
+        f.Close()
+    End Sub
+
+    ''' <summary>Day 1: Babu away all day. Day 2: Chitra away in the morning. Day 3: Anu AM, Babu all day, Dev PM.</summary>
+    Private Shared Function SchoolWithAttendance() As MainMenuForm
+        Dim menu As MainMenuForm = NewSchool()
+        MarkDay(menu, Day1, {"102"}, {"102"})
+        MarkDay(menu, Day2, {"103"}, {})
+        MarkDay(menu, Day3, {"101", "102"}, {"102", "104"})
+        Return menu
+    End Function
+
+    <Fact>
+    Public Sub AttendanceEntrySavesShowsAgainAndDeletesADay()
+        Dim menu As MainMenuForm = NewSchool()
+        Dim f As frmAttendance = OpenFromMenu(Of frmAttendance)(menu, "Attendance", "Attendance Entry")
+        f.MediumComboBox.Text = "English" : f.ClassComboBox.Text = "VI" : f.SectionComboBox.Text = "A"
+        f.tDateTimePicker.Value = Day3
+        Pick(f.SectionComboBox, "A")
+        Assert.Equal(4, f.StudentsDataGridView.RowCount)
+        Assert.False(f.DeleteButton.Visible)
+        Dim dt As DataTable = CType(f.StudentsDataGridView.DataSource, DataTable)
+        dt.Select("admin_no1='102'")(0)("AM") = "N"
+        dt.Select("admin_no1='102'")(0)("Remarks") = "Fever"
+        Yes(Sub() f.ButSave.PerformClick())
+        Assert.Equal("VI", f.listview1.Items(0).Text)
+        Assert.Equal("A", f.listview1.Items(0).SubItems(1).Text)
+
+        ' Shown again as entered, after the question "Attendance already exists".
+        f.ClearButton.PerformClick()
+        f.ClassComboBox.Text = "VI"
+        Yes(Sub() Pick(f.SectionComboBox, "A"))
+        Assert.True(f.DeleteButton.Visible)
+        Dim shown As DataGridViewRow = f.StudentsDataGridView.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CStr(r.Cells("admin_no1").Value) = "102")
+        Assert.Equal("N", shown.Cells("AM").Value)
+        Assert.Equal("Y", shown.Cells("PM").Value)
+        Assert.Equal("Fever", shown.Cells("Remarks").Value)
+        Assert.Equal("Babu", CStr(shown.Cells("StudentName").Value).Trim())
+
+        Yes(Sub() f.DeleteButton.PerformClick())
+        Assert.Equal(0, f.listview1.Items.Count)
+        Assert.Equal(0, AttendanceClass.GetAttendanceByClass(Day3, "VI", "A", acadamicyear, False).Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub AttendanceByClassCountsHalfDays()
+        Dim menu As MainMenuForm = SchoolWithAttendance()
+        Dim f As AttendanceByClassForm = OpenFromMenu(Of AttendanceByClassForm)(menu, "Attendance", "Attendance By Class")
+        f.ClassComboBox.Text = "VI" : f.SectionComboBox.Text = "A" : f.tDateTimePicker.Value = Day3
+        f.AbsentsCheckBox.Checked = False
+        f.ShowButton.PerformClick()
+        Assert.Equal(4, f.AttendanceDataGridView.RowCount)
+        Assert.Equal("Total Present: 2.0", f.TotalPresentDaysLabel.Text)
+        Assert.Equal("Total Absent: 2.0", f.TotalAbsentLabel.Text)
+        f.AbsentsCheckBox.Checked = True
+        f.ShowButton.PerformClick()
+        Assert.Equal("Total Students: 3", f.NoofWorkingDaysLabel.Text)
+    End Sub
+
+    <Fact>
+    Public Sub AttendanceByStudentPicksTheStudentAndCountsBetweenDates()
+        Dim menu As MainMenuForm = SchoolWithAttendance()
+        Dim f As AttendanceByStudentForm = OpenFromMenu(Of AttendanceByStudentForm)(menu, "Attendance", "Attendance By Student")
+        Answering(Sub(d)
+                      Dim picker As PickStudentsForm = CType(d, PickStudentsForm)
+                      picker.ClassComboBox.Text = "VI"
+                      Pick(picker.SectionComboBox, "A")
+                      picker.StudentsListView.Items.Cast(Of ListViewItem)().Single(Function(i) i.Text = "102").Selected = True
+                      Raise(picker.StudentsListView, "OnDoubleClick", EventArgs.Empty)
+                  End Sub, Sub() f.PickButton.PerformClick())
+        Assert.Equal("102", f.AdminNoTextBox.Text)
+        f.FromDateTimePicker.Value = Day1 : f.ToDateTimePicker.Value = Day3 : f.AbsentsCheckBox.Checked = False
+        f.ShowButton.PerformClick()
+        Assert.Equal("No of Working Days: 3", f.NoofWorkingDaysLabel.Text)
+        Assert.Equal("Total Present: 1.0", f.TotalPresentDaysLabel.Text)
+        Assert.Equal("Total Absent: 2.0", f.TotalAbsentLabel.Text)
+    End Sub
+
+    <Fact>
+    Public Sub TodayAbsentsByHalfOfTheDay()
+        Dim menu As MainMenuForm = SchoolWithAttendance()
+        Dim f As TodayAbsentsForm = OpenFromMenu(Of TodayAbsentsForm)(menu, "Attendance", "Today Absents")
+        f.ClassComboBox.Text = "VI" : f.SectionComboBox.Text = "All"
+        Dim expected As New Dictionary(Of String, String) From {{"AM Only", "101"}, {"PM Only", "104"}, {"AM and PM", "102"}, {"AM or PM", "101 102 104"}}
+        For Each kind As String In expected.Keys
+            f.AbsentsComboBox.Text = kind
+            f.ViewButton.PerformClick()
+            Assert.Equal(expected(kind), String.Join(" ", f.StudentsDataGridView.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells("admin_no1").Value))))
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub HolidaysAreAddedListedAndDeleted()
+        Dim menu As MainMenuForm = StartAsAdmin()
+        Dim f As frmCalander = OpenFromMenu(Of frmCalander)(menu, "Attendance", "Holidays List")
+        f.dtholiday.Value = New Date(2026, 8, 15) : f.txtoccasion.Text = "Independence Day"
+        f.Butsave.PerformClick()
+        f.dtholiday.Value = New Date(2026, 10, 2) : f.txtoccasion.Text = "Gandhi Jayanti"
+        f.Butsave.PerformClick()
+        Assert.Equal("2", f.txtnoh.Text)
+        Assert.Equal("15/08/2026", f.ListView1.Items(0).Text)
+        Assert.Equal("Independence Day", f.ListView1.Items(0).SubItems(1).Text)
+        f.ListView1.Items(0).Selected = True
+        Yes(Sub() f.DeleteToolStripMenuItem.PerformClick())
+        Assert.Equal("1", f.txtnoh.Text)
+        f.Button1.PerformClick()
+        Assert.Equal("Gandhi Jayanti", f.ListView1.Items(0).SubItems(1).Text)
+    End Sub
+
+    <Fact>
+    Public Sub AttendanceBetweenDatesLeavesOutSundaysAndHolidays()
+        Dim menu As MainMenuForm = SchoolWithAttendance()
+        Dim cal As frmCalander = OpenFromMenu(Of frmCalander)(menu, "Attendance", "Holidays List")
+        cal.dtholiday.Value = Day1.AddDays(-1) : cal.txtoccasion.Text = "Sports Day"
+        cal.Butsave.PerformClick()
+        Dim f As frmAttendanceView = OpenFromMenu(Of frmAttendanceView)(menu, "Attendance", "Attendance Between Dates")
+        f.cmbmedium.Text = "English" : f.cmbgrp.Text = "Gen" : f.cmbclass.Text = "VI" : f.cmbsec.Text = "A"
+        f.dtfr.Value = Day1.AddDays(-1) : f.dtto.Value = Day3
+        f.Butview.PerformClick()
+        Assert.Equal("Total Working Days: 3", f.Label5.Text)
+        Dim babu As ListViewItem = f.ListView3.Items.Cast(Of ListViewItem)().Single(Function(i) i.SubItems(1).Text.Trim() = "Babu")
+        Assert.Equal("1", babu.SubItems(2).Text)
+        Assert.StartsWith("33.3", babu.SubItems(3).Text)
+        ' One student between the same dates.
+        f.CheckBox1.Checked = True
+        f.txtadmin.Text = "103"
+        Raise(f.txtadmin, "OnLeave", EventArgs.Empty)
+        f.Butview.PerformClick()
+        Assert.Equal("Present Days: 2.5", f.Label7.Text)
+        Assert.Equal("Percentage  : 83.33", f.Label9.Text)
+    End Sub
+
+    ''' <summary>
+    ''' Exam setup in the settings form: subjects Mathematics, Science, English; VI's class subjects
+    ''' (max 100, pass 35) copied to VII; exam type Term; exams "Unit Test 1" (copied to VII) and
+    ''' "Term 1" for VI, each with grade bands A/B/C.
+    ''' </summary>
+    Private Shared Function SchoolWithExams() As MainMenuForm
+        Dim menu As MainMenuForm = NewSchool()
+        Dim s As frmschoolname = OpenFromMenu(Of frmschoolname)(menu, "Setup", "Settings")
+        s.TabControl1.SelectedIndex = 2
+        Dim list As DataTable = CType(CType(s.Controls.Find("SubjectListDataGridView", True)(0), DataGridView).DataSource, DataTable)
+        list.Rows.Add("Mathematics", "Mat") : list.Rows.Add("Science", "Sci") : list.Rows.Add("English", "Eng")
+        s.SaveSubjectButton.PerformClick()
+        Assert.Equal("Data Saved", s.MessageLabel.Text)
+        Assert.Equal(3, SubjectListClass.GetSubjects().Rows.Count)
+
+        s.TabControl1.SelectedIndex = 5
+        Pick(s.cmbmedium, "English")
+        Pick(s.cmbyear, "VI")
+        s.MoveAllButton.PerformClick()
+        s.SaveAsClassesListView.Items.Cast(Of ListViewItem)().Single(Function(i) i.Text = "VII").Checked = True
+        Yes(Sub() s.ButSubject.PerformClick())
+
+        s.TabControl1.SelectedIndex = 6
+        ' The exam type controls are hidden in the designer (first commit); their Save still works.
+        s.ExamTypeTextBox.Text = "Term"
+        Raise(s.Button12, "OnClick", EventArgs.Empty)
+        Assert.Equal("Term", s.ExamTypesListView.Items(0).SubItems(1).Text)
+        Pick(s.MediumComboBox, "English")
+        Pick(s.ClassComboBox, "VI")
+        For Each exam As String In {"Unit Test 1", "Term 1"}
+            s.ExamNameTextBox.Text = exam
+            s.MaxMarksTextBox.Text = "100"
+            Dim grades As DataTable = CType(s.GradesDataGridView.DataSource, DataTable)
+            If grades.Rows.Count = 0 Then
+                For Each band As Object() In {New Object() {75, 100, "A"}, New Object() {50, 74.99, "B"}, New Object() {0, 49.99, "C"}}
+                    Dim g As DataRow = grades.NewRow()
+                    g("PerFrom") = band(0) : g("PerTo") = band(1) : g("gra") = band(2)
+                    grades.Rows.Add(g)
+                Next
+            End If
+            s.SaveAsClasses2ListView.Items.Cast(Of ListViewItem)().Single(Function(i) i.Text = "VII").Checked = (exam = "Unit Test 1")
+            s.SaveExamTypesButton.PerformClick()
+        Next
+        s.Close()
+        Return menu
+    End Function
+
+    <Fact>
+    Public Sub ExamSetupMakesSubjectsExamTypesAndExamsWithGradesAndCopiesThem()
+        SchoolWithExams()
+        Dim vii As DataTable = SubjectListClass.GetSubjectsByClass("English", "VII")
+        Assert.Equal("Mathematics Science English", String.Join(" ", vii.Rows.Cast(Of DataRow)().Select(Function(r) CStr(r("SUBJECT")))))
+        Assert.Equal(100, CInt(vii.Rows(0)("MaxMarks")))
+        Assert.Equal(35, CInt(vii.Rows(0)("passMarks")))
+        Assert.Equal("Unit Test 1 Term 1", String.Join(" ", ExamNamesClass.ExamNamesByClass("VI", "English").Rows.Cast(Of DataRow)().Select(Function(r) CStr(r("examName")))))
+        Dim copied As DataTable = ExamNamesClass.ExamNamesByClass("VII", "English")
+        Assert.Equal("Unit Test 1", CStr(copied.Rows.Cast(Of DataRow)().Single()("examName")))
+        Assert.Equal("A", CStr(ExamNamesClass.ExamGrades(CStr(copied.Rows(0)("id"))).Rows(0)("gra")))
+    End Sub
+
+    ' Unit Test 1 marks in Mathematics, Science, English; Dev (104) is absent in Science.
+    Private Shared ReadOnly UnitTest1 As New Dictionary(Of String, Object()) From {
+        {"101", {90, 85, 80}}, {"102", {60, 55, 70}}, {"103", {40, 30, 45}}, {"104", {20, Nothing, 50}}}
+
+    ''' <summary>Marks View, Details of section A, class-wise entry of Unit Test 1 in the dialog it opens.</summary>
+    Private Shared Function SchoolWithMarks() As MainMenuForm
+        Dim menu As MainMenuForm = SchoolWithExams()
+        Dim v As MarksEntryViewForm = OpenFromMenu(Of MarksEntryViewForm)(menu, "Marks", "Marks View")
+        Pick(v.MediumComboBox, "English")
+        Pick(v.ClassComboBox, "VI")
+        v.ExamComboBox.Text = "Unit Test 1"
+        v.ViewButton.PerformClick()
+        Dim ids() As Object = SubjectListClass.GetSubjectsByClass("English", "VI").Rows.Cast(Of DataRow)().Select(Function(r) r("ID")).ToArray()
+        v.MarksViewDataGridView.CurrentCell = v.MarksViewDataGridView.Rows(0).Cells("Details")
+        Answering(Sub(d)
+                      If TypeOf d Is MarksEntryForm Then
+                          Dim m As MarksEntryForm = CType(d, MarksEntryForm)
+                          For Each dr As DataRow In CType(m.StudentsClassDataGridView.DataSource, DataTable).Rows
+                              For i As Integer = 0 To 2
+                                  Dim mark As Object = UnitTest1(CStr(dr("admin_no1")))(i)
+                                  dr("S_" & ids(i)) = If(mark, DBNull.Value)
+                                  dr("S_" & ids(i) & "attn") = If(mark Is Nothing, "A", "P")
+                              Next
+                          Next
+                          Yes(Sub() m.SaveButton.PerformClick())
+                          m.Close()
+                      End If
+                  End Sub, Sub() Raise(v.MarksViewDataGridView, "OnCellContentClick", New DataGridViewCellEventArgs(v.MarksViewDataGridView.Columns("Details").Index, 0)))
+        v.Close()
+        Return menu
+    End Function
+
+    <Fact>
+    Public Sub MarksViewShowsEntryBySectionAndClassEntrySavesMarksAndAbsentees()
+        Dim menu As MainMenuForm = SchoolWithExams()
+        Dim v As MarksEntryViewForm = OpenFromMenu(Of MarksEntryViewForm)(menu, "Marks", "Marks View")
+        Pick(v.MediumComboBox, "English")
+        Pick(v.ClassComboBox, "VI")
+        v.ExamComboBox.Text = "Unit Test 1"
+        v.ViewButton.PerformClick()
+        Assert.Equal("A", v.MarksViewDataGridView.Rows(0).Cells(0).Value)
+        Assert.Equal("N", v.MarksViewDataGridView.Rows(0).Cells(1).Value)
+        SchoolWithMarks()
+        v = OpenFromMenu(Of MarksEntryViewForm)(Application.OpenForms.OfType(Of MainMenuForm)().Last(), "Marks", "Marks View")
+        Pick(v.MediumComboBox, "English")
+        Pick(v.ClassComboBox, "VI")
+        v.ExamComboBox.Text = "Unit Test 1"
+        v.ViewButton.PerformClick()
+        Assert.Equal("Y Y Y", String.Join(" ", Enumerable.Range(1, 3).Select(Function(i) CStr(v.MarksViewDataGridView.Rows(0).Cells(i).Value))))
+        Dim examId As Integer = CInt(ExamNamesClass.ExamNamesByClass("VI", "English").Rows(0)("id"))
+        Dim science As Integer = CInt(SubjectListClass.GetSubjectsByClass("English", "VI").Rows(1)("ID"))
+        Dim dev As DataRow = MarksClass.GetExamStudentsBySubject("English", "VI", "A", science, examId).Tables("Students").Select("admin_no1='104'")(0)
+        Assert.Equal("A", dev("attn"))
+        Assert.True(IsDBNull(dev("Marks")))
+    End Sub
+
+    <Fact>
+    Public Sub MarksEntryBySubjectAndByStudentThenDeletes()
+        Dim menu As MainMenuForm = SchoolWithExams()
+        Dim exams As DataTable = ExamNamesClass.ExamNamesByClass("VI", "English")
+        Dim m As New MarksEntryForm
+        m.myMedium = "English" : m.myCls = "VI" : m.mySec = "A" : m.myExamId = CInt(exams.Rows(1)("id"))
+        m.Show()
+        m.SubjectWiseRadioButton.Checked = True
+        Pick(m.SubjectComboBox, "Mathematics")
+        Dim rows As DataTable = CType(m.StudentsSubjDataGridView.DataSource, DataTable)
+        Assert.Equal(4, rows.Rows.Count)
+        For Each dr As DataRow In rows.Rows
+            dr("Marks") = 50 + 10 * CInt(dr("RollNo")) : dr("attn") = "P"
+        Next
+        Yes(Sub() m.SaveButton.PerformClick())
+        Dim examId As Integer = CInt(exams.Rows(1)("id"))
+        Dim maths As Integer = CInt(SubjectListClass.GetSubjectsByClass("English", "VI").Rows(0)("ID"))
+        Assert.Equal(90.0, CDbl(MarksClass.GetExamStudentsBySubject("English", "VI", "A", maths, examId).Tables("Students").Select("admin_no1='104'")(0)("Marks")))
+
+        ' One student, all subjects.
+        m.StudentRadioButton.Checked = True
+        m.AdminNoTextBox.Text = "101"
+        Raise(m.AdminNoTextBox, "OnLeave", EventArgs.Empty)
+        Pick(m.ExamComboBox, "Term 1")
+        Dim subjects As DataTable = CType(m.StudentsDataGridView.DataSource, DataTable)
+        Assert.Equal(3, subjects.Rows.Count)
+        Assert.Equal(60.0, CDbl(subjects.Rows(0)("Marks")))
+        subjects.Rows(1)("Marks") = 77 : subjects.Rows(1)("attn") = "P"
+        subjects.Rows(2)("attn") = "A"
+        Yes(Sub() m.SaveButton.PerformClick())
+        Dim anu As DataTable = MarksClass.GetExamByStudents("English", "VI", examId, CInt(m.AdminNoTextBox.Tag), False).Tables("Students")
+        Assert.Equal(77.0, CDbl(anu.Rows(1)("Marks")))
+        Assert.Equal("A", anu.Rows(2)("attn"))
+
+        ' Deleting by student, then by subject, then the class.
+        Yes(Sub() m.DeleteButton.PerformClick())
+        Assert.True(IsDBNull(MarksClass.GetExamByStudents("English", "VI", examId, CInt(m.AdminNoTextBox.Tag), False).Tables("Students").Rows(0)("Marks")))
+        m.SubjectWiseRadioButton.Checked = True
+        Pick(m.SubjectComboBox, "Mathematics")
+        Yes(Sub() m.DeleteButton.PerformClick())
+        Assert.True(MarksClass.GetExamStudentsBySubject("English", "VI", "A", maths, examId).Tables("Students").Rows.Cast(Of DataRow)().All(Function(r) IsDBNull(r("Marks"))))
+        m.Close()
+    End Sub
+
+    <Fact>
+    Public Sub MarksGradesCountStudentsInEachGradeBySection()
+        Dim menu As MainMenuForm = SchoolWithMarks()
+        Dim f As MarksGradesForm = OpenFromMenu(Of MarksGradesForm)(menu, "Marks", "Marks Grades")
+        Pick(f.MediumComboBox, "English")
+        Pick(f.ClassComboBox, "VI")
+        f.ExamComboBox.Text = "Unit Test 1"
+        f.ViewButton.PerformClick()
+        ' Anu 85% is A, Babu 61.7% is B; Chitra (Science below the pass mark) and Dev (absent) fail.
+        Dim row As DataGridViewRow = f.MarksGradeDataGridView.Rows(0)
+        Assert.Equal("A", row.Cells(1).Value)
+        Assert.Equal("1 1 0 2", String.Join(" ", Enumerable.Range(2, 4).Select(Function(i) CStr(row.Cells(i).Value))))
+        Assert.Equal("A B C", String.Join(" ", Enumerable.Range(2, 3).Select(Function(i) f.MarksGradeDataGridView.Columns(i).HeaderText)))
+    End Sub
+
+    <Fact>
+    Public Sub ProgressCardsRankTheClassAndPrintACardEach()
+        Dim menu As MainMenuForm = SchoolWithMarks()
+        Dim f As MarksProgressCardForm = OpenFromMenu(Of MarksProgressCardForm)(menu, "Marks", "Progress Cards")
+        Pick(f.MediumComboBox, "English")
+        Pick(f.ClassComboBox, "VI")
+        f.ExamComboBox.Text = "Unit Test 1"
+        f.SectionsListBox.SetItemChecked(f.SectionsListBox.Items.IndexOf("A"), True)
+        f.OrderByComboBox.Text = "Rank"
+        f.ViewButton.PerformClick()
+        Dim rows As IEnumerable(Of DataGridViewRow) = f.StudentsDataGridView.Rows.Cast(Of DataGridViewRow)()
+        Assert.Equal("101:A:1 102:B:2 103:Fail: 104:Fail:", String.Join(" ", rows.Select(Function(r) r.Cells("admin_no1").Value & ":" & r.Cells("Grade").Value & ":" & CStr(If(IsDBNull(r.Cells("Rank").Value), "", r.Cells("Rank").Value)))))
+        Assert.Equal("Passed: 2", f.PassLabel.Text)
+        Assert.Equal("Absents: 1", f.AbsentLabel.Text)
+        IO.File.Delete(AppFile("Report.txt"))
+        f.PrintButton.PerformClick()
+        Dim cards As String = IO.File.ReadAllText(AppFile("Report.txt"))
+        Assert.Equal(4, cards.Split(New String() {"Progress Card"}, StringSplitOptions.None).Length - 1)
+        Assert.Contains("Rank: 1", cards)
+    End Sub
+
+    <Fact>
+    Public Sub OldSystemExamsMarksAndProgressReports()
+        Dim menu As MainMenuForm = SchoolWithExams()
+        ' School grade bands (settings, GRADES tab) for the old reports.
+        Dim s As frmschoolname = OpenFromMenu(Of frmschoolname)(menu, "Setup", "Settings")
+        s.TabControl1.SelectedIndex = 4
+        Dim bands As DataTable = CType(CType(s.Controls.Find("MarksGradeDataGridView", True)(0), DataGridView).DataSource, DataTable)
+        bands.Rows.Add(Nothing, 75, 100, "A") : bands.Rows.Add(Nothing, 35, 74.99, "B")
+        s.Button8.PerformClick()
+        s.Close()
+        Dim marks As New Dictionary(Of String, Integer()) From {{"Mathematics", {90, 60, 30, 50}}, {"Science", {80, 70, 40, 20}}}
+        For Each subject As String In marks.Keys
+            Dim ex As frmExamEntry = OpenFromMenu(Of frmExamEntry)(menu, "Marks", "Exam Entry")
+            ex.cmbmedium.Text = "English" : ex.CMBCLASS.Text = "VI" : ex.cmbsec.Text = "A"
+            Raise(ex.cmbsubject, "OnClick", EventArgs.Empty)
+            ex.cmbsubject.Text = subject
+            Pick(ex.cmbexam, "Term")
+            ex.dtdoe.Value = Day1 : ex.txtmaxmarks.Text = "100"
+            Answering(Sub(d) d.DialogResult = DialogResult.OK, Sub() ex.Butshow.PerformClick())
+            ex.Close()
+            Dim me1 As frmMarksEntry = OpenFromMenu(Of frmMarksEntry)(menu, "Marks", "Marks Entry")
+            me1.cmbmedium.Text = "English" : me1.CMBCLASS.Text = "VI" : me1.cmbsec.Text = "A"
+            Raise(me1.cmbsubject, "OnClick", EventArgs.Empty)
+            me1.cmbsubject.Text = subject
+            me1.cmbexam.Text = "Term" : me1.dtdoe.Value = Day1 : me1.txtmaxmarks.Text = "100"
+            me1.Butshow.PerformClick()
+            Dim rows As DataTable = CType(me1.StudentsDataGridView.DataSource, DataTable)
+            Assert.Equal(4, rows.Rows.Count)
+            For Each dr As DataRow In rows.Rows
+                dr("marks") = marks(subject)(CInt(dr("admin_no1")) - 101)
+            Next
+            me1.Button2.PerformClick()
+            Assert.Equal("Data Saved", me1.MessageLabel.Text)
+            me1.Close()
+        Next
+        Dim pv As frmProgressView = OpenFromMenu(Of frmProgressView)(menu, "Marks", "Progress Reports")
+        pv.cmbmedium.Text = "English" : pv.CMBCLASS.Text = "VI" : pv.cmbsec.Text = "A"
+        pv.Button1.PerformClick()
+        Assert.Equal(4, pv.ListView3.Items.Count)
+        pv.AllCheckBox.Checked = True
+        pv.CheckBox2.Checked = True
+        pv.dtfr.Value = Day1 : pv.dtto.Value = Day3
+        IO.File.Delete(AppFile("Report.txt"))
+        pv.ButpROGRESS.PerformClick()
+        Dim report As String = IO.File.ReadAllText(AppFile("Report.txt"))
+        Dim lines() As String = report.Split(ControlChars.Lf)
+        Assert.Contains(lines, Function(l) l.Contains("Mathematics") AndAlso l.Contains(" 90 ") AndAlso l.TrimEnd().EndsWith("A      1"))
+        Assert.Contains(lines, Function(l) l.Contains("Mathematics") AndAlso l.Contains(" 30 ") AndAlso l.Contains("Fail"))
+    End Sub
+
+    <Fact>
+    Public Sub MarksAnalysisCallsRunOnTheSchema()
+        SchoolWithMarks()
+        Dim exams As String = String.Join(",", ExamNamesClass.ExamNamesByClass("VI", "English").Rows.Cast(Of DataRow)().Select(Function(r) CStr(r("id"))))
+        Dim examId As Integer = CInt(exams.Split(","c)(0))
+        Dim subjects As DataTable = SubjectListClass.GetSubjectsByClass("English", "VI")
+        Dim subs As String = String.Join(",", subjects.Rows.Cast(Of DataRow)().Select(Function(r) CStr(r("ID"))))
+        ' Each runs on the schema and lists the class's four students (or the three subjects).
+        Assert.Equal(4, MarksClass.ClassSectionsAverage_Report("English", "VI", examId, False, subs, "'A'").Tables(0).Rows.Count)
+        Assert.Equal(4, MarksClass.ExamWiseAverage_Report("English", "VI", "A", False, subs, exams).Tables(0).Rows.Count)
+        Assert.Equal(3, MarksClass.ExamWiseStudentAverage_Report("English", "VI", "A", 1, False, subs, exams).Tables(0).Rows.Count)
+        Assert.Equal(4, MarksClass.SubjectPerformance_Report("English", "VI", "A", exams, CInt(subjects.Rows(0)("ID")), "Rank").Tables(0).Rows.Count)
+        Dim cards As DataSet = MarksClass.ExamWiseAllStudentsAverage_Report("English", "VI", "'A'", exams, "Rank", False, subs, False, ReportType.Both)
+        Assert.Equal(4, cards.Tables(0).Rows.Count)
+        IO.File.Delete(AppFile("Report.pdf"))
+        IntimationSlips_PDFClass.GenerateProgressCards(cards, ReportType.Both, 2)
+        Assert.StartsWith("%PDF", IO.File.ReadAllText(AppFile("Report.pdf")))
+    End Sub
+
+End Class
