@@ -453,8 +453,9 @@ Public Class BaseRender
     End Sub
 
     Private Sub BaseRender_RenderMenuItemBackground(ByVal sender As Object, ByVal e As System.Windows.Forms.ToolStripItemRenderEventArgs) Handles Me.RenderMenuItemBackground
-        ' Clearing to magenta first leaves the key colour wherever the theme pieces do not reach.
-        e.Graphics.Clear(Color.FromArgb(255, 0, 255))
+        ' Filling the item with magenta first leaves the key colour wherever the theme pieces do not
+        ' reach. Only the item's own rectangle: Mono does not clip an item's Graphics to the item.
+        e.Graphics.FillRectangle(New SolidBrush(Color.FromArgb(255, 0, 255)), New Rectangle(Point.Empty, e.Item.Size))
         If e.Item.Selected Then
             Dim MiBack As Bitmap
             MiBack = myToolStrip_Menu

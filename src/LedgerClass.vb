@@ -140,7 +140,8 @@ Public Class LedgerClass
             If IsDBNull(myReader.Item(1)) = False Then
                 OpBalType = CStr(myReader.Item(1))
             Else
-                ' An opening balance with no type is treated as a debit.
+                ' An opening balance with no type is treated as a debit, as is the empty type that
+                ' SubHeadsForm saves for a ledger with no opening balance (the Else below).
                 OpBalType = "Dr"
             End If
         Loop
@@ -185,7 +186,7 @@ Public Class LedgerClass
                     OpBAl = Math.Abs(OpBAl)
                     OpBalType = "Dr"
                 End If
-            ElseIf OpBalType = "Dr" Then
+            Else
                 OpBAl = DrTotal + OpBAl - CrTotal
                 If OpBAl >= 0.0 Then
                     OpBalType = "Dr"

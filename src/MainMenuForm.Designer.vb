@@ -32,6 +32,7 @@ Partial Class MainMenuForm
         'MenuStrip1
         '
         Me.MenuStrip1.Location = New System.Drawing.Point(0, 0)
+        Me.MenuStrip1.LayoutStyle = System.Windows.Forms.ToolStripLayoutStyle.Flow
         Me.MenuStrip1.Name = "MenuStrip1"
         Me.MenuStrip1.Size = New System.Drawing.Size(900, 24)
         Me.MenuStrip1.TabIndex = 0

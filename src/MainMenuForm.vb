@@ -33,6 +33,11 @@ Public Class MainMenuForm
                 "Employee Holidays", GetType(EmployeeHolidaysForm), "Salaries", GetType(EmployeeSalaryForm))
         AddMenu("Transport", "Routes", GetType(RouteMasterForm), "Points", GetType(PointMasterForm))
         AddMenu("Reports", "Report Viewer", GetType(ReportViewerForm))
+        ' Forms whose opener is lost: an entry that must fill the form's fields first names its handler.
+        AddMenu("Marks", "Marks Graph", New EventHandler(AddressOf MarksGraphItem_Click), "Book Master", GetType(MarksEntry))
+        AddMenu("Fees", "Class Fee Instalments", New EventHandler(AddressOf ClassFeeItem_Click), "Fee Modify", GetType(frmFeemodify))
+        AddMenu("Transport", "Student Transport Month", New EventHandler(AddressOf TransportMonthItem_Click))
+        AddMenu("Setup", "Background", GetType(Form1))
         Dim ExitItem As New ToolStripMenuItem("Exit")
         AddHandler ExitItem.Click, AddressOf ExitItem_Click
         MenuStrip1.Items.Add(ExitItem)
@@ -53,7 +58,7 @@ Public Class MainMenuForm
         For i As Integer = 0 To Items.Length - 1 Step 2
             Dim Item As New ToolStripMenuItem(CStr(Items(i)))
             Item.Tag = Items(i + 1)
-            AddHandler Item.Click, AddressOf FormItem_Click
+            If TypeOf Items(i + 1) Is EventHandler Then AddHandler Item.Click, CType(Items(i + 1), EventHandler) Else AddHandler Item.Click, AddressOf FormItem_Click
             AreaItem.DropDownItems.Add(Item)
         Next
     End Sub
@@ -65,6 +70,53 @@ Public Class MainMenuForm
         Catch ex As Exception
             MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
+    End Sub
+
+    ''' <summary>A student's marks in each exam of the class, as bars; the student is picked as the marks entry picks one.</summary>
+    Private Sub MarksGraphItem_Click(ByVal sender As Object, ByVal e As EventArgs)
+        Dim Student As New ListViewItem
+        Dim Pick As New PickStudentsForm
+        Pick.StudentsSelected = Student
+        If Pick.ShowDialog <> DialogResult.OK Then Exit Sub
+        Dim Medium As String = Student.SubItems(7).Text, ClassName As String = Student.SubItems(4).Text
+        Dim Subjects As String = Join((From s As DataRow In SubjectListClass.GetSubjectsByClass(Medium, ClassName).Rows Select CStr(s("ID"))).ToArray(), ",")
+        Dim Exams As String = Join((From x As DataRow In ExamNamesClass.ExamNamesByClass(ClassName, Medium).Rows Select CStr(x("id"))).ToArray(), ",")
+        Dim Graph As New MarksGraphForm
+        Graph._GraphType = GraphType.StudentExams
+        Graph.StudentExams = MarksClass.ExamWiseStudentAverage_Report(Medium, ClassName, Student.SubItems(5).Text, CInt(Student.SubItems(2).Text), True, Subjects, Exams)
+        Graph.Show()
+    End Sub
+
+    ''' <summary>The instalments of one fee of a class (class, medium and fee name asked for).</summary>
+    Private Sub ClassFeeItem_Click(ByVal sender As Object, ByVal e As EventArgs)
+        Dim Details As New frmClassFeeDetails
+        Details.ClassName = InputBox("Class", Me.Text)
+        Details.Medium = InputBox("Medium", Me.Text)
+        Dim FeeName As String = InputBox("Fee", Me.Text)
+        For Each Fee As FeeMasterClass_Properties In FeeMasterClass.GetFeeList()
+            If UCase(Fee.FeeName) = UCase(FeeName) Then Details.FeeId = Fee.Id
+        Next
+        Details.Show()
+    End Sub
+
+    ''' <summary>One month of a picked student's transport, changed in frmFeeTransportModify.</summary>
+    Private Sub TransportMonthItem_Click(ByVal sender As Object, ByVal e As EventArgs)
+        Dim Student As New ListViewItem
+        Dim Pick As New PickStudentsForm
+        Pick.StudentsSelected = Student
+        If Pick.ShowDialog <> DialogResult.OK Then Exit Sub
+        Dim Months As DataTable = Transport_FeeClass.GetTransportMonths(Student.Text, acadamicyear)
+        If Months.Rows.Count = 0 Then MessageBox.Show("No data found") : Exit Sub
+        Dim MonthName As String = InputBox("Month", Me.Text, Months.Rows(0)("tMonth"))
+        For Each Month As DataRow In Months.Rows
+            If UCase(Month("tMonth")) = UCase(MonthName) Then
+                Dim Modify As New frmFeeTransportModify
+                Modify.myTransId = Month("Id") : Modify.myRouteId = Month("route") : Modify.myPointId = Month("point")
+                Modify.myAdminNo = Student.SubItems(2).Text : Modify.myStatus = Month("status")
+                Modify.myMonth = Month("tMonth") : Modify.myAmount = Month("amount")
+                Modify.Show()
+            End If
+        Next
     End Sub
 
     Private Sub ExitItem_Click(ByVal sender As Object, ByVal e As EventArgs)

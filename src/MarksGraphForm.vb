@@ -168,7 +168,8 @@ Public Class MarksGraphForm
 
                 If IsDBNull(dr.Item("S_" & subjectdr.Item("ID"))) Then
                     values(cnt) = 0
-                ElseIf (dr.Item("S_" & subjectdr.Item("ID")) = "NA") Then
+                ElseIf Not IsNumeric(dr.Item("S_" & subjectdr.Item("ID"))) Then
+                    ' "NA" (no marks) and "A" (absent) are drawn as 0.
                     values(cnt) = 0
                 Else
                     values(cnt) = dr.Item("S_" & subjectdr.Item("ID"))

@@ -32,6 +32,8 @@ Public Class RestoreForm
     Private Sub RestoreForm_FormClosed(sender As Object, e As  System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         ModDatabase.myCon = New Data.OleDb.OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0; Data Source=" & Application.StartupPath & "\SMGS.mdb; Jet OLEDB:Database Password=YOUR_DB_PASSWORD")
         ModDatabase.myCon.Open()
+        ' The shared command still holds the connection closed on Load; Items_Add_Query and the rest run on it.
+        ModDatabase.myCmd.Connection = ModDatabase.myCon
     End Sub
 
     Private Sub RestoreForm_Load(sender As Object, e As System.EventArgs) Handles Me.Load

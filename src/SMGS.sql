@@ -819,10 +819,9 @@ INSERT INTO OverHeads (OHNo, OHName, OHType) VALUES
     (4, 'Expenses', 2);
 
 -- Head numbers the code holds fixed: 12 cash and 10 bank (CommonClass, StoresForm), 31 suppliers
--- (HeadsClass), 37 fee ledgers (FeeMasterClass), 26 purchase accounts (PurchaseForm),
--- 6 purchase accounts of the purchase report (PurchaseReportsForm), 30 stores ledgers (StoresForm).
+-- (HeadsClass), 37 fee ledgers (FeeMasterClass), 26 purchase accounts (PurchaseForm and
+-- PurchaseReportsForm), 30 stores ledgers (StoresForm).
 INSERT INTO heads (HId, HName, OHNo) VALUES
-    (6, 'Purchase Accounts', 4),
     (10, 'Bank', 1),
     (12, 'Cash', 1),
     (26, 'Purchases', 4),

@@ -206,7 +206,7 @@ Public Class VouchersClass
                 ElseIf v.JVRecordType = RecordType.Delete Then
                     cmd = New OleDbCommand("Delete from Vouchers Where transID=@transID", MyCon)
                     cmd.Transaction = myTransaction
-                    cmd.Parameters.AddWithValue("@transID", v.TransNo)
+                    cmd.Parameters.AddWithValue("@transID", v.TransID)
                 End If
                 k = cmd.ExecuteNonQuery()
             Next

@@ -55,7 +55,14 @@ Public Class clsZip
         Dim objZipEntry As ZipEntry
         strmZipInputStream = New ZipInputStream(File.OpenRead(sFileName))
         strmZipInputStream.Password = "ZIP_PASSWORD_PLACEHOLDER"
-        objZipEntry = strmZipInputStream.GetNextEntry()
+        Try
+            objZipEntry = strmZipInputStream.GetNextEntry()
+        Catch ex As ZipException
+            ' A file that is no zip at all (a text file, say) is no backup either.
+            strmZipInputStream.Close()
+            MessageBox.Show("Invalid BackUp File", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Return False
+        End Try
         sDirInZip = Path.GetDirectoryName(objZipEntry.Name)
         sFileInZip = Path.GetFileName(objZipEntry.Name)
         ' Only the first entry is checked, and the name must match exactly, case included.

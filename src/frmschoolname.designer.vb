@@ -81,6 +81,7 @@ Partial Class frmschoolname
         Me.Button11 = New System.Windows.Forms.Button
         Me.TabPage6 = New System.Windows.Forms.TabPage
         Me.TabPage7 = New System.Windows.Forms.TabPage
+        Me.TabPage8 = New System.Windows.Forms.TabPage
         Me.txtacdyr = New System.Windows.Forms.ComboBox
         Me.DateTimePicker2 = New System.Windows.Forms.DateTimePicker
         Me.DateTimePicker1 = New System.Windows.Forms.DateTimePicker
@@ -194,6 +195,7 @@ Partial Class frmschoolname
         CType(Me.MarksGradeDataGridView, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.TabPage6.SuspendLayout()
         Me.TabPage7.SuspendLayout()
+        Me.TabPage8.SuspendLayout()
         Me.ContextMenuStrip6.SuspendLayout()
         CType(Me.SubjectListDataGridView, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SubjectsContextMenuStrip.SuspendLayout()
@@ -380,6 +382,7 @@ Partial Class frmschoolname
         Me.TabControl1.Controls.Add(Me.TabPage5)
         Me.TabControl1.Controls.Add(Me.TabPage6)
         Me.TabControl1.Controls.Add(Me.TabPage7)
+        Me.TabControl1.Controls.Add(Me.TabPage8)
         Me.TabControl1.Location = New System.Drawing.Point(7, 19)
         Me.TabControl1.Name = "TabControl1"
         Me.TabControl1.SelectedIndex = 0
@@ -1023,14 +1026,6 @@ Partial Class frmschoolname
         Me.TabPage7.Controls.Add(Me.ClearExamNamesButton)
         Me.TabPage7.Controls.Add(Me.ExamsDeleteButton)
         Me.TabPage7.Controls.Add(Me.ExamsDataGridView)
-        Me.TabPage7.Controls.Add(Me.Label18)
-        Me.TabPage7.Controls.Add(Me.YearETComboBox)
-        Me.TabPage7.Controls.Add(Me.Label19)
-        Me.TabPage7.Controls.Add(Me.ExamTypeTextBox)
-        Me.TabPage7.Controls.Add(Me.Button12)
-        Me.TabPage7.Controls.Add(Me.Button13)
-        Me.TabPage7.Controls.Add(Me.Button14)
-        Me.TabPage7.Controls.Add(Me.ExamTypesListView)
         Me.TabPage7.Controls.Add(Me.Label17)
         Me.TabPage7.Controls.Add(Me.MediumETComboBox)
         Me.TabPage7.Controls.Add(Me.Label16)
@@ -1042,6 +1037,25 @@ Partial Class frmschoolname
         Me.TabPage7.TabIndex = 6
         Me.TabPage7.Text = "EXAM NAMES"
         Me.TabPage7.UseVisualStyleBackColor = True
+        '
+        'TabPage8
+        '
+        Me.TabPage8.BackColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.TabPage8.Controls.Add(Me.Label18)
+        Me.TabPage8.Controls.Add(Me.YearETComboBox)
+        Me.TabPage8.Controls.Add(Me.Label19)
+        Me.TabPage8.Controls.Add(Me.ExamTypeTextBox)
+        Me.TabPage8.Controls.Add(Me.Button12)
+        Me.TabPage8.Controls.Add(Me.Button13)
+        Me.TabPage8.Controls.Add(Me.Button14)
+        Me.TabPage8.Controls.Add(Me.ExamTypesListView)
+        Me.TabPage8.Location = New System.Drawing.Point(4, 22)
+        Me.TabPage8.Name = "TabPage8"
+        Me.TabPage8.Padding = New System.Windows.Forms.Padding(3)
+        Me.TabPage8.Size = New System.Drawing.Size(608, 376)
+        Me.TabPage8.TabIndex = 7
+        Me.TabPage8.Text = "EXAM TYPES"
+        Me.TabPage8.UseVisualStyleBackColor = True
         '
         'SubjectListDataGridView
         '
@@ -1657,36 +1671,33 @@ Partial Class frmschoolname
         '
         'Button14
         '
-        Me.Button14.Location = New System.Drawing.Point(945, 520)
+        Me.Button14.Location = New System.Drawing.Point(220, 68)
         Me.Button14.Name = "Button14"
         Me.Button14.Size = New System.Drawing.Size(63, 23)
         Me.Button14.TabIndex = 54
         Me.Button14.Text = "Refresh"
         Me.Button14.UseVisualStyleBackColor = True
-        Me.Button14.Visible = False
         '
         'Button13
         '
-        Me.Button13.Location = New System.Drawing.Point(1009, 520)
+        Me.Button13.Location = New System.Drawing.Point(155, 68)
         Me.Button13.Name = "Button13"
         Me.Button13.Size = New System.Drawing.Size(63, 23)
         Me.Button13.TabIndex = 53
         Me.Button13.Text = "Clear"
         Me.Button13.UseVisualStyleBackColor = True
-        Me.Button13.Visible = False
         '
         'ExamTypesListView
         '
         Me.ExamTypesListView.Columns.AddRange(New System.Windows.Forms.ColumnHeader() {Me.ColumnHeader12, Me.ColumnHeader10, Me.ColumnHeader11})
         Me.ExamTypesListView.ContextMenuStrip = Me.ContextMenuStrip7
         Me.ExamTypesListView.FullRowSelect = True
-        Me.ExamTypesListView.Location = New System.Drawing.Point(882, 549)
+        Me.ExamTypesListView.Location = New System.Drawing.Point(90, 98)
         Me.ExamTypesListView.Name = "ExamTypesListView"
         Me.ExamTypesListView.Size = New System.Drawing.Size(256, 126)
         Me.ExamTypesListView.TabIndex = 52
         Me.ExamTypesListView.UseCompatibleStateImageBehavior = False
         Me.ExamTypesListView.View = System.Windows.Forms.View.Details
-        Me.ExamTypesListView.Visible = False
         '
         'ColumnHeader12
         '
@@ -1717,21 +1728,19 @@ Partial Class frmschoolname
         '
         'Button12
         '
-        Me.Button12.Location = New System.Drawing.Point(882, 520)
+        Me.Button12.Location = New System.Drawing.Point(90, 68)
         Me.Button12.Name = "Button12"
         Me.Button12.Size = New System.Drawing.Size(63, 23)
         Me.Button12.TabIndex = 51
         Me.Button12.Text = "Save"
         Me.Button12.UseVisualStyleBackColor = True
-        Me.Button12.Visible = False
         '
         'ExamTypeTextBox
         '
-        Me.ExamTypeTextBox.Location = New System.Drawing.Point(956, 490)
+        Me.ExamTypeTextBox.Location = New System.Drawing.Point(90, 40)
         Me.ExamTypeTextBox.Name = "ExamTypeTextBox"
         Me.ExamTypeTextBox.Size = New System.Drawing.Size(182, 20)
         Me.ExamTypeTextBox.TabIndex = 50
-        Me.ExamTypeTextBox.Visible = False
         '
         'Label19
         '
@@ -1739,12 +1748,11 @@ Partial Class frmschoolname
         Me.Label19.BackColor = System.Drawing.Color.Transparent
         Me.Label19.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label19.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.Label19.Location = New System.Drawing.Point(879, 491)
+        Me.Label19.Location = New System.Drawing.Point(10, 43)
         Me.Label19.Name = "Label19"
         Me.Label19.Size = New System.Drawing.Size(71, 15)
         Me.Label19.TabIndex = 49
         Me.Label19.Text = "Exam Type:"
-        Me.Label19.Visible = False
         '
         'ClassETComboBox
         '
@@ -1798,23 +1806,21 @@ Partial Class frmschoolname
         Me.Label18.BackColor = System.Drawing.Color.Transparent
         Me.Label18.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label18.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.Label18.Location = New System.Drawing.Point(879, 464)
+        Me.Label18.Location = New System.Drawing.Point(10, 15)
         Me.Label18.Name = "Label18"
         Me.Label18.Size = New System.Drawing.Size(37, 15)
         Me.Label18.TabIndex = 45
         Me.Label18.Text = "Ac.Yr."
-        Me.Label18.Visible = False
         '
         'YearETComboBox
         '
         Me.YearETComboBox.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.YearETComboBox.Enabled = False
         Me.YearETComboBox.Items.AddRange(New Object() {"2006-07", "2007-08", "2008-09", "2009-10", "2010-11", ""})
-        Me.YearETComboBox.Location = New System.Drawing.Point(956, 463)
+        Me.YearETComboBox.Location = New System.Drawing.Point(90, 12)
         Me.YearETComboBox.Name = "YearETComboBox"
         Me.YearETComboBox.Size = New System.Drawing.Size(91, 21)
         Me.YearETComboBox.TabIndex = 46
-        Me.YearETComboBox.Visible = False
         '
         'MaxMarksContextMenuStrip
         '
@@ -1881,6 +1887,8 @@ Partial Class frmschoolname
         Me.TabPage6.PerformLayout()
         Me.TabPage7.ResumeLayout(False)
         Me.TabPage7.PerformLayout()
+        Me.TabPage8.ResumeLayout(False)
+        Me.TabPage8.PerformLayout()
         Me.ContextMenuStrip6.ResumeLayout(False)
         CType(Me.SubjectListDataGridView, System.ComponentModel.ISupportInitialize).EndInit()
         Me.SubjectsContextMenuStrip.ResumeLayout(False)
@@ -1959,6 +1967,7 @@ Partial Class frmschoolname
     Friend WithEvents Button11 As System.Windows.Forms.Button
     Friend WithEvents TabPage6 As System.Windows.Forms.TabPage
     Friend WithEvents TabPage7 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage8 As System.Windows.Forms.TabPage
     Friend WithEvents ContextMenuStrip4 As System.Windows.Forms.ContextMenuStrip
     Friend WithEvents ToolStripMenuItem3 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents Button9 As System.Windows.Forms.Button

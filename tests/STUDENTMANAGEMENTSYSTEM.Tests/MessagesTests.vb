@@ -13,6 +13,7 @@ Public Class MessagesTests
         Dim pty As String = Path.Combine(Path.GetTempPath(), "msgtest_gsm0")
         Dim modemLog As String = pty & ".txt"
         File.Delete(modemLog)
+        File.Delete(pty) ' a link left by an earlier run
         Dim exe As String = Path.GetFullPath(AppFile("../../../../../stubs/GsmModem/bin/Debug/net48/GsmModem.exe"))
         Dim socat As Object = StartHost("socat", "PTY,link=" & pty & ",raw,echo=0 ""EXEC:mono " & exe & " " & modemLog & """")
         Try

@@ -172,25 +172,29 @@ Public Class StoresAccountsTests
         Return result
     End Function
 
-    ''' <summary>One line of a JV or contra grid: the head, the ledger picked with F3, and the amount typed.</summary>
-    Private Shared Sub VoucherLine(ByVal form As Form, ByVal head As Integer, ByVal ledger As String, ByVal column As Integer, ByVal amount As Double)
+    ''' <summary>
+    ''' Types the amount into a line of a JV or contra grid: a new line at the end gets the head and the
+    ''' ledger picked with F3 first; a loaded line (index) is only retyped.
+    ''' </summary>
+    Private Shared Sub VoucherLine(ByVal form As Form, ByVal index As Integer, ByVal head As Integer, ByVal ledger As String, ByVal column As Integer, ByVal amount As Double)
         Dim grid As DataGridView = Ctl(Of DataGridView)(form, "AccountsDataGridView")
-        Dim row As DataRow = CType(grid.DataSource, DataTable).AsEnumerable().Last(Function(r) r.RowState <> DataRowState.Deleted)
-        Dim i As Integer = row.Table.Rows.IndexOf(row)
+        Dim table As DataTable = CType(grid.DataSource, DataTable)
+        If index < 0 Then index = table.Rows.Count - 1
+        Dim row As DataRow = table.Rows(index)
         If ledger IsNot Nothing Then
             row("HeadAccount") = head
             row("SubHeadAccount") = ledger
             row("SubHeadId") = Value("Select SHNo from subheads where SHName=@p0", ledger)
         End If
         row(column) = amount
-        grid.CurrentCell = grid.Rows(i).Cells(column)
-        GetType(DataGridView).GetMethod("OnCellEndEdit", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grid, New Object() {New DataGridViewCellEventArgs(column, i)})
+        grid.CurrentCell = grid.Rows(index).Cells(column)
+        GetType(DataGridView).GetMethod("OnCellEndEdit", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grid, New Object() {New DataGridViewCellEventArgs(column, index)})
     End Sub
 
     Private Shared Function SaveJV(Of T As Form)(ByVal menu As MainMenuForm, ByVal caption As String, ByVal debitHead As Integer, ByVal debit As String, ByVal creditHead As Integer, ByVal credit As String, ByVal amount As Double) As String
         Dim form As T = OpenFromMenu(Of T)(menu, "Accounts", caption)
-        VoucherLine(form, debitHead, debit, 3, amount)
-        VoucherLine(form, creditHead, credit, 4, amount)
+        VoucherLine(form, -1, debitHead, debit, 3, amount)
+        VoucherLine(form, -1, creditHead, credit, 4, amount)
         SetText(form, "NarrationTextBox", caption & " entry")
         Dim result As String = Click(form, "SaveButton")
         form.Close()
@@ -226,7 +230,8 @@ Public Class StoresAccountsTests
         Dim pencil As Integer = AddItem(menu, "Pencil", "5")
         AddLedger(menu, "Purchases A/c", 26, "0", "Dr")
         AddLedger(menu, "Stores Sales", 30, "0", "Cr")
-        AddLedger(menu, "Tuition Fee", 37, "0", "Cr")
+        ' A ledger saved with no opening balance (its type is left empty).
+        AddLedger(menu, "Tuition Fee", 37, "", "")
         AddSupplier(menu, "Sri Traders", "1000", notebook, pencil)
         SavePurchase(menu, "A-1", "10", New Double(,) {{notebook, 10, 30}, {pencil, 20, 2}})
         SavePurchase(menu, "A-2", "0", New Double(,) {{notebook, 5, 30}})
@@ -351,11 +356,14 @@ Public Class StoresAccountsTests
         Assert.Contains("Purchases By Supplier", report)
         Assert.Contains("A-2", report)
         Assert.Contains("490.00", report)
+        ' The purchase accounts of the purchase form are offered, with All.
+        Assert.Equal({"Purchases A/c", "All"}, Ctl(Of ComboBox)(form, "PurchaseAccountComboBox").Items.Cast(Of SubHeads_Properties).Select(Function(h) h.SHName).ToArray())
         Ctl(Of RadioButton)(form, "PurchaseAccountRadioButton").Checked = True
-        Ctl(Of ComboBox)(form, "PurchaseAccountComboBox").Text = "Purchases A/c"
+        Ctl(Of ComboBox)(form, "PurchaseAccountComboBox").SelectedIndex = 0
         report = ReportShown(Sub() Ctl(Of Button)(form, "ShowButton").PerformClick())
-        Assert.Contains("Purchases By Account", report)
-        Assert.Contains("500.00", report)
+        Assert.Contains("Purchase Name: Purchases A/c", report)
+        Assert.Matches("A-1.+350\.00", report)
+        Assert.Matches("A-2.+150\.00", report)
     End Sub
 
     <Fact>
@@ -482,16 +490,19 @@ Public Class StoresAccountsTests
         Assert.Equal("2", Ctl(Of TextBox)(jv, "JVNoTextBox").Text)
         Search(Of JV_SearchForm)(jv, "SearchButton", "JVDataGridView", 1, "1")
         Assert.Equal("75", Ctl(Of TextBox)(jv, "TotalDebitTextBox").Text)
+        VoucherLine(jv, 0, 0, Nothing, 3, 80)
+        VoucherLine(jv, 1, 0, Nothing, 4, 80)
         SetText(jv, "NarrationTextBox", "Electricity bill for June")
         Assert.Equal("JV Information Modified", Click(jv, "SaveButton"))
-        Assert.Equal(75.0, Value("Select amount from Vouchers where transType='JV' and credit=(Select SHNo from subheads where SHName='Outstanding Bills')"))
+        Assert.Equal(80.0, Value("Select amount from Vouchers where transType='JV' and credit=(Select SHNo from subheads where SHName='Outstanding Bills')"))
+        Assert.Equal(80.0, Value("Select amount from Vouchers where transType='JV' and debit=(Select SHNo from subheads where SHName='Electricity')"))
         Assert.Equal("Electricity bill for June", Value("Select narration from Vouchers where transType='JV' and debit<>0"))
 
         Dim contra As ContraForm = OpenFromMenu(Of ContraForm)(menu, "Accounts", "Contra")
         Assert.Equal("2", Ctl(Of TextBox)(contra, "JVNoTextBox").Text)
         Search(Of Contra_SearchForm)(contra, "SearchButton", "JVDataGridView", 1, "1")
-        VoucherLine(contra, 0, Nothing, 3, 120)
-        VoucherLine(contra, 0, Nothing, 4, 120)
+        VoucherLine(contra, 0, 0, Nothing, 3, 120)
+        VoucherLine(contra, 1, 0, Nothing, 4, 120)
         Assert.Equal("Contra Information Modified", Click(contra, "SaveButton"))
         Assert.Equal(240.0, Convert.ToDouble(Value("Select sum(amount) from Vouchers where transType='Contra'")))
         Search(Of Contra_SearchForm)(contra, "SearchButton", "JVDataGridView", 1, "1")
