@@ -184,6 +184,18 @@ Public Class MiscTests
         Assert.Equal("450", p.AmountTextBox.Text)
     End Sub
 
+    ''' <summary>RestoreForm closes the shared connection while open and opens a new one as it closes: forms that fill lists through the shared command still work.</summary>
+    <Fact>
+    Public Sub FormsFillTheirListsAfterRestoreFormIsClosed()
+        Dim adminNo As Integer
+        Dim menu As MainMenuForm = SchoolWithStudent(adminNo)
+        OpenFromMenu(Of RestoreForm)(menu, "Setup", "Restore Backup").Close()
+        Dim p As New PickStudentsForm With {.StudentsSelected = New ListViewItem}
+        p.Show()
+        Assert.Contains("A", p.SectionComboBox.Items.Cast(Of Object)().Select(Function(i) CStr(i)))
+        p.Close()
+    End Sub
+
     ''' <summary>A backup as clsZip.ZipIT makes it (the folder holding SMGS.mdb), unpacked to tempDb.mdb; other files are refused.</summary>
     <Fact>
     Public Sub UnzipTakesABackupAndRefusesOtherFiles()
