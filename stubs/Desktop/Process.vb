@@ -62,8 +62,16 @@ Namespace Global.System.Diagnostics
             Return True
         End Function
 
-        ''' <summary>Starts program with the one file argument, as it is (no shell).</summary>
+        ''' <summary>
+        ''' Starts program with the one file argument, as it is (no shell). The file is named as on
+        ''' disk: the program's names ignore case (PrintCom("report.txt")), as Windows' file names do.
+        ''' </summary>
         Friend Shared Function Run(ByVal program As String, ByVal file As String) As Process
+            Dim folder As String = IO.Path.GetDirectoryName(file)
+            If IO.Directory.Exists(folder) Then
+                Dim onDisk As String = IO.Directory.GetFiles(folder).FirstOrDefault(Function(f) String.Equals(IO.Path.GetFileName(f), IO.Path.GetFileName(file), StringComparison.OrdinalIgnoreCase))
+                If onDisk IsNot Nothing Then file = onDisk
+            End If
             Dim info As New ProcessStartInfo(program, """" & file.Replace("""", "\""") & """")
             info.UseShellExecute = False
             Return Run(info)
