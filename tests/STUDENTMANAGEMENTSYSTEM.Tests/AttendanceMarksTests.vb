@@ -222,7 +222,7 @@ Public Class AttendanceMarksTests
         Dim menu As MainMenuForm = NewSchool()
         Dim s As frmschoolname = OpenFromMenu(Of frmschoolname)(menu, "Setup", "Settings")
         s.TabControl1.SelectedIndex = 2
-        Dim list As DataTable = CType(CType(s.Controls.Find("SubjectListDataGridView", True)(0), DataGridView).DataSource, DataTable)
+        Dim list As DataTable = CType(CType(s.Controls.Find("SubjectListDataGridView", True)(0), GridFix.EntryGrid).DataSource, DataTable)
         list.Rows.Add("Mathematics", "Mat") : list.Rows.Add("Science", "Sci") : list.Rows.Add("English", "Eng")
         s.SaveSubjectButton.PerformClick()
         Assert.Equal("Data Saved", s.MessageLabel.Text)
@@ -415,7 +415,7 @@ Public Class AttendanceMarksTests
         ' School grade bands (settings, GRADES tab) for the old reports.
         Dim s As frmschoolname = OpenFromMenu(Of frmschoolname)(menu, "Setup", "Settings")
         s.TabControl1.SelectedIndex = 4
-        Dim bands As DataTable = CType(CType(s.Controls.Find("MarksGradeDataGridView", True)(0), DataGridView).DataSource, DataTable)
+        Dim bands As DataTable = CType(CType(s.Controls.Find("MarksGradeDataGridView", True)(0), GridFix.EntryGrid).DataSource, DataTable)
         bands.Rows.Add(Nothing, 75, 100, "A") : bands.Rows.Add(Nothing, 35, 74.99, "B")
         s.Button8.PerformClick()
         s.Close()

@@ -229,7 +229,7 @@ Public Class FeesTests
                                                                          lines = CType(x, FeeTransViewDetailsForm).myFeesData
                                                                          x.Close()
                                                                      End Sub)
-        GetType(DataGridView).GetMethod("OnCellContentClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f.FeeDataGridView, {New DataGridViewCellEventArgs(3, 0)})
+        GetType(GridFix.EntryGrid).GetMethod("OnCellContentClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f.FeeDataGridView, {New DataGridViewCellEventArgs(3, 0)})
         Assert.Equal({"Tuition 1000", "Library 600", "Total: 1600"}, lines.Rows.Cast(Of DataRow)().Select(Function(r) r("Particulars") & " " & r("Fee")).ToArray())
         ' Reprint: the receipt goes to Report.txt and the printer.
         Assert.Same(f.ContextMenuStrip1, f.FeeDataGridView.ContextMenuStrip)

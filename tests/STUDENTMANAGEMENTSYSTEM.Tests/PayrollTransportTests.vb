@@ -82,7 +82,7 @@ Public Class PayrollTransportTests
         Return menu
     End Function
 
-    Private Shared Sub SaveDay(ByVal f As EmployeeAttendanceForm, ByVal d As Date, Optional ByVal change As Action(Of DataGridView) = Nothing)
+    Private Shared Sub SaveDay(ByVal f As EmployeeAttendanceForm, ByVal d As Date, Optional ByVal change As Action(Of GridFix.EntryGrid) = Nothing)
         f.tDateTimePicker.Value = d
         f.ShowButton.PerformClick()
         If change IsNot Nothing Then change(f.EmployeesDataGridView)
@@ -90,19 +90,19 @@ Public Class PayrollTransportTests
     End Sub
 
     ''' <summary>Sets a cell as a user's edit does, ending with the grid's CellEndEdit.</summary>
-    Private Shared Sub EditCell(ByVal grid As DataGridView, ByVal row As Integer, ByVal column As String, ByVal value As Object)
+    Private Shared Sub EditCell(ByVal grid As GridFix.EntryGrid, ByVal row As Integer, ByVal column As String, ByVal value As Object)
         grid.CurrentCell = grid.Rows(row).Cells(column)
         grid.CurrentCell.Value = value
-        GetType(DataGridView).GetMethod("OnCellEndEdit", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(grid, {New DataGridViewCellEventArgs(grid.CurrentCell.ColumnIndex, row)})
+        GetType(GridFix.EntryGrid).GetMethod("OnCellEndEdit", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(grid, {New DataGridViewCellEventArgs(grid.CurrentCell.ColumnIndex, row)})
     End Sub
 
     ''' <summary>E2 away the whole day: both halves absent, loss of pay.</summary>
-    Private Shared ReadOnly AbsentE2 As Action(Of DataGridView) = Sub(g)
+    Private Shared ReadOnly AbsentE2 As Action(Of GridFix.EntryGrid) = Sub(g)
                                                                      EditCell(g, RowOf(g, "E2"), "AM", "N")
                                                                      EditCell(g, RowOf(g, "E2"), "PM", "N")
                                                                  End Sub
 
-    Private Shared Function RowOf(ByVal grid As DataGridView, ByVal empId As String) As Integer
+    Private Shared Function RowOf(ByVal grid As GridFix.EntryGrid, ByVal empId As String) As Integer
         Return grid.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells("EmpId").Value) = empId).Index
     End Function
 
@@ -166,7 +166,7 @@ Public Class PayrollTransportTests
                                 EditCell(g, RowOf(g, "E2"), "AM_LeaveType", "CL")
                             End Sub)
         f.ShowButton.PerformClick()
-        Dim g2 As DataGridView = f.EmployeesDataGridView
+        Dim g2 As GridFix.EntryGrid = f.EmployeesDataGridView
         Assert.Equal(2, g2.Rows.Count)
         Assert.Equal("N", g2.Rows(RowOf(g2, "E2")).Cells("AM").Value)
         Assert.Equal("CL", g2.Rows(RowOf(g2, "E2")).Cells("AM_LeaveType").Value)
@@ -300,7 +300,7 @@ Public Class PayrollTransportTests
         F(Of TextBox)(r, "RouteNameTextBox").Text = "Sout" : F(Of Button)(r, "SaveButton").PerformClick()
         OnDialog(Of RouteMasterSearchForm)(Sub() F(Of Button)(r, "fsButton1").PerformClick(),
                                            Sub(s)
-                                               F(Of DataGridView)(s, "OverHeadsDataGridView").CurrentCell = F(Of DataGridView)(s, "OverHeadsDataGridView").Rows(1).Cells(2)
+                                               F(Of GridFix.EntryGrid)(s, "OverHeadsDataGridView").CurrentCell = F(Of GridFix.EntryGrid)(s, "OverHeadsDataGridView").Rows(1).Cells(2)
                                                F(Of ToolStripMenuItem)(s, "editToolStripMenuItem").PerformClick()
                                            End Sub)
         Assert.Equal("Sout", F(Of TextBox)(r, "RouteNameTextBox").Text)
@@ -317,8 +317,8 @@ Public Class PayrollTransportTests
                                            Sub(s)
                                                F(Of ComboBox)(s, "RouteComboBox").SelectedIndex = 1
                                                Raise(F(Of ComboBox)(s, "RouteComboBox"), "OnSelectionChangeCommitted")
-                                               Assert.Equal(1, F(Of DataGridView)(s, "PointsDataGridView").Rows.Count)
-                                               F(Of DataGridView)(s, "PointsDataGridView").CurrentCell = F(Of DataGridView)(s, "PointsDataGridView").Rows(0).Cells(2)
+                                               Assert.Equal(1, F(Of GridFix.EntryGrid)(s, "PointsDataGridView").Rows.Count)
+                                               F(Of GridFix.EntryGrid)(s, "PointsDataGridView").CurrentCell = F(Of GridFix.EntryGrid)(s, "PointsDataGridView").Rows(0).Cells(2)
                                                F(Of ToolStripMenuItem)(s, "editToolStripMenuItem").PerformClick()
                                            End Sub)
         Assert.Equal("Lake", F(Of TextBox)(p, "PointNameTextBox").Text)

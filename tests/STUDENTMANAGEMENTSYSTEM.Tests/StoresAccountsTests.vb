@@ -49,7 +49,7 @@ Public Class StoresAccountsTests
     Private Shared Sub Search(Of T As Form)(ByVal owner As Object, ByVal button As String, ByVal grid As String, ByVal col As Integer, ByVal text As String, Optional ByVal first As Action(Of T) = Nothing)
         OnDialog(Function(f) TypeOf f Is T, Sub(f)
                                                  If first IsNot Nothing Then first(CType(f, T))
-                                                 Dim g As DataGridView = Ctl(Of DataGridView)(f, grid)
+                                                 Dim g As GridFix.EntryGrid = Ctl(Of GridFix.EntryGrid)(f, grid)
                                                  g.CurrentCell = g.Rows.Cast(Of DataGridViewRow)().First(Function(r) Convert.ToString(r.Cells(col).Value) = text).Cells(col)
                                                  Ctl(Of ToolStripMenuItem)(f, "editToolStripMenuItem").PerformClick()
                                              End Sub)
@@ -118,7 +118,7 @@ Public Class StoresAccountsTests
     ''' so the table is filled while unbound; the form reads the same table and grid.)
     ''' </summary>
     Private Shared Sub AddRows(ByVal form As Form, ByVal ParamArray rows()() As Object)
-        Dim grid As DataGridView = Ctl(Of DataGridView)(form, "ItemsDataGridView")
+        Dim grid As GridFix.EntryGrid = Ctl(Of GridFix.EntryGrid)(form, "ItemsDataGridView")
         Dim table As DataTable = CType(grid.DataSource, DataTable)
         grid.DataSource = Nothing
         For Each r() As Object In rows
@@ -177,7 +177,7 @@ Public Class StoresAccountsTests
     ''' ledger picked with F3 first; a loaded line (index) is only retyped.
     ''' </summary>
     Private Shared Sub VoucherLine(ByVal form As Form, ByVal index As Integer, ByVal head As Integer, ByVal ledger As String, ByVal column As Integer, ByVal amount As Double)
-        Dim grid As DataGridView = Ctl(Of DataGridView)(form, "AccountsDataGridView")
+        Dim grid As GridFix.EntryGrid = Ctl(Of GridFix.EntryGrid)(form, "AccountsDataGridView")
         Dim table As DataTable = CType(grid.DataSource, DataTable)
         If index < 0 Then index = table.Rows.Count - 1
         Dim row As DataRow = table.Rows(index)
@@ -188,7 +188,7 @@ Public Class StoresAccountsTests
         End If
         row(column) = amount
         grid.CurrentCell = grid.Rows(index).Cells(column)
-        GetType(DataGridView).GetMethod("OnCellEndEdit", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grid, New Object() {New DataGridViewCellEventArgs(column, index)})
+        GetType(GridFix.EntryGrid).GetMethod("OnCellEndEdit", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grid, New Object() {New DataGridViewCellEventArgs(column, index)})
     End Sub
 
     Private Shared Function SaveJV(Of T As Form)(ByVal menu As MainMenuForm, ByVal caption As String, ByVal debitHead As Integer, ByVal debit As String, ByVal creditHead As Integer, ByVal credit As String, ByVal amount As Double) As String
@@ -308,7 +308,7 @@ Public Class StoresAccountsTests
         Dim form As SupplierMasterForm = OpenFromMenu(Of SupplierMasterForm)(menu, "Stores", "Suppliers")
         Search(Of SupplierMasterSearchForm)(form, "fsButton1", "SuppliersDataGridView", 1, "Sri Traders")
         Assert.Equal("1000", Ctl(Of TextBox)(form, "OPBalTextBox").Text)
-        Assert.Equal(1, Ctl(Of DataGridView)(form, "ItemsDataGridView").Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow))
+        Assert.Equal(1, Ctl(Of GridFix.EntryGrid)(form, "ItemsDataGridView").Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow))
         SetText(form, "SupplierNameTextBox", "Sri Traders & Co", "OPBalTextBox", "1200")
         Assert.Equal("Supplier Information Modified", Click(form, "SaveButton"))
         Assert.Equal(1200.0, Value("Select OPBal from subheads where SHName='Sri Traders & Co'"))
@@ -518,7 +518,7 @@ Public Class StoresAccountsTests
         EnterTheBooks(menu)
         Dim form As DayBookForm = OpenFromMenu(Of DayBookForm)(menu, "Accounts", "Day Book")
         Ctl(Of Button)(form, "ShowButton").PerformClick()
-        Dim rows = Ctl(Of DataGridView)(form, "DayBookDataGridView").Rows.Cast(Of DataGridViewRow)().Where(Function(r) Not r.IsNewRow).ToList()
+        Dim rows = Ctl(Of GridFix.EntryGrid)(form, "DayBookDataGridView").Rows.Cast(Of DataGridViewRow)().Where(Function(r) Not r.IsNewRow).ToList()
         ' Two lines for each of the two purchases, the store bill, the receipt, the payment, the journal and the contra.
         Assert.Equal(15, rows.Count)
         Assert.Equal("Totals:", rows.Last().Cells(1).Value)
