@@ -31,4 +31,20 @@ Public Class FormsTests
         Assert.True(forms.Count() > 110)
         Assert.Empty(failed.Where(Function(f) Not ChildForms.Contains(f.Split(":"c)(0))))
     End Sub
+
+    <Fact>
+    Public Sub EveryMenuEntryOpensItsForm()
+        Dim menu As MainMenuForm = StartAsAdmin()
+        Sql("insert into MEDIUM values('English')").ExecuteNonQuery()
+        Dim entries = menu.MenuStrip1.Items.Cast(Of ToolStripItem)().OfType(Of ToolStripMenuItem)().SelectMany(Function(a) a.DropDownItems.Cast(Of ToolStripItem)()).Where(Function(i) TypeOf i.Tag Is Type).ToList()
+        Assert.True(entries.Count > 60)
+        ' RestoreForm closes the shared connection while it is open, so it comes last.
+        For Each item As ToolStripItem In entries.OrderBy(Function(i) i.Tag Is GetType(RestoreForm))
+            Dim formType As Type = CType(item.Tag, Type)
+            Answering(Sub() item.PerformClick())
+            Dim frm As Form = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(f) f.GetType() Is formType)
+            Assert.True(frm IsNot Nothing AndAlso frm.Visible, item.Text)
+            If formType Is GetType(RestoreForm) Then frm.Close() Else frm.Dispose()
+        Next
+    End Sub
 End Class
