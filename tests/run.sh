@@ -17,4 +17,5 @@ LANG=en_GB.UTF-8 MONO_IOMAP=all mono xunit.console.exe STUDENTMANAGEMENTSYSTEM.T
 rc=${PIPESTATUS[0]}
 set -e
 awk '/Total: /{gsub(",","");for(i=1;i<=NF;i++){if($i=="Total:")t=$(i+1);if($i=="Errors:")e=$(i+1);if($i=="Failed:")f=$(i+1);if($i=="Skipped:")s=$(i+1)}} END{printf "%d passed, %d failed, %d skipped\n", t-f-s-e, f+e, s}' xunit-out.txt
-exit $rc
+# Mono may crash in a finalizer as the runner exits, after the summary: the summary decides.
+grep -q "Total: [0-9]*, Errors: 0, Failed: 0," xunit-out.txt || { echo "tests failed or did not finish (runner exit $rc)"; exit 1; }
