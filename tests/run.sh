@@ -5,7 +5,8 @@ set -euo pipefail
 cd "$(dirname "$0")/.."
 dotnet build tests/STUDENTMANAGEMENTSYSTEM.Tests -nologo -v q
 out=tests/STUDENTMANAGEMENTSYSTEM.Tests/bin/Debug/net48
-cp -r ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net472/. "$out/"
+packages=$(dotnet nuget locals global-packages -l | sed 's/^global-packages: *//')
+cp -r "$packages/xunit.runner.console/2.9.3/tools/net472/." "$out/"
 cd "$out"
 rm -f SMGS.mdb desktop.log
 # The desktop's document viewer and printer are hosts: here they only log what the program hands them.
