@@ -36,31 +36,8 @@ Public Class AttendanceMarksTests
         Return menu
     End Function
 
-    ''' <summary>Runs action; every dialog that opens meanwhile (message box or form) is given to answer.</summary>
-    Private Shared Sub Answering(ByVal answer As Action(Of Form), ByVal action As Action)
-        Dim before As Form() = Application.OpenForms.Cast(Of Form)().ToArray()
-        Dim seen As New List(Of Form)
-        Dim t As New Timer With {.Interval = 100}
-        AddHandler t.Tick, Sub()
-                               For Each f As Form In Application.OpenForms.Cast(Of Form)().ToArray()
-                                   If f.Modal AndAlso Not before.Contains(f) AndAlso Not seen.Contains(f) Then seen.Add(f) : answer(f)
-                               Next
-                           End Sub
-        t.Start()
-        Try
-            action()
-        Finally
-            t.Dispose()
-        End Try
-    End Sub
-
     Private Shared Sub Yes(ByVal action As Action)
-        Answering(Sub(f) f.DialogResult = DialogResult.Yes, action)
-    End Sub
-
-    ''' <summary>Raises a control's protected event method, as the user's click or pick does.</summary>
-    Private Shared Sub Raise(ByVal target As Object, ByVal method As String, ByVal args As EventArgs)
-        target.GetType().GetMethod(method, BindingFlags.Instance Or BindingFlags.NonPublic, Nothing, New Type() {args.GetType()}, Nothing).Invoke(target, New Object() {args})
+        Dialogs(Sub(f) f.DialogResult = DialogResult.Yes, action)
     End Sub
 
     ''' <summary>Picks an item of a combo box as the user does (its Show button is hidden).</summary>
@@ -144,7 +121,7 @@ Public Class AttendanceMarksTests
     Public Sub AttendanceByStudentPicksTheStudentAndCountsBetweenDates()
         Dim menu As MainMenuForm = SchoolWithAttendance()
         Dim f As AttendanceByStudentForm = OpenFromMenu(Of AttendanceByStudentForm)(menu, "Attendance", "Attendance By Student")
-        Answering(Sub(d)
+        Dialogs(Sub(d)
                       Dim picker As PickStudentsForm = CType(d, PickStudentsForm)
                       picker.ClassComboBox.Text = "VI"
                       Pick(picker.SectionComboBox, "A")
@@ -287,7 +264,7 @@ Public Class AttendanceMarksTests
         v.ViewButton.PerformClick()
         Dim ids() As Object = SubjectListClass.GetSubjectsByClass("English", "VI").Rows.Cast(Of DataRow)().Select(Function(r) r("ID")).ToArray()
         v.MarksViewDataGridView.CurrentCell = v.MarksViewDataGridView.Rows(0).Cells("Details")
-        Answering(Sub(d)
+        Dialogs(Sub(d)
                       If TypeOf d Is MarksEntryForm Then
                           Dim m As MarksEntryForm = CType(d, MarksEntryForm)
                           For Each dr As DataRow In CType(m.StudentsClassDataGridView.DataSource, DataTable).Rows
@@ -427,7 +404,7 @@ Public Class AttendanceMarksTests
             ex.cmbsubject.Text = subject
             Pick(ex.cmbexam, "Term")
             ex.dtdoe.Value = Day1 : ex.txtmaxmarks.Text = "100"
-            Answering(Sub(d) d.DialogResult = DialogResult.OK, Sub() ex.Butshow.PerformClick())
+            Dialogs(Sub(d) d.DialogResult = DialogResult.OK, Sub() ex.Butshow.PerformClick())
             ex.Close()
             Dim me1 As frmMarksEntry = OpenFromMenu(Of frmMarksEntry)(menu, "Marks", "Marks Entry")
             me1.cmbmedium.Text = "English" : me1.CMBCLASS.Text = "VI" : me1.cmbsec.Text = "A"

@@ -10,10 +10,6 @@ Public Class FeesTests
     Private Shared ReadOnly PayDay As New Date(2026, 6, 15)
     Private TuitionId, LibraryId, TuitionLedger, LibraryLedger, S1, S2, S3 As Integer
 
-    Private Shared Sub RaiseLeave(ByVal c As Control)
-        GetType(Control).GetMethod("OnLeave", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, New Object() {EventArgs.Empty})
-    End Sub
-
     ''' <summary>Once a visible form that matches shows (a dialog the code opens modally), runs act on it.</summary>
     Private Shared Sub WhenShown(ByVal match As Func(Of Form, Boolean), ByVal act As Action(Of Form))
         Dim h As EventHandler = Nothing
@@ -126,7 +122,7 @@ Public Class FeesTests
     Private Function StudentStructure(ByVal menu As MainMenuForm) As frmClassFeeConcessionMasterNew
         Dim f As frmClassFeeConcessionMasterNew = OpenFromMenu(Of frmClassFeeConcessionMasterNew)(menu, "Fees", "Student Fee Structure")
         f.AdminNoTextBox.Text = "S2"
-        RaiseLeave(f.AdminNoTextBox)
+        Raise(f.AdminNoTextBox, "OnLeave")
         CType(f.FeeParticularsDataGridView.DataSource, DataTable).Rows(0)("Tuition") = "Quarter"
         CType(f.FeeParticulars_FeeAnumDataGridView.DataSource, DataTable).Rows(0)("Tuition") = 2400
         CType(f.FeeParticulars_DueDateDataGridView.DataSource, DataTable).Rows(0)("Tuition") = New Date(2026, 6, 1)
@@ -180,7 +176,7 @@ Public Class FeesTests
         Dim f As ClassFeeConcessionMasterForm = OpenFromMenu(Of ClassFeeConcessionMasterForm)(menu, "Fees", "Class Fee Concession")
         f.FeeNameComboBox.SelectedValue = LibraryId
         f.AdminNoTextBox.Text = "S3"
-        RaiseLeave(f.AdminNoTextBox)
+        Raise(f.AdminNoTextBox, "OnLeave")
         Assert.Equal("II", f.ClassComboBox.Text)
         f.NoofInstTextBox.Text = "2"
         f.FirstInstDatePicker.Value = New Date(2026, 7, 1)
@@ -216,7 +212,7 @@ Public Class FeesTests
         Dim menu As MainMenuForm = WithReceipts()
         Dim f As FeeTransViewForm = OpenFromMenu(Of FeeTransViewForm)(menu, "Fees", "Student Receipts")
         f.AdminNoTextBox.Text = "S1"
-        RaiseLeave(f.AdminNoTextBox)
+        Raise(f.AdminNoTextBox, "OnLeave")
         f.ShowButton.PerformClick()
         Dim receipts As DataTable = CType(f.FeeDataGridView.DataSource, DataSet).Tables("FeeTransactions")
         Assert.Equal(2, receipts.Rows.Count)
@@ -394,7 +390,7 @@ Public Class FeesTests
         Dim menu As MainMenuForm = WithReceipts()
         Dim view As frmfeeTransView = OpenFromMenu(Of frmfeeTransView)(menu, "Fees", "Fee Collections")
         view.ListBox1.SelectedItem = "Fee Between Dates"
-        RaiseLeave(view.ListBox1)
+        Raise(view.ListBox1, "OnLeave")
         view.dtfr.Value = New Date(2026, 6, 1) : view.dtto.Value = New Date(2026, 6, 30)
         view.ButSearch.PerformClick()
         Assert.Equal("0", view.txtt.Text)

@@ -2,11 +2,6 @@ Imports System.Reflection
 ''' <summary>Grid check boxes whose cells hold "Y" and "N" (TrueValue and FalseValue), clicked as the user does.</summary>
 Public Class GridTests
 
-    ''' <summary>Raises a control's protected event method, as the user's click or pick does.</summary>
-    Private Shared Sub Raise(ByVal target As Object, ByVal method As String, ByVal args As EventArgs)
-        target.GetType().GetMethod(method, BindingFlags.Instance Or BindingFlags.NonPublic, Nothing, New Type() {args.GetType()}, Nothing).Invoke(target, New Object() {args})
-    End Sub
-
     <Fact>
     Public Sub ClickingAPresentBoxInAttendanceEntrySavesAbsentAsN()
         Dim menu As MainMenuForm = StartAsAdmin()

@@ -15,7 +15,7 @@ Public Class MessagesTests
         File.Delete(modemLog)
         File.Delete(pty) ' a link left by an earlier run
         Dim exe As String = Path.GetFullPath(AppFile("../../../../../stubs/GsmModem/bin/Debug/net48/GsmModem.exe"))
-        Dim socat As Object = StartHost("socat", "PTY,link=" & pty & ",raw,echo=0 ""EXEC:mono " & exe & " " & modemLog & """")
+        Dim socat As Object = StartProcess("socat", "PTY,link=" & pty & ",raw,echo=0 ""EXEC:mono " & exe & " " & modemLog & """")
         Try
             WaitFor(Function() File.Exists(pty))
             Exec("Insert into ComPortSettings(MobileNo, CommPort) values(?, ?)", "9000000000", pty)
@@ -52,7 +52,7 @@ Public Class MessagesTests
         Dim menu As MainMenuForm = StartAsAdmin()
         Dim mailDir As String = Path.Combine(Path.GetTempPath(), "msgtest_mail")
         If Directory.Exists(mailDir) Then Directory.Delete(mailDir, True)
-        Dim server As Object = StartHost("/usr/bin/python3", "-m aiosmtpd -n -l 127.0.0.1:25 -c aiosmtpd.handlers.Mailbox " & mailDir)
+        Dim server As Object = StartProcess("/usr/bin/python3", "-m aiosmtpd -n -l 127.0.0.1:25 -c aiosmtpd.handlers.Mailbox " & mailDir)
         Try
             WaitFor(Function() Listening(25))
             Exec("Insert into Emails(EmailId, Pwd, Port, Host) values(?, ?, ?, ?)", "office@school.example", "secret", 0, "127.0.0.1")
@@ -63,7 +63,7 @@ Public Class MessagesTests
             AddAbsentee("E4", "Anil", "Shah", 4, "", "")
             Dim mailForm As TodayAbsentsEMailForm = OpenMessageForm(Of TodayAbsentsEMailForm)(menu, True)
             mailForm.EmailComboBox.SelectedIndex = 0
-            CallProtected(mailForm.EmailComboBox, "OnSelectionChangeCommitted", EventArgs.Empty)
+            Raise(mailForm.EmailComboBox, "OnSelectionChangeCommitted", EventArgs.Empty)
             ClickPastMessageBox(mailForm.ViewButton)
             Dim rows As DataRowCollection = mailForm.myAbsents.Rows
             WaitFor(Function() Not IsDBNull(rows(0)("status")) AndAlso Not IsDBNull(rows(1)("status")))
@@ -90,7 +90,7 @@ Public Class MessagesTests
                                               shown = preview.WebBrowser1.Text
                                               preview.Close()
                                           End Sub)
-            CallProtected(mailForm.StudentsDataGridView, "OnCellContentClick", New DataGridViewCellEventArgs(7, 0))
+            Raise(mailForm.StudentsDataGridView, "OnCellContentClick", New DataGridViewCellEventArgs(7, 0))
             Assert.Equal(text, shown)
         Finally
             server.Kill()
@@ -168,10 +168,6 @@ Public Class MessagesTests
         timer.Start()
     End Sub
 
-    Private Sub CallProtected(ByVal target As Object, ByVal method As String, ByVal args As EventArgs)
-        target.GetType().GetMethod(method, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance, Nothing, {args.GetType()}, Nothing).Invoke(target, {args})
-    End Sub
-
     ' Pumps the message loop (for the mail client's completion callbacks) until done, at most 20 s.
     Private Sub WaitFor(ByVal done As Func(Of Boolean))
         Dim until As Date = Date.Now.AddSeconds(20)
@@ -184,11 +180,6 @@ Public Class MessagesTests
 
     ' Starts a host program with the framework's Process (the program's own Process stand-in
     ' shares its name, so it is reached by its assembly); killed by the test at its end.
-    Private Function StartHost(ByVal file As String, ByVal args As String) As Object
-        Dim realProcess As Type = GetType(ProcessStartInfo).Assembly.GetType("System.Diagnostics.Process")
-        Return realProcess.GetMethod("Start", {GetType(ProcessStartInfo)}).Invoke(Nothing, {New ProcessStartInfo(file, args) With {.UseShellExecute = False}})
-    End Function
-
     Private Function Listening(ByVal port As Integer) As Boolean
         Try
             Using client As New TcpClient("127.0.0.1", port)

@@ -8,29 +8,6 @@ Imports System.Reflection
 ''' </summary>
 Public Class MiscTests
 
-    ''' <summary>Runs action; each dialog that opens meanwhile (picker, input box, message box) is handed to answer once.</summary>
-    Private Shared Sub Dialogs(ByVal answer As Action(Of Form), ByVal action As Action)
-        Dim before As Form() = Application.OpenForms.Cast(Of Form)().ToArray()
-        Dim seen As New List(Of Form)
-        Dim t As New Timer With {.Interval = 100}
-        AddHandler t.Tick, Sub()
-                               For Each f As Form In Application.OpenForms.Cast(Of Form)().ToArray()
-                                   If f.Modal AndAlso f.Visible AndAlso Not before.Contains(f) AndAlso Not seen.Contains(f) Then seen.Add(f) : answer(f)
-                               Next
-                           End Sub
-        t.Start()
-        Try
-            action()
-        Finally
-            t.Dispose()
-        End Try
-    End Sub
-
-    ''' <summary>Raises a control's protected event method, as the user's pick or click does.</summary>
-    Private Shared Sub Raise(ByVal target As Object, ByVal method As String, ByVal args As EventArgs)
-        target.GetType().GetMethod(method, BindingFlags.Instance Or BindingFlags.NonPublic, Nothing, New Type() {args.GetType()}, Nothing).Invoke(target, New Object() {args})
-    End Sub
-
     ''' <summary>Answers the student picker with the first student of VI-A and each input box with the next of the texts.</summary>
     Private Shared Function PickAndType(ByVal ParamArray texts() As String) As Action(Of Form)
         Dim typed As New Queue(Of String)(texts)

@@ -50,11 +50,6 @@ Public Class PayrollTransportTests
         If failure IsNot Nothing Then Throw failure
     End Sub
 
-    ''' <summary>Raises a control's event as a user's action would (OnDoubleClick, OnSelectionChangeCommitted).</summary>
-    Private Shared Sub Raise(ByVal c As Control, ByVal onEvent As String)
-        c.GetType().GetMethod(onEvent, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
-    End Sub
-
     ''' <summary>A control the form's designer declares Private (the transport forms).</summary>
     Private Shared Function F(Of T)(ByVal owner As Object, ByVal name As String) As T
         Return CType(owner.GetType().GetProperty(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(owner), T)

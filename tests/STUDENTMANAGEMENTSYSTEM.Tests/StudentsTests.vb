@@ -32,11 +32,6 @@ Public Class StudentsTests
         Assert.Equal(1, ParentInfoClass.Insert_Modify(p))
     End Sub
 
-    ''' <summary>Raises a control's protected On... method, as the user's leave, pick or double click does.</summary>
-    Private Shared Sub Raise(ByVal target As Object, ByVal method As String)
-        target.GetType().GetMethod(method, BindingFlags.Instance Or BindingFlags.NonPublic, Nothing, New Type() {GetType(EventArgs)}, Nothing).Invoke(target, New Object() {EventArgs.Empty})
-    End Sub
-
     ''' <summary>Runs action; each form T that it shows (modal) is handed to handle once.</summary>
     Private Shared Sub OnDialog(Of T As Form)(ByVal handle As Action(Of T), ByVal action As Action)
         Dim done As New List(Of Form)

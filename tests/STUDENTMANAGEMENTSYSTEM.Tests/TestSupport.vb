@@ -102,4 +102,28 @@ Module TestSupport
         Dim real As Type = GetType(ProcessStartInfo).Assembly.GetType("System.Diagnostics.Process")
         Return real.GetMethod("Start", {GetType(ProcessStartInfo)}).Invoke(Nothing, {info})
     End Function
+
+    ''' <summary>Raises a control's protected event method (OnClick, OnSelectionChangeCommitted...), as the user's click or pick does.</summary>
+    Public Sub Raise(ByVal target As Object, ByVal method As String, Optional ByVal args As EventArgs = Nothing)
+        If args Is Nothing Then args = EventArgs.Empty
+        target.GetType().GetMethod(method, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic, Nothing, {args.GetType()}, Nothing).Invoke(target, {args})
+    End Sub
+
+    ''' <summary>Runs the action; each modal window that opens meanwhile (picker, input box, message box) is handed to answer once.</summary>
+    Public Sub Dialogs(ByVal answer As Action(Of Form), ByVal action As Action)
+        Dim before As Form() = Application.OpenForms.Cast(Of Form)().ToArray()
+        Dim seen As New List(Of Form)
+        Dim t As New Timer With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               For Each f As Form In Application.OpenForms.Cast(Of Form)().ToArray()
+                                   If f.Modal AndAlso f.Visible AndAlso Not before.Contains(f) AndAlso Not seen.Contains(f) Then seen.Add(f) : answer(f)
+                               Next
+                           End Sub
+        t.Start()
+        Try
+            action()
+        Finally
+            t.Dispose()
+        End Try
+    End Sub
 End Module
