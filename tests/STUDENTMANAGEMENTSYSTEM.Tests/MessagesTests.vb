@@ -18,7 +18,7 @@ Public Class MessagesTests
         Dim socat As Object = StartProcess("socat", "PTY,link=" & pty & ",raw,echo=0 ""EXEC:mono " & exe & " " & modemLog & """")
         Try
             WaitFor(Function() File.Exists(pty))
-            Exec("Insert into ComPortSettings(MobileNo, CommPort) values(?, ?)", "9000000000", pty)
+            Sql("Insert into ComPortSettings(MobileNo, CommPort) values(?, ?)", "9000000000", pty).ExecuteNonQuery()
             AddAbsentee("A1", "Asha", "Rao", 1, "9876543210", "")
             AddAbsentee("A2", "Ravi", "Kumar", 2, "", "")
             AddAbsentee("A3", "Mina", "Das", 3, "98-76", "")
@@ -55,7 +55,7 @@ Public Class MessagesTests
         Dim server As Object = StartProcess("/usr/bin/python3", "-m aiosmtpd -n -l 127.0.0.1:25 -c aiosmtpd.handlers.Mailbox " & mailDir)
         Try
             WaitFor(Function() Listening(25))
-            Exec("Insert into Emails(EmailId, Pwd, Port, Host) values(?, ?, ?, ?)", "office@school.example", "secret", 0, "127.0.0.1")
+            Sql("Insert into Emails(EmailId, Pwd, Port, Host) values(?, ?, ?, ?)", "office@school.example", "secret", 0, "127.0.0.1").ExecuteNonQuery()
             SchoolInfo.City = "Pune" ' the school's place, which the login reads from the school settings
             AddAbsentee("E1", "Asha", "Rao", 1, "", "parent1@example.com")
             AddAbsentee("E2", "Ravi", "Kumar", 2, "", "pärent@example.com")
@@ -81,7 +81,7 @@ Public Class MessagesTests
             Assert.StartsWith("[Today Absents] System.Net.Mail.SmtpFailedRecipientsException", rows(1)("status"))
             Assert.Equal("The specified string is not in the form required for an e-mail address.", rows(2)("status"))
             Assert.Equal(DBNull.Value, rows(3)("status"))
-            Assert.Equal("parent1@example.com", Scalar("Select Email from EmailsSent where Message=?", text))
+            Assert.Equal("parent1@example.com", Sql("Select Email from EmailsSent where Message=?", text).ExecuteScalar())
 
             ' The preview button of the first row shows its message.
             mailForm.StudentsDataGridView.CurrentCell = mailForm.StudentsDataGridView.Rows(0).Cells("Preview")
@@ -117,38 +117,14 @@ Public Class MessagesTests
 
     ' A student of class X-A (middle name K) absent this morning, with the parent's mobile and e-mail.
     Private Sub AddAbsentee(ByVal adminNo As String, ByVal first As String, ByVal last As String, ByVal rollNo As Integer, ByVal mobile As String, ByVal email As String)
-        If Scalar("Select count(*) from cls") = 0 Then
-            Exec("Insert into cls(cls) values(?)", "X")
-            Exec("Insert into sec(SEC) values(?)", "A")
+        If Sql("Select count(*) from cls").ExecuteScalar() = 0 Then
+            Sql("Insert into cls(cls) values(?)", "X").ExecuteNonQuery()
+            Sql("Insert into sec(SEC) values(?)", "A").ExecuteNonQuery()
         End If
-        Exec("Insert into Adm_CurrentStudent(admin_no1, first_name, middle_name, last_name, Mobile, Email, status, yea, sec) values(?, ?, 'K', ?, ?, ?, 'A', 'X', 'A')", adminNo, first, last, mobile, email)
-        Exec("Insert into Adm_StudentClasses(admin_no1, academicyear, yea, sec, rollNo) values(?, ?, 'X', 'A', ?)", adminNo, acadamicyear, rollNo)
-        Exec("Insert into Student_Attendance(tDate, admin_no, cls, sec, academicyear, AM, PM) values(?, ?, 'X', 'A', ?, 'N', 'Y')", Date.Today, Scalar("Select admin_no from Adm_CurrentStudent where admin_no1=?", adminNo), acadamicyear)
+        Sql("Insert into Adm_CurrentStudent(admin_no1, first_name, middle_name, last_name, Mobile, Email, status, yea, sec) values(?, ?, 'K', ?, ?, ?, 'A', 'X', 'A')", adminNo, first, last, mobile, email).ExecuteNonQuery()
+        Sql("Insert into Adm_StudentClasses(admin_no1, academicyear, yea, sec, rollNo) values(?, ?, 'X', 'A', ?)", adminNo, acadamicyear, rollNo).ExecuteNonQuery()
+        Sql("Insert into Student_Attendance(tDate, admin_no, cls, sec, academicyear, AM, PM) values(?, ?, 'X', 'A', ?, 'N', 'Y')", Date.Today, Sql("Select admin_no from Adm_CurrentStudent where admin_no1=?", adminNo).ExecuteScalar(), acadamicyear).ExecuteNonQuery()
     End Sub
-
-    Private Sub Exec(ByVal sql As String, ByVal ParamArray values() As Object)
-        Using con = ConnectionClass.GetConnection()
-            con.Open()
-            Command(sql, con, values).ExecuteNonQuery()
-        End Using
-    End Sub
-
-    Private Function Scalar(ByVal sql As String, ByVal ParamArray values() As Object) As Object
-        Using con = ConnectionClass.GetConnection()
-            con.Open()
-            Return Command(sql, con, values).ExecuteScalar()
-        End Using
-    End Function
-
-    ' The program's OleDb stand-in (its types share their names with System.Data's, so unnamed here).
-    Private Function Command(ByVal sql As String, ByVal con As Object, ByVal values() As Object) As Object
-        Dim cmd As Object = con.CreateCommand()
-        cmd.CommandText = sql
-        For i As Integer = 0 To values.Length - 1
-            cmd.Parameters.AddWithValue("@p" & i, values(i))
-        Next
-        Return cmd
-    End Function
 
     ' The send ends with a "Completed" box; the user's OK is given by closing it when it opens.
     Private Sub ClickPastMessageBox(ByVal button As Button)

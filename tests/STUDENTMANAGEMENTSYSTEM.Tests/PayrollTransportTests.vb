@@ -15,14 +15,9 @@ Public Class PayrollTransportTests
     End Function
 
     Private Shared Function Query(ByVal sql As String) As DataTable
-        Using con As Common.DbConnection = ConnectionClass.GetConnection()
-            con.Open()
-            Dim cmd As Common.DbCommand = con.CreateCommand()
-            cmd.CommandText = sql
-            Dim dt As New DataTable
-            dt.Load(cmd.ExecuteReader())
-            Return dt
-        End Using
+        Dim dt As New DataTable
+        dt.Load(TestSupport.Sql(sql).ExecuteReader())
+        Return dt
     End Function
 
     ''' <summary>Runs open (which shows a T with ShowDialog) and, once the dialog is up, act on it.</summary>
