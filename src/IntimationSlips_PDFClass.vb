@@ -163,9 +163,10 @@ Public Class IntimationSlips_PDFClass
         Next
 
         Try
-            ' Closing writes out the PDF and closes the output stream. This must finish before a
-            ' viewer or printer opens the file.
+            ' Closing writes out the PDF; the iTextSharp build used here leaves the output stream
+            ' open, so it is closed too. This must finish before a viewer or printer opens the file.
             doc.Close()
+            output.Close()
             If Print = False Then
                 ' Opens the file with whatever application is associated with .pdf.
                 Process.Start(Application.StartupPath & "\Report.pdf")
@@ -433,6 +434,7 @@ Public Class IntimationSlips_PDFClass
 
         Try
             doc.Close()
+            output.Close()
             ' Progress cards are always opened for viewing; this method has no print option.
             Process.Start(Application.StartupPath & "\Report.pdf")
         Catch ex As Exception
