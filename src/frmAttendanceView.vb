@@ -65,14 +65,10 @@ Public Class frmAttendanceView
             Dim lviw As ListViewItem
             lviw = ListView3.Items.Add(myReader.Item(0))
             lviw.SubItems.Add(myReader.Item(1))
-            Dim presentdays As Int16
-            ' The Double result is stored in an Int16, so it is rounded to the nearest whole
-            ' number, with halves going to the even neighbour. For example, 30 calendar days minus
-            ' 2 holidays, 4 Sundays and 3.5 absent days gives 20.5, which is stored as 20.
+            Dim presentdays As Double
             presentdays = hdates - Val(sunbillable) - abc - sundays
             lviw.SubItems.Add(presentdays)
-            ' The percentage uses the rounded present count: 20 / 24 * 100 = 83.33. The division
-            ' is in Double, so a range with no working days gives NaN or infinity instead of
+            ' The division is in Double, so a range with no working days gives NaN or infinity instead of
             ' raising an error.
             lviw.SubItems.Add(presentdays / ((hdates - Val(sunbillable)) - sundays) * 100)
         Loop
@@ -322,8 +318,7 @@ errl:
         ListView3.Visible = False
         ListView1.Visible = True
         Label5.Text = "Working Days: " & hdates - sunbillable - sundays
-        ' Example: 24 working days and Presentcount 3.5 give 20.5 present days. Unlike the class
-        ' view, this value is never rounded.
+        ' Example: 24 working days and Presentcount 3.5 give 20.5 present days.
         Label7.Text = "Present Days: " & hdates - sunbillable - sundays - Presentcount
         ' The divisor is zero when every date in the range is a Sunday or a listed holiday.
         Label9.Text = "Percentage  : " & FormatNumber((hdates - sunbillable - sundays - Presentcount) / (hdates - sunbillable - sundays) * 100, 2)
