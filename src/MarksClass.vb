@@ -646,7 +646,8 @@ Public Class MarksClass
                 Total = 0
                 Per = 0
                 subTotal = 0
-                eachHasAbsents = False
+                ' A student of a section not asked for is not counted among the Absents.
+                eachHasAbsents = Not Section.Contains("'" & dr("Sec").ToString & "'")
                 HasAbsents = False
                 ' Collects each distinct section once. SortedList keeps them in key order for the
                 ' per-section ranking.
