@@ -334,6 +334,9 @@ CREATE TABLE exam_master (
     medium TEXT COLLATE NOCASE,
     grp TEXT COLLATE NOCASE
 );
+-- exam_trans.examid names a row of exam_master (old marks) or of exam_name_master (new marks):
+-- the two tables' ids must never meet.
+INSERT INTO sqlite_sequence (name, seq) VALUES ('exam_master', 1000000000);
 
 CREATE TABLE exam_trans (
     Id INTEGER PRIMARY KEY AUTOINCREMENT,
