@@ -26,15 +26,19 @@ Public Class AttendanceMarksTests
         ClsClass.SaveSections(sections)
         Dim names() As String = {"Anu", "Babu", "Chitra", "Dev"}
         For i As Integer = 0 To 3
-            Dim st As New StudentAdminClass_Properties
-            st.admin_no1 = CStr(101 + i) : st.first_name = names(i) : st.academicyear = acadamicyear
-            st.Admission_For = "VI" : st.joinedclass = "VI" : st.yea = "VI" : st.sec = "A" : st.grp = "Gen"
-            st.medium = "English" : st.status = "A" : st.rollNo = i + 1 : st.admindate = Day1 : st.dob = New Date(2015, 6, 1)
-            st.Photo = New Byte() {} : st.Email = "" : st.Mobile = ""
-            StudentAdminClass.Insert(st)
+            AddStudent(CStr(101 + i), names(i), "A", i + 1)
         Next
         Return menu
     End Function
+
+    Private Shared Sub AddStudent(ByVal adminNo As String, ByVal name As String, ByVal sec As String, ByVal rollNo As Integer)
+        Dim st As New StudentAdminClass_Properties
+        st.admin_no1 = adminNo : st.first_name = name : st.academicyear = acadamicyear
+        st.Admission_For = "VI" : st.joinedclass = "VI" : st.yea = "VI" : st.sec = sec : st.grp = "Gen"
+        st.medium = "English" : st.status = "A" : st.rollNo = rollNo : st.admindate = Day1 : st.dob = New Date(2015, 6, 1)
+        st.Photo = New Byte() {} : st.Email = "" : st.Mobile = ""
+        StudentAdminClass.Insert(st)
+    End Sub
 
     Private Shared Sub Yes(ByVal action As Action)
         Dialogs(Sub(f) f.DialogResult = DialogResult.Yes, action)
@@ -188,6 +192,19 @@ Public Class AttendanceMarksTests
         f.Butview.PerformClick()
         Assert.Equal("Present Days: 2.5", f.Label7.Text)
         Assert.Equal("Percentage  : 83.33", f.Label9.Text)
+    End Sub
+
+    <Fact>
+    Public Sub AttendanceBetweenDatesKeepsHalfDaysOfTheClass()
+        Dim menu As MainMenuForm = SchoolWithAttendance()
+        Dim f As frmAttendanceView = OpenFromMenu(Of frmAttendanceView)(menu, "Attendance", "Attendance Between Dates")
+        f.cmbmedium.Text = "English" : f.cmbgrp.Text = "Gen" : f.cmbclass.Text = "VI" : f.cmbsec.Text = "A"
+        f.dtfr.Value = Day1 : f.dtto.Value = Day3
+        f.Butview.PerformClick()
+        ' Chitra was away one morning of the three working days.
+        Dim chitra As ListViewItem = f.ListView3.Items.Cast(Of ListViewItem)().Single(Function(i) i.SubItems(1).Text.Trim() = "Chitra")
+        Assert.Equal("2.5", chitra.SubItems(2).Text)
+        Assert.StartsWith("83.33", chitra.SubItems(3).Text)
     End Sub
 
     ''' <summary>
@@ -387,6 +404,50 @@ Public Class AttendanceMarksTests
     End Sub
 
     <Fact>
+    Public Sub ProgressCardsCountTheAbsentsOfTheTickedSectionOnly()
+        Dim menu As MainMenuForm = SchoolWithMarks()
+        Dim sections As DataSet = ClsClass.GetSections()
+        sections.Tables(0).Rows.Add("B")
+        ClsClass.SaveSections(sections)
+        AddStudent("105", "Esha", "B", 1) ' in VI-B, with no marks
+        Dim f As MarksProgressCardForm = OpenFromMenu(Of MarksProgressCardForm)(menu, "Marks", "Progress Cards")
+        Pick(f.MediumComboBox, "English")
+        Pick(f.ClassComboBox, "VI")
+        f.ExamComboBox.Text = "Unit Test 1"
+        f.SectionsListBox.SetItemChecked(f.SectionsListBox.Items.IndexOf("A"), True)
+        f.ViewButton.PerformClick()
+        Assert.Equal(4, f.StudentsDataGridView.RowCount)
+        Assert.Equal("Absents: 1", f.AbsentLabel.Text)
+    End Sub
+
+    ''' <summary>Exam Entry of a Term exam of VI-A in the subject on Day1, then Marks Entry showing its students.</summary>
+    Private Shared Function OldMarksEntry(ByVal menu As MainMenuForm, ByVal subject As String) As frmMarksEntry
+        Dim ex As frmExamEntry = OpenFromMenu(Of frmExamEntry)(menu, "Marks", "Exam Entry")
+        ex.cmbmedium.Text = "English" : ex.CMBCLASS.Text = "VI" : ex.cmbsec.Text = "A"
+        Raise(ex.cmbsubject, "OnClick", EventArgs.Empty)
+        ex.cmbsubject.Text = subject
+        Pick(ex.cmbexam, "Term")
+        ex.dtdoe.Value = Day1 : ex.txtmaxmarks.Text = "100"
+        Dialogs(Sub(d) d.DialogResult = DialogResult.OK, Sub() ex.Butshow.PerformClick())
+        ex.Close()
+        Dim me1 As frmMarksEntry = OpenFromMenu(Of frmMarksEntry)(menu, "Marks", "Marks Entry")
+        me1.cmbmedium.Text = "English" : me1.CMBCLASS.Text = "VI" : me1.cmbsec.Text = "A"
+        Raise(me1.cmbsubject, "OnClick", EventArgs.Empty)
+        me1.cmbsubject.Text = subject
+        me1.cmbexam.Text = "Term" : me1.dtdoe.Value = Day1 : me1.txtmaxmarks.Text = "100"
+        me1.Butshow.PerformClick()
+        Return me1
+    End Function
+
+    <Fact>
+    Public Sub OldMarksEntryDoesNotOpenTheMarksOfANewExam()
+        Dim menu As MainMenuForm = SchoolWithMarks()
+        Dim rows As DataTable = CType(OldMarksEntry(menu, "Mathematics").StudentsDataGridView.DataSource, DataTable)
+        Assert.Equal(4, rows.Rows.Count)
+        Assert.True(rows.Rows.Cast(Of DataRow)().All(Function(r) IsDBNull(r("marks"))))
+    End Sub
+
+    <Fact>
     Public Sub OldSystemExamsMarksAndProgressReports()
         Dim menu As MainMenuForm = SchoolWithExams()
         ' School grade bands (settings, GRADES tab) for the old reports.
@@ -398,20 +459,7 @@ Public Class AttendanceMarksTests
         s.Close()
         Dim marks As New Dictionary(Of String, Integer()) From {{"Mathematics", {90, 60, 30, 50}}, {"Science", {80, 70, 40, 20}}}
         For Each subject As String In marks.Keys
-            Dim ex As frmExamEntry = OpenFromMenu(Of frmExamEntry)(menu, "Marks", "Exam Entry")
-            ex.cmbmedium.Text = "English" : ex.CMBCLASS.Text = "VI" : ex.cmbsec.Text = "A"
-            Raise(ex.cmbsubject, "OnClick", EventArgs.Empty)
-            ex.cmbsubject.Text = subject
-            Pick(ex.cmbexam, "Term")
-            ex.dtdoe.Value = Day1 : ex.txtmaxmarks.Text = "100"
-            Dialogs(Sub(d) d.DialogResult = DialogResult.OK, Sub() ex.Butshow.PerformClick())
-            ex.Close()
-            Dim me1 As frmMarksEntry = OpenFromMenu(Of frmMarksEntry)(menu, "Marks", "Marks Entry")
-            me1.cmbmedium.Text = "English" : me1.CMBCLASS.Text = "VI" : me1.cmbsec.Text = "A"
-            Raise(me1.cmbsubject, "OnClick", EventArgs.Empty)
-            me1.cmbsubject.Text = subject
-            me1.cmbexam.Text = "Term" : me1.dtdoe.Value = Day1 : me1.txtmaxmarks.Text = "100"
-            me1.Butshow.PerformClick()
+            Dim me1 As frmMarksEntry = OldMarksEntry(menu, subject)
             Dim rows As DataTable = CType(me1.StudentsDataGridView.DataSource, DataTable)
             Assert.Equal(4, rows.Rows.Count)
             For Each dr As DataRow In rows.Rows
