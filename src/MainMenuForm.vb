@@ -35,6 +35,8 @@ Public Class MainMenuForm
         AddMenu("Reports", "Report Viewer", GetType(ReportViewerForm))
         ' Forms whose opener is lost: an entry that must fill the form's fields first names its handler.
         AddMenu("Marks", "Marks Graph", New EventHandler(AddressOf MarksGraphItem_Click), "Book Master", GetType(MarksEntry))
+        AddMenu("Marks", "Sections Average Graph", New EventHandler(AddressOf SectionsAverageItem_Click), "Exams Average Graph", New EventHandler(AddressOf ExamsAverageItem_Click), _
+                "Exam-wise Progress Cards", New EventHandler(AddressOf ExamWiseProgressCardsItem_Click))
         AddMenu("Fees", "Class Fee Instalments", New EventHandler(AddressOf ClassFeeItem_Click), "Fee Modify", GetType(frmFeemodify))
         AddMenu("Transport", "Student Transport Month", New EventHandler(AddressOf TransportMonthItem_Click))
         AddMenu("Setup", "Background", GetType(Form1))
@@ -86,6 +88,43 @@ Public Class MainMenuForm
         Graph.StudentExams = MarksClass.ExamWiseStudentAverage_Report(Medium, ClassName, Student.SubItems(5).Text, CInt(Student.SubItems(2).Text), True, Subjects, Exams)
         Graph.Show()
     End Sub
+
+    ''' <summary>Each section's average in each subject of one exam of a class, as bars (class, medium and exam asked for).</summary>
+    Private Sub SectionsAverageItem_Click(ByVal sender As Object, ByVal e As EventArgs)
+        Dim ClassName As String = InputBox("Class", Me.Text), Medium As String = InputBox("Medium", Me.Text), ExamName As String = InputBox("Exam", Me.Text)
+        Dim Sections As String = Join((From s As DataRow In ClsClass.GetSections().Tables(0).Rows Select CStr(s("SEC"))).ToArray(), ",")
+        For Each Exam As DataRow In ExamNamesClass.ExamNamesByClass(ClassName, Medium).Rows
+            If UCase(Exam("examName")) = UCase(ExamName) Then
+                Dim Graph As New MarksGraphForm
+                Graph._GraphType = GraphType.SectionAverage
+                Graph.StudentExams = MarksClass.ClassSectionsAverage_Report(Medium, ClassName, CInt(Exam("id")), True, SubjectIds(Medium, ClassName), Sections)
+                Graph.Show()
+            End If
+        Next
+    End Sub
+
+    ''' <summary>A section's average in each subject of each exam of its class, as bars (class, medium and section asked for).</summary>
+    Private Sub ExamsAverageItem_Click(ByVal sender As Object, ByVal e As EventArgs)
+        Dim ClassName As String = InputBox("Class", Me.Text), Medium As String = InputBox("Medium", Me.Text), Section As String = InputBox("Section", Me.Text)
+        Dim Graph As New MarksGraphForm
+        Graph._GraphType = GraphType.ExamsAverage
+        Graph.StudentExams = MarksClass.ExamWiseAverage_Report(Medium, ClassName, Section, True, SubjectIds(Medium, ClassName), ExamIds(ClassName, Medium))
+        Graph.Show()
+    End Sub
+
+    ''' <summary>A card per student of a section with the marks of every exam of the class, printed (a PDF with the Window print type); class, medium and section asked for.</summary>
+    Private Sub ExamWiseProgressCardsItem_Click(ByVal sender As Object, ByVal e As EventArgs)
+        Dim ClassName As String = InputBox("Class", Me.Text), Medium As String = InputBox("Medium", Me.Text), Section As String = InputBox("Section", Me.Text)
+        MarksClass.ExamWiseAllStudentsAverage_Report(Medium, ClassName, "'" & Section & "'", ExamIds(ClassName, Medium), "Rank", True, SubjectIds(Medium, ClassName), True, ReportType.Both)
+    End Sub
+
+    Private Function SubjectIds(ByVal Medium As String, ByVal ClassName As String) As String
+        Return Join((From s As DataRow In SubjectListClass.GetSubjectsByClass(Medium, ClassName).Rows Select CStr(s("ID"))).ToArray(), ",")
+    End Function
+
+    Private Function ExamIds(ByVal ClassName As String, ByVal Medium As String) As String
+        Return Join((From x As DataRow In ExamNamesClass.ExamNamesByClass(ClassName, Medium).Rows Select CStr(x("id"))).ToArray(), ",")
+    End Function
 
     ''' <summary>The instalments of one fee of a class (class, medium and fee name asked for).</summary>
     Private Sub ClassFeeItem_Click(ByVal sender As Object, ByVal e As EventArgs)

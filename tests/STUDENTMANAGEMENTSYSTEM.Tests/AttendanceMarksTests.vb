@@ -484,6 +484,46 @@ Public Class AttendanceMarksTests
         Assert.Contains(lines, Function(l) l.Contains("Mathematics") AndAlso l.Contains(" 30 ") AndAlso l.Contains("Fail"))
     End Sub
 
+    ''' <summary>Runs the action, typing the texts into the input boxes it asks, in order.</summary>
+    Private Shared Sub Typing(ByVal action As Action, ByVal ParamArray texts() As String)
+        Dim typed As New Queue(Of String)(texts)
+        Dialogs(Sub(f)
+                    f.Controls.OfType(Of TextBox)().Single().Text = typed.Dequeue()
+                    f.DialogResult = DialogResult.OK
+                End Sub, action)
+    End Sub
+
+    <Fact>
+    Public Sub SectionsAverageGraphDrawsEachSubjectOfAnExam()
+        Dim menu As MainMenuForm = SchoolWithMarks()
+        Dim graph As MarksGraphForm = Nothing
+        Typing(Sub() graph = OpenFromMenu(Of MarksGraphForm)(menu, "Marks", "Sections Average Graph"), "VI", "English", "Unit Test 1")
+        Assert.Equal("Sections Average Marks", graph.Text)
+        Assert.Equal({"A"}, graph.ZedGraphControl1.GraphPane.XAxis.Scale.TextLabels)
+        Dim bars As List(Of ZedGraph.BarItem) = graph.ZedGraphControl1.GraphPane.CurveList.OfType(Of ZedGraph.BarItem)().ToList()
+        Assert.Equal({"Mathematics", "Science", "English"}, bars.Select(Function(b) b.Label.Text).ToArray())
+        Assert.Equal(52.5, bars(0).Points(0).Y, 1)
+    End Sub
+
+    <Fact>
+    Public Sub ExamsAverageGraphDrawsEachExamOfASection()
+        Dim menu As MainMenuForm = SchoolWithMarks()
+        Dim graph As MarksGraphForm = Nothing
+        Typing(Sub() graph = OpenFromMenu(Of MarksGraphForm)(menu, "Marks", "Exams Average Graph"), "VI", "English", "A")
+        Assert.Equal("Exams Average Marks", graph.Text)
+        Dim bars As List(Of ZedGraph.BarItem) = graph.ZedGraphControl1.GraphPane.CurveList.OfType(Of ZedGraph.BarItem)().ToList()
+        Assert.Equal({52.5, 0.0}, {bars(0).Points(0).Y, bars(0).Points(1).Y})
+    End Sub
+
+    <Fact>
+    Public Sub ExamWiseProgressCardsAreAPdfWithTheWindowPrintType()
+        Dim menu As MainMenuForm = SchoolWithMarks()
+        LaserPrint = True
+        IO.File.Delete(AppFile("Report.pdf"))
+        Typing(Sub() menu.MenuStrip1.Items.Cast(Of ToolStripMenuItem)().First(Function(i) i.Text = "Marks").DropDownItems.Cast(Of ToolStripItem)().First(Function(i) i.Text = "Exam-wise Progress Cards").PerformClick(), "VI", "English", "A")
+        Assert.StartsWith("%PDF", IO.File.ReadAllText(AppFile("Report.pdf")))
+    End Sub
+
     <Fact>
     Public Sub MarksAnalysisCallsRunOnTheSchema()
         SchoolWithMarks()
