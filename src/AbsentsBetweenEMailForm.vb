@@ -83,9 +83,9 @@ Public Class AbsentsBetweenEMailForm
                     tempEmailsClass.Message = dr("Message")
                     EmailsSentClass.Insert(tempEmailsClass)
                 End If
-                ' Sent and Failed grow as completion callbacks arrive. DoEvents lets those
-                ' callbacks run and the labels repaint during the loop, so "Completed" may appear
-                ' before every callback has run.
+                ' Sent and Failed grow as completion callbacks arrive, and each callback shows
+                ' them again. DoEvents lets those callbacks run and the labels repaint during the
+                ' loop, so "Completed" may appear before every callback has run.
                 SentMessagesLabel.Text = "Sent: " & SentEmails
                 FailedLabel.Text = "Failed: " & FailedEmails
                 Application.DoEvents()
@@ -165,6 +165,8 @@ Public Class AbsentsBetweenEMailForm
             Next
             SentEmails = SentEmails + 1
         End If
+        SentMessagesLabel.Text = "Sent: " & SentEmails
+        FailedLabel.Text = "Failed: " & FailedEmails
     End Sub
 
     Private Sub EmailComboBox_SelectionChangeCommitted(ByVal sender As Object, ByVal e As System.EventArgs) Handles EmailComboBox.SelectionChangeCommitted

@@ -85,8 +85,8 @@ Public Class AttendanceBetweenEMailForm
 
                 SentMessagesLabel.Text = "Sent: " & SentEmails
                 FailedLabel.Text = "Failed: " & FailedEmails
-                ' Sent totals rise only in the completion callback, so pumping messages here lets
-                ' callbacks and label updates show during the loop.
+                ' Sent totals rise only in the completion callback, which shows them again; pumping
+                ' messages here lets callbacks and label updates show during the loop.
                 Application.DoEvents()
             End If
         Next row
@@ -156,6 +156,8 @@ Public Class AttendanceBetweenEMailForm
             SentEmails += 1
             MessageBox.Show("Message sent.")
         End If
+        SentMessagesLabel.Text = "Sent: " & SentEmails
+        FailedLabel.Text = "Failed: " & FailedEmails
     End Sub
 
     Private Sub EmailComboBox_SelectionChangeCommitted(ByVal sender As Object, ByVal e As System.EventArgs) Handles EmailComboBox.SelectionChangeCommitted

@@ -77,7 +77,7 @@ Public Class TodayAbsentsEMailForm
                 SentMessagesLabel.Text = "Sent: " & SentEmails
                 FailedLabel.Text = "Failed: " & FailedEmails
                 ' Pumps the message loop so the counter labels repaint and pending SendCompleted
-                ' callbacks can run before the next row.
+                ' callbacks, which show the counts again, can run before the next row.
                 Application.DoEvents()
             End If
         Next
@@ -149,6 +149,8 @@ Public Class TodayAbsentsEMailForm
             Next
             SentEmails = SentEmails + 1
         End If
+        SentMessagesLabel.Text = "Sent: " & SentEmails
+        FailedLabel.Text = "Failed: " & FailedEmails
     End Sub
 
     Private Sub EmailComboBox_SelectionChangeCommitted(ByVal sender As Object, ByVal e As System.EventArgs) Handles EmailComboBox.SelectionChangeCommitted

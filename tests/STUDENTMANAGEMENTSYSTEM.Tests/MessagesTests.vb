@@ -82,6 +82,7 @@ Public Class MessagesTests
             Assert.Equal("The specified string is not in the form required for an e-mail address.", rows(2)("status"))
             Assert.Equal(DBNull.Value, rows(3)("status"))
             Assert.Equal("parent1@example.com", Sql("Select Email from EmailsSent where Message=?", text).ExecuteScalar())
+            Assert.Equal("Sent: 1", mailForm.SentMessagesLabel.Text)
 
             ' The preview button of the first row shows its message.
             mailForm.StudentsDataGridView.CurrentCell = mailForm.StudentsDataGridView.Rows(0).Cells("Preview")
