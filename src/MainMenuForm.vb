@@ -21,6 +21,7 @@ Public Class MainMenuForm
         AddMenu("Attendance", "Attendance Entry", GetType(frmAttendance), "Attendance By Class", GetType(AttendanceByClassForm), _
                 "Attendance By Student", GetType(AttendanceByStudentForm), "Today Absents", GetType(TodayAbsentsForm), _
                 "Attendance Between Dates", GetType(frmAttendanceView), "Holidays List", GetType(frmCalander))
+        AddMenu("Attendance", "Absents Between Dates", GetType(AbsentsBetweenDatesForm))
         AddMenu("Marks", "Marks View", GetType(MarksEntryViewForm), "Marks Grades", GetType(MarksGradesForm), "Progress Cards", GetType(MarksProgressCardForm), _
                 "Exam Entry", GetType(frmExamEntry), "Marks Entry", GetType(frmMarksEntry), "Progress Reports", GetType(frmProgressView))
         AddMenu("SMS / E-mail", "SMS Templates", GetType(MobileSMSSettingsForm), "E-mail Accounts", GetType(EmailSettingsForm), "SMS Sent List", GetType(AbsentsSMSSentListForm))

@@ -154,6 +154,19 @@ Public Class AttendanceMarksTests
     End Sub
 
     <Fact>
+    Public Sub AbsentsBetweenDatesListsEachAbsenteesDatesAndPercentage()
+        Dim menu As MainMenuForm = SchoolWithAttendance()
+        Dim f As AbsentsBetweenDatesForm = OpenFromMenu(Of AbsentsBetweenDatesForm)(menu, "Attendance", "Absents Between Dates")
+        Assert.False(f.SMSButton.Visible Or f.EmailButton.Visible) ' the Standard edition
+        f.ClassComboBox.Text = "VI" : f.SectionComboBox.Text = "A"
+        f.FromDateTimePicker.Value = Day1 : f.ToDateTimePicker.Value = Day3
+        f.ViewButton.PerformClick()
+        Dim d1 As String = Day1.ToString("dd/MM"), d2 As String = Day2.ToString("dd/MM"), d3 As String = Day3.ToString("dd/MM")
+        Assert.Equal({"101: " & d3 & " AM 83.33", "102: " & d1 & ", " & d3 & " 33.33", "103: " & d2 & " AM 83.33", "104: " & d3 & " PM 83.33"},
+                     f.StudentsDataGridView.Rows.Cast(Of DataGridViewRow)().Select(Function(r) r.Cells("admin_no1").Value & ": " & r.Cells("AbsentDates").Value & " " & r.Cells("Per").Value).ToArray())
+    End Sub
+
+    <Fact>
     Public Sub HolidaysAreAddedListedAndDeleted()
         Dim menu As MainMenuForm = StartAsAdmin()
         Dim f As frmCalander = OpenFromMenu(Of frmCalander)(menu, "Attendance", "Holidays List")

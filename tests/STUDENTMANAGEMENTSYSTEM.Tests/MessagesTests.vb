@@ -98,6 +98,117 @@ Public Class MessagesTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub AbsentsBetweenDatesSmsTellsTheAbsentDatesAndPercentage()
+        Dim menu As MainMenuForm = StartAsAdmin()
+        WithModem(Sub(modemLog)
+                      AddAbsentee("A1", "Asha", "Rao", 1, "9876543210", "")
+                      ClickPastMessageBox(OpenBetweenForm(Of AbsentsBetweenSMSForm)(menu, True, False).ViewButton)
+                      Dim today As String = Date.Today.ToString("dd-MMM")
+                      Assert.Equal({"9876543210" & vbTab & SMSTitle & ":Dear Parent, your ward Asha K Rao, Adm No A1, Class X-A, was absent on " & Date.Today.ToString("dd/MM") & " AM from " & today & " to " & today & ". Attendance: 50.00"},
+                                   File.ReadAllLines(modemLog).Select(Function(l) l.Substring(l.IndexOf(vbTab) + 1)))
+                  End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub AttendanceBetweenDatesSmsTellsThePercentage()
+        Dim menu As MainMenuForm = StartAsAdmin()
+        WithModem(Sub(modemLog)
+                      AddAbsentee("A1", "Asha", "Rao", 1, "9876543210", "")
+                      ClickPastMessageBox(OpenBetweenForm(Of AttendanceBetweenSMSForm)(menu, False, False).ViewButton)
+                      Dim today As String = Date.Today.ToString("dd-MMM")
+                      Assert.Equal({"9876543210" & vbTab & SMSTitle & ":Dear Parent, attendance of your ward Asha K Rao, Adm No A1, Class X-A, Roll No 1, from " & today & " to " & today & ": 50.00"},
+                                   File.ReadAllLines(modemLog).Select(Function(l) l.Substring(l.IndexOf(vbTab) + 1)))
+                  End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub AbsentsBetweenDatesEmailIsDeliveredAndCountedAsSent()
+        Dim menu As MainMenuForm = StartAsAdmin()
+        WithMailServer(Sub(newMails)
+                           AddAbsentee("E1", "Asha", "Rao", 1, "", "parent1@example.com")
+                           AddAbsentee("E2", "Ravi", "Kumar", 2, "", "parent2@example.com")
+                           Dim mailForm As AbsentsBetweenEMailForm = OpenBetweenForm(Of AbsentsBetweenEMailForm)(menu, True, True)
+                           SendMails(mailForm.EmailComboBox, mailForm.ViewButton, mailForm.myAbsents)
+                           Assert.Equal(2, Directory.GetFiles(newMails).Length)
+                           Assert.Contains("was absent on " & Date.Today.ToString("dd/MM") & " AM between", CStr(mailForm.myAbsents.Rows(0)("Message")))
+                           Assert.Equal("Sent: 2", mailForm.SentMessagesLabel.Text)
+                       End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub AttendanceBetweenDatesEmailIsDeliveredAndCountedAsSent()
+        Dim menu As MainMenuForm = StartAsAdmin()
+        WithMailServer(Sub(newMails)
+                           AddAbsentee("E1", "Asha", "Rao", 1, "", "parent1@example.com")
+                           AddAbsentee("E2", "Ravi", "Kumar", 2, "", "parent2@example.com")
+                           Dim mailForm As AttendanceBetweenEMailForm = OpenBetweenForm(Of AttendanceBetweenEMailForm)(menu, False, True)
+                           SendMails(mailForm.EmailComboBox, mailForm.ViewButton, mailForm.myAbsents)
+                           Assert.Equal(2, Directory.GetFiles(newMails).Length)
+                           Assert.Contains("is 50.00 percent", CStr(mailForm.myAbsents.Rows(1)("Message")))
+                           Assert.Equal("Sent: 2", mailForm.SentMessagesLabel.Text)
+                       End Sub)
+    End Sub
+
+    ' What AbsentsBetweenDatesForm hands on: class X-A today, absentees only (the absents forms) or
+    ' all (the attendance forms). Its SMS and e-mail buttons show only outside the Standard edition.
+    Private Function OpenBetweenForm(Of T As Form)(ByVal menu As MainMenuForm, ByVal absentsOnly As Boolean, ByVal email As Boolean) As T
+        Dim edition As String = ProductType
+        ProductType = "Premium"
+        Try
+            Dim between As AbsentsBetweenDatesForm = OpenFromMenu(Of AbsentsBetweenDatesForm)(menu, "Attendance", "Absents Between Dates")
+            between.ClassComboBox.Text = "X" : between.SectionComboBox.Text = "A"
+            between.FromDateTimePicker.Value = Date.Today : between.ToDateTimePicker.Value = Date.Today
+            between.AbsentsCheckBox.Checked = absentsOnly
+            between.ViewButton.PerformClick()
+            If email Then between.EmailButton.PerformClick() Else between.SMSButton.PerformClick()
+        Finally
+            ProductType = edition
+        End Try
+        Return Application.OpenForms.OfType(Of T)().Last()
+    End Function
+
+    ' Runs the test with the GSM modem stand-in on a pseudo-terminal as the program's modem; gives the modem's log.
+    Private Sub WithModem(ByVal test As Action(Of String))
+        Dim pty As String = Path.Combine(Path.GetTempPath(), "msgtest_gsm0")
+        Dim modemLog As String = pty & ".txt"
+        File.Delete(modemLog)
+        File.Delete(pty)
+        Dim exe As String = Path.GetFullPath(AppFile("../../../../../stubs/GsmModem/bin/Debug/net48/GsmModem.exe"))
+        Dim socat As Object = StartProcess("socat", "PTY,link=" & pty & ",raw,echo=0 ""EXEC:mono " & exe & " " & modemLog & """")
+        Try
+            WaitFor(Function() File.Exists(pty))
+            Sql("Insert into ComPortSettings(MobileNo, CommPort) values(?, ?)", "9000000000", pty).ExecuteNonQuery()
+            test(modemLog)
+        Finally
+            socat.Kill()
+        End Try
+    End Sub
+
+    ' Runs the test with aiosmtpd on 127.0.0.1:25 as the school's e-mail account; gives the Maildir's folder of new mails.
+    Private Sub WithMailServer(ByVal test As Action(Of String))
+        Dim mailDir As String = Path.Combine(Path.GetTempPath(), "msgtest_mail")
+        If Directory.Exists(mailDir) Then Directory.Delete(mailDir, True)
+        Dim server As Object = StartProcess("/usr/bin/python3", "-m aiosmtpd -n -l 127.0.0.1:25 -c aiosmtpd.handlers.Mailbox " & mailDir)
+        Try
+            WaitFor(Function() Listening(25))
+            Sql("Insert into Emails(EmailId, Pwd, Port, Host) values(?, ?, ?, ?)", "office@school.example", "secret", 0, "127.0.0.1").ExecuteNonQuery()
+            test(Path.Combine(mailDir, "new"))
+        Finally
+            server.Kill()
+        End Try
+    End Sub
+
+    ' Picks the school's account and sends, answering each message box, until every mail has its status.
+    Private Sub SendMails(ByVal account As ComboBox, ByVal send As Button, ByVal rows As DataTable)
+        account.SelectedIndex = 0
+        Raise(account, "OnSelectionChangeCommitted", EventArgs.Empty)
+        Answering(Sub()
+                      send.PerformClick()
+                      WaitFor(Function() rows.Rows.Cast(Of DataRow)().All(Function(r) r("Email").ToString = "" OrElse Not IsDBNull(r("status"))))
+                  End Sub)
+    End Sub
+
     ' What TodayAbsentsForm hands on: today's absentees of class X, section A, from its own View.
     ' Its SMS and e-mail buttons show only outside the Standard edition, so the test sets one.
     Private Function OpenMessageForm(Of T As Form)(ByVal menu As MainMenuForm, ByVal email As Boolean) As T
