@@ -383,7 +383,7 @@ Public Class StudentsTests
         Sql("insert into Adm_classfeemaster(grp, classfor, feeId, medium, instno, duedt, amt, academicyear, feename) values('Gen', 'I', 1, 'English', 1, ?, 1500, '2026-27', 'TUITION')", New Date(2026, 6, 1)).ExecuteNonQuery()
         Sql("insert into attendance(adminno, tdate, absent) values(1, ?, 'DAY')", New Date(2026, 6, 2)).ExecuteNonQuery()
         Sql("insert into exam_master(acyear, cls, sec, subject, examdt, maxmarks, examtype, medium, grp) values('2026-27', 'I', 'A', 'Maths', ?, 100, 'Unit 1', 'English', 'Gen')", New Date(2026, 7, 1)).ExecuteNonQuery()
-        Sql("insert into exam_trans(examid, idno, marks) values(1, 1, 72)").ExecuteNonQuery()
+        Sql("insert into exam_trans(examid, idno, marks) values(?, 1, 72)", Sql("select id from exam_master").ExecuteScalar()).ExecuteNonQuery()
         Dim f As frmStufeeTransView = OpenFromMenu(Of frmStufeeTransView)(menu, "Admissions", "Student Performance")
         Assert.Equal("2026-27", f.cmbacademicyr.Text)
         f.txtadmin.Text = "1"
