@@ -68,8 +68,8 @@ Public Class frmAttendanceView
             Dim presentdays As Double
             presentdays = hdates - Val(sunbillable) - abc - sundays
             lviw.SubItems.Add(presentdays)
-            ' The division is in Double, so a range with no working days gives NaN or infinity instead of
-            ' raising an error.
+            ' The division is in Double, so a range with no working days gives NaN or infinity
+            ' instead of raising an error.
             lviw.SubItems.Add(presentdays / ((hdates - Val(sunbillable)) - sundays) * 100)
         Loop
         ListView3.Visible = True
