@@ -20,7 +20,7 @@ Public Class frmAttendanceView
         sunbillable = myCmd.ExecuteScalar
         ' Walks every date in the range and counts those whose weekday name is "Sunday".
         For x As Integer = 0 To hdates - 1
-            If WeekdayName(Weekday(dtfr.Value.AddDays(x), FirstDayOfWeek.Sunday), False, FirstDayOfWeek.System) = "Sunday" Then
+            If WeekdayName(Weekday(dtfr.Value.AddDays(x), FirstDayOfWeek.Sunday), False, FirstDayOfWeek.Sunday) = "Sunday" Then
                 sundays = sundays + 1
             End If
         Next
@@ -285,7 +285,7 @@ errl:
         Dim sunbillable
         sunbillable = myCmd.ExecuteScalar
         For x As Integer = 0 To hdates - 1
-            If WeekdayName(Weekday(dtfr.Value.AddDays(x), FirstDayOfWeek.Sunday), False, FirstDayOfWeek.System) = "Sunday" Then
+            If WeekdayName(Weekday(dtfr.Value.AddDays(x), FirstDayOfWeek.Sunday), False, FirstDayOfWeek.Sunday) = "Sunday" Then
                 sundays = sundays + 1
             End If
         Next

@@ -218,6 +218,10 @@ Public Class AttendanceMarksTests
         Dim chitra As ListViewItem = f.ListView3.Items.Cast(Of ListViewItem)().Single(Function(i) i.SubItems(1).Text.Trim() = "Chitra")
         Assert.Equal("2.5", chitra.SubItems(2).Text)
         Assert.StartsWith("83.33", chitra.SubItems(3).Text)
+        ' A Friday and a Saturday are both working days, whatever day the culture starts its week on.
+        f.dtfr.Value = New Date(2026, 12, 11) : f.dtto.Value = New Date(2026, 12, 12)
+        f.Butview.PerformClick()
+        Assert.Equal("Total Working Days: 2", f.Label5.Text)
     End Sub
 
     ''' <summary>
