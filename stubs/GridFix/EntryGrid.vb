@@ -8,7 +8,9 @@
 ' is ended, Mono's DataView reports it as added once more, which the grid shows as an extra row.
 ' As the .NET grid does, this adds the row only when the user starts to edit the new row, and ends
 ' it (an empty one is cancelled) when the user leaves that row or the grid; leaving the grid also
-' ends an edit of an existing row. On .NET it changes nothing.
+' ends an edit of an existing row. Mono's Delete key also removes the selected rows without raising
+' UserDeletingRow; as on .NET, each row is asked first and a cancelled one is kept. On .NET it changes
+' nothing.
 Imports System.ComponentModel
 Imports System.Windows.Forms
 
@@ -57,6 +59,21 @@ Public Class EntryGrid
             Manager.EndCurrentEdit()
         End If
     End Sub
+
+    Protected Overrides Function ProcessDataGridViewKey(ByVal e As KeyEventArgs) As Boolean
+        If OnMono AndAlso e.KeyCode = Keys.Delete AndAlso AllowUserToDeleteRows Then
+            Dim selected(SelectedRows.Count - 1) As DataGridViewRow
+            SelectedRows.CopyTo(selected, 0)
+            For Each row As DataGridViewRow In selected
+                If row.IsNewRow Then Continue For
+                Dim ask As New DataGridViewRowCancelEventArgs(row)
+                OnUserDeletingRow(ask)
+                If ask.Cancel Then row.Selected = False
+            Next
+            If selected.Length > 0 AndAlso SelectedRows.Count = 0 Then Return True
+        End If
+        Return MyBase.ProcessDataGridViewKey(e)
+    End Function
 
     ''' <summary>Ends the added item, or cancels it when nothing was typed into it.</summary>
     Private Sub EndAdding()

@@ -36,4 +36,17 @@ Public Class GridTests
         Assert.Equal("N", Sql("select AM from Student_Attendance").ExecuteScalar())
         Assert.Equal("Y", Sql("select PM from Student_Attendance").ExecuteScalar())
     End Sub
+
+    <Fact>
+    Public Sub TheDeleteKeyOnAdminsRowInUsersIsRefused()
+        Dim menu As MainMenuForm = StartAsAdmin()
+        Dim f As frmUsers = OpenFromMenu(Of frmUsers)(menu, "Setup", "Users")
+        Dim grid = f.DataGridView1
+        Assert.Equal("admin", grid.Rows(0).Cells(0).Value)
+        grid.Rows(0).Selected = True
+        Raise(grid, "OnKeyDown", New KeyEventArgs(Keys.Delete))
+        Assert.Equal("Invalid delete", f.MessageLabel.Text)
+        f.ButSave.PerformClick()
+        Assert.Equal(1L, Convert.ToInt64(Sql("select count(*) from login where userid='admin'").ExecuteScalar()))
+    End Sub
 End Class
