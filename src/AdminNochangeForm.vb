@@ -101,7 +101,7 @@ Public Class AdminNoChangeForm
         cmbclass.Items.Add("All")
         cmbsec.Items.Add("All")
 
-        If cmbmedium.Items.Count > 0 Then
+        If cmbmedium.Items.Count > 1 Then
             cmbmedium.SelectedIndex = 1
         End If
 

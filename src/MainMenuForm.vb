@@ -32,7 +32,7 @@ Public Class MainMenuForm
                 "Attendance By Employee", GetType(EmployeeAttendanceByIdForm), "Attendance Report", GetType(EmployeeAttendanceReportForm), _
                 "Employee Holidays", GetType(EmployeeHolidaysForm), "Salaries", GetType(EmployeeSalaryForm))
         AddMenu("Transport", "Routes", GetType(RouteMasterForm), "Points", GetType(PointMasterForm))
-        AddMenu("Reports", "Report Viewer", GetType(ReportViewerForm))
+        AddMenu("Reports", "Report Viewer", New EventHandler(AddressOf ReportViewerItem_Click))
         ' Forms whose opener is lost: an entry that must fill the form's fields first names its handler.
         AddMenu("Marks", "Marks Graph", New EventHandler(AddressOf MarksGraphItem_Click), "Book Master", GetType(MarksEntry))
         AddMenu("Fees", "Class Fee Instalments", New EventHandler(AddressOf ClassFeeItem_Click), "Fee Modify", GetType(frmFeemodify))
@@ -117,6 +117,13 @@ Public Class MainMenuForm
                 Modify.Show()
             End If
         Next
+    End Sub
+
+    ''' <summary>The last report written (Report.txt), which the viewer loads; before any report there is none to show.</summary>
+    Private Sub ReportViewerItem_Click(ByVal sender As Object, ByVal e As EventArgs)
+        If Not IO.File.Exists(Application.StartupPath + "\Report.txt") Then MessageBox.Show("No report has been made yet") : Exit Sub
+        Dim Viewer As New ReportViewerForm
+        Viewer.Show()
     End Sub
 
     Private Sub ExitItem_Click(ByVal sender As Object, ByVal e As EventArgs)
