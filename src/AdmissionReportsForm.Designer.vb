@@ -125,7 +125,7 @@ Partial Class AdmissionReportsForm
         '
         Me.ShowButton.Location = New System.Drawing.Point(17, 369)
         Me.ShowButton.Name = "ShowButton"
-        Me.ShowButton.Size = New System.Drawing.Size(61, 25)
+        Me.ShowButton.Size = New System.Drawing.Size(61, 23)
         Me.ShowButton.TabIndex = 4
         Me.ShowButton.Text = "Show"
         Me.ShowButton.UseVisualStyleBackColor = True

@@ -117,7 +117,7 @@ Partial Class AttendanceByClassForm
         '
         Me.PrintButton.Location = New System.Drawing.Point(495, 30)
         Me.PrintButton.Name = "PrintButton"
-        Me.PrintButton.Size = New System.Drawing.Size(61, 25)
+        Me.PrintButton.Size = New System.Drawing.Size(61, 24)
         Me.PrintButton.TabIndex = 24
         Me.PrintButton.Text = "Print"
         Me.PrintButton.UseVisualStyleBackColor = True
@@ -126,7 +126,7 @@ Partial Class AttendanceByClassForm
         '
         Me.ShowButton.Location = New System.Drawing.Point(428, 30)
         Me.ShowButton.Name = "ShowButton"
-        Me.ShowButton.Size = New System.Drawing.Size(61, 25)
+        Me.ShowButton.Size = New System.Drawing.Size(61, 24)
         Me.ShowButton.TabIndex = 23
         Me.ShowButton.Text = "Show"
         Me.ShowButton.UseVisualStyleBackColor = True

@@ -82,7 +82,7 @@ Partial Class AttendanceByStudentForm
         '
         Me.PickButton.Location = New System.Drawing.Point(235, 36)
         Me.PickButton.Name = "PickButton"
-        Me.PickButton.Size = New System.Drawing.Size(26, 25)
+        Me.PickButton.Size = New System.Drawing.Size(26, 23)
         Me.PickButton.TabIndex = 11
         Me.PickButton.Text = "..."
         Me.PickButton.UseVisualStyleBackColor = True
@@ -190,7 +190,7 @@ Partial Class AttendanceByStudentForm
         '
         Me.ShowButton.Location = New System.Drawing.Point(327, 86)
         Me.ShowButton.Name = "ShowButton"
-        Me.ShowButton.Size = New System.Drawing.Size(61, 25)
+        Me.ShowButton.Size = New System.Drawing.Size(61, 24)
         Me.ShowButton.TabIndex = 19
         Me.ShowButton.Text = "Show"
         Me.ShowButton.UseVisualStyleBackColor = True
@@ -199,7 +199,7 @@ Partial Class AttendanceByStudentForm
         '
         Me.PrintButton.Location = New System.Drawing.Point(390, 86)
         Me.PrintButton.Name = "PrintButton"
-        Me.PrintButton.Size = New System.Drawing.Size(61, 25)
+        Me.PrintButton.Size = New System.Drawing.Size(61, 24)
         Me.PrintButton.TabIndex = 20
         Me.PrintButton.Text = "Print"
         Me.PrintButton.UseVisualStyleBackColor = True

@@ -406,7 +406,7 @@ Partial Class ClassFeeConcessionMasterForm
         '
         Me.PickStudentsButton.Location = New System.Drawing.Point(260, 10)
         Me.PickStudentsButton.Name = "PickStudentsButton"
-        Me.PickStudentsButton.Size = New System.Drawing.Size(26, 25)
+        Me.PickStudentsButton.Size = New System.Drawing.Size(26, 23)
         Me.PickStudentsButton.TabIndex = 61
         Me.PickStudentsButton.Text = "..."
         Me.PickStudentsButton.UseVisualStyleBackColor = True

@@ -69,7 +69,7 @@ Partial Class ClassFeeInstModifyForm
         '
         Me.ModifyButton.Location = New System.Drawing.Point(80, 80)
         Me.ModifyButton.Name = "ModifyButton"
-        Me.ModifyButton.Size = New System.Drawing.Size(66, 25)
+        Me.ModifyButton.Size = New System.Drawing.Size(66, 24)
         Me.ModifyButton.TabIndex = 67
         Me.ModifyButton.Text = "Modify"
         Me.ModifyButton.UseVisualStyleBackColor = True
@@ -78,7 +78,7 @@ Partial Class ClassFeeInstModifyForm
         '
         Me.CancelButton.Location = New System.Drawing.Point(152, 80)
         Me.CancelButton.Name = "CancelButton"
-        Me.CancelButton.Size = New System.Drawing.Size(66, 25)
+        Me.CancelButton.Size = New System.Drawing.Size(66, 24)
         Me.CancelButton.TabIndex = 68
         Me.CancelButton.Text = "Cancel"
         Me.CancelButton.UseVisualStyleBackColor = True

@@ -58,7 +58,7 @@ Partial Class ClassWiseStrengthForm
         '
         Me.ShowButton.Location = New System.Drawing.Point(185, 12)
         Me.ShowButton.Name = "ShowButton"
-        Me.ShowButton.Size = New System.Drawing.Size(59, 25)
+        Me.ShowButton.Size = New System.Drawing.Size(59, 23)
         Me.ShowButton.TabIndex = 36
         Me.ShowButton.Text = "Show"
         Me.ShowButton.UseVisualStyleBackColor = True
@@ -79,7 +79,7 @@ Partial Class ClassWiseStrengthForm
         '
         Me.PrintButton.Location = New System.Drawing.Point(250, 12)
         Me.PrintButton.Name = "PrintButton"
-        Me.PrintButton.Size = New System.Drawing.Size(59, 25)
+        Me.PrintButton.Size = New System.Drawing.Size(59, 23)
         Me.PrintButton.TabIndex = 38
         Me.PrintButton.Text = "Print"
         Me.PrintButton.UseVisualStyleBackColor = True

@@ -63,7 +63,7 @@ Partial Class ConsolidatedFeeForm
         '
         Me.ShowButton.Location = New System.Drawing.Point(584, 7)
         Me.ShowButton.Name = "ShowButton"
-        Me.ShowButton.Size = New System.Drawing.Size(58, 25)
+        Me.ShowButton.Size = New System.Drawing.Size(58, 23)
         Me.ShowButton.TabIndex = 32
         Me.ShowButton.Text = "Show"
         Me.ShowButton.UseVisualStyleBackColor = True
@@ -164,7 +164,7 @@ Partial Class ConsolidatedFeeForm
         '
         Me.PrintButton.Location = New System.Drawing.Point(647, 7)
         Me.PrintButton.Name = "PrintButton"
-        Me.PrintButton.Size = New System.Drawing.Size(58, 25)
+        Me.PrintButton.Size = New System.Drawing.Size(58, 23)
         Me.PrintButton.TabIndex = 40
         Me.PrintButton.Text = "Print"
         Me.PrintButton.UseVisualStyleBackColor = True

@@ -42,7 +42,7 @@ Partial Class EmailSettingsForm
         '
         Me.SavePhoneButton.Location = New System.Drawing.Point(12, 208)
         Me.SavePhoneButton.Name = "SavePhoneButton"
-        Me.SavePhoneButton.Size = New System.Drawing.Size(57, 25)
+        Me.SavePhoneButton.Size = New System.Drawing.Size(57, 23)
         Me.SavePhoneButton.TabIndex = 16
         Me.SavePhoneButton.Text = "Save"
         Me.SavePhoneButton.UseVisualStyleBackColor = True

@@ -85,7 +85,7 @@ Partial Class EmployeeAttendanceForm
         '
         Me.ShowButton.Location = New System.Drawing.Point(374, 11)
         Me.ShowButton.Name = "ShowButton"
-        Me.ShowButton.Size = New System.Drawing.Size(64, 25)
+        Me.ShowButton.Size = New System.Drawing.Size(64, 23)
         Me.ShowButton.TabIndex = 81
         Me.ShowButton.Text = "&Show"
         Me.ShowButton.UseVisualStyleBackColor = True
@@ -108,7 +108,7 @@ Partial Class EmployeeAttendanceForm
         '
         Me.SaveButton.Location = New System.Drawing.Point(554, 439)
         Me.SaveButton.Name = "SaveButton"
-        Me.SaveButton.Size = New System.Drawing.Size(75, 25)
+        Me.SaveButton.Size = New System.Drawing.Size(75, 23)
         Me.SaveButton.TabIndex = 83
         Me.SaveButton.Text = "S&ave"
         Me.SaveButton.UseVisualStyleBackColor = True
@@ -117,7 +117,7 @@ Partial Class EmployeeAttendanceForm
         '
         Me.DeleteButton.Location = New System.Drawing.Point(18, 439)
         Me.DeleteButton.Name = "DeleteButton"
-        Me.DeleteButton.Size = New System.Drawing.Size(140, 25)
+        Me.DeleteButton.Size = New System.Drawing.Size(140, 23)
         Me.DeleteButton.TabIndex = 84
         Me.DeleteButton.Text = "&Delete Entire Day"
         Me.DeleteButton.UseVisualStyleBackColor = True

@@ -104,7 +104,7 @@ Partial Class EmployeeSalaryViewForm
         '
         Me.ShowButton.Location = New System.Drawing.Point(520, 12)
         Me.ShowButton.Name = "ShowButton"
-        Me.ShowButton.Size = New System.Drawing.Size(60, 25)
+        Me.ShowButton.Size = New System.Drawing.Size(60, 24)
         Me.ShowButton.TabIndex = 14
         Me.ShowButton.Text = "&Show"
         Me.ShowButton.UseVisualStyleBackColor = True

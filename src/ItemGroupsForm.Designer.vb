@@ -73,7 +73,7 @@ Partial Class ItemGroupsForm
         '
         Me.fsButton1.Location = New System.Drawing.Point(259, 94)
         Me.fsButton1.Name = "fsButton1"
-        Me.fsButton1.Size = New System.Drawing.Size(75, 25)
+        Me.fsButton1.Size = New System.Drawing.Size(75, 23)
         Me.fsButton1.TabIndex = 11
         Me.fsButton1.Text = "Search"
         Me.fsButton1.UseVisualStyleBackColor = True
@@ -82,7 +82,7 @@ Partial Class ItemGroupsForm
         '
         Me.ClearButton.Location = New System.Drawing.Point(189, 94)
         Me.ClearButton.Name = "ClearButton"
-        Me.ClearButton.Size = New System.Drawing.Size(64, 25)
+        Me.ClearButton.Size = New System.Drawing.Size(64, 23)
         Me.ClearButton.TabIndex = 10
         Me.ClearButton.Text = "Clear"
         Me.ClearButton.UseVisualStyleBackColor = True
@@ -91,7 +91,7 @@ Partial Class ItemGroupsForm
         '
         Me.SaveButton.Location = New System.Drawing.Point(108, 94)
         Me.SaveButton.Name = "SaveButton"
-        Me.SaveButton.Size = New System.Drawing.Size(75, 25)
+        Me.SaveButton.Size = New System.Drawing.Size(75, 23)
         Me.SaveButton.TabIndex = 9
         Me.SaveButton.Text = "Save"
         Me.SaveButton.UseVisualStyleBackColor = True

@@ -107,7 +107,7 @@ Partial Class ItemMasterForm
         '
         Me.fsButton1.Location = New System.Drawing.Point(279, 290)
         Me.fsButton1.Name = "fsButton1"
-        Me.fsButton1.Size = New System.Drawing.Size(75, 25)
+        Me.fsButton1.Size = New System.Drawing.Size(75, 23)
         Me.fsButton1.TabIndex = 19
         Me.fsButton1.Text = "Search"
         Me.fsButton1.UseVisualStyleBackColor = True
@@ -116,7 +116,7 @@ Partial Class ItemMasterForm
         '
         Me.ClearButton.Location = New System.Drawing.Point(209, 290)
         Me.ClearButton.Name = "ClearButton"
-        Me.ClearButton.Size = New System.Drawing.Size(64, 25)
+        Me.ClearButton.Size = New System.Drawing.Size(64, 23)
         Me.ClearButton.TabIndex = 18
         Me.ClearButton.Text = "Clear"
         Me.ClearButton.UseVisualStyleBackColor = True
@@ -125,7 +125,7 @@ Partial Class ItemMasterForm
         '
         Me.SaveButton.Location = New System.Drawing.Point(128, 290)
         Me.SaveButton.Name = "SaveButton"
-        Me.SaveButton.Size = New System.Drawing.Size(75, 25)
+        Me.SaveButton.Size = New System.Drawing.Size(75, 23)
         Me.SaveButton.TabIndex = 17
         Me.SaveButton.Text = "Save"
         Me.SaveButton.UseVisualStyleBackColor = True

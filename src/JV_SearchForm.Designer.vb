@@ -123,7 +123,7 @@ Partial Class JV_SearchForm
         '
         Me.ShowButton.Location = New System.Drawing.Point(378, 14)
         Me.ShowButton.Name = "ShowButton"
-        Me.ShowButton.Size = New System.Drawing.Size(67, 25)
+        Me.ShowButton.Size = New System.Drawing.Size(67, 23)
         Me.ShowButton.TabIndex = 50
         Me.ShowButton.Text = "Show"
         Me.ShowButton.UseVisualStyleBackColor = True

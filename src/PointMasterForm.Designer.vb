@@ -46,7 +46,7 @@ Partial Class PointMasterForm
         '
         Me.fsButton1.Location = New System.Drawing.Point(260, 150)
         Me.fsButton1.Name = "fsButton1"
-        Me.fsButton1.Size = New System.Drawing.Size(75, 25)
+        Me.fsButton1.Size = New System.Drawing.Size(75, 23)
         Me.fsButton1.TabIndex = 18
         Me.fsButton1.Text = "Search"
         Me.fsButton1.UseVisualStyleBackColor = True
@@ -55,7 +55,7 @@ Partial Class PointMasterForm
         '
         Me.ClearButton.Location = New System.Drawing.Point(190, 150)
         Me.ClearButton.Name = "ClearButton"
-        Me.ClearButton.Size = New System.Drawing.Size(64, 25)
+        Me.ClearButton.Size = New System.Drawing.Size(64, 23)
         Me.ClearButton.TabIndex = 17
         Me.ClearButton.Text = "Clear"
         Me.ClearButton.UseVisualStyleBackColor = True
@@ -64,7 +64,7 @@ Partial Class PointMasterForm
         '
         Me.SaveButton.Location = New System.Drawing.Point(109, 150)
         Me.SaveButton.Name = "SaveButton"
-        Me.SaveButton.Size = New System.Drawing.Size(75, 25)
+        Me.SaveButton.Size = New System.Drawing.Size(75, 23)
         Me.SaveButton.TabIndex = 16
         Me.SaveButton.Text = "Save"
         Me.SaveButton.UseVisualStyleBackColor = True

@@ -49,7 +49,7 @@ Partial Class ReligionForm
         '
         Me.ShowButton.Location = New System.Drawing.Point(249, 268)
         Me.ShowButton.Name = "ShowButton"
-        Me.ShowButton.Size = New System.Drawing.Size(61, 25)
+        Me.ShowButton.Size = New System.Drawing.Size(61, 23)
         Me.ShowButton.TabIndex = 38
         Me.ShowButton.Text = "Save"
         Me.ShowButton.UseVisualStyleBackColor = True

@@ -41,7 +41,7 @@ Partial Class ReportViewerForm
         Me.PrintButton.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.PrintButton.Location = New System.Drawing.Point(599, 447)
         Me.PrintButton.Name = "PrintButton"
-        Me.PrintButton.Size = New System.Drawing.Size(62, 25)
+        Me.PrintButton.Size = New System.Drawing.Size(62, 23)
         Me.PrintButton.TabIndex = 1
         Me.PrintButton.Text = "Print"
         Me.PrintButton.UseVisualStyleBackColor = True

@@ -42,7 +42,7 @@ Partial Class StoresSearchForm
         '
         Me.ShowButton.Location = New System.Drawing.Point(472, 17)
         Me.ShowButton.Name = "ShowButton"
-        Me.ShowButton.Size = New System.Drawing.Size(75, 25)
+        Me.ShowButton.Size = New System.Drawing.Size(75, 23)
         Me.ShowButton.TabIndex = 23
         Me.ShowButton.Text = "Show"
         Me.ShowButton.UseVisualStyleBackColor = True

@@ -127,7 +127,7 @@ Partial Class SubHeadsForm
         '
         Me.fsButton1.Location = New System.Drawing.Point(281, 183)
         Me.fsButton1.Name = "fsButton1"
-        Me.fsButton1.Size = New System.Drawing.Size(75, 25)
+        Me.fsButton1.Size = New System.Drawing.Size(75, 23)
         Me.fsButton1.TabIndex = 14
         Me.fsButton1.Text = "Search"
         Me.fsButton1.UseVisualStyleBackColor = True
@@ -136,7 +136,7 @@ Partial Class SubHeadsForm
         '
         Me.ClearButton.Location = New System.Drawing.Point(211, 183)
         Me.ClearButton.Name = "ClearButton"
-        Me.ClearButton.Size = New System.Drawing.Size(64, 25)
+        Me.ClearButton.Size = New System.Drawing.Size(64, 23)
         Me.ClearButton.TabIndex = 13
         Me.ClearButton.Text = "Clear"
         Me.ClearButton.UseVisualStyleBackColor = True
@@ -145,7 +145,7 @@ Partial Class SubHeadsForm
         '
         Me.SaveButton.Location = New System.Drawing.Point(130, 183)
         Me.SaveButton.Name = "SaveButton"
-        Me.SaveButton.Size = New System.Drawing.Size(75, 25)
+        Me.SaveButton.Size = New System.Drawing.Size(75, 23)
         Me.SaveButton.TabIndex = 12
         Me.SaveButton.Text = "Save"
         Me.SaveButton.UseVisualStyleBackColor = True
