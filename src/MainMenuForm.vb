@@ -18,6 +18,7 @@ Public Class MainMenuForm
                 "Fee Settings", GetType(FeeSettingsForm), "Student Receipts", GetType(FeeTransViewForm), "Fee Collections", GetType(frmFeeTransView), _
                 "Daily Collection", GetType(FeeDailyTransForm), "Class Wise Dues", GetType(ClassWiseStudentDuesForm), "Consolidated Fee", GetType(ConsolidatedFeeForm), _
                 "Fee Report", GetType(frmFeeReport), "Fee Due Slips", GetType(frmFeeDueSlip))
+        AddMenu("Fees", "Fee Collection", GetType(FeeCollectionForm))
         AddMenu("Attendance", "Attendance Entry", GetType(frmAttendance), "Attendance By Class", GetType(AttendanceByClassForm), _
                 "Attendance By Student", GetType(AttendanceByStudentForm), "Today Absents", GetType(TodayAbsentsForm), _
                 "Attendance Between Dates", GetType(frmAttendanceView), "Holidays List", GetType(frmCalander))
