@@ -124,13 +124,13 @@ Partial Class FeeCollectionForm
         '
         'ColumnHeader1
         '
-        Me.ColumnHeader1.Text = "Due"
-        Me.ColumnHeader1.Width = 110
+        Me.ColumnHeader1.Text = "Particulars"
+        Me.ColumnHeader1.Width = 170
         '
         'ColumnHeader2
         '
-        Me.ColumnHeader2.Text = "Particulars"
-        Me.ColumnHeader2.Width = 170
+        Me.ColumnHeader2.Text = "Due"
+        Me.ColumnHeader2.Width = 110
         '
         'ColumnHeader3
         '

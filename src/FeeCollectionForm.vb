@@ -55,13 +55,13 @@ Public Class FeeCollectionForm
             Dues = Fee_TransactionClass.GetFeeDuesByStudent(StuId, Grp, ClassName, Medium, acadamicyear, PayDate, NewAdmission, myAccounts)
         End If
         For Each Due As Object In Dues
-            AddDue("Fee", Due, CDate(Due.duedt).ToString("dd/MM/yyyy"), Due.FeeName, Due.amt)
+            AddDue("Fee", Due, Due.FeeName, CDate(Due.duedt).ToString("dd/MM/yyyy"), Due.amt)
         Next
         For Each Row As DataRow In Transport_FeeClass.GetFeeDueTransportMonths(StuId, acadamicyear, PayDate.ToString("MMMM")).Rows
-            AddDue("Transport", Row, Row("tMonth"), "Transport", Row("amount"))
+            AddDue("Transport", Row, "Transport", Row("tMonth"), Row("amount"))
         Next
         For Each Row As DataRow In Extra_FeeClass.GetFeeDueExtraMonths(StuId, acadamicyear, PayDate).Rows
-            AddDue("Extra", Row, CDate(Row("dueDate")).ToString("dd/MM/yyyy"), Row("particulars"), Row("amount"))
+            AddDue("Extra", Row, Row("particulars"), CDate(Row("dueDate")).ToString("dd/MM/yyyy"), Row("amount"))
         Next
         Dim Remarks As String = ""
         Dim Concession As Double = ConcessionsClass.GetConcessionAmount(StuId, PayDate, acadamicyear, Remarks)
@@ -72,11 +72,11 @@ Public Class FeeCollectionForm
         ShowTotal()
     End Sub
 
-    Private Sub AddDue(ByVal Kind As String, ByVal Due As Object, ByVal DueText As String, ByVal Particulars As String, ByVal Amount As Double)
-        Dim item As ListViewItem = DuesListView.Items.Add(DueText)
+    Private Sub AddDue(ByVal Kind As String, ByVal Due As Object, ByVal Particulars As String, ByVal DueText As String, ByVal Amount As Double)
+        Dim item As ListViewItem = DuesListView.Items.Add(Particulars)
         item.Name = Kind
         item.Tag = Due
-        item.SubItems.Add(Particulars)
+        item.SubItems.Add(DueText)
         item.SubItems.Add(Amount)
     End Sub
 
@@ -149,7 +149,7 @@ Public Class FeeCollectionForm
         newtb.Columns.Add("Particulars", GetType(String))
         newtb.Columns.Add("Fee", GetType(Double))
         For Each item As ListViewItem In DuesListView.CheckedItems
-            newtb.Rows.Add(item.Text, item.SubItems(1).Text, Val(item.SubItems(2).Text))
+            newtb.Rows.Add(item.SubItems(1).Text, item.Text, Val(item.SubItems(2).Text))
         Next
         newtb.Rows.Add("", "Concession", Val(ConcessionTextBox.Text))
         newtb.Rows.Add("", "", DBNull.Value)

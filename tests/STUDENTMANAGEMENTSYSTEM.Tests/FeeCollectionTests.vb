@@ -45,7 +45,8 @@ Public Class FeeCollectionTests
 
     ''' <summary>
     ''' Class I pays Tuition in three instalments of 1000 (June, October, February) and Library once
-    ''' 600 (June); S2 pays Tuition by its own plan, 800 in May, June and October.
+    ''' 600 (June); S2 pays Tuition by its own plan, 800 in May, June and October, a bus fare of 200
+    ''' a month from April and an excursion of 300 on 10/06/2026.
     ''' </summary>
     Private Function Setup() As MainMenuForm
         Dim menu As MainMenuForm = StartAsAdmin()
@@ -60,6 +61,10 @@ Public Class FeeCollectionTests
         Instalments(0, tuition, Ledger("Tuition"), 1000, New Date(2026, 6, 1), New Date(2026, 10, 1), New Date(2027, 2, 1))
         Instalments(0, library, Ledger("Library"), 600, New Date(2026, 6, 1))
         Instalments(S2, tuition, Ledger("Tuition"), 800, New Date(2026, 5, 1), New Date(2026, 6, 1), New Date(2026, 10, 1))
+        Sql("insert into routeMaster (routeName) values ('North')").ExecuteNonQuery()
+        Sql("insert into pointMaster (pointName, routeId, amount) values ('Market', 1, 200)").ExecuteNonQuery()
+        Transport_FeeClass.Insert_TransportDetails({"April", "May", "June", "July"}.Select(Function(m) New Transport_FeeClass_Properties With {.adminNo = S2, .tMonth = m, .status = "Running", .route = 1, .point = 1, .academicYear = Year, .amount = 200}).ToList())
+        Extra_FeeClass.Insert_ExtraFeeDetails(New List(Of Extra_FeeClass_Properties) From {New Extra_FeeClass_Properties With {.adminNo = S2, .dueDate = New Date(2026, 6, 10), .status = "Running", .particulars = "Excursion", .academicYear = Year, .amount = 300}})
         Return menu
     End Function
 
@@ -82,7 +87,7 @@ Public Class FeeCollectionTests
     End Sub
 
     Private Shared Function Dues(ByVal f As FeeCollectionForm) As String()
-        Return f.DuesListView.Items.Cast(Of ListViewItem)().Select(Function(i) i.Text & " " & i.SubItems(1).Text & " " & i.SubItems(2).Text).ToArray()
+        Return f.DuesListView.Items.Cast(Of ListViewItem)().Select(Function(i) i.SubItems(1).Text & " " & i.Text & " " & i.SubItems(2).Text).ToArray()
     End Function
 
     Private Shared Function Receipts() As Integer
@@ -117,14 +122,17 @@ Public Class FeeCollectionTests
         Dim printed As String = IO.File.ReadAllText(AppFile("Report.txt"))
         Assert.Contains("Receipt No: " & dd & "-100", printed)
         Assert.Contains("Library", printed)
-        ' S2 pays the first of the two instalments its own plan has due; printed as "type > prn" (Dos).
+        ' S2 pays part of its dues: the first instalment of its own plan, April's bus and the excursion;
+        ' printed as "type > prn" (Dos).
         Pick(f, "S2")
-        Assert.Equal({"01/05/2026 Tuition 800", "01/06/2026 Tuition 800"}, Dues(f))
-        f.DuesListView.Items(0).Checked = True
+        Assert.Equal({"01/05/2026 Tuition 800", "01/06/2026 Tuition 800", "April Transport 200", "May Transport 200", "June Transport 200", "10/06/2026 Excursion 300"}, Dues(f))
+        For Each i As Integer In {0, 2, 5}
+            f.DuesListView.Items(i).Checked = True
+        Next
         LaserPrint = False
         f.SaveButton.PerformClick()
         Assert.Equal("Receipt " & dd & "-101 Saved", f.MessageLabel.Text)
-        Assert.Equal({"01/06/2026 Tuition 800"}, Dues(f))
+        Assert.Equal({"01/06/2026 Tuition 800", "May Transport 200", "June Transport 200"}, Dues(f))
         Assert.Contains("Receipt No: " & dd & "-101", IO.File.ReadAllText(AppFile("Report.txt")))
         Dim printer As String = "lp " & AppFile("Report.txt")
         For i As Integer = 1 To 50
@@ -143,7 +151,7 @@ Public Class FeeCollectionTests
         daily.tDateTimePicker.Value = PayDay
         daily.ShowButton.PerformClick()
         Dim dt As DataTable = CType(daily.DailyFeesDataGridView.DataSource, DataTable)
-        Assert.Equal({1500.0, 800.0}, {CDbl(dt.Select("AdminNo='S1'")(0)("Amount")), CDbl(dt.Select("AdminNo='S2'")(0)("Amount"))})
+        Assert.Equal({1500.0, 1300.0}, {CDbl(dt.Select("AdminNo='S1'")(0)("Amount")), CDbl(dt.Select("AdminNo='S2'")(0)("Amount"))})
         Dim classDues As ClassWiseStudentDuesForm = OpenFromMenu(Of ClassWiseStudentDuesForm)(menu, "Fees", "Class Wise Dues")
         classDues.ClassComboBox.SelectedIndex = classDues.ClassComboBox.FindStringExact("I-A")
         classDues.ToMonthPicker.Value = New Date(2027, 3, 31)
