@@ -26,6 +26,8 @@ Public Class MainMenuForm
         AddMenu("SMS / E-mail", "SMS Templates", GetType(MobileSMSSettingsForm), "E-mail Accounts", GetType(EmailSettingsForm), "SMS Sent List", GetType(AbsentsSMSSentListForm))
         AddMenu("Stores", "Units", GetType(UnitsForm), "Item Groups", GetType(ItemGroupsForm), "Items", GetType(ItemMasterForm), "Suppliers", GetType(SupplierMasterForm), _
                 "Purchase", GetType(PurchaseForm), "Purchase Reports", GetType(PurchaseReportsForm), "Stores Issue", GetType(StoresForm))
+        AddMenu("Stores", "Stores By Date", New EventHandler(AddressOf StoresReportItem_Click), "Stores Summary", New EventHandler(AddressOf StoresReportItem_Click), _
+                "Stores By Bill", New EventHandler(AddressOf StoresReportItem_Click), "Stores Stock", New EventHandler(AddressOf StoresReportItem_Click))
         AddMenu("Accounts", "Over Heads", GetType(OverHeadsForm), "Heads", GetType(HeadsForm), "Sub Heads", GetType(SubHeadsForm), "Receipt", GetType(ReceiptForm), _
                 "Payment", GetType(PaymentForm), "Journal", GetType(JVForm), "Contra", GetType(ContraForm), "Day Book", GetType(DayBookForm), "Ledger", GetType(LedgerForm))
         AddMenu("Payroll", "Employees", GetType(EmployeeEntryForm), "Employee Attendance", GetType(EmployeeAttendanceForm), _
@@ -97,6 +99,29 @@ Public Class MainMenuForm
             If UCase(Fee.FeeName) = UCase(FeeName) Then Details.FeeId = Fee.Id
         Next
         Details.Show()
+    End Sub
+
+    ''' <summary>A stores report of StoreUsageClass: sale account (item group for the stock; All for every one) and dates asked for.</summary>
+    Private Sub StoresReportItem_Click(ByVal sender As Object, ByVal e As EventArgs)
+        Dim Report As String = CType(sender, ToolStripMenuItem).Text
+        Dim Name As String = InputBox(If(Report = "Stores Stock", "Item Group", "Sale Account"), Me.Text, "All")
+        Dim FromText As String = InputBox("From Date", Me.Text, Today.ToShortDateString())
+        Dim ToText As String = InputBox("To Date", Me.Text, Today.ToShortDateString())
+        If Not IsDate(FromText) OrElse Not IsDate(ToText) Then Exit Sub
+        Dim Id As Integer = -1
+        If Report = "Stores Stock" Then
+            For Each Group As Item_GroupsClass_Properties In Item_GroupsClass.GetGroupsList()
+                If UCase(Group.GroupName) = UCase(Name) Then Id = Group.GroupID
+            Next
+            StoreUsageClass.StoresStock(Id, Name, CDate(FromText), CDate(ToText), StatusLabel, StatusProgressBar)
+            Exit Sub
+        End If
+        For Each Account As SubHeads_Properties In SubHeadsClass.GetSubHeadsListByOverHead(30)
+            If UCase(Account.SHName) = UCase(Name) Then Id = Account.SHNo
+        Next
+        If Report = "Stores By Date" Then StoreUsageClass.StoresDateWiseItem(Id, Name, CDate(FromText), CDate(ToText), StatusLabel, StatusProgressBar)
+        If Report = "Stores Summary" Then StoreUsageClass.StoresSummary(Id, Name, CDate(FromText), CDate(ToText), StatusLabel, StatusProgressBar)
+        If Report = "Stores By Bill" Then StoreUsageClass.StoresBook(Id, Name, CDate(FromText), CDate(ToText), StatusLabel, StatusProgressBar)
     End Sub
 
     ''' <summary>One month of a picked student's transport, changed in frmFeeTransportModify.</summary>

@@ -90,8 +90,8 @@ Public Class PaymentForm
             If SaveButton.Text = "Save" Then
                 Dim k As Integer = VouchersClass.Insert(vInfo)
                 If k > 0 Then
+                    RefreshControls()
                     MessageLabel.Text = "Payment Information Saved"
-                    ControlsClass.ClearControls(Me)
                 Else
                     MessageLabel.Text = "Payment Information already exists"
                 End If

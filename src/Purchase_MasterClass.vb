@@ -290,16 +290,18 @@ Public Class Purchase_MasterClass
                 '============================================================================================
                 'FOR ACCOUNTS MODIFICATION
                 'For Debit Record in Vouchers
-                cmd = New OleDbCommand("Update Vouchers set debit=@debit, amount=@amount Where transNo=@transNo and credit=0", Conn, Trans)
+                cmd = New OleDbCommand("Update Vouchers set debit=@debit, amount=@amount Where transNo=@transNo and transType=@transType and credit=0", Conn, Trans)
                 cmd.Parameters.AddWithValue("@debit", ModifyRecord.Debit)
                 cmd.Parameters.AddWithValue("@amount", ModifyRecord.Amount)
                 cmd.Parameters.AddWithValue("@transNo", ModifyRecord.acc_transNo)
+                cmd.Parameters.AddWithValue("@transType", "JV")
                 cmd.ExecuteNonQuery()
                 'For Credit Record in Vouchers
-                cmd = New OleDbCommand("Update Vouchers set credit=@credit, amount=@amount Where transNo=@transNo and debit=0", Conn, Trans)
+                cmd = New OleDbCommand("Update Vouchers set credit=@credit, amount=@amount Where transNo=@transNo and transType=@transType and debit=0", Conn, Trans)
                 cmd.Parameters.AddWithValue("@credit", ModifyRecord.Credit)
                 cmd.Parameters.AddWithValue("@amount", ModifyRecord.Amount)
                 cmd.Parameters.AddWithValue("@transNo", ModifyRecord.acc_transNo)
+                cmd.Parameters.AddWithValue("@transType", "JV")
                 cmd.ExecuteNonQuery()
                 '==============================================================================================
                 For Each Item In myList
@@ -353,8 +355,9 @@ Public Class Purchase_MasterClass
             Affected = cmd.ExecuteNonQuery
             '===============================================================================
             'Delete Purchase from Vouchers Table
-            cmd = New OleDbCommand("Delete from Vouchers Where transNo=@transNo", Conn, Trans)
+            cmd = New OleDbCommand("Delete from Vouchers Where transNo=@transNo and transType=@transType", Conn, Trans)
             cmd.Parameters.AddWithValue("@transNo", AccTransNo)
+            cmd.Parameters.AddWithValue("@transType", "JV")
             Affected = cmd.ExecuteNonQuery
             Trans.Commit()
             ' Returns the voucher rows deleted: 2 for a normal purchase, 0 when none matched.
@@ -387,8 +390,9 @@ Public Class Purchase_MasterClass
 
                     '===============================================================================
 
-                    cmd = New OleDbCommand("Select credit from Vouchers Where transNo=@transNo and debit=0", Conn)
+                    cmd = New OleDbCommand("Select credit from Vouchers Where transNo=@transNo and transType=@transType and debit=0", Conn)
                     cmd.Parameters.AddWithValue("@transNo", Record.acc_transNo)
+                    cmd.Parameters.AddWithValue("@transType", "JV")
                     Dim CreditValue = cmd.ExecuteScalar
                     If CreditValue IsNot Nothing Then
                         Record.Credit = Convert.ToInt32(CreditValue)

@@ -155,17 +155,19 @@ Public Class StoreUsageClass
                 Dim rowsAffected As Long = myCmd.ExecuteNonQuery()
 
                 'Update Debit Entry
-                myCmd = New OleDbCommand("Update Vouchers set debit=@debit, amount=@amount Where transNo=@transNo and credit=0", myConn, myTrans)
+                myCmd = New OleDbCommand("Update Vouchers set debit=@debit, amount=@amount Where transNo=@transNo and transType=@transType and credit=0", myConn, myTrans)
                 myCmd.Parameters.AddWithValue("@debit", ModifyRecord.Debit)
                 myCmd.Parameters.AddWithValue("@amount", ModifyRecord.Amount)
                 myCmd.Parameters.AddWithValue("@transNo", ModifyRecord.acc_transNo)
+                myCmd.Parameters.AddWithValue("@transType", "JV")
                 myCmd.ExecuteNonQuery()
 
                 'Update Credit entry
-                myCmd = New OleDbCommand("Update Vouchers set credit=@credit, amount=@amount Where transNo=@transNo and debit=0", myConn, myTrans)
+                myCmd = New OleDbCommand("Update Vouchers set credit=@credit, amount=@amount Where transNo=@transNo and transType=@transType and debit=0", myConn, myTrans)
                 myCmd.Parameters.AddWithValue("@credit", ModifyRecord.Credit)
                 myCmd.Parameters.AddWithValue("@amount", ModifyRecord.Amount)
                 myCmd.Parameters.AddWithValue("@transNo", ModifyRecord.acc_transNo)
+                myCmd.Parameters.AddWithValue("@transType", "JV")
                 myCmd.ExecuteNonQuery()
 
                 For Each d As StoreDetailsClass_Properties In myList
@@ -206,7 +208,7 @@ Public Class StoreUsageClass
     End Function
 
     ''' <summary>
-    ''' Removes the header, every line with this store_usage_id and every Vouchers row with this
+    ''' Removes the header, every line with this store_usage_id and every JV row with this
     ''' transNo, which is both legs of a bill made by Insert. Nothing checks that the bill exists.
     ''' The return value is the number of voucher rows deleted, normally 2.
     ''' </summary>
@@ -227,8 +229,9 @@ Public Class StoreUsageClass
             rowsAffected = myCmd.ExecuteNonQuery()
 
             'Delete from voucher table
-            myCmd = New OleDbCommand("Delete from Vouchers Where transNo=@transNo", myConn, myTrans)
+            myCmd = New OleDbCommand("Delete from Vouchers Where transNo=@transNo and transType=@transType", myConn, myTrans)
             myCmd.Parameters.AddWithValue("@transNo", AccTransNo)
+            myCmd.Parameters.AddWithValue("@transType", "JV")
             rowsAffected = myCmd.ExecuteNonQuery()
             myTrans.Commit()
 
@@ -265,14 +268,16 @@ Public Class StoreUsageClass
                     End With
 
                     'Fill credit
-                    myCmd = New OleDbCommand("Select credit from Vouchers Where transNo=@transNo and debit=0", myConn)
+                    myCmd = New OleDbCommand("Select credit from Vouchers Where transNo=@transNo and transType=@transType and debit=0", myConn)
                     myCmd.Parameters.AddWithValue("@transNo", myProp.acc_transNo)
+                    myCmd.Parameters.AddWithValue("@transType", "JV")
                     Dim obj = myCmd.ExecuteScalar()
                     If Not obj Is Nothing Then myProp.Credit = Convert.ToInt32(obj)
 
                     'Fill debit
-                    myCmd = New OleDbCommand("Select debit from Vouchers Where transNo=@transNo and credit=0", myConn)
+                    myCmd = New OleDbCommand("Select debit from Vouchers Where transNo=@transNo and transType=@transType and credit=0", myConn)
                     myCmd.Parameters.AddWithValue("@transNo", myProp.acc_transNo)
+                    myCmd.Parameters.AddWithValue("@transType", "JV")
                     obj = myCmd.ExecuteScalar()
                     If Not obj Is Nothing Then myProp.Debit = Convert.ToInt32(obj)
 

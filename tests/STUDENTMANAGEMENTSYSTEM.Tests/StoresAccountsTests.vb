@@ -65,6 +65,22 @@ Public Class StoresAccountsTests
         Return shown
     End Function
 
+    ''' <summary>Clicks the Stores menu's report entry, types the texts into the input boxes it asks with and gives the report shown.</summary>
+    Private Shared Function StoresReport(ByVal menu As MainMenuForm, ByVal caption As String, ByVal ParamArray typed() As String) As String
+        Dim shown As String = Nothing
+        Dim texts As New Queue(Of String)(typed)
+        Dialogs(Sub(f)
+                    If TypeOf f Is ReportViewerForm Then
+                        shown = Ctl(Of RichTextBox)(f, "ReportEditorRichTextBox").Text
+                        f.Close()
+                    Else
+                        f.Controls.OfType(Of TextBox)().Single().Text = texts.Dequeue()
+                        f.DialogResult = DialogResult.OK
+                    End If
+                End Sub, Sub() OpenFromMenu(Of MainMenuForm)(menu, "Stores", caption))
+        Return shown
+    End Function
+
     Private Shared Function Value(ByVal text As String, ByVal ParamArray values() As Object) As Object
         Return Sql(text, values).ExecuteScalar()
     End Function
@@ -150,6 +166,7 @@ Public Class StoresAccountsTests
     End Sub
 
     Private Shared Sub SaveStoreBill(ByVal menu As MainMenuForm, ByVal lines(,) As Double)
+        Dim bills As Integer = CInt(Value("Select count(*) from store_usage"))
         Dim form As StoresForm = OpenFromMenu(Of StoresForm)(menu, "Stores", "Stores Issue")
         SetText(form, "AdmNoTextBox", "101", "RemarksTextBox", "Books", "TaxTextBox", "0")
         Pick(form, "LedgerAccountComboBox", "Stores Sales")
@@ -157,7 +174,7 @@ Public Class StoresAccountsTests
         FillLines(form, lines)
         SetText(form, "DiscountTextBox", "5")
         Click(form, "SaveButton")
-        Assert.Equal(1, Value("Select count(*) from store_usage"))
+        Assert.Equal(bills + 1, CInt(Value("Select count(*) from store_usage")))
         form.Close()
     End Sub
 
@@ -347,6 +364,40 @@ Public Class StoresAccountsTests
     End Sub
 
     <Fact>
+    Public Sub ChangingOrDeletingAPurchaseOrStoreBillLeavesOtherVouchersOfItsNumber()
+        Dim menu As MainMenuForm = StartAsAdmin()
+        Dim notebook As Integer = AddItem(menu, "Notebook", "40")
+        Dim purchases As Integer = AddLedger(menu, "Purchases A/c", 26, "0", "Dr")
+        AddLedger(menu, "Stores Sales", 30, "0", "Cr")
+        AddSupplier(menu, "Sri Traders", "0", notebook)
+        AddStudent("101")
+        ' Contra 1 and 2 come first; the purchase is then JV 1 and the store bill JV 2.
+        SaveJV(Of ContraForm)(menu, "Contra", 10, "Bank", 12, "Cash", 100)
+        SaveJV(Of ContraForm)(menu, "Contra", 10, "Bank", 12, "Cash", 60)
+        SavePurchase(menu, "A-1", "0", New Double(,) {{notebook, 10, 30}})
+        SaveStoreBill(menu, New Double(,) {{notebook, 2, 40}})
+        Dim contras As Func(Of String) = Function() String.Join(";", Sql("Select transNo, debit, credit, amount from Vouchers where transType='Contra' order by transID").ExecuteReader().Cast(Of Common.DbDataRecord).Select(Function(r) r(0) & "," & r(1) & "," & r(2) & "," & r(3)))
+        Dim before As String = contras()
+        Dim purchase As PurchaseForm = OpenFromMenu(Of PurchaseForm)(menu, "Stores", "Purchase")
+        Search(Of PurchaseSearchForm)(purchase, "fsButton1", "PurchaseDataGridView", 3, "A-1")
+        SetText(purchase, "TaxTextBox", "20")
+        Click(purchase, "SaveButton")
+        Assert.Equal(320.0, Value("Select amount from Vouchers where transType='JV' and transNo=1 and credit=@p0", purchases))
+        Dim store As StoresForm = OpenFromMenu(Of StoresForm)(menu, "Stores", "Stores Issue")
+        Search(Of StoresSearchForm)(store, "fsButton1", "StoreDataGridView", 1, "101")
+        SetText(store, "DiscountTextBox", "0")
+        Click(store, "SaveButton")
+        Assert.Equal(80.0, Value("Select amount from Vouchers where transType='JV' and transNo=2 and debit=0"))
+        Assert.Equal(before, contras())
+        Search(Of PurchaseSearchForm)(purchase, "fsButton1", "PurchaseDataGridView", 3, "A-1")
+        Click(purchase, "ClearButton")
+        Search(Of StoresSearchForm)(store, "fsButton1", "StoreDataGridView", 1, "101")
+        Click(store, "ClearButton")
+        Assert.Equal(0, CInt(Value("Select count(*) from Vouchers where transType='JV'")))
+        Assert.Equal(before, contras())
+    End Sub
+
+    <Fact>
     Public Sub PurchaseReportsShowPurchasesBySupplierAndByAccount()
         Dim menu As MainMenuForm = StartAsAdmin()
         EnterTheBooks(menu)
@@ -387,21 +438,41 @@ Public Class StoresAccountsTests
     End Sub
 
     <Fact>
-    Public Sub StoresReportsRunWhenCalled()
+    Public Sub StoresByDateFromTheMenuListsEachIssuedLine()
         Dim menu As MainMenuForm = StartAsAdmin()
         EnterTheBooks(menu)
-        Dim status As New ToolStripStatusLabel, bar As New ToolStripProgressBar
-        Dim sales As Integer = Value("Select SHNo from subheads where SHName='Stores Sales'")
-        Dim report As String = ReportShown(Sub() StoreUsageClass.StoresDateWiseItem(-1, "", Today, Today, status, bar))
-        Assert.Contains("Pencil", report)
-        report = ReportShown(Sub() StoreUsageClass.StoresSummary(sales, "Stores Sales", Today, Today, status, bar))
-        Assert.Contains("95.00", report)
-        report = ReportShown(Sub() StoreUsageClass.StoresBook(sales, "Stores Sales", Today, Today, status, bar))
-        Assert.Contains("90.00", report)
-        ' Stock: opening 10 each, bought 15 notebooks and 20 pencils, sold 2 and 3.
-        report = ReportShown(Sub() StoreUsageClass.StoresStock(-1, "", Today, Today, status, bar))
-        Assert.Matches("Notebook\s+10\.0\s+\S+\s+15\.0\s+2\.0\s+23\.0", report)
-        Assert.Matches("Pencil\s+10\.0\s+\S+\s+20\.0\s+3\.0\s+27\.0", report)
+        Dim report As String = StoresReport(menu, "Stores By Date", "All", Today.ToString("dd/MM/yyyy"), Today.ToString("dd/MM/yyyy"))
+        Assert.Matches("Notebook\s+2\.0\s+40\S*\s+80\.00", report)
+        Assert.Matches("Pencil\s+3\.0\s+5\S*\s+15\.00", report)
+    End Sub
+
+    <Fact>
+    Public Sub StoresSummaryFromTheMenuTotalsEachItemOfTheSaleAccount()
+        Dim menu As MainMenuForm = StartAsAdmin()
+        EnterTheBooks(menu)
+        Dim report As String = StoresReport(menu, "Stores Summary", "Stores Sales", Today.ToString("dd/MM/yyyy"), Today.ToString("dd/MM/yyyy"))
+        Assert.Contains("Sale Account: Stores Sales", report)
+        Assert.Matches("Notebook\s+2\.0\s+80\.00", report)
+        Assert.Matches("Pencil\s+3\.0\s+15\.00", report)
+    End Sub
+
+    <Fact>
+    Public Sub StoresByBillFromTheMenuShowsEachBillNet()
+        Dim menu As MainMenuForm = StartAsAdmin()
+        EnterTheBooks(menu)
+        Dim report As String = StoresReport(menu, "Stores By Bill", "All", Today.ToString("dd/MM/yyyy"), Today.ToString("dd/MM/yyyy"))
+        Assert.Matches("95\.00\s+0\.00\s+5\.00\s+90\.00", report)
+    End Sub
+
+    <Fact>
+    Public Sub StoresStockFromTheMenuIsOpeningPlusPurchasedLessIssued()
+        Dim menu As MainMenuForm = StartAsAdmin()
+        Dim codes() As Integer = EnterTheBooks(menu)
+        SaveStoreBill(menu, New Double(,) {{codes(0), 1, 40}, {codes(1), 4, 5}})
+        ' Opening 10 each; bought 15 notebooks and 20 pencils; issued 3 and 7.
+        Dim report As String = StoresReport(menu, "Stores Stock", "All", Today.ToString("dd/MM/yyyy"), Today.ToString("dd/MM/yyyy"))
+        Assert.Matches("Notebook\s+10\.0\s+\S+\s+15\.0\s+3\.0\s+22\.0", report)
+        Assert.Matches("Pencil\s+10\.0\s+\S+\s+20\.0\s+7\.0\s+23\.0", report)
     End Sub
 
     ' ---- Accounts ----
@@ -477,6 +548,23 @@ Public Class StoresAccountsTests
         Search(Of PaymentSearchForm)(payment, "SearchButton", "PaymentDataGridView", 3, "1")
         Click(payment, "ClearButton")
         Assert.Equal(350.0, Convert.ToDouble(Value("Select sum(amount) from Vouchers")))
+    End Sub
+
+    <Fact>
+    Public Sub PaymentAfterAChequePaymentIsInCashWithTheNextNumber()
+        Dim menu As MainMenuForm = StartAsAdmin()
+        AddLedger(menu, "Electricity", 26, "0", "Dr")
+        Dim form As PaymentForm = OpenFromMenu(Of PaymentForm)(menu, "Accounts", "Payment")
+        Pick(form, "ModeofPaymentComboBox", "Cheque")
+        Pick(form, "HeadComboBox", 26) : Pick(form, "SubHeadComboBox", "Electricity")
+        SetText(form, "PaidAmountTextBox", "120", "NarrationTextBox", "June bill", "ChqDDNoTextBox", "456", "DrawBankTextBox", "State Bank")
+        Assert.Equal("Payment Information Saved", Click(form, "SaveButton"))
+        Assert.Equal("2", Ctl(Of TextBox)(form, "VoucherNoTextBox").Text)
+        Pick(form, "HeadComboBox", 26) : Pick(form, "SubHeadComboBox", "Electricity")
+        SetText(form, "PaidAmountTextBox", "80", "NarrationTextBox", "July bill")
+        Assert.Equal("Payment Information Saved", Click(form, "SaveButton"))
+        Assert.Equal("Cash", Value("Select paymentMode from Vouchers where transType='Payment' and transNo=2"))
+        Assert.Equal("Cash", Value("Select SHName from subheads where SHNo=(Select credit from Vouchers where transType='Payment' and transNo=2)"))
     End Sub
 
     <Fact>
