@@ -190,6 +190,7 @@ Partial Public Class EmployeeEntryForm
 
     Private Sub RefreshControls() 'Clears Controls and sets the form to default state
         ControlsClass.ClearControls(Me)
+        picPhoto.Image = Nothing
         ' ClearControls unbinds both grids; the next employee starts with empty tables, not the saved rows.
         ExperiencesData = EmployeeClass.GetDummyExperiences
         PrevExpDetailsDataGridView.DataSource = ExperiencesData

@@ -15,7 +15,7 @@ Public Class EmployeeHolidaysForm
     End Sub
 
     Private Sub PrintButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PrintButton.Click
-        Dim tb As DataTable = Employee_HolidaysClass.Employee_Holidays.Tables(0)
+        Dim tb As DataTable = Employee_HolidaysClass.Employee_Holidays.Tables(0).Copy()
         Dim headers() As String
         If tb IsNot Nothing Then
             ' Sized before Id is removed, so the array keeps one slot more than the printed

@@ -41,8 +41,8 @@ Public Class PointMasterForm
             pm.amount = Convert.ToDouble(AmountTextBox.Text)
             Dim intRowAffected As Integer = PointMasterClass.Insert(pm)
             If intRowAffected > 0 Then
+                RefreshControls()
                 MessageLabel.Text = "Point Information Saved"
-                ControlsClass.ClearControls(Me)
             Else
                 ' A zero row count from Insert is reported as a duplicate point.
                 MessageLabel.Text = "Point Information already exists"
@@ -55,8 +55,8 @@ Public Class PointMasterForm
             pm.amount = Convert.ToDouble(AmountTextBox.Text)
             Dim intRowAffected As Integer = PointMasterClass.Modify(pm)
             If intRowAffected > 0 Then
+                RefreshControls()
                 MessageLabel.Text = "Point Information Modified"
-                ControlsClass.ClearControls(Me)
             Else
                 MessageLabel.Text = "Invalid Point Information"
             End If

@@ -36,8 +36,8 @@ Public Class RouteMasterForm
                 ' A result of zero or less is reported as an existing route.
                 Dim x As Integer = RouteMasterClass.Insert(RouteMasterClass_Properties_Object)
                 If x > 0 Then
+                    RefreshControls()
                     MessageLabel.Text = "Route Information Saved"
-                    ControlsClass.ClearControls(Me)
                 Else
                     MessageLabel.Text = "Route Information already exists"
                 End If
@@ -48,8 +48,8 @@ Public Class RouteMasterForm
 
                 Dim noOfRowsEffected As Integer = RouteMasterClass.Modify(RouteMasterClass_Properties_Object)
                 If noOfRowsEffected > 0 Then
+                    RefreshControls()
                     MessageLabel.Text = "Route Information Modified"
-                    ControlsClass.ClearControls(Me)
                 Else
                     MessageLabel.Text = "Invalid Route Information"
                 End If

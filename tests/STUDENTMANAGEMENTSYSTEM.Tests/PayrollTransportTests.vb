@@ -187,6 +187,35 @@ Public Class PayrollTransportTests
     End Sub
 
     <Fact>
+    Public Sub HolidaysAreSavedAfterTheListIsPrinted()
+        Dim h As EmployeeHolidaysForm = OpenFromMenu(Of EmployeeHolidaysForm)(StartAsAdmin(), "Payroll", "Employee Holidays")
+        CType(h.HolidaysDataGridView.DataSource, DataTable).Rows.Add(Nothing, WeekStart(), "Festival")
+        h.SaveButton.PerformClick()
+        ' The next login reads the saved holiday; it is changed and one more added after a print.
+        h = OpenFromMenu(Of EmployeeHolidaysForm)(Login("admin", "admin"), "Payroll", "Employee Holidays")
+        h.PrintButton.PerformClick()
+        Dim table As DataTable = CType(h.HolidaysDataGridView.DataSource, DataTable)
+        table.Rows(0)("Occation") = "Harvest Festival"
+        table.Rows.Add(Nothing, WeekStart().AddDays(1), "Founders Day")
+        h.SaveButton.PerformClick()
+        Assert.Equal({"Harvest Festival", "Founders Day"}, Query("Select Occation from Employee_Holidays order by tDate").AsEnumerable().Select(Function(r) r(0)).ToArray())
+    End Sub
+
+    <Fact>
+    Public Sub NextEmployeeSavedHasNoPhotoOfThePrevious()
+        Dim menu As MainMenuForm = StartAsAdmin()
+        Dim f As EmployeeEntryForm = OpenFromMenu(Of EmployeeEntryForm)(menu, "Payroll", "Employees")
+        FillEmployee(f, "E1", "Anil", "10000", "2000", "200")
+        f.picPhoto.Image = New Drawing.Bitmap(4, 4)
+        f.SaveButton.PerformClick()
+        FillEmployee(f, "E2", "Bina", "9000", "", "")
+        f.SaveButton.PerformClick()
+        Dim photos As DataTable = Query("Select EmpId, Photo from Employees order by EmpId")
+        Assert.NotEmpty(CType(photos.Rows(0)("Photo"), Byte()))
+        Assert.Empty(CType(photos.Rows(1)("Photo"), Byte()))
+    End Sub
+
+    <Fact>
     Public Sub AttendanceByEmployeeAndReportCountTheWeek()
         Dim menu As MainMenuForm = StartWithTwoEmployees()
         Dim f As EmployeeAttendanceForm = OpenFromMenu(Of EmployeeAttendanceForm)(menu, "Payroll", "Employee Attendance")
@@ -296,6 +325,9 @@ Public Class PayrollTransportTests
         Assert.Equal("Sout", F(Of TextBox)(r, "RouteNameTextBox").Text)
         F(Of TextBox)(r, "RouteNameTextBox").Text = "South" : F(Of Button)(r, "SaveButton").PerformClick()
         Assert.Equal("Route Information Modified", F(Of Label)(r, "MessageLabel").Text)
+        ' The next Save adds a route.
+        F(Of TextBox)(r, "RouteNameTextBox").Text = "East" : F(Of Button)(r, "SaveButton").PerformClick()
+        Assert.Equal({"North", "South", "East"}, RouteMasterClass.GetRouteList().Select(Function(x) x.routeName).ToArray())
 
         Dim p As PointMasterForm = OpenFromMenu(Of PointMasterForm)(menu, "Transport", "Points")
         For Each stop_ As String() In {New String() {"North", "Mill", "300"}, New String() {"North", "Park", "450"}, New String() {"South", "Lake", "500"}}
@@ -316,6 +348,9 @@ Public Class PayrollTransportTests
         F(Of TextBox)(p, "AmountTextBox").Text = "550" : F(Of Button)(p, "SaveButton").PerformClick()
         Assert.Equal("Point Information Modified", F(Of Label)(p, "MessageLabel").Text)
         Assert.Equal(550.0, PointMasterClass.GetPointsList(2)(0).amount)
+        F(Of ComboBox)(p, "RouteComboBox").SelectedIndex = F(Of ComboBox)(p, "RouteComboBox").FindStringExact("South") : F(Of TextBox)(p, "PointNameTextBox").Text = "Fort" : F(Of TextBox)(p, "AmountTextBox").Text = "600"
+        F(Of Button)(p, "SaveButton").PerformClick()
+        Assert.Equal({"Lake", "Fort"}, PointMasterClass.GetPointsList(2).Select(Function(x) x.pointName).ToArray())
         ' A route with stops is kept.
         Assert.Equal({"Point(s) exists"}, Answering(Sub() RouteMasterClass.Delete(1)))
     End Sub
