@@ -25,6 +25,7 @@ Public Class frmAdminRegister
         ClearControls()
         If glbadmin <> "" Then
             AdminNoTextBox.Text = glbadmin
+            glbadmin = ""
             FindButton_Click(Nothing, Nothing)
         End If
     End Sub
@@ -41,6 +42,7 @@ Public Class frmAdminRegister
         picPhoto.Image = Nothing
         m_AdminNo = 0 : m_Status = "A"
         AdminNoTextBox.ReadOnly = False
+        ClassComboBox.Enabled = True : SectionComboBox.Enabled = True : RollNoTextBox.Enabled = True
         SaveButton.Enabled = True : ModifyButton.Enabled = False : DeleteButton.Enabled = False
         MessageLabel.Text = ""
     End Sub
@@ -141,8 +143,13 @@ Public Class frmAdminRegister
             GuaNameTextBox.Text = p.gua_Name : GuaRelationshipTextBox.Text = p.gua_Relationship : GuaQualificationTextBox.Text = p.gua_Qualification
             GuaOccupationTextBox.Text = p.gua_Occupation : GuaPhoneTextBox.Text = p.gua_Phone : GuaMobileTextBox.Text = p.gua_Mobile
         End If
-        'The admission number itself is changed in AdminNochangeForm
+        'Section and roll number as the class list holds them
+        Dim ClassRow() As DataRow = StudentAdminClass.GetStudentsByAcademicYear(s.academicyear, s.yea, "").Select("admin_no1='" & s.admin_no1.Replace("'", "''") & "'")
+        If ClassRow.Length > 0 Then SectionComboBox.Text = ClassRow(0)("sec").ToString : RollNoTextBox.Text = ClassRow(0)("rollNo").ToString
+        'The admission number itself is changed in AdminNochangeForm; Modify saves no class, section
+        'or roll number: Year End Process and Sections and Roll Numbers change them
         AdminNoTextBox.ReadOnly = True
+        ClassComboBox.Enabled = False : SectionComboBox.Enabled = False : RollNoTextBox.Enabled = False
         SaveButton.Enabled = False : ModifyButton.Enabled = True : DeleteButton.Enabled = True
     End Sub
 

@@ -45,4 +45,17 @@ Public Class AdmissionTests
         Assert.Equal(1, StudentAdminClass.GetAdminRecordsCount())
         Assert.Equal(1, CInt(Sql("select count(*) from ParentInfo").ExecuteScalar()))
     End Sub
+
+    <Fact>
+    Public Sub FindShowsTheRollNumberAndOffersNoClassChange()
+        Dim frm As frmAdminRegister = OpenFromMenu(Of frmAdminRegister)(StartAsAdmin(), "Admissions", "Admission Register")
+        frm.RollNoTextBox.Text = "7"
+        Admit(frm, "101", "Asha", "Ravi")
+        frm.AdminNoTextBox.Text = "101"
+        frm.FindButton.PerformClick()
+        Assert.Equal("7", frm.RollNoTextBox.Text)
+        Assert.False(frm.ClassComboBox.Enabled Or frm.SectionComboBox.Enabled Or frm.RollNoTextBox.Enabled)
+        frm.ClearButton.PerformClick()
+        Assert.True(frm.ClassComboBox.Enabled And frm.SectionComboBox.Enabled And frm.RollNoTextBox.Enabled)
+    End Sub
 End Class
