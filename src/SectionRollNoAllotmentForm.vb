@@ -50,8 +50,9 @@ Public Class SectionRollNoAllotmentForm
 
     Private Sub PrintButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PrintButton.Click
         If Not myStudents Is Nothing Then
-            ' The print layout changes myStudents itself. It drops two columns and renames by
+            ' The print layout changes myStudents itself. It drops three columns and renames by
             ' position, so "rollNo" disappears until ShowButton_Click reloads the table below.
+            myStudents.Columns.Remove("Gender")
             myStudents.Columns.Remove("grp")
             myStudents.Columns.Remove("yea")
 
