@@ -470,19 +470,22 @@ Module Mod_Letter
 
     ''' <summary>
     ''' Builds the landscape class strength table. Strength must hold a SlNo column, which is
-    ''' removed from the caller's table itself. The remaining columns must be, in order: class,
-    ''' section, one column per caste category for boys, boys total, the same for girls, girls
-    ''' total, grand total.
+    ''' left out of a copy; the caller's table stays as it is. The remaining columns must be, in
+    ''' order: class, section, one *_Boys column per category, boys total, the same *_Girls
+    ''' columns, girls total, grand total (by gender: class, section, Boys, Girls, Total).
     ''' </summary>
     Public Sub Strength_Report(ByVal Strength As DataTable)
         KillWord("Strength")
-        ' The category rows give the header order for both the boys and girls groups. The data
-        ' columns must follow that same order.
-        Dim CategoryDR As DataTable = CasteCategoryClass.CategoryGroup()
+        ' The table's own *_Boys columns give the header order for both the boys and girls groups.
+        Dim Categories As New List(Of String)
+        For Each dc As DataColumn In Strength.Columns
+            If dc.ColumnName.EndsWith("_Boys") And dc.ColumnName <> "Total_Boys" Then Categories.Add(dc.ColumnName.Substring(0, dc.ColumnName.Length - 5))
+        Next
         Dim MaleStart As Integer
         Dim FemaleStart As Integer
 
 
+        Strength = Strength.Copy()
         Strength.Columns.Remove("SlNo")
 
         Dim Doc As New WordDocument(WordDocumentFormat.Letter_8_5x11_Horizontal)
@@ -539,8 +542,8 @@ Module Mod_Letter
         ' 2n+3. The grand total is column 2n+4, so Strength must end with 2n+5 columns. For 3
         ' categories that is 11 columns.
         J = 2
-        For Each dr As DataRow In CategoryDR.Rows
-            MyTable.Rows(1)(J).Write(dr("CasteCategoryName").ToString.ToUpper)
+        For Each Category As String In Categories
+            MyTable.Rows(1)(J).Write(Category.ToUpper)
             J = J + 1
         Next
         MyTable.Rows(1)(J).Write("TOTAL")
@@ -549,8 +552,8 @@ Module Mod_Letter
         MyTable.Rows(0)(2).Write("BOYS")
         J = J + 1
         FemaleStart = J
-        For Each dr As DataRow In CategoryDR.Rows
-            MyTable.Rows(1)(J).Write(dr("CasteCategoryName").ToString.ToUpper)
+        For Each Category As String In Categories
+            MyTable.Rows(1)(J).Write(Category.ToUpper)
             J = J + 1
         Next
         MyTable.Rows(1)(J).Write("TOTAL")
