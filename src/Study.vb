@@ -46,9 +46,7 @@ Public Class Study
 
         myReader.Close()
         myCmd = New OleDbCommand("select fat_Name from ParentInfo Where admin_no=?", myCon)
-        ' Tag is set only by PickButton_Click and ButClear does not reset it, so a typed number
-        ' looks up the parent with the last picked value, or DBNull if none.
-        myCmd.Parameters.AddWithValue("?", If(txtadmin.Tag, DBNull.Value))
+        myCmd.Parameters.AddWithValue("?", StudentAdminClass.GetAdminNoByAdmNo(txtadmin.Text))
         pn = myCmd.ExecuteScalar
         If Not pn Is Nothing Then
             txtparent.Text = pn
@@ -76,8 +74,8 @@ Public Class Study
         studei.Name = txtadminname.Text
         studei.jaca = txtacyear.Text
         studei.lastaca = txtpres.Text
-        studei.joinedcls = cmbclass.Text
-        studei.lastcls = cmbpreclass.Text
+        studei.joinedcls = cmbpreclass.Text
+        studei.lastcls = cmbclass.Text
         studei.issdt = issuedt.Value.Date
 
         Dim stuesave As New Study_Properties
@@ -87,8 +85,8 @@ Public Class Study
         stuesave.StudentName = txtadminname.Text
         stuesave.JoinAYear = txtacyear.Text
         stuesave.PresentAYear = txtpres.Text
-        stuesave.JoinClass = cmbclass.Text
-        stuesave.PresentClass = cmbpreclass.Text
+        stuesave.JoinClass = cmbpreclass.Text
+        stuesave.PresentClass = cmbclass.Text
         stuesave.IssueDate = issuedt.Value.Date
         stuesave.tDate = Date.Now.Date
         Dim saveins As Integer

@@ -50,11 +50,9 @@ Public Class TC
                 byFlag = True
             End While
             myReader.Close()
-            ' Tag is set only by PickButton and holds the picked row's third column, so the
-            ' father's name lookup runs only after a pick, not after typing a number.
-            If Not txtadmin.Tag Is Nothing Then
+            If byFlag Then
                 myCmd = New OleDb.OleDbCommand("select fat_Name from ParentInfo Where admin_no=?", myCon)
-                myCmd.Parameters.AddWithValue("?", txtadmin.Tag)
+                myCmd.Parameters.AddWithValue("?", StudentAdminClass.GetAdminNoByAdmNo(txtadmin.Text))
                 Dim result As Object = myCmd.ExecuteScalar
                 ' ExecuteScalar returns Nothing when no row matches, which clears the father's
                 ' name.
