@@ -123,6 +123,10 @@ Partial Public Class frmschoolname
         Items_Add_Query("select medium from medium", ListView7, 0, ControlNameAddEnum.ListView, 0)
 
         Items_Add_Query("select ACADEMIC, STDATE, EDDATE from ACADEMIC", ListView6, 0, ControlNameAddEnum.ListView, 2)
+        ' The designer's list ends at 2020-21: the years after it up to the coming one follow.
+        For y As Integer = 2021 To Today.Year + 1
+            txtacdyr.Items.Add(y & "-" & Format((y + 1) Mod 100, "00"))
+        Next
         myLogins = New DataSet
         myAdapter = New OleDbDataAdapter("Select * from marksgrade", myCon)
         myAdapter.Fill(myLogins)
