@@ -10,6 +10,7 @@ Public Class MainMenuForm
         MenuStrip1.Renderer = New BaseRender
         AddMenu("Setup", "Settings", GetType(frmschoolname), "Religions", GetType(ReligionForm), "Restore Backup", GetType(RestoreForm))
         If UCase(m_LoginUser) = UCase("admin") Then AddMenu("Setup", "Users", GetType(frmUsers))
+        AddMenu("Setup", "Backup", New EventHandler(AddressOf BackupItem_Click))
         AddMenu("Admissions", "Admission Register", GetType(frmAdminRegister), "Change Admission Numbers", GetType(AdminNochangeForm), "Sections and Roll Numbers", GetType(SectionRollNoAllotmentForm), _
                 "Year End Process", GetType(frmPromotion), "Course Completed List", GetType(frmCC), "Admission Reports", GetType(AdmissionReportsForm), _
                 "Class Wise Strength", GetType(ClassWiseStrengthForm), "Birthday List", GetType(frmBirthdaylist), "Student Performance", GetType(frmStufeeTransView))
@@ -117,6 +118,18 @@ Public Class MainMenuForm
                 Modify.Show()
             End If
         Next
+    End Sub
+
+    ''' <summary>The zip that Restore Backup takes: clsZip.ZipIT of a folder holding a copy of SMGS.mdb, saved where asked.</summary>
+    Private Sub BackupItem_Click(ByVal sender As Object, ByVal e As EventArgs)
+        Dim Save As New SaveFileDialog With {.Filter = "Backup (*.zip)|*.zip", .FileName = "SMGS Backup " & Format(Today, "yyyy-MM-dd") & ".zip"}
+        If Save.ShowDialog <> DialogResult.OK Then Exit Sub
+        Dim Folder As String = IO.Path.Combine(IO.Path.GetTempPath(), "SMGS Backup")
+        If IO.Directory.Exists(Folder) Then IO.Directory.Delete(Folder, True)
+        IO.Directory.CreateDirectory(Folder)
+        IO.File.Copy(Application.StartupPath & "\SMGS.mdb", IO.Path.Combine(Folder, "SMGS.mdb"))
+        clsZip.ZipIT(Folder, Save.FileName)
+        MessageBox.Show("Backup saved: " & Save.FileName, Me.Text)
     End Sub
 
     Private Sub ExitItem_Click(ByVal sender As Object, ByVal e As EventArgs)

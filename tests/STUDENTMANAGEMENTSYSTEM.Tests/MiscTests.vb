@@ -173,6 +173,34 @@ Public Class MiscTests
         p.Close()
     End Sub
 
+    ''' <summary>Setup > Backup saves the zip where the save dialog says; Restore Backup's unzip takes it back as the database.</summary>
+    <Fact>
+    Public Sub BackupFromTheSetupMenuIsTheZipThatRestoreTakes()
+        Dim adminNo As Integer
+        Dim menu As MainMenuForm = SchoolWithStudent(adminNo)
+        Dim zip As String = Path.Combine(Path.GetTempPath(), "misc_backup.zip")
+        File.Delete(zip)
+        Dim texts As List(Of String) = Nothing
+        ' The save dialog: its file name box holds the offered name; then its Save button.
+        Dim all As New List(Of Control), walk As Action(Of Control) = Nothing
+        walk = Sub(c)
+                   all.Add(c)
+                   For Each k As Control In c.Controls : walk(k) : Next
+               End Sub
+        Dialogs(Sub(f)
+                    all.Clear() : walk(f)
+                    Dim box As ComboBox = all.OfType(Of ComboBox)().FirstOrDefault(Function(c) c.Text.EndsWith(".zip"))
+                    If box Is Nothing Then Return
+                    box.Text = zip
+                    all.OfType(Of Button)().First(Function(c) c.Text.Replace("&", "") = "Save").PerformClick()
+                End Sub, Sub() texts = Answering(Sub() OpenFromMenu(Of Form)(menu, "Setup", "Backup")))
+        Assert.Equal({"Backup saved: " & zip}, texts.ToArray())
+        File.Delete(AppFile("tempDb.mdb"))
+        Assert.True(clsZip.UnzipIT(zip, Application.StartupPath + "\"))
+        Assert.Equal(File.ReadAllBytes(AppFile("SMGS.mdb")), File.ReadAllBytes(AppFile("tempDb.mdb")))
+        File.Delete(AppFile("tempDb.mdb"))
+    End Sub
+
     ''' <summary>A backup as clsZip.ZipIT makes it (the folder holding SMGS.mdb), unpacked to tempDb.mdb; other files are refused.</summary>
     <Fact>
     Public Sub UnzipTakesABackupAndRefusesOtherFiles()
