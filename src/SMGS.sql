@@ -859,3 +859,24 @@ CREATE TABLE ComPortSettings (
   MobileNo TEXT COLLATE NOCASE,
   CommPort TEXT COLLATE NOCASE
 );
+
+-- ---------------------------------------------------------------------------------------------
+-- Student Performance (frmStufeeTransView), attendance and marks parts.
+-- It looks a student's absences (attendance.adminno) and marks (exam_trans.idno) up by the typed
+-- admission number, while AttendanceClass, MarksClass and frmAttendanceView key them by
+-- admin_no. A numeric admission number therefore becomes the student's admin_no when no other
+-- student holds that number, so that both keys agree.
+CREATE TRIGGER Adm_CurrentStudent_admin_no AFTER INSERT ON Adm_CurrentStudent
+WHEN NEW.admin_no1 <> '' AND NEW.admin_no1 NOT GLOB '*[^0-9]*' AND length(NEW.admin_no1) <= 9
+    AND NOT EXISTS (SELECT 1 FROM Adm_CurrentStudent WHERE admin_no = CAST(NEW.admin_no1 AS INTEGER))
+BEGIN
+    UPDATE Adm_CurrentStudent SET admin_no = CAST(NEW.admin_no1 AS INTEGER) WHERE admin_no = NEW.admin_no;
+END;
+-- It lists the exams of the student's group (exam_master.grp), which MarksClass and frmExamEntry
+-- never write: an exam takes the group of the students of its class and section.
+CREATE TRIGGER exam_master_grp AFTER INSERT ON exam_master WHEN NEW.grp IS NULL
+BEGIN
+    UPDATE exam_master SET grp = (SELECT s.grp FROM Adm_CurrentStudent s INNER JOIN Adm_StudentClasses c ON s.admin_no1 = c.admin_no1
+        WHERE c.academicyear = NEW.acyear AND c.yea = NEW.cls AND c.sec = NEW.sec AND s.medium = NEW.medium LIMIT 1) WHERE Id = NEW.Id;
+END;
+-- ---------------------------------------------------------------------------------------------
