@@ -187,6 +187,7 @@ Public Class StudentsTests
         Dim details As frmAdminRegister = Application.OpenForms.OfType(Of frmAdminRegister)().Last()
         Assert.Equal("3", details.AdminNoTextBox.Text)
         Assert.Equal("Chitra", details.FirstNameTextBox.Text)
+        Assert.Equal("", OpenFromMenu(Of frmAdminRegister)(menu, "Admissions", "Admission Register").AdminNoTextBox.Text)
         Assert.Single(Answering(Sub() f.CourseNotCompletedToolStripMenuItem.PerformClick(), DialogResult.Yes))
         Assert.Equal("A", Scalar("select status from Adm_CurrentStudent where admin_no1='3'"))
         Assert.Empty(f.ListView2.Items)
@@ -396,6 +397,94 @@ Public Class StudentsTests
         Assert.Equal("1", june.SubItems(3).Text)
         Assert.Equal("72", f.ListView2.Items(0).SubItems(3).Text)
         Assert.Equal("Pass", f.ListView2.Items(0).SubItems(5).Text)
+    End Sub
+
+    <Fact>
+    Public Sub SectionsAndRollNumbersPrintHeadsEachColumnWithItsName()
+        Dim f As SectionRollNoAllotmentForm = OpenFromMenu(Of SectionRollNoAllotmentForm)(School(), "Admissions", "Sections and Roll Numbers")
+        Find(Of ComboBox)(f, "ClassComboBox").Text = "I"
+        Find(Of ComboBox)(f, "SectionComboBox").Text = "A"
+        Raise(Find(Of ComboBox)(f, "SectionComboBox"), "OnSelectionChangeCommitted")
+        f.PrintButton.PerformClick()
+        Dim lines() As String = File.ReadAllLines(AppFile("Report.txt"))
+        Dim head As String = lines.First(Function(l) l.Contains("Roll No"))
+        Dim asha As String = lines.First(Function(l) l.Contains("Asha"))
+        Assert.Equal("A", asha.Substring(head.IndexOf("Section"), 1))
+        Assert.DoesNotContain("Female", asha)
+    End Sub
+
+    <Fact>
+    Public Sub ClassStrengthPrintsByReligionAndGenderAndLeavesTheGrid()
+        Dim f As ClassWiseStrengthForm = OpenFromMenu(Of ClassWiseStrengthForm)(School(), "Admissions", "Class Wise Strength")
+        For i As Integer = 0 To f.ClassesCheckedListBox.Items.Count - 1
+            f.ClassesCheckedListBox.SetItemChecked(i, CStr(f.ClassesCheckedListBox.Items(i)) <> "")
+        Next
+        f.ReligionRadioButton.Checked = True
+        File.Delete(AppFile("Strength.doc"))
+        f.PrintButton.PerformClick()
+        Assert.Contains("CHRISTIAN", File.ReadAllText(AppFile("Strength.doc")))
+        Assert.Equal("SlNo", CType(f.ClassesDataGridView.DataSource, DataTable).Columns(0).ColumnName)
+        f.GenderRadioButton.Checked = True
+        File.Delete(AppFile("Strength.doc"))
+        f.PrintButton.PerformClick()
+        Assert.Contains("GIRLS", File.ReadAllText(AppFile("Strength.doc")))
+    End Sub
+
+    <Fact>
+    Public Sub StudyCertificateGivesTheAdmissionClassThenThePresentOne()
+        Dim f As Study = OpenFromMenu(Of Study)(School(), "Certificates", "Study Certificate")
+        Sql("update Adm_StudentClasses set yea='II' where admin_no1='1'").ExecuteNonQuery()
+        f.txtadmin.Text = "1"
+        Raise(f.txtadmin, "OnLeave")
+        f.Butprint.PerformClick()
+        Assert.Equal("I-II", Scalar("select JoinClass & '-' & PresentClass from Study"))
+    End Sub
+
+    <Fact>
+    Public Sub CertificatesFindTheFatherOfATypedAdmissionNumber()
+        Dim menu As MainMenuForm = School()
+        Dim f As Study = OpenFromMenu(Of Study)(menu, "Certificates", "Study Certificate")
+        Picking("1", "I", Sub() f.PickButton.PerformClick())
+        f.ButClear.PerformClick()
+        f.txtadmin.Text = "3"
+        Raise(f.txtadmin, "OnLeave")
+        Assert.Equal("Mohan Das", f.txtparent.Text)
+        PromotionClass.InsertCompletedStudents(New List(Of StudentAdminClass_Properties) From {New StudentAdminClass_Properties With {.admin_no1 = "4", .status = "C"}})
+        Dim t As TC = OpenFromMenu(Of TC)(menu, "Certificates", "Transfer Certificate")
+        t.txtadmin.Text = "4"
+        Raise(t.txtadmin, "OnLeave")
+        Assert.Equal("Ajit Singh", t.txtparent.Text)
+    End Sub
+
+    <Fact>
+    Public Sub SettingsOfferTheComingAcademicYear()
+        Dim f As frmschoolname = OpenFromMenu(Of frmschoolname)(StartAsAdmin(), "Setup", "Settings")
+        Dim coming As String = Today.Year + 1 & "-" & Format((Today.Year + 2) Mod 100, "00")
+        f.TabControl1.SelectedTab = f.TabPage4
+        f.txtacdyr.Text = coming
+        f.Button7.PerformClick()
+        Assert.Equal(1L, Convert.ToInt64(Scalar("select count(*) from ACADEMIC where ACADEMIC=?", coming)))
+    End Sub
+
+    <Fact>
+    Public Sub StudentPerformanceShowsAbsencesAndMarksEnteredThroughTheProgram()
+        Dim menu As MainMenuForm = School()
+        Admit("101", "Kiran", "Male", "I", "A", New Date(2019, 3, 3), "Hindu", "OC", "Suresh")
+        Dim entered As Boolean
+        Dim day As DataTable = AttendanceClass.GetStudents(New Date(2026, 6, 2), "I", "A", acadamicyear, "English", entered)
+        day.Select("admin_no1='101'")(0)("AM") = "N"
+        AttendanceClass.InsertGroupData(day)
+        Dim marks As New DataTable
+        marks.Columns.Add("admin_no") : marks.Columns.Add("marks")
+        marks.Rows.Add(StudentAdminClass.GetAdminNoByAdmNo("101"), 64)
+        MarksClass.InsertExam(New MarksClass_Properties With {.acyear = acadamicyear, .cls = "I", .sec = "A", .subject = "Maths", .medium = "English", .examdt = New Date(2026, 7, 1), .examtype = "Unit 1", .maxmarks = 100}, marks)
+        Dim f As frmStufeeTransView = OpenFromMenu(Of frmStufeeTransView)(menu, "Admissions", "Student Performance")
+        f.txtadmin.Text = "101"
+        Raise(f.txtadmin, "OnLeave")
+        f.CheckBox2.Checked = True : f.CheckBox3.Checked = True
+        f.Button4.PerformClick()
+        Assert.Equal("0.5", f.ListView1.Items.Cast(Of ListViewItem)().First(Function(i) i.Text = "JUNE/26").SubItems(3).Text)
+        Assert.Equal("64", f.ListView2.Items(0).SubItems(3).Text)
     End Sub
 
     <Fact>
