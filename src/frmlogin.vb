@@ -39,6 +39,8 @@ Public Class frmlogin
         P_user = m_LoginUser
         acadamicyear = cmbAcademicYear.Text
         P_FeeEntry = dr("feeentry").ToString() : P_FeeDelete = dr("feedelete").ToString()
+        ' The login table keeps no right of its own for concessions: fee entry grants it.
+        P_FeeConcessionEntry = P_FeeEntry
         P_MarksEntry = dr("marksentry").ToString() : P_MarksEdit = dr("marksmodify").ToString() : P_MarksDelete = dr("marksdelete").ToString()
         P_AttnEntry = dr("attnentry").ToString() : P_AttnDelete = dr("attndelete").ToString()
         P_StoresEntry = dr("storesentry").ToString() : P_StoresEdit = dr("storesmodify").ToString() : P_StoresDelete = dr("storesdelete").ToString()
