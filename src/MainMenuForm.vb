@@ -43,6 +43,8 @@ Public Class MainMenuForm
                 "Exam-wise Progress Cards", New EventHandler(AddressOf ExamWiseProgressCardsItem_Click))
         AddMenu("Fees", "Class Fee Instalments", New EventHandler(AddressOf ClassFeeItem_Click), "Fee Modify", GetType(frmFeemodify))
         AddMenu("Transport", "Student Transport Month", New EventHandler(AddressOf TransportMonthItem_Click))
+        AddMenu("Fees", "Fee Heads", GetType(FeeMasterForm), "Class Fee Structure", GetType(frmClassFeeMaster), "Concessions", GetType(ConcessionsForm), "Extra Fees", GetType(ExtraFeeForm))
+        AddMenu("Transport", "Student Transport", GetType(TransportFeeForm))
         AddMenu("Setup", "Background", GetType(Form1))
         Dim ExitItem As New ToolStripMenuItem("Exit")
         AddHandler ExitItem.Click, AddressOf ExitItem_Click
