@@ -19,6 +19,7 @@ Public Class MainMenuForm
                 "Daily Collection", GetType(FeeDailyTransForm), "Class Wise Dues", GetType(ClassWiseStudentDuesForm), "Consolidated Fee", GetType(ConsolidatedFeeForm), _
                 "Fee Report", GetType(frmFeeReport), "Fee Due Slips", GetType(frmFeeDueSlip))
         AddMenu("Fees", "Fee Collection", GetType(FeeCollectionForm))
+        AddMenu("Fees", "Fee Heads", GetType(FeeMasterForm), "Class Fee Structure", GetType(frmClassFeeMaster), "Concessions", GetType(ConcessionsForm), "Extra Fees", GetType(ExtraFeeForm))
         AddMenu("Attendance", "Attendance Entry", GetType(frmAttendance), "Attendance By Class", GetType(AttendanceByClassForm), _
                 "Attendance By Student", GetType(AttendanceByStudentForm), "Today Absents", GetType(TodayAbsentsForm), _
                 "Attendance Between Dates", GetType(frmAttendanceView), "Holidays List", GetType(frmCalander))
@@ -36,6 +37,7 @@ Public Class MainMenuForm
                 "Attendance By Employee", GetType(EmployeeAttendanceByIdForm), "Attendance Report", GetType(EmployeeAttendanceReportForm), _
                 "Employee Holidays", GetType(EmployeeHolidaysForm), "Salaries", GetType(EmployeeSalaryForm))
         AddMenu("Transport", "Routes", GetType(RouteMasterForm), "Points", GetType(PointMasterForm))
+        AddMenu("Transport", "Student Transport", GetType(TransportFeeForm))
         AddMenu("Reports", "Report Viewer", New EventHandler(AddressOf ReportViewerItem_Click))
         ' Forms whose opener is lost: an entry that must fill the form's fields first names its handler.
         AddMenu("Marks", "Marks Graph", New EventHandler(AddressOf MarksGraphItem_Click), "Book Master", GetType(MarksEntry))
@@ -43,8 +45,6 @@ Public Class MainMenuForm
                 "Exam-wise Progress Cards", New EventHandler(AddressOf ExamWiseProgressCardsItem_Click))
         AddMenu("Fees", "Class Fee Instalments", New EventHandler(AddressOf ClassFeeItem_Click), "Fee Modify", GetType(frmFeemodify))
         AddMenu("Transport", "Student Transport Month", New EventHandler(AddressOf TransportMonthItem_Click))
-        AddMenu("Fees", "Fee Heads", GetType(FeeMasterForm), "Class Fee Structure", GetType(frmClassFeeMaster), "Concessions", GetType(ConcessionsForm), "Extra Fees", GetType(ExtraFeeForm))
-        AddMenu("Transport", "Student Transport", GetType(TransportFeeForm))
         AddMenu("Setup", "Background", GetType(Form1))
         Dim ExitItem As New ToolStripMenuItem("Exit")
         AddHandler ExitItem.Click, AddressOf ExitItem_Click
