@@ -49,7 +49,6 @@ Partial Class ConcessionsForm
         '
         'AdminNoTextBox
         '
-        Me.AdminNoTextBox.Enabled = False
         Me.AdminNoTextBox.Location = New System.Drawing.Point(111, 16)
         Me.AdminNoTextBox.Size = New System.Drawing.Size(90, 22)
         Me.AdminNoTextBox.Name = "AdminNoTextBox"

@@ -31,6 +31,20 @@ Public Class ConcessionsForm
         End If
     End Sub
 
+    Private Sub AdminNoTextBox_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AdminNoTextBox.Leave
+        If AdminNoTextBox.Text = "" Then
+            Exit Sub
+        End If
+        Dim myS As StudentAdminClass_Properties = StudentAdminClass.GetStudentNormalByAdmNo(AdminNoTextBox.Text)
+        If Not myS Is Nothing Then
+            StudentNameTextBox.Text = myS.first_name
+            AdminNoTextBox.Tag = myS.admin_no
+            FillGrid()
+        Else
+            MessageLabel.Text = "Invalid Admission Number"
+        End If
+    End Sub
+
     ''' <summary>
     ''' The student's concessions of the year, open and settled.
     ''' </summary>
