@@ -20,6 +20,7 @@ Public Class MainMenuForm
                 "Daily Collection", GetType(FeeDailyTransForm), "Class Wise Dues", GetType(ClassWiseStudentDuesForm), "Consolidated Fee", GetType(ConsolidatedFeeForm), _
                 "Fee Report", GetType(frmFeeReport), "Fee Due Slips", GetType(frmFeeDueSlip))
         AddMenu("Fees", "Fee Collection", GetType(FeeCollectionForm))
+        AddMenu("Fees", "Fee Heads", GetType(FeeMasterForm), "Class Fee Structure", GetType(frmClassFeeMaster), "Concessions", GetType(ConcessionsForm), "Extra Fees", GetType(ExtraFeeForm))
         AddMenu("Attendance", "Attendance Entry", GetType(frmAttendance), "Attendance By Class", GetType(AttendanceByClassForm), _
                 "Attendance By Student", GetType(AttendanceByStudentForm), "Today Absents", GetType(TodayAbsentsForm), _
                 "Attendance Between Dates", GetType(frmAttendanceView), "Holidays List", GetType(frmCalander))
@@ -37,6 +38,7 @@ Public Class MainMenuForm
                 "Attendance By Employee", GetType(EmployeeAttendanceByIdForm), "Attendance Report", GetType(EmployeeAttendanceReportForm), _
                 "Employee Holidays", GetType(EmployeeHolidaysForm), "Salaries", GetType(EmployeeSalaryForm))
         AddMenu("Transport", "Routes", GetType(RouteMasterForm), "Points", GetType(PointMasterForm))
+        AddMenu("Transport", "Student Transport", GetType(TransportFeeForm))
         AddMenu("Reports", "Report Viewer", New EventHandler(AddressOf ReportViewerItem_Click))
         ' Forms whose opener is lost: an entry that must fill the form's fields first names its handler.
         AddMenu("Marks", "Marks Graph", New EventHandler(AddressOf MarksGraphItem_Click), "Book Master", GetType(MarksEntry))
