@@ -35,4 +35,8 @@ Public Class ClassFeeInstModifyForm
             End If
         End If
     End Sub
+
+    Private Sub CancelButton_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CancelButton.Click
+        Me.Close()
+    End Sub
 End Class

@@ -132,9 +132,8 @@ Public Class ClassWiseStudentDuesForm
                     ' columns.
                     SpaceWidth(i) = CInt(myFeeData.Columns(i).AutoIncrementSeed)
                 Next
-                ' This needs a RollNo column and a row whose RollNo is 'Totals:'. If there is no
-                ' such row, indexing (0) throws.
-                myFeeData.Select("RollNo='Totals:'")(0).Delete()
+                ' The totals row holds 'Totals:' in StudentName.
+                myFeeData.Select("StudentName='Totals:'")(0).Delete()
                 myFeeData.AcceptChanges()
 
                 ' Totals are recomputed from column 2 onward; the first two columns get no total.

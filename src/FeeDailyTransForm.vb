@@ -112,11 +112,10 @@ Public Class FeeDailyTransForm
                 myDailyFees.AcceptChanges()
             End If
 
-            ' These three columns must survive the selection, or the lookup returns Nothing and
-            ' the rename fails.
-            myDailyFees.Columns("AdminNo").ColumnName = "Admin No"
-            myDailyFees.Columns("StudentName").ColumnName = "Student Name"
-            myDailyFees.Columns("ExtraFee").ColumnName = "Extra Fee"
+            ' Only the columns left after the selection are renamed.
+            If myDailyFees.Columns.Contains("AdminNo") Then myDailyFees.Columns("AdminNo").ColumnName = "Admin No"
+            If myDailyFees.Columns.Contains("StudentName") Then myDailyFees.Columns("StudentName").ColumnName = "Student Name"
+            If myDailyFees.Columns.Contains("ExtraFee") Then myDailyFees.Columns("ExtraFee").ColumnName = "Extra Fee"
             If Not LaserPrint Then
 
                 Dim ColumnClmWidths(myDailyFees.Columns.Count - 1) As Integer

@@ -148,7 +148,7 @@ Public Class FeeTransViewForm
             ' This assumes the paid list has a 'Totals:' row; trows(0) fails if it does not.
             trows(0).Delete()
 
-            DataTablePrint.Col_Total(2)
+            DataTablePrint.Col_Total(3)
 
             Dim SubTitles() As String = New String() {"Student: " & StudentName & " - " & AdminNoTextBox.Text}
             DataTablePrint.FilePrint(myFeeDetails.Tables("FeeTransactions"), SchoolInfo.SchoolName, printingColumnsWidth, DataTablePrint.Align.Left, "Student Fee Paid List", SubTitles, 60, 2, 2, 1, 1, Microsoft.VisualBasic.ChrW(45), False, "")

@@ -209,7 +209,7 @@ Public Class Fee_TransactionClass
                 MyCmd.ExecuteNonQuery()
             End If
             If aIds <> String.Empty Then
-                MyCmd = New OleDbCommand("Delete from Vouchers where transNo in (" & aIds & ")", MyConn, Mytrans)
+                MyCmd = New OleDbCommand("Delete from Vouchers where transNo in (" & aIds & ") and transType='Receipt'", MyConn, Mytrans)
                 MyCmd.ExecuteNonQuery()
             End If
             If transIds <> String.Empty Then
@@ -1341,17 +1341,18 @@ Public Class Fee_TransactionClass
 
                     dr = rFees.Select("feeId=" & fee.Id & " and classfor='" & Cls & "'")
                     If dr.Length > 0 Then
-                        ' Students with concession rows are counted separately and charged at the
-                        ' concession table's amount. That figure is added to the regular one.
+                        ' Students with concession rows are charged their own instalments, already
+                        ' summed over them, when any such student is active. That figure is added to
+                        ' the regular one.
                         MyCommand = New OleDbCommand("Select count(*) from Adm_CurrentStudent where yea=@yea and Status='A' and admin_no in (select adminNo from Adm_ClassFee_Concession group by adminNo)", MyConn)
                         MyCommand.Parameters.AddWithValue("@yea", Cls)
                         c = MyCommand.ExecuteScalar
                         If Not c Is Nothing Then
                             If Not Convert.ToInt32(c) = 0 Then
                                 If Not IsDBNull(tr1.Item("ToBeReceivedFees")) Then
-                                    tr1.Item("ToBeReceivedFees") = Val(tr1.Item("ToBeReceivedFees")) + (dr(0).Item("Fees") * Convert.ToInt32(c))
+                                    tr1.Item("ToBeReceivedFees") = Val(tr1.Item("ToBeReceivedFees")) + dr(0).Item("Fees")
                                 Else
-                                    tr1.Item("ToBeReceivedFees") = dr(0).Item("Fees") * Convert.ToInt32(c)
+                                    tr1.Item("ToBeReceivedFees") = dr(0).Item("Fees")
                                 End If
                             End If
                         End If

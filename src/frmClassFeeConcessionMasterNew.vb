@@ -227,7 +227,7 @@ Public Class frmClassFeeConcessionMasterNew
     Private Sub ButReSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveButton.Click
         If ClassComboBox.Text = "" Then
             MessageLabel.Text = "Class is required."
-        ElseIf AdminNoTextBox.Tag.ToString = String.Empty Then
+        ElseIf CStr(AdminNoTextBox.Tag) = String.Empty Then
             MessageLabel.Text = "Student Name required."
         ElseIf MediumComboBox.Text = "" Then
             MessageLabel.Text = "Medium is required."

@@ -347,6 +347,7 @@ a:
         Items_Add_Query("select cls from cls", cmbclass, 0, ControlNameAddEnum.ComboBox, 1)
         Items_Add_Query("select grp from grp", cmbgrp, 0, ControlNameAddEnum.ComboBox, 1)
         Items_Add_Query("select medium from medium", cmbmedium, 0, ControlNameAddEnum.ComboBox, 1)
+        Items_Add_Query("select ACADEMIC from ACADEMIC", cmbacademicyear, 0, ControlNameAddEnum.ComboBox, 1)
         cmbacademicyear.Text = acadamicyear
     End Sub
 

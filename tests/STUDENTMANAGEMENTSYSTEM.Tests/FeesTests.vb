@@ -118,10 +118,10 @@ Public Class FeesTests
         Return menu
     End Function
 
-    ''' <summary>S2's own fee structure through frmClassFeeConcessionMasterNew: Tuition by quarter, 2400 a year.</summary>
-    Private Function StudentStructure(ByVal menu As MainMenuForm) As frmClassFeeConcessionMasterNew
+    ''' <summary>S2's (or the given student's) own fee structure through frmClassFeeConcessionMasterNew: Tuition by quarter, 2400 a year.</summary>
+    Private Function StudentStructure(ByVal menu As MainMenuForm, Optional ByVal admNo As String = "S2") As frmClassFeeConcessionMasterNew
         Dim f As frmClassFeeConcessionMasterNew = OpenFromMenu(Of frmClassFeeConcessionMasterNew)(menu, "Fees", "Student Fee Structure")
-        f.AdminNoTextBox.Text = "S2"
+        f.AdminNoTextBox.Text = admNo
         Raise(f.AdminNoTextBox, "OnLeave")
         CType(f.FeeParticularsDataGridView.DataSource, DataTable).Rows(0)("Tuition") = "Quarter"
         CType(f.FeeParticulars_FeeAnumDataGridView.DataSource, DataTable).Rows(0)("Tuition") = 2400
@@ -397,6 +397,92 @@ Public Class FeesTests
         Assert.NotNull(OpenFromMenu(Of frmFeeReport)(menu, "Fees", "Fee Report"))
         Dim slips As frmFeeDueSlip = OpenFromMenu(Of frmFeeDueSlip)(menu, "Fees", "Fee Due Slips")
         Assert.Equal(Year, slips.cmbacademicyr.Text)
+    End Sub
+
+    ' Plain slips of the fee screens (issue 23, items 1 to 8).
+
+    ''' <summary>Student Receipts of S1 shown, its receipt (1500 after a concession of 100) current.</summary>
+    Private Function StudentReceipts(ByVal menu As MainMenuForm) As FeeTransViewForm
+        Dim f As FeeTransViewForm = OpenFromMenu(Of FeeTransViewForm)(menu, "Fees", "Student Receipts")
+        f.AdminNoTextBox.Text = "S1"
+        Raise(f.AdminNoTextBox, "OnLeave")
+        f.ShowButton.PerformClick()
+        f.FeeDataGridView.CurrentCell = f.FeeDataGridView.Rows(0).Cells(0)
+        Return f
+    End Function
+
+    <Fact>
+    Public Sub StudentReceiptsPrintTotalsTheAmounts()
+        StudentReceipts(WithReceipts()).PrintButton.PerformClick()
+        Dim lines As String() = IO.File.ReadAllLines(AppFile("Report.txt"))
+        ' The totals line stands above the closing rule.
+        Assert.Equal("1500", lines(Array.FindLastIndex(lines, Function(l) l.StartsWith("---")) - 1).Trim())
+    End Sub
+
+    <Fact>
+    Public Sub DeletingAReceiptKeepsOtherVoucherTypes()
+        Dim f As FeeTransViewForm = StudentReceipts(WithReceipts())
+        VouchersClass.Insert(New VouchersClass_Properties With {.TransType = "Payment", .tDate = PayDay, .Debit = LibraryLedger, .Credit = 26, .Amount = 50,
+                             .PaymentMode = "Cash", .BankName = "", .ChqDDNo = "", .ChqDDDate = PayDay, .Narration = "Books"})
+        f.DELETEToolStripMenuItem.PerformClick()
+        Assert.Equal(1, CInt(Scalar("Select count(*) from Vouchers where transType='Payment'")))
+    End Sub
+
+    <Fact>
+    Public Sub DailyCollectionPrintsTheChosenColumns()
+        Dim menu As MainMenuForm = WithReceipts()
+        ColumnsClass.Insert_Modify(New Columns_Properties With {.ReportName = "DailyFeeStatement", .Columns = "AdminNo,StudentName,Amount,"})
+        Dim f As FeeDailyTransForm = OpenFromMenu(Of FeeDailyTransForm)(menu, "Fees", "Daily Collection")
+        f.tDateTimePicker.Value = PayDay
+        f.ShowButton.PerformClick()
+        f.PrintButton.PerformClick()
+        Assert.Contains("Student Name", IO.File.ReadAllText(AppFile("Report.txt")))
+    End Sub
+
+    <Fact>
+    Public Sub ClassWiseDuesPrint()
+        Dim menu As MainMenuForm = WithReceipts()
+        Dim f As ClassWiseStudentDuesForm = OpenFromMenu(Of ClassWiseStudentDuesForm)(menu, "Fees", "Class Wise Dues")
+        f.ClassComboBox.SelectedIndex = f.ClassComboBox.FindStringExact("I-A")
+        f.ToMonthPicker.Value = New Date(2027, 3, 31)
+        f.ShowButton.PerformClick()
+        f.PrintButton.PerformClick()
+        Assert.Contains("Dues Statement", IO.File.ReadAllText(AppFile("Report.txt")))
+    End Sub
+
+    <Fact>
+    Public Sub ConsolidatedFeeCountsEachOwnPlanOnce()
+        Dim menu As MainMenuForm = Setup()
+        StudentStructure(menu).Dispose()
+        StudentStructure(menu, "S1").Dispose()
+        Dim f As ConsolidatedFeeForm = OpenFromMenu(Of ConsolidatedFeeForm)(menu, "Fees", "Consolidated Fee")
+        f.FromMonthPicker.Value = New Date(2026, 4, 1)
+        f.ToMonthPicker.Value = New Date(2027, 3, 1)
+        f.ShowButton.PerformClick()
+        Dim tuition As DataRow = CType(f.FeesDataGridView.DataSource, DataTable).Rows(0)
+        Assert.Equal({"I", "Tuition", "4800"}, {tuition(0), tuition(1), tuition(2).ToString()})
+    End Sub
+
+    <Fact>
+    Public Sub StudentFeeStructureAsksForTheStudent()
+        Dim f As frmClassFeeConcessionMasterNew = OpenFromMenu(Of frmClassFeeConcessionMasterNew)(Setup(), "Fees", "Student Fee Structure")
+        f.ClassComboBox.Text = "I"
+        f.SaveButton.PerformClick()
+        Assert.Equal("Student Name required.", f.MessageLabel.Text)
+    End Sub
+
+    <Fact>
+    Public Sub FeeReportOffersTheLoginYear()
+        Dim f As frmFeeReport = OpenFromMenu(Of frmFeeReport)(StartAsAdmin(), "Fees", "Fee Report")
+        Assert.Equal(Year, f.cmbacademicyear.Text)
+    End Sub
+
+    <Fact>
+    Public Sub InstalmentDateModifyCancels()
+        Dim modify As New ClassFeeInstModifyForm With {.Id = 1, .InstNo = 1, .tDate = PayDay}
+        modify.Show()
+        modify.CancelButton.PerformClick()
+        Assert.True(modify.IsDisposed)
     End Sub
 
 End Class
