@@ -34,8 +34,8 @@ Public Class MainMenuForm
         AddMenu("Transport", "Routes", GetType(RouteMasterForm), "Points", GetType(PointMasterForm))
         AddMenu("Reports", "Report Viewer", GetType(ReportViewerForm))
         ' Forms whose opener is lost: an entry that must fill the form's fields first names its handler.
-        AddMenu("Marks", "Marks Graph", New EventHandler(AddressOf MarksGraphItem_Click), "Book Master", GetType(MarksEntry))
-        AddMenu("Fees", "Class Fee Instalments", New EventHandler(AddressOf ClassFeeItem_Click), "Fee Modify", GetType(frmFeemodify))
+        AddMenu("Marks", "Marks Graph", New EventHandler(AddressOf MarksGraphItem_Click))
+        AddMenu("Fees", "Class Fee Instalments", New EventHandler(AddressOf ClassFeeItem_Click), "Fee Intimation Slips", New EventHandler(AddressOf IntimationSlipsItem_Click))
         AddMenu("Transport", "Student Transport Month", New EventHandler(AddressOf TransportMonthItem_Click))
         AddMenu("Setup", "Background", GetType(Form1))
         Dim ExitItem As New ToolStripMenuItem("Exit")
@@ -97,6 +97,25 @@ Public Class MainMenuForm
             If UCase(Fee.FeeName) = UCase(FeeName) Then Details.FeeId = Fee.Id
         Next
         Details.Show()
+    End Sub
+
+    ''' <summary>Fee dues intimation slips of a class and section between two dates, as a PDF or a Word document (all asked for).</summary>
+    Private Sub IntimationSlipsItem_Click(ByVal sender As Object, ByVal e As EventArgs)
+        Dim ClassName As String = InputBox("Class", Me.Text)
+        Dim Section As String = InputBox("Section", Me.Text)
+        Dim FromDate As Date = CDate(InputBox("Dues from (dd/mm/yyyy)", Me.Text, Today.ToString("dd/MM/yyyy")))
+        Dim ToDate As Date = CDate(InputBox("Dues to (dd/mm/yyyy)", Me.Text, Today.ToString("dd/MM/yyyy")))
+        Dim Header As String = InputBox("Heading", Me.Text, "FEE DUES")
+        Dim Note As String = InputBox("Note", Me.Text)
+        Dim Signature As String = InputBox("Signed", Me.Text, "Principal")
+        Dim Dues As DataTable = Fee_TransactionClass.GetStudentDuesforIntimationSlips({ClassName}, {Section}, FromDate, ToDate, acadamicyear)
+        ' The slips print every column after the four student columns as a fee.
+        Dues.Columns.Remove("Email") : Dues.Columns.Remove("Mobile")
+        If UCase(InputBox("PDF or Word", Me.Text, "PDF")) = "WORD" Then
+            IntimationSlips_WordClass.GenerateSlips(Dues, Header, Note, "", "", Signature)
+        Else
+            IntimationSlips_PDFClass.GenerateSlips(Dues, Header, Note, "", "", Signature)
+        End If
     End Sub
 
     ''' <summary>One month of a picked student's transport, changed in frmFeeTransportModify.</summary>

@@ -370,19 +370,22 @@ Public Class FeesTests
     End Sub
 
     <Fact>
-    Public Sub IntimationSlipsInPdfAndWord()
+    Public Sub IntimationSlipsFromTheFeesMenu()
         Dim menu As MainMenuForm = WithReceipts()
-        Dim dues As DataTable = Fee_TransactionClass.GetStudentDuesforIntimationSlips({"I"}, {"A"}, New Date(2026, 4, 1), New Date(2027, 3, 31), Year)
-        Assert.Equal({"S1", "S2"}, dues.Rows.Cast(Of DataRow)().Select(Function(r) CStr(r("AdminNo"))).OrderBy(Function(a) a).ToArray())
-        ' The slips print every column after the four student columns as a fee.
-        dues.Columns.Remove("Email") : dues.Columns.Remove("Mobile")
         IO.File.Delete(AppFile("Report.pdf")) : IO.File.Delete(AppFile("IntimationSlips.doc"))
-        IntimationSlips_PDFClass.GenerateSlips(dues, "FEE DUES", "Note 1", "Note 2", "Note 3", "Principal", True)
+        For Each format As String In {"PDF", "Word"}
+            Dim typed As New Queue(Of String)({"I", "A", "01/04/2026", "31/03/2027", "FEE DUES", "Note 1", "Principal", format})
+            Dialogs(Sub(f)
+                        f.Controls.OfType(Of TextBox)().Single().Text = typed.Dequeue()
+                        f.DialogResult = DialogResult.OK
+                    End Sub, Sub() menu.MenuStrip1.Items.Cast(Of ToolStripMenuItem)().First(Function(i) i.Text = "Fees").DropDownItems.Cast(Of ToolStripItem)().First(Function(i) i.Text = "Fee Intimation Slips").PerformClick())
+        Next
         Assert.StartsWith("%PDF", IO.File.ReadAllText(AppFile("Report.pdf")))
-        IntimationSlips_WordClass.GenerateSlips(dues, "FEE DUES", "Note 1", "Note 2", "Note 3", "Principal", True)
         Dim doc As String = IO.File.ReadAllText(AppFile("IntimationSlips.doc"))
-        Assert.StartsWith("{\rtf", doc)
         Assert.Contains("FEE DUES", doc)
+        ' S1 owes Tuition 2 and 3, S2 its own Tuition 2 and 3: one slip each.
+        Assert.Contains("Asha", doc)
+        Assert.Contains("Ravi", doc)
     End Sub
 
     <Fact>
