@@ -721,25 +721,52 @@ CREATE TABLE MobileSMS (
     Message MEMO COLLATE NOCASE
 );
 
--- Legacy fee vouchers, read by the old fee forms
+-- Old-style fee screens (Fee Collections, Fee Report, Fee Due Slips, Student Performance): the names
+-- they read, joined to what the program's fee writers store.
+-- Vocher_Trans: the receipts of Fee_TransactionClass.Insert as the old vouchers. Per paid instalment
+-- (fee_transaction; its receipt is the fee_trans_main row of the same student and day that lists
+-- the instalment) a CASH line (Sub_Voch_No 1) and a line under the fee's name (Sub_Voch_No 2), both
+-- with the amount and paycode = the instalment's ID; a receipt's fine likewise under 'Fine', and its
+-- concession as a CASH line less, so a day's CASH lines add up to what was received. Voch_No is
+-- the receipt number and Admin_no the student's admin_no. Read only: receipts are deleted in Fees >
+-- Student Receipts.
+CREATE VIEW Vocher_Trans AS
+SELECT t.ID AS trans_id, m.receiptNo AS Voch_No, m.tDate AS Voch_Dt, v.Sub_Voch_No, t.admin_No AS Admin_no,
+    t.classfor, s.sec AS sectionfor, CASE v.Sub_Voch_No WHEN 1 THEN 'CASH' ELSE f.feename END AS accname,
+    f.feename AS Trans_Type, m.payMode AS Narration, t.academicyear AS acadamicyear, t.amt AS debit, t.amt AS credit,
+    t.ParticularId AS paycode, 1 AS Comp_No
+FROM fee_transaction t
+    INNER JOIN fee_trans_main m ON m.admin_no = t.admin_No AND m.tDate = t.tDate AND ',' || m.particularIds LIKE '%,' || t.ParticularId || ',%'
+    INNER JOIN adm_feemaster f ON f.Id = t.feeId
+    LEFT JOIN Adm_CurrentStudent s ON s.admin_no = t.admin_No
+    CROSS JOIN (SELECT 1 AS Sub_Voch_No UNION ALL SELECT 2) v
+UNION ALL
+SELECT m.ID, m.receiptNo, m.tDate, v.Sub_Voch_No, m.admin_no, s.yea, s.sec, CASE v.Sub_Voch_No WHEN 1 THEN 'CASH' ELSE 'Fine' END,
+    'Fine', m.payMode, m.academicyear, m.fine, m.fine, NULL, 1
+FROM fee_trans_main m
+    LEFT JOIN Adm_CurrentStudent s ON s.admin_no = m.admin_no
+    CROSS JOIN (SELECT 1 AS Sub_Voch_No UNION ALL SELECT 2) v
+WHERE m.fine > 0
+UNION ALL
+SELECT c.Id, m.receiptNo, m.tDate, 1, m.admin_no, s.yea, s.sec, 'CASH', 'Concession', c.remarks, m.academicyear,
+    -c.concessionAmount, -c.concessionAmount, NULL, 1
+FROM Concessions c
+    INNER JOIN fee_trans_main m ON m.admin_no = c.admin_No AND m.receiptNo = c.receiptNo AND m.academicyear = c.academicyear
+    LEFT JOIN Adm_CurrentStudent s ON s.admin_no = m.admin_no
+WHERE c.concessionAmount <> 0;
 
-CREATE TABLE Vocher_Trans (
-    trans_id INTEGER PRIMARY KEY AUTOINCREMENT,
-    Voch_No LONG,
-    Voch_Dt DATETIME,
-    Sub_Voch_No LONG,
-    Admin_no LONG,
-    classfor TEXT COLLATE NOCASE,
-    sectionfor TEXT COLLATE NOCASE,
-    accname TEXT COLLATE NOCASE,
-    Trans_Type TEXT COLLATE NOCASE,
-    Narration TEXT COLLATE NOCASE,
-    acadamicyear TEXT COLLATE NOCASE,
-    debit DOUBLE,
-    credit DOUBLE,
-    paycode LONG,
-    Comp_No LONG
-);
+-- Adm_classfeemaster.feename: the name of the instalment's fee, filled as FeeParticularsClass writes
+-- the row and kept as FeeMasterClass renames the fee.
+CREATE TRIGGER Adm_classfeemaster_feename AFTER INSERT ON Adm_classfeemaster
+BEGIN
+    UPDATE Adm_classfeemaster SET feename = (SELECT feename FROM adm_feemaster WHERE Id = NEW.feeId) WHERE ID = NEW.ID;
+END;
+
+CREATE TRIGGER adm_feemaster_feename AFTER UPDATE OF feename ON adm_feemaster
+BEGIN
+    UPDATE Adm_classfeemaster SET feename = NEW.feename WHERE feeId = NEW.Id;
+END;
+-- End of the old-style fee screens' names.
 
 -- Rows a first start needs. The school row and the grades are entered at the first login.
 

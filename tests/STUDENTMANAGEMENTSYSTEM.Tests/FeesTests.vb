@@ -388,18 +388,47 @@ Public Class FeesTests
         Assert.Contains("Ravi", doc)
     End Sub
 
+    ' The old-style fee screens read the receipts and class fees through the names SMGS.sql joins (issue 23).
+
     <Fact>
-    Public Sub OldStyleFeeFormsRunOnTheSchema()
+    Public Sub FeeCollectionsShowTheReceipts()
         Dim menu As MainMenuForm = WithReceipts()
         Dim view As frmfeeTransView = OpenFromMenu(Of frmfeeTransView)(menu, "Fees", "Fee Collections")
         view.ListBox1.SelectedItem = "Fee Between Dates"
         Raise(view.ListBox1, "OnLeave")
         view.dtfr.Value = New Date(2026, 6, 1) : view.dtto.Value = New Date(2026, 6, 30)
         view.ButSearch.PerformClick()
-        Assert.Equal("0", view.txtt.Text)
-        Assert.NotNull(OpenFromMenu(Of frmFeeReport)(menu, "Fees", "Fee Report"))
-        Dim slips As frmFeeDueSlip = OpenFromMenu(Of frmFeeDueSlip)(menu, "Fees", "Fee Due Slips")
-        Assert.Equal(Year, slips.cmbacademicyr.Text)
+        ' S1's Tuition 1000 and Library 600 less the concession of 100, and S2's 800.
+        Assert.Equal("2300", view.txtt.Text)
+        view.cmbaccounts.SelectedItem = "Tuition"
+        view.ButSearch.PerformClick()
+        Assert.Equal("1800", view.txtt.Text)
+        Assert.Equal(Scalar("Select receiptNo from fee_trans_main where admin_no=" & S1), view.ListView3.Items(0).SubItems(1).Text)
+    End Sub
+
+    <Fact>
+    Public Sub FeeReportShowsWhatIsStillDue()
+        Dim menu As MainMenuForm = WithReceipts()
+        ' The class fees and students of Setup are in group "No".
+        Sql("insert into grp values('No')").ExecuteNonQuery()
+        Dim f As frmFeeReport = OpenFromMenu(Of frmFeeReport)(menu, "Fees", "Fee Report")
+        f.cmbgrp.Text = "No" : f.cmbclass.Text = "I" : f.cmbsec.Text = "A" : f.cmbmedium.Text = "English"
+        f.cmbreptype.Text = "SectionWise Dues"
+        f.dttill.Value = New Date(2026, 12, 31)
+        f.Button1.PerformClick()
+        Dim s1 As DataRow = CType(f.DataGridView1.DataSource, DataTable).Select("AdmNo='S1'")(0)
+        Assert.Equal({1000.0, 0.0, 1000.0}, {CDbl(s1("Tuition")), CDbl(s1("Library")), CDbl(s1("TOTAL"))})
+    End Sub
+
+    <Fact>
+    Public Sub StudentPerformanceListsTheClassFees()
+        Dim menu As MainMenuForm = WithReceipts()
+        Dim f As frmStufeeTransView = OpenFromMenu(Of frmStufeeTransView)(menu, "Admissions", "Student Performance")
+        f.txtadmin.Text = "S1"
+        Raise(f.txtadmin, "OnLeave")
+        f.CheckBox1.Checked = True
+        f.Button4.PerformClick()
+        Assert.Contains("Tuition", f.ListView3.Items.Cast(Of ListViewItem)().Select(Function(i) i.SubItems(2).Text))
     End Sub
 
     ' Plain slips of the fee screens (issue 23, items 1 to 8).
