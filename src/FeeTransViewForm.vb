@@ -58,6 +58,12 @@ Public Class FeeTransViewForm
 
                 Receiptamount = Receiptamount + Convert.ToDouble(row1("Fee"))
             Next
+            ' The receipt's concession is taken off, and its number shown on the total line.
+            Dim Paid As DataRowView = CType(FeeDataGridView.CurrentRow.DataBoundItem, DataRowView)
+            If Paid("Concession") <> 0 Then
+                newtb.Rows.Add("", "Concession", -Paid("Concession"))
+                Receiptamount -= Paid("Concession")
+            End If
             fdRow = myFeeDetails.Tables("FeeDueVouchers").Select("tDate='" & FeeDataGridView.CurrentRow.Cells(1).Value & "'")
             If fdRow.Length > 0 Then
                 ' A credit of 26 marks the voucher as a due, which is taken off the total; any
@@ -81,6 +87,7 @@ Public Class FeeTransViewForm
             End If
 
             Dim prow As DataRow = newtb.NewRow
+            prow("MonthName") = "Receipt " & Paid("ReceiptNo")
             prow("Particulars") = "Total:"
             prow("Fee") = Receiptamount
             newtb.Rows.Add(prow)
@@ -197,6 +204,11 @@ Public Class FeeTransViewForm
             newtb.Rows.Add(ncolumn)
             Receipt += FeeDataGridView.CurrentRow.Cells(4).Value
         End If
+        Dim Paid As DataRowView = CType(FeeDataGridView.CurrentRow.DataBoundItem, DataRowView)
+        If Paid("Concession") <> 0 Then
+            newtb.Rows.Add("Concession", "", -Paid("Concession"))
+            Receipt -= Paid("Concession")
+        End If
 
         ' This blank row separates the items from the totals, and its Fee stays null.
         Dim nvacantrow As DataRow = newtb.NewRow
@@ -248,10 +260,11 @@ Public Class FeeTransViewForm
         printingColumnsWidth(2) = 10
 
         'Subtitles
-        Dim SubTitles(2) As String
+        Dim SubTitles(3) As String
         SubTitles(0) = "Student: " & StudentName & " - " & AdminNoTextBox.Text
         SubTitles(1) = "Class: " & ClassSec
         SubTitles(2) = "Date: " & Convert.ToDateTime(FeeDataGridView.CurrentRow.Cells(1).Value).ToString("dd/MMM/yyyy")
+        SubTitles(3) = "Receipt No: " & Paid("ReceiptNo")
 
 
         ' DataTablePrint keeps its column totals in shared state. Clearing them keeps the total

@@ -207,18 +207,23 @@ Public Class FeesTests
         Assert.Equal(dd & "-101", Fee_TransactionClass.GetMaxReceiptNo(Year))
     End Sub
 
-    <Fact>
-    Public Sub StudentReceiptsShowLinesAndDelete()
-        Dim menu As MainMenuForm = WithReceipts()
+    ''' <summary>Student Receipts of S1 shown, its receipt (1500 after a concession of 100) current.</summary>
+    Private Function StudentReceipts(ByVal menu As MainMenuForm) As FeeTransViewForm
         Dim f As FeeTransViewForm = OpenFromMenu(Of FeeTransViewForm)(menu, "Fees", "Student Receipts")
         f.AdminNoTextBox.Text = "S1"
         Raise(f.AdminNoTextBox, "OnLeave")
         f.ShowButton.PerformClick()
+        f.FeeDataGridView.CurrentCell = f.FeeDataGridView.Rows(0).Cells(0)
+        Return f
+    End Function
+
+    <Fact>
+    Public Sub StudentReceiptsShowLinesAndDelete()
+        Dim f As FeeTransViewForm = StudentReceipts(WithReceipts())
         Dim receipts As DataTable = CType(f.FeeDataGridView.DataSource, DataSet).Tables("FeeTransactions")
         Assert.Equal(2, receipts.Rows.Count)
         Assert.Equal(1500.0, CDbl(receipts.Rows(0)("Amount")))
         Assert.Equal(100.0, CDbl(receipts.Rows(0)("Concession")))
-        f.FeeDataGridView.CurrentCell = f.FeeDataGridView.Rows(0).Cells(0)
         ' Details: the lines of the receipt.
         Dim lines As DataTable = Nothing
         WhenShown(Function(x) TypeOf x Is FeeTransViewDetailsForm, Sub(x)
@@ -226,13 +231,16 @@ Public Class FeesTests
                                                                          x.Close()
                                                                      End Sub)
         GetType(GridFix.EntryGrid).GetMethod("OnCellContentClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f.FeeDataGridView, {New DataGridViewCellEventArgs(3, 0)})
-        Assert.Equal({"Tuition 1000", "Library 600", "Total: 1600"}, lines.Rows.Cast(Of DataRow)().Select(Function(r) r("Particulars") & " " & r("Fee")).ToArray())
+        Assert.Equal({"Tuition 1000", "Library 600", "Concession -100", "Total: 1500"}, lines.Rows.Cast(Of DataRow)().Select(Function(r) r("Particulars") & " " & r("Fee")).ToArray())
+        Dim no As String = CStr(Scalar("Select receiptNo from fee_trans_main where admin_no=" & S1))
+        Assert.Equal("Receipt " & no, lines.Rows(3)("MonthName"))
         ' Reprint: the receipt goes to Report.txt and the printer.
         Assert.Same(f.ContextMenuStrip1, f.FeeDataGridView.ContextMenuStrip)
         f.PRINTToolStripMenuItem.PerformClick()
         Dim printed As String = IO.File.ReadAllText(AppFile("Report.txt"))
         Assert.Contains("Fee Receipt", printed)
-        Assert.Contains("Receipt Amount", printed)
+        Assert.Matches("Receipt Amount +1500", printed)
+        Assert.Contains("Receipt No: " & no, printed)
         f.DELETEToolStripMenuItem.PerformClick()
         Assert.Equal(0, CInt(Scalar("Select count(*) from fee_trans_main where admin_no=" & S1)))
         Assert.Equal(0, CInt(Scalar("Select count(*) from fee_transaction where admin_No=" & S1)))
@@ -432,16 +440,6 @@ Public Class FeesTests
     End Sub
 
     ' Plain slips of the fee screens (issue 23, items 1 to 8).
-
-    ''' <summary>Student Receipts of S1 shown, its receipt (1500 after a concession of 100) current.</summary>
-    Private Function StudentReceipts(ByVal menu As MainMenuForm) As FeeTransViewForm
-        Dim f As FeeTransViewForm = OpenFromMenu(Of FeeTransViewForm)(menu, "Fees", "Student Receipts")
-        f.AdminNoTextBox.Text = "S1"
-        Raise(f.AdminNoTextBox, "OnLeave")
-        f.ShowButton.PerformClick()
-        f.FeeDataGridView.CurrentCell = f.FeeDataGridView.Rows(0).Cells(0)
-        Return f
-    End Function
 
     <Fact>
     Public Sub StudentReceiptsPrintTotalsTheAmounts()
