@@ -728,10 +728,10 @@ CREATE TABLE MobileSMS (
 -- the instalment) a CASH line (Sub_Voch_No 1) and a line under the fee's name (Sub_Voch_No 2), both
 -- with the amount and paycode = the instalment's ID; a receipt's fine likewise under 'Fine', and its
 -- concession as a CASH line less, so a day's CASH lines add up to what was received. Voch_No is
--- the receipt number and Admin_no the student's admin_no. Read only: receipts are deleted in Fees >
--- Student Receipts.
+-- the receipt number, Admin_no the student's admin_no and trans_id, shown as INST.NO, the
+-- instalment number. Read only: receipts are deleted in Fees > Student Receipts.
 CREATE VIEW Vocher_Trans AS
-SELECT t.ID AS trans_id, m.receiptNo AS Voch_No, m.tDate AS Voch_Dt, v.Sub_Voch_No, t.admin_No AS Admin_no,
+SELECT t.instno AS trans_id, m.receiptNo AS Voch_No, m.tDate AS Voch_Dt, v.Sub_Voch_No, t.admin_No AS Admin_no,
     t.classfor, s.sec AS sectionfor, CASE v.Sub_Voch_No WHEN 1 THEN 'CASH' ELSE f.feename END AS accname,
     f.feename AS Trans_Type, m.payMode AS Narration, t.academicyear AS acadamicyear, t.amt AS debit, t.amt AS credit,
     t.ParticularId AS paycode, 1 AS Comp_No
@@ -741,14 +741,14 @@ FROM fee_transaction t
     LEFT JOIN Adm_CurrentStudent s ON s.admin_no = t.admin_No
     CROSS JOIN (SELECT 1 AS Sub_Voch_No UNION ALL SELECT 2) v
 UNION ALL
-SELECT m.ID, m.receiptNo, m.tDate, v.Sub_Voch_No, m.admin_no, s.yea, s.sec, CASE v.Sub_Voch_No WHEN 1 THEN 'CASH' ELSE 'Fine' END,
+SELECT NULL, m.receiptNo, m.tDate, v.Sub_Voch_No, m.admin_no, s.yea, s.sec, CASE v.Sub_Voch_No WHEN 1 THEN 'CASH' ELSE 'Fine' END,
     'Fine', m.payMode, m.academicyear, m.fine, m.fine, NULL, 1
 FROM fee_trans_main m
     LEFT JOIN Adm_CurrentStudent s ON s.admin_no = m.admin_no
     CROSS JOIN (SELECT 1 AS Sub_Voch_No UNION ALL SELECT 2) v
 WHERE m.fine > 0
 UNION ALL
-SELECT c.Id, m.receiptNo, m.tDate, 1, m.admin_no, s.yea, s.sec, 'CASH', 'Concession', c.remarks, m.academicyear,
+SELECT NULL, m.receiptNo, m.tDate, 1, m.admin_no, s.yea, s.sec, 'CASH', 'Concession', c.remarks, m.academicyear,
     -c.concessionAmount, -c.concessionAmount, NULL, 1
 FROM Concessions c
     INNER JOIN fee_trans_main m ON m.admin_no = c.admin_No AND m.receiptNo = c.receiptNo AND m.academicyear = c.academicyear
