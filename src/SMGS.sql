@@ -756,10 +756,10 @@ FROM Concessions c
 WHERE c.concessionAmount <> 0;
 
 -- Adm_classfeemaster.feename: the name of the instalment's fee, filled as FeeParticularsClass writes
--- the row and kept as FeeMasterClass renames the fee.
+-- the row without it, and kept as FeeMasterClass renames the fee.
 CREATE TRIGGER Adm_classfeemaster_feename AFTER INSERT ON Adm_classfeemaster
 BEGIN
-    UPDATE Adm_classfeemaster SET feename = (SELECT feename FROM adm_feemaster WHERE Id = NEW.feeId) WHERE ID = NEW.ID;
+    UPDATE Adm_classfeemaster SET feename = (SELECT feename FROM adm_feemaster WHERE Id = NEW.feeId) WHERE ID = NEW.ID AND feename IS NULL;
 END;
 
 CREATE TRIGGER adm_feemaster_feename AFTER UPDATE OF feename ON adm_feemaster

@@ -19,6 +19,9 @@ Module TestSupport
         File.Delete(AppFile("LInfo.xml"))
         File.WriteAllText(AppFile("Settings.xml"), "<NewDataSet><Data><FirstLogin>" & FirstLogin & "</FirstLogin></Data></NewDataSet>")
         m_LoginUser = Nothing
+        ' As on a new start: the text reports' totalled and decimal columns are shared by all reports.
+        DataTablePrint.m_Col_Totals.Clear()
+        CType(GetType(DataTablePrint).GetField("m_Col_Decimals", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing), SortedList).Clear()
     End Sub
 
     ''' <summary>The licence form's Trial button; gives the login form it opens.</summary>
