@@ -18,23 +18,29 @@ Public Class MainMenuForm
                 "Fee Settings", GetType(FeeSettingsForm), "Student Receipts", GetType(FeeTransViewForm), "Fee Collections", GetType(frmFeeTransView), _
                 "Daily Collection", GetType(FeeDailyTransForm), "Class Wise Dues", GetType(ClassWiseStudentDuesForm), "Consolidated Fee", GetType(ConsolidatedFeeForm), _
                 "Fee Report", GetType(frmFeeReport), "Fee Due Slips", GetType(frmFeeDueSlip))
+        AddMenu("Fees", "Fee Collection", GetType(FeeCollectionForm))
         AddMenu("Attendance", "Attendance Entry", GetType(frmAttendance), "Attendance By Class", GetType(AttendanceByClassForm), _
                 "Attendance By Student", GetType(AttendanceByStudentForm), "Today Absents", GetType(TodayAbsentsForm), _
                 "Attendance Between Dates", GetType(frmAttendanceView), "Holidays List", GetType(frmCalander))
+        AddMenu("Attendance", "Absents Between Dates", GetType(AbsentsBetweenDatesForm))
         AddMenu("Marks", "Marks View", GetType(MarksEntryViewForm), "Marks Grades", GetType(MarksGradesForm), "Progress Cards", GetType(MarksProgressCardForm), _
                 "Exam Entry", GetType(frmExamEntry), "Marks Entry", GetType(frmMarksEntry), "Progress Reports", GetType(frmProgressView))
         AddMenu("SMS / E-mail", "SMS Templates", GetType(MobileSMSSettingsForm), "E-mail Accounts", GetType(EmailSettingsForm), "SMS Sent List", GetType(AbsentsSMSSentListForm))
         AddMenu("Stores", "Units", GetType(UnitsForm), "Item Groups", GetType(ItemGroupsForm), "Items", GetType(ItemMasterForm), "Suppliers", GetType(SupplierMasterForm), _
                 "Purchase", GetType(PurchaseForm), "Purchase Reports", GetType(PurchaseReportsForm), "Stores Issue", GetType(StoresForm))
+        AddMenu("Stores", "Stores By Date", New EventHandler(AddressOf StoresReportItem_Click), "Stores Summary", New EventHandler(AddressOf StoresReportItem_Click), _
+                "Stores By Bill", New EventHandler(AddressOf StoresReportItem_Click), "Stores Stock", New EventHandler(AddressOf StoresReportItem_Click))
         AddMenu("Accounts", "Over Heads", GetType(OverHeadsForm), "Heads", GetType(HeadsForm), "Sub Heads", GetType(SubHeadsForm), "Receipt", GetType(ReceiptForm), _
                 "Payment", GetType(PaymentForm), "Journal", GetType(JVForm), "Contra", GetType(ContraForm), "Day Book", GetType(DayBookForm), "Ledger", GetType(LedgerForm))
         AddMenu("Payroll", "Employees", GetType(EmployeeEntryForm), "Employee Attendance", GetType(EmployeeAttendanceForm), _
                 "Attendance By Employee", GetType(EmployeeAttendanceByIdForm), "Attendance Report", GetType(EmployeeAttendanceReportForm), _
                 "Employee Holidays", GetType(EmployeeHolidaysForm), "Salaries", GetType(EmployeeSalaryForm))
         AddMenu("Transport", "Routes", GetType(RouteMasterForm), "Points", GetType(PointMasterForm))
-        AddMenu("Reports", "Report Viewer", GetType(ReportViewerForm))
+        AddMenu("Reports", "Report Viewer", New EventHandler(AddressOf ReportViewerItem_Click))
         ' Forms whose opener is lost: an entry that must fill the form's fields first names its handler.
         AddMenu("Marks", "Marks Graph", New EventHandler(AddressOf MarksGraphItem_Click))
+        AddMenu("Marks", "Sections Average Graph", New EventHandler(AddressOf SectionsAverageItem_Click), "Exams Average Graph", New EventHandler(AddressOf ExamsAverageItem_Click), _
+                "Exam-wise Progress Cards", New EventHandler(AddressOf ExamWiseProgressCardsItem_Click))
         AddMenu("Fees", "Class Fee Instalments", New EventHandler(AddressOf ClassFeeItem_Click), "Fee Intimation Slips", New EventHandler(AddressOf IntimationSlipsItem_Click))
         AddMenu("Transport", "Student Transport Month", New EventHandler(AddressOf TransportMonthItem_Click))
         AddMenu("Setup", "Background", GetType(Form1))
@@ -87,6 +93,43 @@ Public Class MainMenuForm
         Graph.Show()
     End Sub
 
+    ''' <summary>Each section's average in each subject of one exam of a class, as bars (class, medium and exam asked for).</summary>
+    Private Sub SectionsAverageItem_Click(ByVal sender As Object, ByVal e As EventArgs)
+        Dim ClassName As String = InputBox("Class", Me.Text), Medium As String = InputBox("Medium", Me.Text), ExamName As String = InputBox("Exam", Me.Text)
+        Dim Sections As String = Join((From s As DataRow In ClsClass.GetSections().Tables(0).Rows Select CStr(s("SEC"))).ToArray(), ",")
+        For Each Exam As DataRow In ExamNamesClass.ExamNamesByClass(ClassName, Medium).Rows
+            If UCase(Exam("examName")) = UCase(ExamName) Then
+                Dim Graph As New MarksGraphForm
+                Graph._GraphType = GraphType.SectionAverage
+                Graph.StudentExams = MarksClass.ClassSectionsAverage_Report(Medium, ClassName, CInt(Exam("id")), True, SubjectIds(Medium, ClassName), Sections)
+                Graph.Show()
+            End If
+        Next
+    End Sub
+
+    ''' <summary>A section's average in each subject of each exam of its class, as bars (class, medium and section asked for).</summary>
+    Private Sub ExamsAverageItem_Click(ByVal sender As Object, ByVal e As EventArgs)
+        Dim ClassName As String = InputBox("Class", Me.Text), Medium As String = InputBox("Medium", Me.Text), Section As String = InputBox("Section", Me.Text)
+        Dim Graph As New MarksGraphForm
+        Graph._GraphType = GraphType.ExamsAverage
+        Graph.StudentExams = MarksClass.ExamWiseAverage_Report(Medium, ClassName, Section, True, SubjectIds(Medium, ClassName), ExamIds(ClassName, Medium))
+        Graph.Show()
+    End Sub
+
+    ''' <summary>A card per student of a section with the marks of every exam of the class, printed (a PDF with the Window print type); class, medium and section asked for.</summary>
+    Private Sub ExamWiseProgressCardsItem_Click(ByVal sender As Object, ByVal e As EventArgs)
+        Dim ClassName As String = InputBox("Class", Me.Text), Medium As String = InputBox("Medium", Me.Text), Section As String = InputBox("Section", Me.Text)
+        MarksClass.ExamWiseAllStudentsAverage_Report(Medium, ClassName, "'" & Section & "'", ExamIds(ClassName, Medium), "Rank", True, SubjectIds(Medium, ClassName), True, ReportType.Both)
+    End Sub
+
+    Private Function SubjectIds(ByVal Medium As String, ByVal ClassName As String) As String
+        Return Join((From s As DataRow In SubjectListClass.GetSubjectsByClass(Medium, ClassName).Rows Select CStr(s("ID"))).ToArray(), ",")
+    End Function
+
+    Private Function ExamIds(ByVal ClassName As String, ByVal Medium As String) As String
+        Return Join((From x As DataRow In ExamNamesClass.ExamNamesByClass(ClassName, Medium).Rows Select CStr(x("id"))).ToArray(), ",")
+    End Function
+
     ''' <summary>The instalments of one fee of a class (class, medium and fee name asked for).</summary>
     Private Sub ClassFeeItem_Click(ByVal sender As Object, ByVal e As EventArgs)
         Dim Details As New frmClassFeeDetails
@@ -118,6 +161,29 @@ Public Class MainMenuForm
         End If
     End Sub
 
+    ''' <summary>A stores report of StoreUsageClass: sale account (item group for the stock; All for every one) and dates asked for.</summary>
+    Private Sub StoresReportItem_Click(ByVal sender As Object, ByVal e As EventArgs)
+        Dim Report As String = CType(sender, ToolStripMenuItem).Text
+        Dim Name As String = InputBox(If(Report = "Stores Stock", "Item Group", "Sale Account"), Me.Text, "All")
+        Dim FromText As String = InputBox("From Date", Me.Text, Today.ToShortDateString())
+        Dim ToText As String = InputBox("To Date", Me.Text, Today.ToShortDateString())
+        If Not IsDate(FromText) OrElse Not IsDate(ToText) Then Exit Sub
+        Dim Id As Integer = -1
+        If Report = "Stores Stock" Then
+            For Each Group As Item_GroupsClass_Properties In Item_GroupsClass.GetGroupsList()
+                If UCase(Group.GroupName) = UCase(Name) Then Id = Group.GroupID
+            Next
+            StoreUsageClass.StoresStock(Id, Name, CDate(FromText), CDate(ToText), StatusLabel, StatusProgressBar)
+            Exit Sub
+        End If
+        For Each Account As SubHeads_Properties In SubHeadsClass.GetSubHeadsListByOverHead(30)
+            If UCase(Account.SHName) = UCase(Name) Then Id = Account.SHNo
+        Next
+        If Report = "Stores By Date" Then StoreUsageClass.StoresDateWiseItem(Id, Name, CDate(FromText), CDate(ToText), StatusLabel, StatusProgressBar)
+        If Report = "Stores Summary" Then StoreUsageClass.StoresSummary(Id, Name, CDate(FromText), CDate(ToText), StatusLabel, StatusProgressBar)
+        If Report = "Stores By Bill" Then StoreUsageClass.StoresBook(Id, Name, CDate(FromText), CDate(ToText), StatusLabel, StatusProgressBar)
+    End Sub
+
     ''' <summary>One month of a picked student's transport, changed in frmFeeTransportModify.</summary>
     Private Sub TransportMonthItem_Click(ByVal sender As Object, ByVal e As EventArgs)
         Dim Student As New ListViewItem
@@ -136,6 +202,13 @@ Public Class MainMenuForm
                 Modify.Show()
             End If
         Next
+    End Sub
+
+    ''' <summary>The last report written (Report.txt), which the viewer loads; before any report there is none to show.</summary>
+    Private Sub ReportViewerItem_Click(ByVal sender As Object, ByVal e As EventArgs)
+        If Not IO.File.Exists(Application.StartupPath + "\Report.txt") Then MessageBox.Show("No report has been made yet") : Exit Sub
+        Dim Viewer As New ReportViewerForm
+        Viewer.Show()
     End Sub
 
     Private Sub ExitItem_Click(ByVal sender As Object, ByVal e As EventArgs)
