@@ -118,10 +118,10 @@ Public Class FeesTests
         Return menu
     End Function
 
-    ''' <summary>S2's own fee structure through frmClassFeeConcessionMasterNew: Tuition by quarter, 2400 a year.</summary>
-    Private Function StudentStructure(ByVal menu As MainMenuForm) As frmClassFeeConcessionMasterNew
+    ''' <summary>S2's (or the given student's) own fee structure through frmClassFeeConcessionMasterNew: Tuition by quarter, 2400 a year.</summary>
+    Private Function StudentStructure(ByVal menu As MainMenuForm, Optional ByVal admNo As String = "S2") As frmClassFeeConcessionMasterNew
         Dim f As frmClassFeeConcessionMasterNew = OpenFromMenu(Of frmClassFeeConcessionMasterNew)(menu, "Fees", "Student Fee Structure")
-        f.AdminNoTextBox.Text = "S2"
+        f.AdminNoTextBox.Text = admNo
         Raise(f.AdminNoTextBox, "OnLeave")
         CType(f.FeeParticularsDataGridView.DataSource, DataTable).Rows(0)("Tuition") = "Quarter"
         CType(f.FeeParticulars_FeeAnumDataGridView.DataSource, DataTable).Rows(0)("Tuition") = 2400
@@ -207,18 +207,23 @@ Public Class FeesTests
         Assert.Equal(dd & "-101", Fee_TransactionClass.GetMaxReceiptNo(Year))
     End Sub
 
-    <Fact>
-    Public Sub StudentReceiptsShowLinesAndDelete()
-        Dim menu As MainMenuForm = WithReceipts()
+    ''' <summary>Student Receipts of S1 shown, its receipt (1500 after a concession of 100) current.</summary>
+    Private Function StudentReceipts(ByVal menu As MainMenuForm) As FeeTransViewForm
         Dim f As FeeTransViewForm = OpenFromMenu(Of FeeTransViewForm)(menu, "Fees", "Student Receipts")
         f.AdminNoTextBox.Text = "S1"
         Raise(f.AdminNoTextBox, "OnLeave")
         f.ShowButton.PerformClick()
+        f.FeeDataGridView.CurrentCell = f.FeeDataGridView.Rows(0).Cells(0)
+        Return f
+    End Function
+
+    <Fact>
+    Public Sub StudentReceiptsShowLinesAndDelete()
+        Dim f As FeeTransViewForm = StudentReceipts(WithReceipts())
         Dim receipts As DataTable = CType(f.FeeDataGridView.DataSource, DataSet).Tables("FeeTransactions")
         Assert.Equal(2, receipts.Rows.Count)
         Assert.Equal(1500.0, CDbl(receipts.Rows(0)("Amount")))
         Assert.Equal(100.0, CDbl(receipts.Rows(0)("Concession")))
-        f.FeeDataGridView.CurrentCell = f.FeeDataGridView.Rows(0).Cells(0)
         ' Details: the lines of the receipt.
         Dim lines As DataTable = Nothing
         WhenShown(Function(x) TypeOf x Is FeeTransViewDetailsForm, Sub(x)
@@ -226,13 +231,16 @@ Public Class FeesTests
                                                                          x.Close()
                                                                      End Sub)
         GetType(GridFix.EntryGrid).GetMethod("OnCellContentClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f.FeeDataGridView, {New DataGridViewCellEventArgs(3, 0)})
-        Assert.Equal({"Tuition 1000", "Library 600", "Total: 1600"}, lines.Rows.Cast(Of DataRow)().Select(Function(r) r("Particulars") & " " & r("Fee")).ToArray())
+        Assert.Equal({"Tuition 1000", "Library 600", "Concession -100", "Total: 1500"}, lines.Rows.Cast(Of DataRow)().Select(Function(r) r("Particulars") & " " & r("Fee")).ToArray())
+        Dim no As String = CStr(Scalar("Select receiptNo from fee_trans_main where admin_no=" & S1))
+        Assert.Equal("Receipt " & no, lines.Rows(3)("MonthName"))
         ' Reprint: the receipt goes to Report.txt and the printer.
         Assert.Same(f.ContextMenuStrip1, f.FeeDataGridView.ContextMenuStrip)
         f.PRINTToolStripMenuItem.PerformClick()
         Dim printed As String = IO.File.ReadAllText(AppFile("Report.txt"))
         Assert.Contains("Fee Receipt", printed)
-        Assert.Contains("Receipt Amount", printed)
+        Assert.Matches("Receipt Amount +1500", printed)
+        Assert.Contains("Receipt No: " & no, printed)
         f.DELETEToolStripMenuItem.PerformClick()
         Assert.Equal(0, CInt(Scalar("Select count(*) from fee_trans_main where admin_no=" & S1)))
         Assert.Equal(0, CInt(Scalar("Select count(*) from fee_transaction where admin_No=" & S1)))
@@ -370,33 +378,141 @@ Public Class FeesTests
     End Sub
 
     <Fact>
-    Public Sub IntimationSlipsInPdfAndWord()
+    Public Sub IntimationSlipsFromTheFeesMenu()
         Dim menu As MainMenuForm = WithReceipts()
-        Dim dues As DataTable = Fee_TransactionClass.GetStudentDuesforIntimationSlips({"I"}, {"A"}, New Date(2026, 4, 1), New Date(2027, 3, 31), Year)
-        Assert.Equal({"S1", "S2"}, dues.Rows.Cast(Of DataRow)().Select(Function(r) CStr(r("AdminNo"))).OrderBy(Function(a) a).ToArray())
-        ' The slips print every column after the four student columns as a fee.
-        dues.Columns.Remove("Email") : dues.Columns.Remove("Mobile")
         IO.File.Delete(AppFile("Report.pdf")) : IO.File.Delete(AppFile("IntimationSlips.doc"))
-        IntimationSlips_PDFClass.GenerateSlips(dues, "FEE DUES", "Note 1", "Note 2", "Note 3", "Principal", True)
+        For Each format As String In {"PDF", "Word"}
+            Dim typed As New Queue(Of String)({"I", "A", "01/04/2026", "31/03/2027", "FEE DUES", "Note 1", "Principal", format})
+            Dialogs(Sub(f)
+                        f.Controls.OfType(Of TextBox)().Single().Text = typed.Dequeue()
+                        f.DialogResult = DialogResult.OK
+                    End Sub, Sub() menu.MenuStrip1.Items.Cast(Of ToolStripMenuItem)().First(Function(i) i.Text = "Fees").DropDownItems.Cast(Of ToolStripItem)().First(Function(i) i.Text = "Fee Intimation Slips").PerformClick())
+        Next
         Assert.StartsWith("%PDF", IO.File.ReadAllText(AppFile("Report.pdf")))
-        IntimationSlips_WordClass.GenerateSlips(dues, "FEE DUES", "Note 1", "Note 2", "Note 3", "Principal", True)
         Dim doc As String = IO.File.ReadAllText(AppFile("IntimationSlips.doc"))
-        Assert.StartsWith("{\rtf", doc)
         Assert.Contains("FEE DUES", doc)
+        ' S1 owes Tuition 2 and 3, S2 its own Tuition 2 and 3: one slip each.
+        Assert.Contains("Asha", doc)
+        Assert.Contains("Ravi", doc)
     End Sub
 
+    ' The old-style fee screens read the receipts and class fees through the names SMGS.sql joins (issue 23).
+
     <Fact>
-    Public Sub OldStyleFeeFormsRunOnTheSchema()
+    Public Sub FeeCollectionsShowTheReceipts()
         Dim menu As MainMenuForm = WithReceipts()
         Dim view As frmfeeTransView = OpenFromMenu(Of frmfeeTransView)(menu, "Fees", "Fee Collections")
         view.ListBox1.SelectedItem = "Fee Between Dates"
         Raise(view.ListBox1, "OnLeave")
         view.dtfr.Value = New Date(2026, 6, 1) : view.dtto.Value = New Date(2026, 6, 30)
         view.ButSearch.PerformClick()
-        Assert.Equal("0", view.txtt.Text)
-        Assert.NotNull(OpenFromMenu(Of frmFeeReport)(menu, "Fees", "Fee Report"))
-        Dim slips As frmFeeDueSlip = OpenFromMenu(Of frmFeeDueSlip)(menu, "Fees", "Fee Due Slips")
-        Assert.Equal(Year, slips.cmbacademicyr.Text)
+        ' S1's Tuition 1000 and Library 600 less the concession of 100, and S2's 800.
+        Assert.Equal("2300", view.txtt.Text)
+        view.cmbaccounts.SelectedItem = "Tuition"
+        view.ButSearch.PerformClick()
+        Assert.Equal("1800", view.txtt.Text)
+        Assert.Equal(Scalar("Select receiptNo from fee_trans_main where admin_no=" & S1), view.ListView3.Items(0).SubItems(1).Text)
+    End Sub
+
+    <Fact>
+    Public Sub FeeReportShowsWhatIsStillDue()
+        Dim menu As MainMenuForm = WithReceipts()
+        ' The class fees and students of Setup are in group "No".
+        Sql("insert into grp values('No')").ExecuteNonQuery()
+        Dim f As frmFeeReport = OpenFromMenu(Of frmFeeReport)(menu, "Fees", "Fee Report")
+        f.cmbgrp.Text = "No" : f.cmbclass.Text = "I" : f.cmbsec.Text = "A" : f.cmbmedium.Text = "English"
+        f.cmbreptype.Text = "SectionWise Dues"
+        f.dttill.Value = New Date(2026, 12, 31)
+        f.Button1.PerformClick()
+        Dim s1 As DataRow = CType(f.DataGridView1.DataSource, DataTable).Select("AdmNo='S1'")(0)
+        Assert.Equal({1000.0, 0.0, 1000.0}, {CDbl(s1("Tuition")), CDbl(s1("Library")), CDbl(s1("TOTAL"))})
+    End Sub
+
+    <Fact>
+    Public Sub StudentPerformanceListsTheClassFees()
+        Dim menu As MainMenuForm = WithReceipts()
+        Dim f As frmStufeeTransView = OpenFromMenu(Of frmStufeeTransView)(menu, "Admissions", "Student Performance")
+        f.txtadmin.Text = "S1"
+        Raise(f.txtadmin, "OnLeave")
+        f.CheckBox1.Checked = True
+        f.Button4.PerformClick()
+        Assert.Contains("Tuition", f.ListView3.Items.Cast(Of ListViewItem)().Select(Function(i) i.SubItems(2).Text))
+    End Sub
+
+    ' Plain slips of the fee screens (issue 23, items 1 to 8).
+
+    <Fact>
+    Public Sub StudentReceiptsPrintTotalsTheAmounts()
+        StudentReceipts(WithReceipts()).PrintButton.PerformClick()
+        Dim lines As String() = IO.File.ReadAllLines(AppFile("Report.txt"))
+        ' The totals line stands above the closing rule.
+        Assert.Equal("1500", lines(Array.FindLastIndex(lines, Function(l) l.StartsWith("---")) - 1).Trim())
+    End Sub
+
+    <Fact>
+    Public Sub DeletingAReceiptKeepsOtherVoucherTypes()
+        Dim f As FeeTransViewForm = StudentReceipts(WithReceipts())
+        VouchersClass.Insert(New VouchersClass_Properties With {.TransType = "Payment", .tDate = PayDay, .Debit = LibraryLedger, .Credit = 26, .Amount = 50,
+                             .PaymentMode = "Cash", .BankName = "", .ChqDDNo = "", .ChqDDDate = PayDay, .Narration = "Books"})
+        f.DELETEToolStripMenuItem.PerformClick()
+        Assert.Equal(1, CInt(Scalar("Select count(*) from Vouchers where transType='Payment'")))
+    End Sub
+
+    <Fact>
+    Public Sub DailyCollectionPrintsTheChosenColumns()
+        Dim menu As MainMenuForm = WithReceipts()
+        ColumnsClass.Insert_Modify(New Columns_Properties With {.ReportName = "DailyFeeStatement", .Columns = "AdminNo,StudentName,Amount,"})
+        Dim f As FeeDailyTransForm = OpenFromMenu(Of FeeDailyTransForm)(menu, "Fees", "Daily Collection")
+        f.tDateTimePicker.Value = PayDay
+        f.ShowButton.PerformClick()
+        f.PrintButton.PerformClick()
+        Assert.Contains("Student Name", IO.File.ReadAllText(AppFile("Report.txt")))
+    End Sub
+
+    <Fact>
+    Public Sub ClassWiseDuesPrint()
+        Dim menu As MainMenuForm = WithReceipts()
+        Dim f As ClassWiseStudentDuesForm = OpenFromMenu(Of ClassWiseStudentDuesForm)(menu, "Fees", "Class Wise Dues")
+        f.ClassComboBox.SelectedIndex = f.ClassComboBox.FindStringExact("I-A")
+        f.ToMonthPicker.Value = New Date(2027, 3, 31)
+        f.ShowButton.PerformClick()
+        f.PrintButton.PerformClick()
+        Assert.Contains("Dues Statement", IO.File.ReadAllText(AppFile("Report.txt")))
+    End Sub
+
+    <Fact>
+    Public Sub ConsolidatedFeeCountsEachOwnPlanOnce()
+        Dim menu As MainMenuForm = Setup()
+        StudentStructure(menu).Dispose()
+        StudentStructure(menu, "S1").Dispose()
+        Dim f As ConsolidatedFeeForm = OpenFromMenu(Of ConsolidatedFeeForm)(menu, "Fees", "Consolidated Fee")
+        f.FromMonthPicker.Value = New Date(2026, 4, 1)
+        f.ToMonthPicker.Value = New Date(2027, 3, 1)
+        f.ShowButton.PerformClick()
+        Dim tuition As DataRow = CType(f.FeesDataGridView.DataSource, DataTable).Rows(0)
+        Assert.Equal({"I", "Tuition", "4800"}, {tuition(0), tuition(1), tuition(2).ToString()})
+    End Sub
+
+    <Fact>
+    Public Sub StudentFeeStructureAsksForTheStudent()
+        Dim f As frmClassFeeConcessionMasterNew = OpenFromMenu(Of frmClassFeeConcessionMasterNew)(Setup(), "Fees", "Student Fee Structure")
+        f.ClassComboBox.Text = "I"
+        f.SaveButton.PerformClick()
+        Assert.Equal("Student Name required.", f.MessageLabel.Text)
+    End Sub
+
+    <Fact>
+    Public Sub FeeReportOffersTheLoginYear()
+        Dim f As frmFeeReport = OpenFromMenu(Of frmFeeReport)(StartAsAdmin(), "Fees", "Fee Report")
+        Assert.Equal(Year, f.cmbacademicyear.Text)
+    End Sub
+
+    <Fact>
+    Public Sub InstalmentDateModifyCancels()
+        Dim modify As New ClassFeeInstModifyForm With {.Id = 1, .InstNo = 1, .tDate = PayDay}
+        modify.Show()
+        modify.CancelButton.PerformClick()
+        Assert.True(modify.IsDisposed)
     End Sub
 
 End Class
