@@ -88,11 +88,9 @@ Public Class MainMenuForm
         Pick.StudentsSelected = Student
         If Pick.ShowDialog <> DialogResult.OK Then Exit Sub
         Dim Medium As String = Student.SubItems(7).Text, ClassName As String = Student.SubItems(4).Text
-        Dim Subjects As String = Join((From s As DataRow In SubjectListClass.GetSubjectsByClass(Medium, ClassName).Rows Select CStr(s("ID"))).ToArray(), ",")
-        Dim Exams As String = Join((From x As DataRow In ExamNamesClass.ExamNamesByClass(ClassName, Medium).Rows Select CStr(x("id"))).ToArray(), ",")
         Dim Graph As New MarksGraphForm
         Graph._GraphType = GraphType.StudentExams
-        Graph.StudentExams = MarksClass.ExamWiseStudentAverage_Report(Medium, ClassName, Student.SubItems(5).Text, CInt(Student.SubItems(2).Text), True, Subjects, Exams)
+        Graph.StudentExams = MarksClass.ExamWiseStudentAverage_Report(Medium, ClassName, Student.SubItems(5).Text, CInt(Student.SubItems(2).Text), True, SubjectIds(Medium, ClassName), ExamIds(ClassName, Medium))
         Graph.Show()
     End Sub
 
