@@ -1,6 +1,6 @@
 ''' <summary>
-''' Shared helpers that write a DataTable as a fixed-width text report. All state is Shared, so
-''' decimal and total settings apply to every report until they are changed.
+''' Shared helpers that write a DataTable as a fixed-width text report. All state is Shared; the
+''' decimal and total settings a caller makes apply to the next report it writes.
 ''' </summary>
 Public Class DataTablePrint
 
@@ -12,15 +12,13 @@ Public Class DataTablePrint
     Public Shared StatusLabel As ToolStripStatusLabel
     Public Shared StatusProgressBar As ToolStripProgressBar
     ''' <summary>
-    ''' Shared by every report in the process, and nothing in this class removes entries, so a
-    ''' decimals setting carries into later reports until it is replaced. Keys are zero-based column
+    ''' Shared by every report in the process; cleared once a report is written. Keys are zero-based column
     ''' indexes stored as Short; lookups pass Short values, so keep that key type or the SortedList
     ''' comparison fails.
     ''' </summary>
     Private Shared m_Col_Decimals As New SortedList()
     ''' <summary>
-    ''' Shared like m_Col_Decimals, so a column marked once is totalled in every later report until
-    ''' its entry is removed. Only the key is looked up.
+    ''' Shared and cleared like m_Col_Decimals. Only the key is looked up.
     ''' </summary>
     Public Shared m_Col_Totals As New SortedList()
     ''' <summary>
@@ -357,11 +355,12 @@ Public Class DataTablePrint
             FileClose(1)
             If Not StatusLabel Is Nothing Then
                 StatusLabel.Text = ex.Message
-                StatusProgressBar.Minimum = 1
+                StatusProgressBar.Minimum = 0
                 StatusProgressBar.Maximum = 1
                 StatusProgressBar.Value = 0
             End If
         End Try
+        m_Col_Totals.Clear() : m_Col_Decimals.Clear()
     End Sub
     ''' <summary>
     ''' Sums each column size plus its padding into a Short.
@@ -638,11 +637,12 @@ Public Class DataTablePrint
             FileClose(1)
             If Not StatusLabel Is Nothing Then
                 StatusLabel.Text = ex.Message
-                StatusProgressBar.Minimum = 1
+                StatusProgressBar.Minimum = 0
                 StatusProgressBar.Maximum = 1
                 StatusProgressBar.Value = 0
             End If
         End Try
+        m_Col_Totals.Clear() : m_Col_Decimals.Clear()
     End Sub
 
 End Class

@@ -157,7 +157,6 @@ Public Class FeeCollectionForm
 
         Dim SubTitles() As String = New String() {"Receipt No: " & ReceiptNoTextBox.Text, "Student: " & StudentNameLabel.Text & " - " & AdminNoTextBox.Text, _
                                                   "Date: " & tDateTimePicker.Value.ToString("dd/MMM/yyyy")}
-        DataTablePrint.m_Col_Totals.Clear()
         DataTablePrint.FilePrint_Receipt(newtb, SchoolInfo.SchoolName & vbCrLf & SchoolInfo.City, New Integer() {12, 20, 10}, DataTablePrint.Align.Left, _
         "Fee Receipt", SubTitles, 60, 2, 2, 1, 1, "-", False, vbCrLf & vbCrLf & vbCrLf & "Authorised Signature")
 

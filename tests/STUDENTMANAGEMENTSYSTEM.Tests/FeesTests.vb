@@ -443,7 +443,12 @@ Public Class FeesTests
 
     <Fact>
     Public Sub StudentReceiptsPrintTotalsTheAmounts()
-        StudentReceipts(WithReceipts()).PrintButton.PerformClick()
+        Dim menu As MainMenuForm = WithReceipts()
+        ' A report printed before marks columns of its own to total: they are not this one's.
+        Dim dayBook As DayBookForm = OpenFromMenu(Of DayBookForm)(menu, "Accounts", "Day Book")
+        CType(dayBook.Controls.Find("tDateTimePicker", True)(0), DateTimePicker).Value = PayDay
+        dayBook.PrintButton.PerformClick()
+        StudentReceipts(menu).PrintButton.PerformClick()
         Dim lines As String() = IO.File.ReadAllLines(AppFile("Report.txt"))
         ' The totals line stands above the closing rule.
         Assert.Equal("1500", lines(Array.FindLastIndex(lines, Function(l) l.StartsWith("---")) - 1).Trim())

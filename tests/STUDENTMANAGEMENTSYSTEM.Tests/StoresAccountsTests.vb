@@ -615,6 +615,13 @@ Public Class StoresAccountsTests
     End Sub
 
     <Fact>
+    Public Sub DayBookPrintOfADayWithoutVouchersTellsWhyInTheStatusBar()
+        Dim menu As MainMenuForm = StartAsAdmin()
+        Ctl(Of Button)(OpenFromMenu(Of DayBookForm)(menu, "Accounts", "Day Book"), "PrintButton").PerformClick()
+        Assert.NotEqual("", menu.StatusLabel.Text)
+    End Sub
+
+    <Fact>
     Public Sub LedgersOfEveryAccountAgreeWithTheBooks()
         Dim menu As MainMenuForm = StartAsAdmin()
         EnterTheBooks(menu)

@@ -19,11 +19,8 @@ Module TestSupport
         File.Delete(AppFile("LInfo.xml"))
         File.WriteAllText(AppFile("Settings.xml"), "<NewDataSet><Data><FirstLogin>" & FirstLogin & "</FirstLogin></Data></NewDataSet>")
         m_LoginUser = Nothing
-        ' As on a new start: the print type is the text printer's until a login reads LInfo.xml, and the
-        ' text reports' totalled and decimal columns are shared by all reports.
+        ' As on a new start: the print type is the text printer's until a login reads LInfo.xml.
         LaserPrint = False : ReceiptNoEnable = False
-        DataTablePrint.m_Col_Totals.Clear()
-        CType(GetType(DataTablePrint).GetField("m_Col_Decimals", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing), SortedList).Clear()
     End Sub
 
     ''' <summary>The licence form's Trial button; gives the login form it opens.</summary>
