@@ -730,7 +730,9 @@ CREATE TABLE MobileSMS (
 -- (fee_transaction; its receipt is the fee_trans_main row of the same student and day that lists
 -- the instalment) a CASH line (Sub_Voch_No 1) and a line under the fee's name (Sub_Voch_No 2), both
 -- with the amount and paycode = the instalment's ID; a receipt's fine likewise under 'Fine', and its
--- concession as a CASH line less, so a day's CASH lines add up to what was received. Voch_No is
+-- concession as a CASH line less, and the transport months and extra fees it settled
+-- (fee_trans_main.transportIds, extraIds) under 'TRANSPORT' and the extra fee's particulars, so a
+-- day's CASH lines add up to what was received. Voch_No is
 -- the receipt number, Admin_no the student's admin_no and trans_id, shown as INST.NO, the
 -- instalment number. Read only: receipts are deleted in Fees > Student Receipts.
 CREATE VIEW Vocher_Trans AS
@@ -756,7 +758,16 @@ SELECT NULL, m.receiptNo, m.tDate, 1, m.admin_no, s.yea, s.sec, 'CASH', 'Concess
 FROM Concessions c
     INNER JOIN fee_trans_main m ON m.admin_no = c.admin_No AND m.receiptNo = c.receiptNo AND m.academicyear = c.academicyear
     LEFT JOIN Adm_CurrentStudent s ON s.admin_no = m.admin_no
-WHERE c.concessionAmount <> 0;
+WHERE c.concessionAmount <> 0
+UNION ALL
+SELECT NULL, m.receiptNo, m.tDate, v.Sub_Voch_No, m.admin_no, s.yea, s.sec, CASE v.Sub_Voch_No WHEN 1 THEN 'CASH' ELSE x.head END,
+    x.head, m.payMode, m.academicyear, x.amount, x.amount, NULL, 1
+FROM fee_trans_main m
+    INNER JOIN (SELECT ID, adminNo, 'TRANSPORT' AS head, amount, 1 AS kind FROM transport_fee
+        UNION ALL SELECT ID, adminNo, particulars, amount, 2 FROM extra_fee) x
+        ON x.adminNo = m.admin_no AND ',' || CASE x.kind WHEN 1 THEN m.transportIds ELSE m.extraIds END LIKE '%,' || x.ID || ',%'
+    LEFT JOIN Adm_CurrentStudent s ON s.admin_no = m.admin_no
+    CROSS JOIN (SELECT 1 AS Sub_Voch_No UNION ALL SELECT 2) v;
 
 -- Adm_classfeemaster.feename: the name of the instalment's fee, filled as FeeParticularsClass writes
 -- the row without it, and kept as FeeMasterClass renames the fee.

@@ -179,6 +179,21 @@ Public Class FeeCollectionTests
     End Sub
 
     <Fact>
+    Public Sub FeeCollectionsCountTheTransportAndExtraFeePaid()
+        Dim menu As MainMenuForm = Setup()
+        Dim f As FeeCollectionForm = Collect(menu, "S2")
+        ' April's bus (200) and the excursion (300).
+        f.DuesListView.Items(2).Checked = True : f.DuesListView.Items(5).Checked = True
+        f.SaveButton.PerformClick()
+        Dim view As frmfeeTransView = OpenFromMenu(Of frmfeeTransView)(menu, "Fees", "Fee Collections")
+        view.ListBox1.SelectedItem = "Fee Between Dates"
+        Raise(view.ListBox1, "OnLeave")
+        view.dtfr.Value = PayDay : view.dtto.Value = PayDay
+        view.ButSearch.PerformClick()
+        Assert.Equal("500", view.txtt.Text)
+    End Sub
+
+    <Fact>
     Public Sub WithoutFeeEntryThereIsNoSave()
         FreshDatabase()
         Sql("insert into login (userid, pwd, feeentry) values ('clerk', 'clerk', 'No')").ExecuteNonQuery()
