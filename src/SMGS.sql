@@ -792,8 +792,9 @@ VALUES ('admin', 'admin', 'Yes', 'Yes', 'Yes', 'Yes', 'Yes', 'Yes', 'Yes',
 
 INSERT INTO ACADEMIC (ACADEMIC, STDATE, EDDATE) VALUES ('2026-27', '2026-04-01 00:00:00', '2027-03-31 00:00:00');
 
--- The one group: settings offer no way to add groups, and class subjects default to GRP 'Gen'.
-INSERT INTO grp (grp) VALUES ('Gen');
+-- The one group: settings offer no way to add groups, and the fee writers (class fees,
+-- concessions, receipts) store every fee in group 'No', which the fee reports match to the student's.
+INSERT INTO grp (grp) VALUES ('No');
 
 -- First receipt number and one of the formats FeeSettingsForm offers.
 INSERT INTO feereceiptype (feereceiptype, receiptFormat) VALUES (1, 'Month-Day-ReceiptNo');

@@ -34,7 +34,7 @@ Public Class AttendanceMarksTests
     Private Shared Sub AddStudent(ByVal adminNo As String, ByVal name As String, ByVal sec As String, ByVal rollNo As Integer)
         Dim st As New StudentAdminClass_Properties
         st.admin_no1 = adminNo : st.first_name = name : st.academicyear = acadamicyear
-        st.Admission_For = "VI" : st.joinedclass = "VI" : st.yea = "VI" : st.sec = sec : st.grp = "Gen"
+        st.Admission_For = "VI" : st.joinedclass = "VI" : st.yea = "VI" : st.sec = sec : st.grp = "No"
         st.medium = "English" : st.status = "A" : st.rollNo = rollNo : st.admindate = Day1 : st.dob = New Date(2015, 6, 1)
         st.Photo = New Byte() {} : st.Email = "" : st.Mobile = ""
         StudentAdminClass.Insert(st)
@@ -191,7 +191,7 @@ Public Class AttendanceMarksTests
         cal.dtholiday.Value = Day1.AddDays(-1) : cal.txtoccasion.Text = "Sports Day"
         cal.Butsave.PerformClick()
         Dim f As frmAttendanceView = OpenFromMenu(Of frmAttendanceView)(menu, "Attendance", "Attendance Between Dates")
-        f.cmbmedium.Text = "English" : f.cmbgrp.Text = "Gen" : f.cmbclass.Text = "VI" : f.cmbsec.Text = "A"
+        f.cmbmedium.Text = "English" : f.cmbgrp.Text = "No" : f.cmbclass.Text = "VI" : f.cmbsec.Text = "A"
         f.dtfr.Value = Day1.AddDays(-1) : f.dtto.Value = Day3
         f.Butview.PerformClick()
         Assert.Equal("Total Working Days: 3", f.Label5.Text)
@@ -211,7 +211,7 @@ Public Class AttendanceMarksTests
     Public Sub AttendanceBetweenDatesKeepsHalfDaysOfTheClass()
         Dim menu As MainMenuForm = SchoolWithAttendance()
         Dim f As frmAttendanceView = OpenFromMenu(Of frmAttendanceView)(menu, "Attendance", "Attendance Between Dates")
-        f.cmbmedium.Text = "English" : f.cmbgrp.Text = "Gen" : f.cmbclass.Text = "VI" : f.cmbsec.Text = "A"
+        f.cmbmedium.Text = "English" : f.cmbgrp.Text = "No" : f.cmbclass.Text = "VI" : f.cmbsec.Text = "A"
         f.dtfr.Value = Day1 : f.dtto.Value = Day3
         f.Butview.PerformClick()
         ' Chitra was away one morning of the three working days.

@@ -417,8 +417,6 @@ Public Class FeesTests
     <Fact>
     Public Sub FeeReportShowsWhatIsStillDue()
         Dim menu As MainMenuForm = WithReceipts()
-        ' The class fees and students of Setup are in group "No".
-        Sql("insert into grp values('No')").ExecuteNonQuery()
         Dim f As frmFeeReport = OpenFromMenu(Of frmFeeReport)(menu, "Fees", "Fee Report")
         f.cmbgrp.Text = "No" : f.cmbclass.Text = "I" : f.cmbsec.Text = "A" : f.cmbmedium.Text = "English"
         f.cmbreptype.Text = "SectionWise Dues"
