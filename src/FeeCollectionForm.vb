@@ -124,6 +124,9 @@ Public Class FeeCollectionForm
                 Next
             ElseIf item.Name = "Transport" Then
                 TransportLines.Add(New Transport_FeeClass_Properties With {.ID = Due("ID")})
+                ' The month's amount is credited to the transport account of the year's settings.
+                Vouchers.Add(New VouchersClass_Properties With {.TransType = "Receipt", .tDate = PayDate, .Debit = 26, .Credit = Transport_SettingsClass.GetAccountIdByAcademicYear(acadamicyear), _
+                             .Amount = Due("amount"), .PaymentMode = "Cash", .BankName = "", .ChqDDNo = "", .ChqDDDate = PayDate, .Narration = "Receipt " & ReceiptNoTextBox.Text})
             Else
                 ExtraLines.Add(New Extra_FeeClass_Properties With {.ID = Due("ID")})
             End If

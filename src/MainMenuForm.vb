@@ -147,8 +147,10 @@ Public Class MainMenuForm
     Private Sub IntimationSlipsItem_Click(ByVal sender As Object, ByVal e As EventArgs)
         Dim ClassName As String = InputBox("Class", Me.Text)
         Dim Section As String = InputBox("Section", Me.Text)
-        Dim FromDate As Date = CDate(InputBox("Dues from (dd/mm/yyyy)", Me.Text, Today.ToString("dd/MM/yyyy")))
-        Dim ToDate As Date = CDate(InputBox("Dues to (dd/mm/yyyy)", Me.Text, Today.ToString("dd/MM/yyyy")))
+        Dim FromText As String = InputBox("Dues from (dd/mm/yyyy)", Me.Text, Today.ToString("dd/MM/yyyy"))
+        Dim ToText As String = InputBox("Dues to (dd/mm/yyyy)", Me.Text, Today.ToString("dd/MM/yyyy"))
+        If Not IsDate(FromText) OrElse Not IsDate(ToText) Then Exit Sub
+        Dim FromDate As Date = CDate(FromText), ToDate As Date = CDate(ToText)
         Dim Header As String = InputBox("Heading", Me.Text, "FEE DUES")
         Dim Note As String = InputBox("Note", Me.Text)
         Dim Signature As String = InputBox("Signed", Me.Text, "Principal")

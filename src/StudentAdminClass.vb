@@ -379,9 +379,9 @@ Public Class StudentAdminClass
                 myRow("SlNo") = SlNo
                 myRow("Class") = ClassRow("CLS") & " Total: "
                 For Each CasteRow In CasteCategories.Rows
-                    Boys = ReportTable.Compute("Sum(" & CasteRow("CasteCategoryName").ToString & "_Boys)", "Class='" & ClassRow("CLS") & "'")
+                    Boys = ReportTable.Compute("Sum(" & CasteRow("CasteCategoryName").ToString & "_Boys)", "SlNo>=" & SlNo - Cls_Count)
                     myRow(CasteRow("CasteCategoryName").ToString & "_Boys") = Boys
-                    Girls = ReportTable.Compute("Sum(" & CasteRow("CasteCategoryName").ToString & "_Girls)", "Class='" & ClassRow("CLS") & "'")
+                    Girls = ReportTable.Compute("Sum(" & CasteRow("CasteCategoryName").ToString & "_Girls)", "SlNo>=" & SlNo - Cls_Count)
                     myRow(CasteRow("CasteCategoryName").ToString & "_Girls") = Girls
                     BoysTotal += Boys
                     GirlsTotal += Girls
@@ -500,9 +500,9 @@ Public Class StudentAdminClass
                 myRow = ReportTable.NewRow
                 myRow("SlNo") = SlNo
                 myRow("Class") = ClassRow("CLS") & " Total: "
-                Boys = ReportTable.Compute("Sum(Boys)", "Class='" & ClassRow("CLS") & "'")
+                Boys = ReportTable.Compute("Sum(Boys)", "SlNo>=" & SlNo - Cls_Count)
                 myRow("Boys") = Boys
-                Girls = ReportTable.Compute("Sum(Girls)", "Class='" & ClassRow("CLS") & "'")
+                Girls = ReportTable.Compute("Sum(Girls)", "SlNo>=" & SlNo - Cls_Count)
                 myRow("Girls") = Girls
                 myRow("Total") = Boys + Girls
 
@@ -629,9 +629,9 @@ Public Class StudentAdminClass
                 myRow("SlNo") = SlNo
                 myRow("Class") = ClassRow("CLS") & " Total: "
                 For Each CasteRow In Religions.Rows
-                    Boys = ReportTable.Compute("Sum(" & CasteRow("religion").ToString & "_Boys)", "Class='" & ClassRow("CLS") & "'")
+                    Boys = ReportTable.Compute("Sum(" & CasteRow("religion").ToString & "_Boys)", "SlNo>=" & SlNo - Cls_Count)
                     myRow(CasteRow("religion").ToString & "_Boys") = Boys
-                    Girls = ReportTable.Compute("Sum(" & CasteRow("religion").ToString & "_Girls)", "Class='" & ClassRow("CLS") & "'")
+                    Girls = ReportTable.Compute("Sum(" & CasteRow("religion").ToString & "_Girls)", "SlNo>=" & SlNo - Cls_Count)
                     myRow(CasteRow("religion").ToString & "_Girls") = Girls
                     BoysTotal += Boys
                     GirlsTotal += Girls

@@ -55,6 +55,8 @@ Public Class frmAdminRegister
             NullCheck = "Student Name is required."
         ElseIf AcademicYearComboBox.Text.Length < 7 Then
             NullCheck = "Academic Year is required."
+        ElseIf GroupComboBox.Text = String.Empty Then
+            NullCheck = "Group is required."
         End If
     End Function
 

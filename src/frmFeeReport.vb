@@ -149,9 +149,10 @@ a:
     ''' </summary>
     Private Sub sectionwise()
         ' Medium is not checked here, so an empty medium is passed as-is to the student and fee
-        ' queries. On this exit myDataSet keeps whatever the previous run built.
+        ' queries. On this exit nothing is built and myDataSet is left empty.
         If cmbacademicyear.Text = "" Or cmbgrp.Text = "" Or cmbsec.Text = "" Or cmbclass.Text = "" Then
             MessageLabel.Text = "Please Select Above All Fields"
+            myDataSet = Nothing
             Exit Sub
         End If
         Dim myDataAdapter As New OleDbDataAdapter
@@ -316,9 +317,8 @@ a:
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         If cmbreptype.Text = "SectionWise Dues" Then
             sectionwise()
-            ' If sectionwise exits on validation, this binds Final from the previous run's data
-            ' set.
-            DataGridView1.DataSource = myDataSet.Tables("Final")
+            ' Final is bound only when sectionwise has built it.
+            If myDataSet IsNot Nothing Then DataGridView1.DataSource = myDataSet.Tables("Final")
         ElseIf cmbreptype.Text = "Total Dues Summary" Then
             duessummary()
         ElseIf cmbreptype.Text = "Collected Fee SectionWise" Then
@@ -360,7 +360,7 @@ a:
             sectionwise()
             ' sectionwise is rerun before printing, so the print reflects the current selections
             ' rather than what the grid shows.
-            sectionwiseprint()
+            If myDataSet IsNot Nothing Then sectionwiseprint()
         ElseIf cmbreptype.Text = "Total Dues Summary" Then
             ' The summary is not rebuilt here. It prints the SummaryFinal left by the last Show,
             ' so Show must have run with "Total Dues Summary" first.

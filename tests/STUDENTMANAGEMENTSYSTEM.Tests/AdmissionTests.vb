@@ -4,6 +4,7 @@ Public Class AdmissionTests
     Private Shared Sub Admit(ByVal frm As frmAdminRegister, ByVal no As String, ByVal name As String, ByVal father As String)
         frm.AdminNoTextBox.Text = no
         frm.FirstNameTextBox.Text = name
+        frm.GroupComboBox.Text = "No"
         frm.ClassComboBox.Text = "I"
         frm.SectionComboBox.Text = "A"
         frm.FatNameTextBox.Text = father
@@ -22,6 +23,10 @@ Public Class AdmissionTests
         Assert.Equal("Admission No already exists.", frm.MessageLabel.Text)
         Admit(frm, "103", "", "")
         Assert.Equal("Student Name is required.", frm.MessageLabel.Text)
+        ' The fee reports and Student Performance find a student by his group.
+        frm.FirstNameTextBox.Text = "Chitra" : frm.GroupComboBox.Text = ""
+        frm.SaveButton.PerformClick()
+        Assert.Equal("Group is required.", frm.MessageLabel.Text)
         Assert.Equal(2, StudentAdminClass.GetAdminRecordsCount())
 
         frm.ClearButton.PerformClick()

@@ -181,10 +181,14 @@ Public Class FeeCollectionTests
     <Fact>
     Public Sub FeeCollectionsCountTheTransportAndExtraFeePaid()
         Dim menu As MainMenuForm = Setup()
+        SubHeadsClass.Insert(New SubHeads_Properties With {.SHName = "Bus Fees", .hId = 37, .OPBal = 0, .OPBalType = "Cr"})
+        Sql("insert into transport_settings (AcademicYear, StartMonth, EndMonth, TrasnportAccount) values (?, 'April', 'March', ?)", Year, Ledger("Bus Fees")).ExecuteNonQuery()
         Dim f As FeeCollectionForm = Collect(menu, "S2")
         ' April's bus (200) and the excursion (300).
         f.DuesListView.Items(2).Checked = True : f.DuesListView.Items(5).Checked = True
         f.SaveButton.PerformClick()
+        ' The bus month is received in cash into the transport account of the year.
+        Assert.Equal(200.0, CDbl(Sql("select sum(amount) from Vouchers where transType='Receipt' and debit=26 and credit=?", Ledger("Bus Fees")).ExecuteScalar()))
         Dim view As frmfeeTransView = OpenFromMenu(Of frmfeeTransView)(menu, "Fees", "Fee Collections")
         view.ListBox1.SelectedItem = "Fee Between Dates"
         Raise(view.ListBox1, "OnLeave")

@@ -23,7 +23,7 @@ Public Class FeeSetupTests
         For Each s As String() In {New String() {"101", "Asha", "I"}, New String() {"102", "Binu", "II"}}
             adm.ClearButton.PerformClick()
             adm.AdminNoTextBox.Text = s(0) : adm.FirstNameTextBox.Text = s(1) : adm.FatNameTextBox.Text = "Ravi"
-            adm.ClassComboBox.Text = s(2) : adm.SectionComboBox.Text = "A" : adm.MediumComboBox.Text = "English"
+            adm.ClassComboBox.Text = s(2) : adm.SectionComboBox.Text = "A" : adm.MediumComboBox.Text = "English" : adm.GroupComboBox.Text = "No"
             adm.SaveButton.PerformClick()
         Next
         adm.Dispose()

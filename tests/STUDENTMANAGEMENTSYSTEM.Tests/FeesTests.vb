@@ -381,12 +381,14 @@ Public Class FeesTests
     Public Sub IntimationSlipsFromTheFeesMenu()
         Dim menu As MainMenuForm = WithReceipts()
         IO.File.Delete(AppFile("Report.pdf")) : IO.File.Delete(AppFile("IntimationSlips.doc"))
-        For Each format As String In {"PDF", "Word"}
-            Dim typed As New Queue(Of String)({"I", "A", "01/04/2026", "31/03/2027", "FEE DUES", "Note 1", "Principal", format})
+        ' A mistyped date asks for nothing more and makes no slips.
+        For Each format As String In {"", "PDF", "Word"}
+            Dim typed As New Queue(Of String)({"I", "A", "01/04/2026", If(format = "", "31/13/2027", "31/03/2027"), "FEE DUES", "Note 1", "Principal", format})
             Dialogs(Sub(f)
                         f.Controls.OfType(Of TextBox)().Single().Text = typed.Dequeue()
                         f.DialogResult = DialogResult.OK
                     End Sub, Sub() menu.MenuStrip1.Items.Cast(Of ToolStripMenuItem)().First(Function(i) i.Text = "Fees").DropDownItems.Cast(Of ToolStripItem)().First(Function(i) i.Text = "Fee Intimation Slips").PerformClick())
+            If format = "" Then Assert.Equal(4, typed.Count) : Assert.False(IO.File.Exists(AppFile("Report.pdf")))
         Next
         Assert.StartsWith("%PDF", IO.File.ReadAllText(AppFile("Report.pdf")))
         Dim doc As String = IO.File.ReadAllText(AppFile("IntimationSlips.doc"))
@@ -435,6 +437,14 @@ Public Class FeesTests
         f.CheckBox1.Checked = True
         f.Button4.PerformClick()
         Assert.Contains("Tuition", f.ListView3.Items.Cast(Of ListViewItem)().Select(Function(i) i.SubItems(2).Text))
+        ' A month's working days are its days less its Sundays (27 in October 2026), under a Monday-first culture too.
+        f.CheckBox1.Checked = False : f.CheckBox2.Checked = True
+        f.Button4.PerformClick()
+        Dim start As Date = CDate(Scalar("Select STDATE from academic where ACADEMIC='" & Year & "'"))
+        For i As Integer = 0 To f.ListView1.Items.Count - 1
+            Dim first As Date = New Date(start.Year, start.Month, 1).AddMonths(i)
+            Assert.Equal(Enumerable.Range(0, Date.DaysInMonth(first.Year, first.Month)).Count(Function(d) first.AddDays(d).DayOfWeek <> DayOfWeek.Sunday).ToString(), f.ListView1.Items(i).SubItems(1).Text)
+        Next
     End Sub
 
     ' Plain slips of the fee screens (issue 23, items 1 to 8).
@@ -505,9 +515,12 @@ Public Class FeesTests
     End Sub
 
     <Fact>
-    Public Sub FeeReportOffersTheLoginYear()
+    Public Sub FeeReportOffersTheLoginYearAndAsksForTheRest()
         Dim f As frmFeeReport = OpenFromMenu(Of frmFeeReport)(StartAsAdmin(), "Fees", "Fee Report")
         Assert.Equal(Year, f.cmbacademicyear.Text)
+        f.cmbreptype.Text = "SectionWise Dues"
+        f.Button1.PerformClick()
+        Assert.Equal("Please Select Above All Fields", f.MessageLabel.Text)
     End Sub
 
     <Fact>

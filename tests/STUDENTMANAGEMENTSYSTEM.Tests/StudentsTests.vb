@@ -230,14 +230,18 @@ Public Class StudentsTests
         Dim ia As DataRow = t.Select("Class='I' and Section='A'")(0)
         Assert.Equal(1, ia("OC_Girls")) : Assert.Equal(1, ia("BC_Boys")) : Assert.Equal(0, ia("OC_Boys"))
         Assert.Equal(4, t.Select("Class='School Total: '")(0)("Total"))
+        ' A class's total counts all its sections (I: A and B).
+        Assert.Equal(3, t.Select("Class='I Total: '")(0)("Total"))
         f.GenderRadioButton.Checked = True
         f.ShowButton.PerformClick()
         t = CType(f.ClassesDataGridView.DataSource, DataTable)
         Assert.Equal(2, t.Select("Class='School Total: '")(0)("Girls"))
+        Assert.Equal(2, t.Select("Class='I Total: '")(0)("Girls"))
         f.ReligionRadioButton.Checked = True
         f.ShowButton.PerformClick()
         t = CType(f.ClassesDataGridView.DataSource, DataTable)
         Assert.Equal(3, t.Select("Class='School Total: '")(0)("Hindu_Boys") + t.Select("Class='School Total: '")(0)("Hindu_Girls"))
+        Assert.Equal(2, t.Select("Class='I Total: '")(0)("Hindu_Girls"))
         f.CasteCategoryRadioButton.Checked = True
         File.Delete(AppFile("Strength.doc"))
         f.PrintButton.PerformClick()
