@@ -45,6 +45,8 @@ Public Class AbsentsBetweenDatesForm
                 myAbsents.Rows.Add(Student("admin_no1"), Student("StudentName"), Student("yea") & "-" & Student("sec"), Student("rollNo"), Student("Mobile"), Student("Email"), Join(AbsentDates.ToArray(), ", "), Per, "Y")
             End If
         Next
+        ' Accepted rows, so the send forms' Delete of an unticked row only marks it.
+        myAbsents.AcceptChanges()
         StudentsDataGridView.AutoGenerateColumns = False
         StudentsDataGridView.DataSource = myAbsents
         FillReportColumnColor(StudentsDataGridView)

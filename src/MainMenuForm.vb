@@ -97,6 +97,7 @@ Public Class MainMenuForm
     ''' <summary>Each section's average in each subject of one exam of a class, as bars (class, medium and exam asked for).</summary>
     Private Sub SectionsAverageItem_Click(ByVal sender As Object, ByVal e As EventArgs)
         Dim ClassName As String = InputBox("Class", Me.Text), Medium As String = InputBox("Medium", Me.Text), ExamName As String = InputBox("Exam", Me.Text)
+        If ClassName = "" Or Medium = "" Or ExamName = "" Then Exit Sub
         Dim Sections As String = Join((From s As DataRow In ClsClass.GetSections().Tables(0).Rows Select CStr(s("SEC"))).ToArray(), ",")
         For Each Exam As DataRow In ExamNamesClass.ExamNamesByClass(ClassName, Medium).Rows
             If UCase(Exam("examName")) = UCase(ExamName) Then
@@ -104,23 +105,31 @@ Public Class MainMenuForm
                 Graph._GraphType = GraphType.SectionAverage
                 Graph.StudentExams = MarksClass.ClassSectionsAverage_Report(Medium, ClassName, CInt(Exam("id")), True, SubjectIds(Medium, ClassName), Sections)
                 Graph.Show()
+                Exit Sub
             End If
         Next
+        MessageBox.Show("No exam " & ExamName & " found for class " & ClassName, Me.Text)
     End Sub
 
     ''' <summary>A section's average in each subject of each exam of its class, as bars (class, medium and section asked for).</summary>
     Private Sub ExamsAverageItem_Click(ByVal sender As Object, ByVal e As EventArgs)
         Dim ClassName As String = InputBox("Class", Me.Text), Medium As String = InputBox("Medium", Me.Text), Section As String = InputBox("Section", Me.Text)
+        If ClassName = "" Or Medium = "" Or Section = "" Then Exit Sub
+        Dim Exams As String = ExamIds(ClassName, Medium)
+        If Exams = "" Then MessageBox.Show("No exam found for class " & ClassName, Me.Text) : Exit Sub
         Dim Graph As New MarksGraphForm
         Graph._GraphType = GraphType.ExamsAverage
-        Graph.StudentExams = MarksClass.ExamWiseAverage_Report(Medium, ClassName, Section, True, SubjectIds(Medium, ClassName), ExamIds(ClassName, Medium))
+        Graph.StudentExams = MarksClass.ExamWiseAverage_Report(Medium, ClassName, Section, True, SubjectIds(Medium, ClassName), Exams)
         Graph.Show()
     End Sub
 
     ''' <summary>A card per student of a section with the marks of every exam of the class, printed (a PDF with the Window print type); class, medium and section asked for.</summary>
     Private Sub ExamWiseProgressCardsItem_Click(ByVal sender As Object, ByVal e As EventArgs)
         Dim ClassName As String = InputBox("Class", Me.Text), Medium As String = InputBox("Medium", Me.Text), Section As String = InputBox("Section", Me.Text)
-        MarksClass.ExamWiseAllStudentsAverage_Report(Medium, ClassName, "'" & Section & "'", ExamIds(ClassName, Medium), "Rank", True, SubjectIds(Medium, ClassName), True, ReportType.Both)
+        If ClassName = "" Or Medium = "" Or Section = "" Then Exit Sub
+        Dim Exams As String = ExamIds(ClassName, Medium)
+        If Exams = "" Then MessageBox.Show("No exam found for class " & ClassName, Me.Text) : Exit Sub
+        MarksClass.ExamWiseAllStudentsAverage_Report(Medium, ClassName, "'" & Section & "'", Exams, "Rank", True, SubjectIds(Medium, ClassName), True, ReportType.Both)
     End Sub
 
     Private Function SubjectIds(ByVal Medium As String, ByVal ClassName As String) As String

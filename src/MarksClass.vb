@@ -871,7 +871,7 @@ Public Class MarksClass
                                     ' out of both the sum and the count.
                                     If StudentResult("attn") = "P" Then
                                         If SubjectRecord("IncInPer") = "Y" Then
-                                            SelectMarks = SelectMarks + FoundRecords(0)("marks")
+                                            SelectMarks = SelectMarks + StudentResult("marks")
                                             TotalMaxMarks = TotalMaxMarks + ExamMarks
                                             ' Each present student's mark becomes a percentage of
                                             ' the exam maximum, and the subject cell is the mean
@@ -991,7 +991,7 @@ Public Class MarksClass
                                 For Each StudentResult As DataRow In FoundRecords
                                     If StudentResult("attn") = "P" Then
                                         If SubjectRecord("IncInPer") = "Y" Then
-                                            Marks = Marks + (FoundRecords(0)("marks"))
+                                            Marks = Marks + (StudentResult("marks"))
                                             ExamMarks = ExamMarks + ExamRecord("maxmarks")
                                             MaxMarks = (Convert.ToDouble(StudentResult("marks")) / ExamRecord("maxmarks")) * 100
                                             SubjectTotal = SubjectTotal + MaxMarks

@@ -46,6 +46,8 @@ Partial Class frmMarksEntry
         Me.ColumnHeader6 = New System.Windows.Forms.ColumnHeader
         Me.ContextMenuStrip1 = New System.Windows.Forms.ContextMenuStrip(Me.components)
         Me.DELETEToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.ClassWiseRankingToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.SectionWiseRankingToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.txttot = New System.Windows.Forms.TextBox
         Me.Label9 = New System.Windows.Forms.Label
         Me.Button2 = New System.Windows.Forms.Button
@@ -306,15 +308,27 @@ Partial Class frmMarksEntry
         '
         'ContextMenuStrip1
         '
-        Me.ContextMenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.DELETEToolStripMenuItem})
+        Me.ContextMenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.DELETEToolStripMenuItem, Me.ClassWiseRankingToolStripMenuItem, Me.SectionWiseRankingToolStripMenuItem})
         Me.ContextMenuStrip1.Name = "ContextMenuStrip1"
-        Me.ContextMenuStrip1.Size = New System.Drawing.Size(111, 26)
+        Me.ContextMenuStrip1.Size = New System.Drawing.Size(177, 70)
         '
         'DELETEToolStripMenuItem
         '
         Me.DELETEToolStripMenuItem.Name = "DELETEToolStripMenuItem"
         Me.DELETEToolStripMenuItem.Size = New System.Drawing.Size(110, 22)
         Me.DELETEToolStripMenuItem.Text = "DELETE"
+        '
+        'ClassWiseRankingToolStripMenuItem
+        '
+        Me.ClassWiseRankingToolStripMenuItem.Name = "ClassWiseRankingToolStripMenuItem"
+        Me.ClassWiseRankingToolStripMenuItem.Size = New System.Drawing.Size(176, 22)
+        Me.ClassWiseRankingToolStripMenuItem.Text = "Class Wise Ranking"
+        '
+        'SectionWiseRankingToolStripMenuItem
+        '
+        Me.SectionWiseRankingToolStripMenuItem.Name = "SectionWiseRankingToolStripMenuItem"
+        Me.SectionWiseRankingToolStripMenuItem.Size = New System.Drawing.Size(176, 22)
+        Me.SectionWiseRankingToolStripMenuItem.Text = "Section Wise Ranking"
         '
         'txttot
         '
@@ -408,6 +422,7 @@ Partial Class frmMarksEntry
         Me.StudentsDataGridView.AllowUserToDeleteRows = False
         Me.StudentsDataGridView.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.StudentsDataGridView.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.admin_no, Me.admin_no1, Me.StudentName, Me.Marks})
+        Me.StudentsDataGridView.ContextMenuStrip = Me.ContextMenuStrip1
         Me.StudentsDataGridView.Location = New System.Drawing.Point(16, 102)
         Me.StudentsDataGridView.Name = "StudentsDataGridView"
         Me.StudentsDataGridView.Size = New System.Drawing.Size(418, 362)
@@ -521,6 +536,8 @@ Partial Class frmMarksEntry
     Friend WithEvents Label11 As System.Windows.Forms.Label
     Friend WithEvents ContextMenuStrip1 As System.Windows.Forms.ContextMenuStrip
     Friend WithEvents DELETEToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ClassWiseRankingToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SectionWiseRankingToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents MessageLabel As System.Windows.Forms.Label
     Friend WithEvents StudentsDataGridView As System.Windows.Forms.DataGridView
     Friend WithEvents admin_no As System.Windows.Forms.DataGridViewTextBoxColumn

@@ -166,4 +166,22 @@ Public Class frmMarksEntry
 
         End Using
     End Sub
+
+    ''' <summary>
+    ''' The shown exam's marks ranked in frmMarksView: class-wise ("cw") or section-wise ("sw").
+    ''' PK_Id holds the exam's id once SHOW has found its stored marks.
+    ''' </summary>
+    Private Sub RankingToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ClassWiseRankingToolStripMenuItem.Click, SectionWiseRankingToolStripMenuItem.Click
+        ranktype = If(sender Is ClassWiseRankingToolStripMenuItem, "cw", "sw")
+        Dim frm As New frmMarksView
+        frm.examid = PK_Id
+        frm.ClassName = CMBCLASS.Text
+        frm.Section = cmbsec.Text
+        frm.ExamName = cmbexam.Text
+        frm.Medium = cmbmedium.Text
+        frm.SubjectName = cmbsubject.Text
+        frm.dtdoe.Value = dtdoe.Value
+        frm.txtmaxmarks.Text = txtmaxmarks.Text
+        frm.ShowDialog()
+    End Sub
 End Class

@@ -133,7 +133,7 @@ Public Class frmMarksView
         found = False
         ' The array starts with one element. If no exam matches, it still holds a single 0, and
         ' the copy loop runs once for examid 0.
-        Dim examno(0) As Int16
+        Dim examno(0) As Integer
         Dim obj As Object
         Dim i As ListViewItem
         Dim j As Integer

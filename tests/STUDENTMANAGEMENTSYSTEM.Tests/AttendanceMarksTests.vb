@@ -288,8 +288,8 @@ Public Class AttendanceMarksTests
     Private Shared ReadOnly UnitTest1 As New Dictionary(Of String, Object()) From {
         {"101", {90, 85, 80}}, {"102", {60, 55, 70}}, {"103", {40, 30, 45}}, {"104", {20, Nothing, 50}}}
 
-    ''' <summary>Marks View, Details of section A, class-wise entry of Unit Test 1 in the dialog it opens.</summary>
-    Private Shared Function SchoolWithMarks() As MainMenuForm
+    ''' <summary>Marks View, Details of section A, class-wise entry of Unit Test 1 (these marks, or UnitTest1's) in the dialog it opens.</summary>
+    Private Shared Function SchoolWithMarks(Optional ByVal entered As Dictionary(Of String, Object()) = Nothing) As MainMenuForm
         Dim menu As MainMenuForm = SchoolWithExams()
         Dim v As MarksEntryViewForm = OpenFromMenu(Of MarksEntryViewForm)(menu, "Marks", "Marks View")
         Pick(v.MediumComboBox, "English")
@@ -303,7 +303,7 @@ Public Class AttendanceMarksTests
                           Dim m As MarksEntryForm = CType(d, MarksEntryForm)
                           For Each dr As DataRow In CType(m.StudentsClassDataGridView.DataSource, DataTable).Rows
                               For i As Integer = 0 To 2
-                                  Dim mark As Object = UnitTest1(CStr(dr("admin_no1")))(i)
+                                  Dim mark As Object = If(entered, UnitTest1)(CStr(dr("admin_no1")))(i)
                                   dr("S_" & ids(i)) = If(mark, DBNull.Value)
                                   dr("S_" & ids(i) & "attn") = If(mark Is Nothing, "A", "P")
                               Next
@@ -465,6 +465,24 @@ Public Class AttendanceMarksTests
     End Sub
 
     <Fact>
+    Public Sub OldMarksEntryRanksTheShownExamSectionWiseAndClassWise()
+        Dim me1 As frmMarksEntry = OldMarksEntry(SchoolWithExams(), "Mathematics")
+        For Each dr As DataRow In CType(me1.StudentsDataGridView.DataSource, DataTable).Rows
+            dr("marks") = {90, 60, 30, 50}(CInt(dr("admin_no1")) - 101)
+        Next
+        me1.Button2.PerformClick()
+        me1.Butshow.PerformClick()
+        For Each item As ToolStripMenuItem In {me1.SectionWiseRankingToolStripMenuItem, me1.ClassWiseRankingToolStripMenuItem}
+            Dim ranks As String = Nothing
+            Dialogs(Sub(f)
+                        ranks = String.Join(" ", CType(f, frmMarksView).ListView3.Items.Cast(Of ListViewItem)().Select(Function(i) i.Text & ":" & i.SubItems(4).Text))
+                        f.Close()
+                    End Sub, Sub() item.PerformClick())
+            Assert.Equal("101:1 102:2 104:3 103:Fail", ranks)
+        Next
+    End Sub
+
+    <Fact>
     Public Sub OldSystemExamsMarksAndProgressReports()
         Dim menu As MainMenuForm = SchoolWithExams()
         ' School grade bands (settings, GRADES tab) for the old reports.
@@ -505,6 +523,7 @@ Public Class AttendanceMarksTests
     Private Shared Sub Typing(ByVal action As Action, ByVal ParamArray texts() As String)
         Dim typed As New Queue(Of String)(texts)
         Dialogs(Sub(f)
+                    If typed.Count = 0 Then Exit Sub ' a message box, answered by the caller
                     f.Controls.OfType(Of TextBox)().Single().Text = typed.Dequeue()
                     f.DialogResult = DialogResult.OK
                 End Sub, action)
@@ -530,6 +549,39 @@ Public Class AttendanceMarksTests
         Assert.Equal("Exams Average Marks", graph.Text)
         Dim bars As List(Of ZedGraph.BarItem) = graph.ZedGraphControl1.GraphPane.CurveList.OfType(Of ZedGraph.BarItem)().ToList()
         Assert.Equal({52.5, 0.0}, {bars(0).Points(0).Y, bars(0).Points(1).Y})
+    End Sub
+
+    <Fact>
+    Public Sub AverageGraphsLeaveOutAnAbsenteeOfTheFirstStoredRow()
+        ' Anu (101), whose marks are stored first, is absent in Science.
+        Dim menu As MainMenuForm = SchoolWithMarks(New Dictionary(Of String, Object()) From {{"101", {90, Nothing, 80}}, {"102", {60, 55, 70}}, {"103", {40, 30, 45}}, {"104", {20, 25, 50}}})
+        Dim sections As MarksGraphForm = Nothing, exams As MarksGraphForm = Nothing
+        Typing(Sub() sections = OpenFromMenu(Of MarksGraphForm)(menu, "Marks", "Sections Average Graph"), "VI", "English", "Unit Test 1")
+        Typing(Sub() exams = OpenFromMenu(Of MarksGraphForm)(menu, "Marks", "Exams Average Graph"), "VI", "English", "A")
+        For Each graph As MarksGraphForm In {sections, exams}
+            ' Science: the mean of 55, 30 and 25.
+            Assert.Equal(36.67, graph.ZedGraphControl1.GraphPane.CurveList.OfType(Of ZedGraph.BarItem)().ElementAt(1).Points(0).Y, 2)
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub ExamsAverageGraphLeavesOnAnEmptyAnswer()
+        Dim menu As MainMenuForm = StartAsAdmin()
+        Assert.Empty(Answering(Sub() Typing(Sub() OpenFromMenu(Of MainMenuForm)(menu, "Marks", "Exams Average Graph"), "", "", "")))
+        Assert.Empty(Application.OpenForms.OfType(Of MarksGraphForm)())
+    End Sub
+
+    <Fact>
+    Public Sub ExamWiseProgressCardsSayWhenTheClassHasNoExam()
+        Dim menu As MainMenuForm = NewSchool()
+        Assert.Equal({"No exam found for class VI"}, Answering(Sub() Typing(Sub() OpenFromMenu(Of MainMenuForm)(menu, "Marks", "Exam-wise Progress Cards"), "VI", "English", "A")))
+    End Sub
+
+    <Fact>
+    Public Sub SectionsAverageGraphSaysWhenTheClassHasNoSuchExam()
+        Dim menu As MainMenuForm = SchoolWithExams()
+        Assert.Equal({"No exam Term 9 found for class VI"}, Answering(Sub() Typing(Sub() OpenFromMenu(Of MainMenuForm)(menu, "Marks", "Sections Average Graph"), "VI", "English", "Term 9")))
+        Assert.Empty(Application.OpenForms.OfType(Of MarksGraphForm)())
     End Sub
 
     <Fact>

@@ -150,9 +150,20 @@ Public Class MessagesTests
                        End Sub)
     End Sub
 
+    <Fact>
+    Public Sub AbsentsBetweenDatesLeavesOutAnUntickedStudent()
+        Dim menu As MainMenuForm = StartAsAdmin()
+        AddAbsentee("E1", "Asha", "Rao", 1, "", "parent1@example.com")
+        AddAbsentee("E2", "Ravi", "Kumar", 2, "", "parent2@example.com")
+        Dim mailForm As AbsentsBetweenEMailForm = OpenBetweenForm(Of AbsentsBetweenEMailForm)(menu, True, True, 0)
+        Assert.Equal("Total No of Mails: 1", mailForm.TotalNoofMessagesLabel.Text)
+        Assert.Equal("E2", mailForm.myAbsents.Rows(0)("admin_no1"))
+    End Sub
+
     ' What AbsentsBetweenDatesForm hands on: class X-A today, absentees only (the absents forms) or
-    ' all (the attendance forms). Its SMS and e-mail buttons show only outside the Standard edition.
-    Private Function OpenBetweenForm(Of T As Form)(ByVal menu As MainMenuForm, ByVal absentsOnly As Boolean, ByVal email As Boolean) As T
+    ' all (the attendance forms), less the row unticked, if any. Its SMS and e-mail buttons show
+    ' only outside the Standard edition.
+    Private Function OpenBetweenForm(Of T As Form)(ByVal menu As MainMenuForm, ByVal absentsOnly As Boolean, ByVal email As Boolean, Optional ByVal untick As Integer = -1) As T
         Dim edition As String = ProductType
         ProductType = "Premium"
         Try
@@ -161,6 +172,7 @@ Public Class MessagesTests
             between.FromDateTimePicker.Value = Date.Today : between.ToDateTimePicker.Value = Date.Today
             between.AbsentsCheckBox.Checked = absentsOnly
             between.ViewButton.PerformClick()
+            If untick >= 0 Then CType(between.StudentsDataGridView.DataSource, DataTable).Rows(untick)("ChkOption") = "N"
             If email Then between.EmailButton.PerformClick() Else between.SMSButton.PerformClick()
         Finally
             ProductType = edition
