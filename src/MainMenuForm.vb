@@ -108,7 +108,7 @@ Public Class MainMenuForm
                 Exit Sub
             End If
         Next
-        MessageBox.Show("No exam " & ExamName & " found for class " & ClassName, Me.Text)
+        MessageBox.Show("No exam " & ExamName & " found for class " & ClassName & " (" & Medium & ")", Me.Text)
     End Sub
 
     ''' <summary>A section's average in each subject of each exam of its class, as bars (class, medium and section asked for).</summary>
@@ -116,7 +116,7 @@ Public Class MainMenuForm
         Dim ClassName As String = InputBox("Class", Me.Text), Medium As String = InputBox("Medium", Me.Text), Section As String = InputBox("Section", Me.Text)
         If ClassName = "" Or Medium = "" Or Section = "" Then Exit Sub
         Dim Exams As String = ExamIds(ClassName, Medium)
-        If Exams = "" Then MessageBox.Show("No exam found for class " & ClassName, Me.Text) : Exit Sub
+        If Exams = "" Then MessageBox.Show("No exam found for class " & ClassName & " (" & Medium & ")", Me.Text) : Exit Sub
         Dim Graph As New MarksGraphForm
         Graph._GraphType = GraphType.ExamsAverage
         Graph.StudentExams = MarksClass.ExamWiseAverage_Report(Medium, ClassName, Section, True, SubjectIds(Medium, ClassName), Exams)
@@ -128,7 +128,7 @@ Public Class MainMenuForm
         Dim ClassName As String = InputBox("Class", Me.Text), Medium As String = InputBox("Medium", Me.Text), Section As String = InputBox("Section", Me.Text)
         If ClassName = "" Or Medium = "" Or Section = "" Then Exit Sub
         Dim Exams As String = ExamIds(ClassName, Medium)
-        If Exams = "" Then MessageBox.Show("No exam found for class " & ClassName, Me.Text) : Exit Sub
+        If Exams = "" Then MessageBox.Show("No exam found for class " & ClassName & " (" & Medium & ")", Me.Text) : Exit Sub
         MarksClass.ExamWiseAllStudentsAverage_Report(Medium, ClassName, "'" & Section & "'", Exams, "Rank", True, SubjectIds(Medium, ClassName), True, ReportType.Both)
     End Sub
 

@@ -574,13 +574,13 @@ Public Class AttendanceMarksTests
     <Fact>
     Public Sub ExamWiseProgressCardsSayWhenTheClassHasNoExam()
         Dim menu As MainMenuForm = NewSchool()
-        Assert.Equal({"No exam found for class VI"}, Answering(Sub() Typing(Sub() OpenFromMenu(Of MainMenuForm)(menu, "Marks", "Exam-wise Progress Cards"), "VI", "English", "A")))
+        Assert.Equal({"No exam found for class VI (English)"}, Answering(Sub() Typing(Sub() OpenFromMenu(Of MainMenuForm)(menu, "Marks", "Exam-wise Progress Cards"), "VI", "English", "A")))
     End Sub
 
     <Fact>
     Public Sub SectionsAverageGraphSaysWhenTheClassHasNoSuchExam()
         Dim menu As MainMenuForm = SchoolWithExams()
-        Assert.Equal({"No exam Term 9 found for class VI"}, Answering(Sub() Typing(Sub() OpenFromMenu(Of MainMenuForm)(menu, "Marks", "Sections Average Graph"), "VI", "English", "Term 9")))
+        Assert.Equal({"No exam Term 9 found for class VI (English)"}, Answering(Sub() Typing(Sub() OpenFromMenu(Of MainMenuForm)(menu, "Marks", "Sections Average Graph"), "VI", "English", "Term 9")))
         Assert.Empty(Application.OpenForms.OfType(Of MarksGraphForm)())
     End Sub
 
