@@ -9,8 +9,11 @@
 ' As the .NET grid does, this adds the row only when the user starts to edit the new row, and ends
 ' it (an empty one is cancelled) when the user leaves that row or the grid; leaving the grid also
 ' ends an edit of an existing row. Mono's Delete key also removes the selected rows without raising
-' UserDeletingRow; as on .NET, each row is asked first and a cancelled one is kept. On .NET it changes
-' nothing.
+' UserDeletingRow; as on .NET, each row is asked first and a cancelled one is kept. Mono also moves the
+' list's position to the row the user enters; the new row lies past the list's end, so the position
+' stops on the last item and the grid follows it there: a click on the new row from another row lands
+' on the last item row (and typing overwrites it). The position is put on the last item first, as when
+' the user comes from that row, so that the clicked cell is kept. On .NET it changes nothing.
 Imports System.ComponentModel
 Imports System.Windows.Forms
 
@@ -45,6 +48,12 @@ Public Class EntryGrid
         CurrentCell = Rows(cm.Position).Cells(e.ColumnIndex)
         BeginEdit(True)
     End Sub
+
+    Protected Overrides Function SetCurrentCellAddressCore(ByVal columnIndex As Integer, ByVal rowIndex As Integer, ByVal setAnchorCellAddress As Boolean, ByVal validateCurrentCell As Boolean, ByVal throughMouseClick As Boolean) As Boolean
+        Dim cm As CurrencyManager = Manager
+        If cm IsNot Nothing AndAlso rowIndex = NewRowIndex AndAlso rowIndex = cm.Count AndAlso cm.Position <> rowIndex - 1 Then cm.Position = rowIndex - 1
+        Return MyBase.SetCurrentCellAddressCore(columnIndex, rowIndex, setAnchorCellAddress, validateCurrentCell, throughMouseClick)
+    End Function
 
     Protected Overrides Sub OnRowLeave(ByVal e As DataGridViewCellEventArgs)
         MyBase.OnRowLeave(e)

@@ -364,6 +364,26 @@ Public Class StoresAccountsTests
     End Sub
 
     <Fact>
+    Public Sub AClickOnTheNewRowOfAPurchaseFoundBySearchTypesANewLine()
+        Dim menu As MainMenuForm = StartAsAdmin()
+        Dim notebook As Integer = AddItem(menu, "Notebook", "40")
+        Dim pencil As Integer = AddItem(menu, "Pencil", "5")
+        AddLedger(menu, "Purchases A/c", 26, "0", "Dr")
+        AddSupplier(menu, "Sri Traders", "0", notebook, pencil)
+        SavePurchase(menu, "A-1", "0", New Double(,) {{notebook, 10, 30}, {pencil, 20, 2}})
+        Dim form As PurchaseForm = OpenFromMenu(Of PurchaseForm)(menu, "Stores", "Purchase")
+        Search(Of PurchaseSearchForm)(form, "fsButton1", "PurchaseDataGridView", 3, "A-1")
+        ' The user's click on the new row's Qty, typing 5 there, then a click on Modify.
+        Dim grid As GridFix.EntryGrid = Ctl(Of GridFix.EntryGrid)(form, "ItemsDataGridView")
+        Dim box = grid.GetCellDisplayRectangle(2, grid.NewRowIndex, False)
+        Raise(grid, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, box.X + box.Width \ 2, box.Y + box.Height \ 2, 0))
+        grid.BeginEdit(True)
+        grid.EditingControl.Text = "5"
+        form.ActiveControl = Ctl(Of Button)(form, "SaveButton")
+        Assert.Equal({10.0, 20.0, 5.0}, CType(grid.DataSource, DataTable).Rows.Cast(Of DataRow)().Select(Function(r) CDbl(r("qty"))).ToArray())
+    End Sub
+
+    <Fact>
     Public Sub ChangingOrDeletingAPurchaseOrStoreBillLeavesOtherVouchersOfItsNumber()
         Dim menu As MainMenuForm = StartAsAdmin()
         Dim notebook As Integer = AddItem(menu, "Notebook", "40")
