@@ -25,6 +25,23 @@ Public Class frmClassFeeConcessionMasterNew
     ''' be distinct, because DataTable.Columns.Add rejects a duplicate name.
     ''' </summary>
     Private Sub FillFeeParticulars()
+        ' AdminNoTextBox.Tag holds the student's numeric id, and the Text shows the admission
+        ' number. The Tag must be set by a pick or a lookup before this runs.
+        Dim FeeParticularsData As DataTable = FeeParticularsConcessionClass.GetFeeParticularsByClass(MediumComboBox.Text, ClassComboBox.Text, CType(AdminNoTextBox.Tag, Integer))
+
+        Dim FeeAccountsData As DataTable = FeeParticularsConcessionClass.GetFeeAccountsByClass(MediumComboBox.Text, ClassComboBox.Text, CType(AdminNoTextBox.Tag, Integer))
+        FillFeeGrids(FeeParticularsData, FeeAccountsData, FeesList, FeesData_PaymentType, FeesData_FeeAnnum, FeesData_Accounts, FeesData_DueDate, FeesData_Details, _
+                     FeeParticularsDataGridView, FeeParticulars_FeeAnumDataGridView, FeeParticulars_AccountsDataGridView, FeeParticulars_DueDateDataGridView, FeeParticulars_DetailsDataGridView, TotalFeesTextBox)
+    End Sub
+
+    ''' <summary>
+    ''' The grids of a fee structure from its instalment and account rows: a student's here, a
+    ''' class's in frmClassFeeMaster, whose fields and grids have the same names.
+    ''' </summary>
+    Friend Shared Sub FillFeeGrids(ByVal FeeParticularsData As DataTable, ByVal FeeAccountsData As DataTable, ByRef FeesList As List(Of FeeMasterClass_Properties), _
+            ByRef FeesData_PaymentType As DataTable, ByRef FeesData_FeeAnnum As DataTable, ByRef FeesData_Accounts As DataTable, ByRef FeesData_DueDate As DataTable, ByRef FeesData_Details As DataTable, _
+            ByVal FeeParticularsDataGridView As DataGridView, ByVal FeeParticulars_FeeAnumDataGridView As DataGridView, ByVal FeeParticulars_AccountsDataGridView As DataGridView, _
+            ByVal FeeParticulars_DueDateDataGridView As DataGridView, ByVal FeeParticulars_DetailsDataGridView As DataGridView, ByVal TotalFeesTextBox As TextBox)
 
         FeesList = FeeMasterClass.GetFeeList()
         FeesData_PaymentType = New DataTable
@@ -32,12 +49,6 @@ Public Class frmClassFeeConcessionMasterNew
         FeesData_Accounts = New DataTable
         FeesData_DueDate = New DataTable
         FeesData_Details = New DataTable
-
-        ' AdminNoTextBox.Tag holds the student's numeric id, and the Text shows the admission
-        ' number. The Tag must be set by a pick or a lookup before this runs.
-        Dim FeeParticularsData As DataTable = FeeParticularsConcessionClass.GetFeeParticularsByClass(MediumComboBox.Text, ClassComboBox.Text, CType(AdminNoTextBox.Tag, Integer))
-
-        Dim FeeAccountsData As DataTable = FeeParticularsConcessionClass.GetFeeAccountsByClass(MediumComboBox.Text, ClassComboBox.Text, CType(AdminNoTextBox.Tag, Integer))
         Dim SubHeadsTable As DataTable = SubHeadsClass.GetSubHeads(37).Tables(0)
 
         FeeParticularsDataGridView.Columns.Clear()
