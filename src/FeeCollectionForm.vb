@@ -112,21 +112,23 @@ Public Class FeeCollectionForm
         Dim Vouchers As New List(Of VouchersClass_Properties)
         Dim TransportLines As New List(Of Transport_FeeClass_Properties)
         Dim ExtraLines As New List(Of Extra_FeeClass_Properties)
+        ' Cash (ledger 26) is debited and a ledger credited with an amount.
+        Dim CashReceipt = Function(Credit As Integer, Amount As Double) New VouchersClass_Properties With {.TransType = "Receipt", .tDate = PayDate, .Debit = 26, .Credit = Credit, _
+                              .Amount = Amount, .PaymentMode = "Cash", .BankName = "", .ChqDDNo = "", .ChqDDDate = PayDate, .Narration = "Receipt " & ReceiptNoTextBox.Text}
+        Dim TransportAccount As Integer = Transport_SettingsClass.GetAccountIdByAcademicYear(acadamicyear)
         For Each item As ListViewItem In DuesListView.CheckedItems
             Dim Due As Object = item.Tag
             If item.Name = "Fee" Then
                 FeeLines.Add(New Fee_TransactionClass_Properties With {.admin_No = StuId, .grp = Grp, .classfor = ClassName, .feeId = Due.feeId, .medium = Medium, _
                              .academicyear = acadamicyear, .instno = Due.instno, .amt = Due.amt, .tDate = PayDate, .ParticularId = Due.ID})
-                ' Cash (ledger 26) is debited and each of the fee's ledgers credited with its share.
+                ' Each of the fee's ledgers is credited with its share.
                 For Each Account As DataRow In myAccounts.Select("feeId=" & Due.feeId)
-                    Vouchers.Add(New VouchersClass_Properties With {.TransType = "Receipt", .tDate = PayDate, .Debit = 26, .Credit = Account("accountId"), .Amount = Account("fee"), _
-                                 .PaymentMode = "Cash", .BankName = "", .ChqDDNo = "", .ChqDDDate = PayDate, .Narration = "Receipt " & ReceiptNoTextBox.Text})
+                    Vouchers.Add(CashReceipt(Account("accountId"), Account("fee")))
                 Next
             ElseIf item.Name = "Transport" Then
                 TransportLines.Add(New Transport_FeeClass_Properties With {.ID = Due("ID")})
                 ' The month's amount is credited to the transport account of the year's settings.
-                Vouchers.Add(New VouchersClass_Properties With {.TransType = "Receipt", .tDate = PayDate, .Debit = 26, .Credit = Transport_SettingsClass.GetAccountIdByAcademicYear(acadamicyear), _
-                             .Amount = Due("amount"), .PaymentMode = "Cash", .BankName = "", .ChqDDNo = "", .ChqDDDate = PayDate, .Narration = "Receipt " & ReceiptNoTextBox.Text})
+                Vouchers.Add(CashReceipt(TransportAccount, Due("amount")))
             Else
                 ExtraLines.Add(New Extra_FeeClass_Properties With {.ID = Due("ID")})
             End If
