@@ -32,6 +32,11 @@ Public Class frmMarksEntry
             ' combo only takes text that is already among its items.
             cmbsubject.Text = SubjectName
             Butshow_Click(Nothing, Nothing)
+        Else
+            ' Opened from the menu: the selections the designer keeps disabled are the user's to make.
+            For Each c As Control In New Control() {CMBCLASS, cmbsec, cmbsubject, dtdoe, cmbexam, cmbmedium}
+                c.Enabled = True
+            Next
         End If
     End Sub
 

@@ -193,9 +193,11 @@ Public Class frmMarksView
                     found = True
                 End If
             Else
+                ' A null mark shows "Fail" and is left out of the rank comparison, as in fun.
                 i.SubItems.Add("")
+                found = True
             End If
-            If temp <> Val(myReader(2)) And found = False Then
+            If found = False AndAlso temp <> Val(myReader(2)) Then
                 count = count + 1
             End If
             If found = False Then
@@ -211,7 +213,7 @@ Public Class frmMarksView
             End If
             ' This seventh subitem has no column header, so it is stored but not shown.
             i.SubItems.Add(myReader(4))
-            temp = Val(myReader(2))
+            If Not IsDBNull(myReader(2)) Then temp = Val(myReader(2))
         End While
         myReader.Close()
         If ListView3.Items.Count > 0 Then
@@ -219,7 +221,7 @@ Public Class frmMarksView
             ListView3.Items(0).Selected = True
             ListView3.Visible = True
         End If
-        exam = "Select count(*) from Adm_StudentClasses C INNER JOIN Adm_CurrentStudent s ON c.admin_no1=s.admin_no1 where s.medium=? and c.yea=? and c.academicyear=? and s.admin_no not in (Select idno from exam_trans where examid=" & examid & ")"
+        exam = "Select count(*) from Adm_StudentClasses C INNER JOIN Adm_CurrentStudent s ON c.admin_no1=s.admin_no1 where s.medium=? and c.yea=? and c.academicyear=? and s.admin_no not in (Select idno from exam_trans where examid in (" & String.Join(",", examno) & "))"
         myCmd = New OleDbCommand(exam, myCon)
         myCmd.Parameters.AddWithValue("?", txtmedium.Text)
         myCmd.Parameters.AddWithValue("?", txtclass.Text)

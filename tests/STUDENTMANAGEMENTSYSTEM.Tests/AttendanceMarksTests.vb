@@ -438,9 +438,9 @@ Public Class AttendanceMarksTests
     End Sub
 
     ''' <summary>Exam Entry of a Term exam of VI-A in the subject on Day1, then Marks Entry showing its students.</summary>
-    Private Shared Function OldMarksEntry(ByVal menu As MainMenuForm, ByVal subject As String) As frmMarksEntry
+    Private Shared Function OldMarksEntry(ByVal menu As MainMenuForm, ByVal subject As String, Optional ByVal sec As String = "A") As frmMarksEntry
         Dim ex As frmExamEntry = OpenFromMenu(Of frmExamEntry)(menu, "Marks", "Exam Entry")
-        ex.cmbmedium.Text = "English" : ex.CMBCLASS.Text = "VI" : ex.cmbsec.Text = "A"
+        ex.cmbmedium.Text = "English" : ex.CMBCLASS.Text = "VI" : ex.cmbsec.Text = sec
         Raise(ex.cmbsubject, "OnClick", EventArgs.Empty)
         ex.cmbsubject.Text = subject
         Pick(ex.cmbexam, "Term")
@@ -448,7 +448,7 @@ Public Class AttendanceMarksTests
         Dialogs(Sub(d) d.DialogResult = DialogResult.OK, Sub() ex.Butshow.PerformClick())
         ex.Close()
         Dim me1 As frmMarksEntry = OpenFromMenu(Of frmMarksEntry)(menu, "Marks", "Marks Entry")
-        me1.cmbmedium.Text = "English" : me1.CMBCLASS.Text = "VI" : me1.cmbsec.Text = "A"
+        me1.cmbmedium.Text = "English" : me1.CMBCLASS.Text = "VI" : me1.cmbsec.Text = sec
         Raise(me1.cmbsubject, "OnClick", EventArgs.Empty)
         me1.cmbsubject.Text = subject
         me1.cmbexam.Text = "Term" : me1.dtdoe.Value = Day1 : me1.txtmaxmarks.Text = "100"
@@ -466,7 +466,20 @@ Public Class AttendanceMarksTests
 
     <Fact>
     Public Sub OldMarksEntryRanksTheShownExamSectionWiseAndClassWise()
-        Dim me1 As frmMarksEntry = OldMarksEntry(SchoolWithExams(), "Mathematics")
+        Dim menu As MainMenuForm = SchoolWithExams()
+        Dim sections As DataSet = ClsClass.GetSections()
+        sections.Tables(0).Rows.Add("B")
+        ClsClass.SaveSections(sections)
+        AddStudent("105", "Esha", "B", 1) : AddStudent("106", "Farid", "B", 2)
+        ' Section B: Farid's mark is left blank.
+        Dim me2 As frmMarksEntry = OldMarksEntry(menu, "Mathematics", "B")
+        CType(me2.StudentsDataGridView.DataSource, DataTable).Select("admin_no1='105'")(0)("marks") = 70
+        me2.Button2.PerformClick()
+        Assert.Equal("Data Saved", me2.MessageLabel.Text)
+        me2.Close()
+        Dim me1 As frmMarksEntry = OldMarksEntry(menu, "Mathematics")
+        ' Opened from the menu, its selections are the user's to make.
+        Assert.True({me1.CMBCLASS, me1.cmbsec, me1.cmbsubject, me1.cmbexam, me1.cmbmedium, CType(me1.dtdoe, Control)}.All(Function(c) c.Enabled))
         For Each dr As DataRow In CType(me1.StudentsDataGridView.DataSource, DataTable).Rows
             dr("marks") = {90, 60, 30, 50}(CInt(dr("admin_no1")) - 101)
         Next
@@ -475,10 +488,11 @@ Public Class AttendanceMarksTests
         For Each item As ToolStripMenuItem In {me1.SectionWiseRankingToolStripMenuItem, me1.ClassWiseRankingToolStripMenuItem}
             Dim ranks As String = Nothing
             Dialogs(Sub(f)
-                        ranks = String.Join(" ", CType(f, frmMarksView).ListView3.Items.Cast(Of ListViewItem)().Select(Function(i) i.Text & ":" & i.SubItems(4).Text))
+                        Dim v As frmMarksView = CType(f, frmMarksView)
+                        ranks = String.Join(" ", v.ListView3.Items.Cast(Of ListViewItem)().Select(Function(i) i.Text & ":" & i.SubItems(4).Text)) & " absent " & v.txtabsent.Text
                         f.Close()
                     End Sub, Sub() item.PerformClick())
-            Assert.Equal("101:1 102:2 104:3 103:Fail", ranks)
+            Assert.Equal(If(item Is me1.SectionWiseRankingToolStripMenuItem, "101:1 102:2 104:3 103:Fail", "101:1 105:2 102:3 104:4 103:Fail 106:Fail") & " absent 0", ranks)
         Next
     End Sub
 
