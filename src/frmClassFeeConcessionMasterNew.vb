@@ -382,27 +382,8 @@ Public Class frmClassFeeConcessionMasterNew
         ElseIf MediumComboBox.Text = "" Then
             MessageLabel.Text = "Medium is required."
         Else
-            Dim isDeleted As Boolean = False
             If MessageBox.Show("Are you sure you want to delete", "", MessageBoxButtons.YesNo, MessageBoxIcon.Warning) = Windows.Forms.DialogResult.Yes Then
-                For Each myfee As FeeMasterClass_Properties In FeesList
-                    If (IsDBNull(FeesData_PaymentType.Rows(0)(myfee.FeeName)) Or IsDBNull(FeesData_FeeAnnum.Rows(0)(myfee.FeeName)) Or IsDBNull(FeesData_Accounts.Rows(0)(myfee.FeeName)) Or IsDBNull(FeesData_DueDate.Rows(0)(myfee.FeeName))) Then
-                    Else
-                        Dim MyFeeParticular As New FeeParticularsClass_Properties
-                        MyFeeParticular.grp = "No"
-                        MyFeeParticular.classfor = ClassComboBox.Text
-                        MyFeeParticular.medium = MediumComboBox.Text
-                        MyFeeParticular.academicyear = acadamicyear
-                        MyFeeParticular.feeId = myfee.Id
-
-                        Dim iVal As Integer = FeeParticularsClass.DeleteByFeeType(MyFeeParticular)
-                        If iVal > 0 Then
-                            isDeleted = True
-                        Else
-                        End If
-                    End If
-                Next
-
-                If (isDeleted) Then
+                If DeleteFeeStructure(FeesList, FeesData_PaymentType, FeesData_FeeAnnum, FeesData_Accounts, FeesData_DueDate, ClassComboBox.Text, MediumComboBox.Text) Then
                     FillFeeParticulars()
                     MessageLabel.Text = "data deleted"
                 Else
@@ -411,6 +392,33 @@ Public Class frmClassFeeConcessionMasterNew
             End If
         End If
     End Sub
+
+    ''' <summary>
+    ''' The delete of ButClear_Click (and of frmClassFeeMaster): the class instalments of each fee whose
+    ''' four cells are all filled; True when a delete call returned a positive count.
+    ''' </summary>
+    Friend Shared Function DeleteFeeStructure(ByVal FeesList As List(Of FeeMasterClass_Properties), ByVal FeesData_PaymentType As DataTable, ByVal FeesData_FeeAnnum As DataTable, _
+            ByVal FeesData_Accounts As DataTable, ByVal FeesData_DueDate As DataTable, ByVal ClassName As String, ByVal Medium As String) As Boolean
+        Dim isDeleted As Boolean = False
+        For Each myfee As FeeMasterClass_Properties In FeesList
+            If (IsDBNull(FeesData_PaymentType.Rows(0)(myfee.FeeName)) Or IsDBNull(FeesData_FeeAnnum.Rows(0)(myfee.FeeName)) Or IsDBNull(FeesData_Accounts.Rows(0)(myfee.FeeName)) Or IsDBNull(FeesData_DueDate.Rows(0)(myfee.FeeName))) Then
+            Else
+                Dim MyFeeParticular As New FeeParticularsClass_Properties
+                MyFeeParticular.grp = "No"
+                MyFeeParticular.classfor = ClassName
+                MyFeeParticular.medium = Medium
+                MyFeeParticular.academicyear = acadamicyear
+                MyFeeParticular.feeId = myfee.Id
+
+                Dim iVal As Integer = FeeParticularsClass.DeleteByFeeType(MyFeeParticular)
+                If iVal > 0 Then
+                    isDeleted = True
+                Else
+                End If
+            End If
+        Next
+        Return isDeleted
+    End Function
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExitButton.Click
         Me.Close()

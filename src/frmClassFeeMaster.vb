@@ -126,8 +126,8 @@ Public Class frmClassFeeMaster
     End Sub
 
     ''' <summary>
-    ''' Deletes each fee whose four cells are all filled, by class, medium, academic year and fee
-    ''' id. "Transaction data exists" is shown when no delete call returned a positive count.
+    ''' Deletes the class's instalments through frmClassFeeConcessionMasterNew.DeleteFeeStructure.
+    ''' "Transaction data exists" is shown when nothing was deleted.
     ''' </summary>
     Private Sub DeleteButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DeleteButton.Click
         If ClassComboBox.Text = "" Then
@@ -135,24 +135,8 @@ Public Class frmClassFeeMaster
         ElseIf MediumComboBox.Text = "" Then
             MessageLabel.Text = "Medium is required."
         Else
-            Dim isDeleted As Boolean = False
             If MessageBox.Show("Are you sure you want to delete", "", MessageBoxButtons.YesNo, MessageBoxIcon.Warning) = Windows.Forms.DialogResult.Yes Then
-                For Each myfee As FeeMasterClass_Properties In FeesList
-                    If (IsDBNull(FeesData_PaymentType.Rows(0)(myfee.FeeName)) Or IsDBNull(FeesData_FeeAnnum.Rows(0)(myfee.FeeName)) Or IsDBNull(FeesData_Accounts.Rows(0)(myfee.FeeName)) Or IsDBNull(FeesData_DueDate.Rows(0)(myfee.FeeName))) Then
-                    Else
-                        Dim MyFeeParticular As New FeeParticularsClass_Properties
-                        MyFeeParticular.grp = "No"
-                        MyFeeParticular.classfor = ClassComboBox.Text
-                        MyFeeParticular.medium = MediumComboBox.Text
-                        MyFeeParticular.academicyear = acadamicyear
-                        MyFeeParticular.feeId = myfee.Id
-                        If FeeParticularsClass.DeleteByFeeType(MyFeeParticular) > 0 Then
-                            isDeleted = True
-                        End If
-                    End If
-                Next
-
-                If (isDeleted) Then
+                If frmClassFeeConcessionMasterNew.DeleteFeeStructure(FeesList, FeesData_PaymentType, FeesData_FeeAnnum, FeesData_Accounts, FeesData_DueDate, ClassComboBox.Text, MediumComboBox.Text) Then
                     FillFeeParticulars()
                     MessageLabel.Text = "data deleted"
                 Else
