@@ -111,6 +111,10 @@ Public Class AbsentsBetweenSMSForm
     Private Sub PrintButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PrintButton.Click
         Me.Close()
     End Sub
+    Private Sub AbsentsBetweenSMSForm_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
+        If Not mySMSClass Is Nothing Then mySMSClass.Close()
+        mySMSClass = Nothing
+    End Sub
     ''' <summary>
     ''' The message column can be edited, and those edits are what get sent. Rows are 44 high in
     ''' edit mode so the wrapped text fits, and 22 otherwise.

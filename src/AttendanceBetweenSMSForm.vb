@@ -130,6 +130,10 @@ Public Class AttendanceBetweenSMSForm
     Private Sub PrintButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PrintButton.Click
         Me.Close()
     End Sub
+    Private Sub AttendanceBetweenSMSForm_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
+        If Not mySMSClass Is Nothing Then mySMSClass.Close()
+        mySMSClass = Nothing
+    End Sub
 
     Private Sub EditMessageCheckBox_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EditMessageCheckBox.CheckedChanged
         If EditMessageCheckBox.Checked Then
