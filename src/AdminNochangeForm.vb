@@ -9,9 +9,9 @@ Public Class AdminNoChangeForm
         Dim sv() As String
 
         If SortComboBox.SelectedIndex = 0 Then
-            sqry = "admin_no1"
+            sqry = "a.admin_no1"
         Else
-            sqry = "StudentName"
+            sqry = "a.first_name"
         End If
 
         myStudents = New DataSet
@@ -24,7 +24,7 @@ Public Class AdminNoChangeForm
             MessageBox.Show("Please Select All Fields")
             Return
         ElseIf cmbclass.Text <> "All" And cmbsec.Text = "All" Then
-            sv = New String() {"select a.admin_no, a.admin_no1, a.first_name & ' ' & a.middle_name & ' ' & a.last_name as StudentName from Adm_CurrentStudent a INNER JOIN Adm_StudentClasses s ON a.admin_no1=s.admin_no1 Where s.yea=?", " and s.academicyear=?", " and a.medium=?", " and a.status='A' order by a.first_name"}
+            sv = New String() {"select a.admin_no, a.admin_no1, a.first_name & ' ' & a.middle_name & ' ' & a.last_name as StudentName from Adm_CurrentStudent a INNER JOIN Adm_StudentClasses s ON a.admin_no1=s.admin_no1 Where s.yea=?", " and s.academicyear=?", " and a.medium=?", " and a.status='A' order by " & sqry}
             ' OleDb binds "?" placeholders by position, not name, so the AddWithValue calls must
             ' follow the order the placeholders appear in the joined SQL.
             myAdapter = New OleDbDataAdapter(String.Concat(sv), myCon)
@@ -32,12 +32,12 @@ Public Class AdminNoChangeForm
             myAdapter.SelectCommand.Parameters.AddWithValue("?", AcademicYearComboBox.Text)
             myAdapter.SelectCommand.Parameters.AddWithValue("?", cmbmedium.Text)
         ElseIf cmbclass.Text = "All" And cmbsec.Text = "All" Then
-            sv = New String() {"select a.admin_no, a.admin_no1, a.first_name & ' ' & a.middle_name & ' ' & a.last_name as StudentName from Adm_CurrentStudent a INNER JOIN Adm_StudentClasses s ON a.admin_no1=s.admin_no1 where s.academicyear=?", " and a.medium=?", " and a.status='A' order by a.first_name"}
+            sv = New String() {"select a.admin_no, a.admin_no1, a.first_name & ' ' & a.middle_name & ' ' & a.last_name as StudentName from Adm_CurrentStudent a INNER JOIN Adm_StudentClasses s ON a.admin_no1=s.admin_no1 where s.academicyear=?", " and a.medium=?", " and a.status='A' order by " & sqry}
             myAdapter = New OleDbDataAdapter(String.Concat(sv), myCon)
             myAdapter.SelectCommand.Parameters.AddWithValue("?", AcademicYearComboBox.Text)
             myAdapter.SelectCommand.Parameters.AddWithValue("?", cmbmedium.Text)
         ElseIf cmbclass.Text <> "All" And cmbsec.Text <> "All" Then
-            sv = New String() {"select a.admin_no, a.admin_no1, a.first_name & ' ' & a.middle_name & ' ' & a.last_name as StudentName from Adm_CurrentStudent a INNER JOIN Adm_StudentClasses s ON a.admin_no1=s.admin_no1 Where s.yea=?", " and s.sec=?", " and s.academicyear=?", " and a.status='A' and a.medium=?", " order by a.first_name"}
+            sv = New String() {"select a.admin_no, a.admin_no1, a.first_name & ' ' & a.middle_name & ' ' & a.last_name as StudentName from Adm_CurrentStudent a INNER JOIN Adm_StudentClasses s ON a.admin_no1=s.admin_no1 Where s.yea=?", " and s.sec=?", " and s.academicyear=?", " and a.status='A' and a.medium=?", " order by " & sqry}
             myAdapter = New OleDbDataAdapter(String.Concat(sv), myCon)
             myAdapter.SelectCommand.Parameters.AddWithValue("?", cmbclass.Text)
             myAdapter.SelectCommand.Parameters.AddWithValue("?", cmbsec.Text)
