@@ -101,20 +101,24 @@ Public Class BaseRender
         End If
     End Sub
 
+    Private Function ItemCachePath(ByVal Item As ToolStripItem, ByVal State As String) As String
+        Return IO.Path.GetTempPath & "\" & Item.Name & "_" & Item.Width & "x" & Item.Height & State & ".bmp"
+    End Function
+
     Private Sub BaseRender_RenderButtonBackground(ByVal sender As Object, ByVal e As System.Windows.Forms.ToolStripItemRenderEventArgs) Handles Me.RenderButtonBackground
         If e.Item.Pressed Then
-            ' The cache file is keyed only by item Name plus P (pressed) or H (hover). The item's
-            ' current size is not checked, so a resized item keeps drawing its first bitmap. A
-            ' button and a drop-down with the same Name share one file.
-            If IO.File.Exists(IO.Path.GetTempPath & "\" & e.Item.Name & "P.bmp") Then
+            ' The cache file is keyed by item Name, item size and P (pressed) or H (hover), so a
+            ' resized item builds a new bitmap. Drop-down files add a D before the state letter.
+            If IO.File.Exists(ItemCachePath(e.Item, "P")) Then
                 Dim btnBack As Bitmap
-                btnBack = New Bitmap(IO.Path.GetTempPath & "\" & e.Item.Name & "P.bmp")
+                btnBack = New Bitmap(ItemCachePath(e.Item, "P"))
                 ' BMP files do not keep the alpha channel, so pixels never painted in the saved
                 ' bitmap come back as opaque black. Making black transparent restores them, but it
                 ' also cuts away any pure black the theme itself painted.
                 btnBack.MakeTransparent(Color.FromArgb(0, 0, 0))
                 e.Graphics.DrawImage(btnBack, 0, 0, btnBack.Width, btnBack.Height)
-                e.Item.ForeColor = myToolStrip_Button_Select_ForeColor
+                btnBack.Dispose()
+                e.Item.ForeColor = myToolStrip_Button_Pressed_ForeColor
             Else
                 Dim btnBmp As Bitmap
                 ' An item with zero width or height makes the Bitmap constructor throw here.
@@ -195,7 +199,7 @@ Public Class BaseRender
                 ' The right edge rows are placed with the same 4-px overhang as the right corners.
                 btnIntervalWidth = (e.Item.Height - myToolStrip_Button_TopRightHeight - myToolStrip_Button_BottomRightHeight) / 1
                 locationY = myToolStrip_Button_TopRightHeight
-                btnLostSelectBmpRectangle = New Rectangle(newBtnImage.Width - myToolStrip_Button_TopRightHeight, myToolStrip_Button_TopRightHeight, myToolStrip_Button_TopRightWidth, 1)
+                btnLostSelectBmpRectangle = New Rectangle(newBtnImage.Width - myToolStrip_Button_TopRightWidth, myToolStrip_Button_TopRightHeight, myToolStrip_Button_TopRightWidth, 1)
                 For i = 1 To btnIntervalWidth
                     btnGraDraw.DrawImage(newBtnImage, New Rectangle(e.Item.Width - (myToolStrip_Button_TopRightWidth - 4), locationY, myToolStrip_Button_TopRightWidth, 1), btnLostSelectBmpRectangle, GraphicsUnit.Pixel)
                     locationY += 1
@@ -204,19 +208,24 @@ Public Class BaseRender
 
                 ' The file is written before the first paint. Every later paint in this state
                 ' loads it instead of rebuilding, until the file is deleted.
-                btnBmp.Save(IO.Path.GetTempPath & "\" & e.Item.Name & "P.bmp", Imaging.ImageFormat.Bmp)
+                btnBmp.Save(ItemCachePath(e.Item, "P"), Imaging.ImageFormat.Bmp)
                 e.Graphics.DrawImage(btnBmp, New Rectangle(0, 0, btnBmp.Width, btnBmp.Height), New Rectangle(0, 0, btnBmp.Width, btnBmp.Height), GraphicsUnit.Pixel)
+                btnGraDraw.Dispose()
+                NewBtnGraDraw.Dispose()
+                newBtnImage.Dispose()
+                btnBmp.Dispose()
 
-                ' This is the only path that applies the pressed fore colour; a pressed paint that
-                ' loads the cached file applies the select colour instead.
+                ' Both pressed paths apply the pressed fore colour, whether the bitmap is built
+                ' here or loaded from the cached file.
                 e.Item.ForeColor = myToolStrip_Button_Pressed_ForeColor
             End If
         ElseIf e.Item.Selected Then
-            If IO.File.Exists(IO.Path.GetTempPath & "\" & e.Item.Name & "H.bmp") Then
+            If IO.File.Exists(ItemCachePath(e.Item, "H")) Then
                 Dim btnBack As Bitmap
-                btnBack = New Bitmap(IO.Path.GetTempPath & "\" & e.Item.Name & "H.bmp")
+                btnBack = New Bitmap(ItemCachePath(e.Item, "H"))
                 btnBack.MakeTransparent(Color.FromArgb(0, 0, 0))
                 e.Graphics.DrawImage(btnBack, 0, 0, btnBack.Width, btnBack.Height)
+                btnBack.Dispose()
                 e.Item.ForeColor = myToolStrip_Button_Select_ForeColor
             Else
                 Dim btnBmp As Bitmap
@@ -273,15 +282,19 @@ Public Class BaseRender
 
                 btnIntervalWidth = (e.Item.Height - myToolStrip_Button_TopRightHeight - myToolStrip_Button_BottomRightHeight) / 1
                 locationY = myToolStrip_Button_TopRightHeight
-                btnLostSelectBmpRectangle = New Rectangle(newBtnImage.Width - myToolStrip_Button_TopRightHeight, myToolStrip_Button_TopRightHeight, myToolStrip_Button_TopRightWidth, 1)
+                btnLostSelectBmpRectangle = New Rectangle(newBtnImage.Width - myToolStrip_Button_TopRightWidth, myToolStrip_Button_TopRightHeight, myToolStrip_Button_TopRightWidth, 1)
                 For i = 1 To btnIntervalWidth
                     btnGraDraw.DrawImage(newBtnImage, New Rectangle(e.Item.Width - (myToolStrip_Button_TopRightWidth - 4), locationY, myToolStrip_Button_TopRightWidth, 1), btnLostSelectBmpRectangle, GraphicsUnit.Pixel)
                     locationY += 1
                 Next
                 If InStr(btnIntervalWidth, ".") > 0 Then btnGraDraw.DrawImage(newBtnImage, New Rectangle(e.Item.Width - (myToolStrip_Button_TopRightWidth - 4), locationY, myToolStrip_Button_TopRightWidth, 1), btnLostSelectBmpRectangle, GraphicsUnit.Pixel)
 
-                btnBmp.Save(IO.Path.GetTempPath & "\" & e.Item.Name & "H.bmp", Imaging.ImageFormat.Bmp)
+                btnBmp.Save(ItemCachePath(e.Item, "H"), Imaging.ImageFormat.Bmp)
                 e.Graphics.DrawImage(btnBmp, New Rectangle(0, 0, btnBmp.Width, btnBmp.Height), New Rectangle(0, 0, btnBmp.Width, btnBmp.Height), GraphicsUnit.Pixel)
+                btnGraDraw.Dispose()
+                NewBtnGraDraw.Dispose()
+                newBtnImage.Dispose()
+                btnBmp.Dispose()
 
                 e.Item.ForeColor = myToolStrip_Button_Select_ForeColor
             End If
@@ -299,11 +312,12 @@ Public Class BaseRender
     ''' </summary>
     Private Sub BaseRender_RenderDropDownButtonBackground(ByVal sender As Object, ByVal e As System.Windows.Forms.ToolStripItemRenderEventArgs) Handles Me.RenderDropDownButtonBackground
         If e.Item.Pressed Then
-            If IO.File.Exists(IO.Path.GetTempPath & "\" & e.Item.Name & "P.bmp") Then
+            If IO.File.Exists(ItemCachePath(e.Item, "DP")) Then
                 Dim btnBack As Bitmap
-                btnBack = New Bitmap(IO.Path.GetTempPath & "\" & e.Item.Name & "P.bmp")
+                btnBack = New Bitmap(ItemCachePath(e.Item, "DP"))
                 btnBack.MakeTransparent(Color.FromArgb(0, 0, 0))
                 e.Graphics.DrawImage(btnBack, 0, 0, btnBack.Width, btnBack.Height)
+                btnBack.Dispose()
                 e.Item.ForeColor = myToolStrip_Button_Select_ForeColor
             Else
                 Dim btnBmp As Bitmap
@@ -360,26 +374,31 @@ Public Class BaseRender
 
                 btnIntervalWidth = (e.Item.Height - myToolStrip_Button_TopRightHeight - myToolStrip_Button_BottomRightHeight) / 1
                 locationY = myToolStrip_Button_TopRightHeight
-                btnLostSelectBmpRectangle = New Rectangle(newBtnImage.Width - myToolStrip_Button_TopRightHeight, myToolStrip_Button_TopRightHeight, myToolStrip_Button_TopRightWidth, 1)
+                btnLostSelectBmpRectangle = New Rectangle(newBtnImage.Width - myToolStrip_Button_TopRightWidth, myToolStrip_Button_TopRightHeight, myToolStrip_Button_TopRightWidth, 1)
                 For i = 1 To btnIntervalWidth
                     btnGraDraw.DrawImage(newBtnImage, New Rectangle(e.Item.Width - (myToolStrip_Button_TopRightWidth - 5), locationY, myToolStrip_Button_TopRightWidth, 1), btnLostSelectBmpRectangle, GraphicsUnit.Pixel)
                     locationY += 1
                 Next
                 If InStr(btnIntervalWidth, ".") > 0 Then btnGraDraw.DrawImage(newBtnImage, New Rectangle(e.Item.Width - (myToolStrip_Button_TopRightWidth - 5), locationY, myToolStrip_Button_TopRightWidth, 1), btnLostSelectBmpRectangle, GraphicsUnit.Pixel)
 
-                ' The same P file name as plain buttons, so an item Name must be unique across
-                ' both kinds.
-                btnBmp.Save(IO.Path.GetTempPath & "\" & e.Item.Name & "P.bmp", Imaging.ImageFormat.Bmp)
+                ' Drop-down files carry a D before the state letter, so they never share a file
+                ' with plain buttons.
+                btnBmp.Save(ItemCachePath(e.Item, "DP"), Imaging.ImageFormat.Bmp)
                 e.Graphics.DrawImage(btnBmp, New Rectangle(0, 0, btnBmp.Width, btnBmp.Height), New Rectangle(0, 0, btnBmp.Width, btnBmp.Height), GraphicsUnit.Pixel)
+                btnGraDraw.Dispose()
+                NewBtnGraDraw.Dispose()
+                newBtnImage.Dispose()
+                btnBmp.Dispose()
 
                 e.Item.ForeColor = myToolStrip_Button_Select_ForeColor
             End If
         ElseIf e.Item.Selected Then
-            If IO.File.Exists(IO.Path.GetTempPath & "\" & e.Item.Name & "H.bmp") Then
+            If IO.File.Exists(ItemCachePath(e.Item, "DH")) Then
                 Dim btnBack As Bitmap
-                btnBack = New Bitmap(IO.Path.GetTempPath & "\" & e.Item.Name & "H.bmp")
+                btnBack = New Bitmap(ItemCachePath(e.Item, "DH"))
                 btnBack.MakeTransparent(Color.FromArgb(0, 0, 0))
                 e.Graphics.DrawImage(btnBack, 0, 0, btnBack.Width, btnBack.Height)
+                btnBack.Dispose()
                 e.Item.ForeColor = myToolStrip_Button_Select_ForeColor
             Else
                 Dim btnBmp As Bitmap
@@ -434,15 +453,19 @@ Public Class BaseRender
 
                 btnIntervalWidth = (e.Item.Height - myToolStrip_Button_TopRightHeight - myToolStrip_Button_BottomRightHeight) / 1
                 locationY = myToolStrip_Button_TopRightHeight
-                btnLostSelectBmpRectangle = New Rectangle(newBtnImage.Width - myToolStrip_Button_TopRightHeight, myToolStrip_Button_TopRightHeight, myToolStrip_Button_TopRightWidth, 1)
+                btnLostSelectBmpRectangle = New Rectangle(newBtnImage.Width - myToolStrip_Button_TopRightWidth, myToolStrip_Button_TopRightHeight, myToolStrip_Button_TopRightWidth, 1)
                 For i = 1 To btnIntervalWidth
                     btnGraDraw.DrawImage(newBtnImage, New Rectangle(e.Item.Width - (myToolStrip_Button_TopRightWidth - 5), locationY, myToolStrip_Button_TopRightWidth, 1), btnLostSelectBmpRectangle, GraphicsUnit.Pixel)
                     locationY += 1
                 Next
                 If InStr(btnIntervalWidth, ".") > 0 Then btnGraDraw.DrawImage(newBtnImage, New Rectangle(e.Item.Width - (myToolStrip_Button_TopRightWidth - 5), locationY, myToolStrip_Button_TopRightWidth, 1), btnLostSelectBmpRectangle, GraphicsUnit.Pixel)
 
-                btnBmp.Save(IO.Path.GetTempPath & "\" & e.Item.Name & "H.bmp", Imaging.ImageFormat.Bmp)
+                btnBmp.Save(ItemCachePath(e.Item, "DH"), Imaging.ImageFormat.Bmp)
                 e.Graphics.DrawImage(btnBmp, New Rectangle(0, 0, btnBmp.Width, btnBmp.Height), New Rectangle(0, 0, btnBmp.Width, btnBmp.Height), GraphicsUnit.Pixel)
+                btnGraDraw.Dispose()
+                NewBtnGraDraw.Dispose()
+                newBtnImage.Dispose()
+                btnBmp.Dispose()
 
                 e.Item.ForeColor = myToolStrip_Button_Select_ForeColor
             End If
@@ -460,8 +483,8 @@ Public Class BaseRender
             Dim MiBack As Bitmap
             MiBack = myToolStrip_Menu
             ' The base menu background is drawn first, and the hover pieces are laid on top of it.
-            e.Graphics.DrawImage(MiBack, New Rectangle(0, 0, myToolStrip_Menu_LeftWidth, e.Item.Height), New Rectangle(0, 0, myToolStrip_Menu_RightWidth, MiBack.Height), GraphicsUnit.Pixel)
-            e.Graphics.DrawImage(MiBack, New Rectangle(myToolStrip_Menu_LeftWidth, 0, e.Item.Width - myToolStrip_Menu_LeftWidth, e.Item.Height), New Rectangle(myToolStrip_Menu_RightWidth, 0, MiBack.Width - myToolStrip_Menu_RightWidth, MiBack.Height), GraphicsUnit.Pixel)
+            e.Graphics.DrawImage(MiBack, New Rectangle(0, 0, myToolStrip_Menu_LeftWidth, e.Item.Height), New Rectangle(0, 0, myToolStrip_Menu_LeftWidth, MiBack.Height), GraphicsUnit.Pixel)
+            e.Graphics.DrawImage(MiBack, New Rectangle(myToolStrip_Menu_LeftWidth, 0, e.Item.Width - myToolStrip_Menu_LeftWidth, e.Item.Height), New Rectangle(myToolStrip_Menu_LeftWidth, 0, MiBack.Width - myToolStrip_Menu_LeftWidth, MiBack.Height), GraphicsUnit.Pixel)
 
             Dim MiHoverBack As Bitmap
             MiHoverBack = myToolStrip_MenuHover
@@ -470,16 +493,16 @@ Public Class BaseRender
             ' The hover right cap starts RightX pixels in from the item's right edge, so it
             ' follows the item width.
             e.Graphics.DrawImage(MiHoverBack, New Rectangle(e.Item.Width - myToolStrip_MenuHover_RightX, 0, myToolStrip_MenuHover_RightWidth, e.Item.Height), New Rectangle(MiHoverBack.Width - myToolStrip_MenuHover_RightWidth, 0, myToolStrip_MenuHover_RightWidth, MiHoverBack.Height), GraphicsUnit.Pixel)
-            ' The hover middle starts right after the left cap and is stretched across the item.
-            e.Graphics.DrawImage(MiHoverBack, New Rectangle(myToolStrip_MenuHover_LeftX + myToolStrip_MenuHover_LeftWidth, 0, e.Item.Width - (myToolStrip_Menu_LeftWidth + myToolStrip_Menu_RightWidth), e.Item.Height), New Rectangle(myToolStrip_MenuHover_LeftWidth, 0, MiHoverBack.Width - myToolStrip_Menu_RightWidth, MiHoverBack.Height), GraphicsUnit.Pixel)
+            ' The hover middle starts right after the left cap and is stretched up to the right cap.
+            e.Graphics.DrawImage(MiHoverBack, New Rectangle(myToolStrip_MenuHover_LeftX + myToolStrip_MenuHover_LeftWidth, 0, e.Item.Width - myToolStrip_MenuHover_RightX - (myToolStrip_MenuHover_LeftX + myToolStrip_MenuHover_LeftWidth), e.Item.Height), New Rectangle(myToolStrip_MenuHover_LeftWidth, 0, MiHoverBack.Width - (myToolStrip_MenuHover_LeftWidth + myToolStrip_MenuHover_RightWidth), MiHoverBack.Height), GraphicsUnit.Pixel)
             e.Item.ForeColor = myToolStrip_MenuHover_ForeColor
         Else
             Dim MiBack As Bitmap
             MiBack = myToolStrip_Menu
             ' Unselected items use the plain menu image only, with the fore colour set for the
             ' normal state.
-            e.Graphics.DrawImage(MiBack, New Rectangle(0, 0, myToolStrip_Menu_LeftWidth, e.Item.Height), New Rectangle(0, 0, 20, MiBack.Height), GraphicsUnit.Pixel)
-            e.Graphics.DrawImage(MiBack, New Rectangle(myToolStrip_Menu_LeftWidth, 0, e.Item.Width - myToolStrip_Menu_LeftWidth, e.Item.Height), New Rectangle(myToolStrip_Menu_RightWidth, 0, MiBack.Width - myToolStrip_Menu_RightWidth, MiBack.Height), GraphicsUnit.Pixel)
+            e.Graphics.DrawImage(MiBack, New Rectangle(0, 0, myToolStrip_Menu_LeftWidth, e.Item.Height), New Rectangle(0, 0, myToolStrip_Menu_LeftWidth, MiBack.Height), GraphicsUnit.Pixel)
+            e.Graphics.DrawImage(MiBack, New Rectangle(myToolStrip_Menu_LeftWidth, 0, e.Item.Width - myToolStrip_Menu_LeftWidth, e.Item.Height), New Rectangle(myToolStrip_Menu_LeftWidth, 0, MiBack.Width - myToolStrip_Menu_LeftWidth, MiBack.Height), GraphicsUnit.Pixel)
             e.Item.ForeColor = myToolStrip_Menu_ForeColor
         End If
     End Sub
@@ -532,6 +555,7 @@ Public Class BaseRender
             If imgBitmap.Size <> TS.Size Then
                 ' After a size change the bitmap is rebuilt in memory, but the old file is kept.
                 ' Every later call at the new size rebuilds again.
+                imgBitmap.Dispose()
                 imgBitmap = GetFormBitmap(TS.Size)
             End If
         Else
@@ -652,30 +676,30 @@ Public Class BaseRender
             ' 5.
             y = (ToolStripSize.Height - myToolStrip_TopLeftHeight - myToolStrip_BottomLeftHeight) / 5
             Tmp_y = myToolStrip_TopLeftHeight
-            For x = 1 To y
+            For x = 1 To Int(y)
                 MyToolStripGraphic.DrawImage(TmpImage, New Rectangle(0, Tmp_y, myToolStrip_TopLeftWidth, 5), _
                                            New Rectangle(0, myToolStrip_TopLeftHeight, myToolStrip_TopLeftWidth, 5), _
                                            GraphicsUnit.Pixel)
                 Tmp_y = Tmp_y + 5
             Next
-            ' A fractional y means a partial span remains after the loop, so one more 5-px tile
-            ' covers it.
+            ' A fractional y means a partial span remains after the loop, so one more tile, cut
+            ' to the remaining height, covers it.
             If InStr(y, ".") > 0 Then
-                MyToolStripGraphic.DrawImage(TmpImage, New Rectangle(0, Tmp_y, myToolStrip_TopLeftWidth, 5), _
-                                           New Rectangle(0, myToolStrip_TopLeftHeight, myToolStrip_TopLeftWidth, 5), _
+                MyToolStripGraphic.DrawImage(TmpImage, New Rectangle(0, Tmp_y, myToolStrip_TopLeftWidth, ToolStripSize.Height - myToolStrip_BottomLeftHeight - Tmp_y), _
+                                           New Rectangle(0, myToolStrip_TopLeftHeight, myToolStrip_TopLeftWidth, ToolStripSize.Height - myToolStrip_BottomLeftHeight - Tmp_y), _
                                            GraphicsUnit.Pixel)
             End If
             y = (ToolStripSize.Height - myToolStrip_TopRightHeight - myToolStrip_BottomRightHeight) / 5
             Tmp_y = myToolStrip_TopRightHeight
-            For x = 1 To y
-                MyToolStripGraphic.DrawImage(TmpImage, New Rectangle(ToolStripSize.Width - myToolStrip_BottomRightHeight, Tmp_y, myToolStrip_BottomLeftWidth, 5), _
-                                           New Rectangle(TmpImage.Width - myToolStrip_BottomRightHeight, myToolStrip_TopRightHeight, myToolStrip_BottomLeftWidth, 5), _
+            For x = 1 To Int(y)
+                MyToolStripGraphic.DrawImage(TmpImage, New Rectangle(ToolStripSize.Width - myToolStrip_TopRightWidth, Tmp_y, myToolStrip_TopRightWidth, 5), _
+                                           New Rectangle(TmpImage.Width - myToolStrip_TopRightWidth, myToolStrip_TopRightHeight, myToolStrip_TopRightWidth, 5), _
                                            GraphicsUnit.Pixel)
                 Tmp_y = Tmp_y + 5
             Next
             If InStr(y, ".") > 0 Then
-                MyToolStripGraphic.DrawImage(TmpImage, New Rectangle(ToolStripSize.Width - myToolStrip_BottomRightHeight, Tmp_y, myToolStrip_BottomLeftWidth, 5), _
-                                           New Rectangle(TmpImage.Width - myToolStrip_BottomRightHeight, myToolStrip_TopRightHeight, myToolStrip_BottomLeftWidth, 5), _
+                MyToolStripGraphic.DrawImage(TmpImage, New Rectangle(ToolStripSize.Width - myToolStrip_TopRightWidth, Tmp_y, myToolStrip_TopRightWidth, ToolStripSize.Height - myToolStrip_BottomRightHeight - Tmp_y), _
+                                           New Rectangle(TmpImage.Width - myToolStrip_TopRightWidth, myToolStrip_TopRightHeight, myToolStrip_TopRightWidth, ToolStripSize.Height - myToolStrip_BottomRightHeight - Tmp_y), _
                                            GraphicsUnit.Pixel)
             End If
         Catch ex As Exception
