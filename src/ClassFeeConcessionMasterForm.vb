@@ -142,7 +142,11 @@ Public Class ClassFeeConcessionMasterForm
             z.medium = Me.MediumComboBox.Text
             z.academicyear = AcademicYearComboBox.Text
             z.accountId = Convert.ToInt32(myrow("accountId"))
-            z.fee = Convert.ToDouble(myrow("fee"))
+            If IsDBNull(myrow("fee")) Then
+                z.fee = 0
+            Else
+                z.fee = Convert.ToDouble(myrow("fee"))
+            End If
             z.adminNo = AdminNoTextBox.Tag
             myaccountList.Add(z)
         Next
@@ -151,10 +155,10 @@ Public Class ClassFeeConcessionMasterForm
             MessageLabel.Text = "Fee Details Saved"
             FeeNameComboBox.Focus()
             ViewFeeTypeData()
+        Else
+            ' This runs only when nothing was saved. A successful reload sets the button itself.
+            SaveButton.Text = "Save"
         End If
-        ' This runs after the reload, so the button reads Save even when the reload found
-        ' instalments.
-        SaveButton.Text = "Save"
     End Sub
     Private Sub FillGrid()
         ' This replaces the table, which drops all entered account rows. The column names must
@@ -173,7 +177,7 @@ Public Class ClassFeeConcessionMasterForm
         x.medium = MediumComboBox.Text
         x.academicyear = AcademicYearComboBox.Text
         x.feeId = FeeNameComboBox.SelectedValue()
-        x.adminNo = AdminNoTextBox.Tag
+        x.adminNo = Val(AdminNoTextBox.Tag)
         Dim y As Integer = FeeParticularsConcessionClass.DeleteByFeeType(x)
         If y > 0 Then
             ViewFeeTypeData()
@@ -215,7 +219,7 @@ Public Class ClassFeeConcessionMasterForm
             Dim x As New FeeParticularsConcessionClass_Properties
             ' Cells(3) is the hidden myId column bound to Id, so the grid's column order must stay
             ' as it is.
-            x.ID = InstsDataGridView.CurrentRow.Cells(3).Value
+            x.ID = e.Row.Cells(3).Value
             If FeeParticularsConcessionClass.DeleteByInstallment(x) > 0 Then
                 ' The grid removes the row only when the database delete reports affected rows.
                 e.Cancel = False
@@ -292,6 +296,7 @@ Public Class ClassFeeConcessionMasterForm
             AdminNoTextBox.Tag = myS.admin_no
             ViewFeeTypeData()
         Else
+            AdminNoTextBox.Tag = String.Empty
             MessageLabel.Text = "Invalid Admission Number"
         End If
     End Sub

@@ -41,6 +41,7 @@ Public Class ConcessionsForm
             AdminNoTextBox.Tag = myS.admin_no
             FillGrid()
         Else
+            AdminNoTextBox.Tag = ""
             MessageLabel.Text = "Invalid Admission Number"
         End If
     End Sub

@@ -39,7 +39,7 @@ Public Class frmClassFeeConcessionDetails
     Private Sub InstsDataGridView_UserDeletingRow(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowCancelEventArgs) Handles InstsDataGridView.UserDeletingRow
         If MessageBox.Show("Are you sure you want to delete", "Confirmation!", MessageBoxButtons.YesNo, MessageBoxIcon.Warning) = Windows.Forms.DialogResult.Yes Then
             Dim msg As New FeeParticularsConcessionClass_Properties
-            msg.ID = InstsDataGridView.CurrentRow.Cells(3).Value
+            msg.ID = e.Row.Cells(3).Value
 
             If FeeParticularsConcessionClass.DeleteByInstallment(msg) > 0 Then
                 ' Letting the event proceed removes the row from the grid without a reload.

@@ -541,6 +541,7 @@ Public Class frmClassFeeConcessionMasterNew
             AdminNoTextBox.Tag = newStudent.admin_no
             FillFeeParticulars()
         Else
+            AdminNoTextBox.Tag = Nothing
             MessageLabel.Text = "Invalid Admission Number"
         End If
     End Sub
