@@ -81,6 +81,7 @@ Partial Class ClassFeeInstModifyForm
         Me.CancelButton.Size = New System.Drawing.Size(66, 24)
         Me.CancelButton.TabIndex = 68
         Me.CancelButton.Text = "Cancel"
+        Me.CancelButton.DialogResult = System.Windows.Forms.DialogResult.Cancel
         Me.CancelButton.UseVisualStyleBackColor = True
         '
         'ClassFeeInstModifyForm
@@ -88,6 +89,7 @@ Partial Class ClassFeeInstModifyForm
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
         Me.BackColor = System.Drawing.Color.FromArgb(CType(CType(251, Byte), Integer), CType(CType(252, Byte), Integer), CType(CType(244, Byte), Integer))
         Me.ClientSize = New System.Drawing.Size(237, 122)
+        MyBase.CancelButton = Me.CancelButton
         Me.Controls.Add(Me.CancelButton)
         Me.Controls.Add(Me.ModifyButton)
         Me.Controls.Add(Me.tDateTimePicker)
