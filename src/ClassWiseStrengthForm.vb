@@ -43,6 +43,9 @@ Public Class ClassWiseStrengthForm
         Next
         If temp.Length > 0 Then
             temp = temp.Substring(0, temp.Length - 1)
+        Else
+            MessageBox.Show("No Class selected")
+            Exit Sub
         End If
         Dim Dt As DataTable
         If CasteCategoryRadioButton.Checked Then
