@@ -29,6 +29,12 @@ Public Class Conduct
 
         ' The inner join drops students with no ParentInfo row, and they are reported as invalid.
         ' If several rows match, the last one wins.
+        txtadminname.Text = ""
+        cmbgrp.Text = ""
+        cmbclass.Text = ""
+        cmbsec.Text = ""
+        txtparent.Text = ""
+        txtacyear.Text = ""
         While myReader.Read
 
 
@@ -37,7 +43,7 @@ Public Class Conduct
             cmbclass.Text = myReader.Item(2)
             cmbsec.Text = myReader.Item(3)
 
-            ' Null parent or joining year leaves whatever the box already held.
+            ' Null parent or joining year leaves the box empty.
             If Not IsDBNull(myReader.Item(4)) Then
                 txtparent.Text = myReader.Item(4)
             End If
@@ -69,7 +75,7 @@ Public Class Conduct
         Else
             txtnoyear.Text = Val(txtnoyear.Text) + 1
         End If
-        Butprint.Focus()
+        If flag Then Butprint.Focus()
 
         If flag = False Then
 

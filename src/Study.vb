@@ -21,6 +21,7 @@ Public Class Study
 
         ' Every joined class row overwrites the fields, so the last row wins; ss becomes True if
         ' at least one row matched.
+        txtacyear.Text = ""
         While myReader.Read
             If IsDBNull(myReader.Item("dob")) = False Then
                 dtDOB.Value = myReader.Item("dob")
@@ -55,6 +56,7 @@ Public Class Study
         End If
 
         If ss = False Then
+            txtadminname.Text = ""
             MessageLabel.Text = "Invalid Admission Number"
         End If
 
