@@ -51,8 +51,8 @@ Public Class ClassWiseStudentDuesForm
 
         ' FromMonthPicker is hidden, so the range always starts at the academic year's start date
         ' set on load.
-        Dim fromDt As Date = CDate("01" & "-" & FromMonthPicker.Value.Month & "-" & FromMonthPicker.Value.Year)
-        Dim toDt As Date = CDate("01" & "-" & ToMonthPicker.Value.Month & "-" & ToMonthPicker.Value.Year)
+        Dim fromDt As Date = New Date(FromMonthPicker.Value.Year, FromMonthPicker.Value.Month, 1)
+        Dim toDt As Date = New Date(ToMonthPicker.Value.Year, ToMonthPicker.Value.Month, 1)
         ' These two steps move toDt to the last day of the To month, e.g. a February To month in a
         ' leap year gives 1 March minus one day, the 29th.
         toDt = toDt.AddMonths(1)

@@ -19,8 +19,8 @@ Public Class ConsolidatedFeeForm
             c = c + 1
         Next
         ' The day is pinned to 1, so the range starts at the beginning of the chosen month.
-        Dim FromMonth As DateTime = "01-" & Me.FromMonthPicker.Value.Month & "-" & Me.FromMonthPicker.Value.Year
-        Dim ToMonth As DateTime = "01-" & Me.ToMonthPicker.Value.Month & "-" & Me.ToMonthPicker.Value.Year
+        Dim FromMonth As DateTime = New DateTime(Me.FromMonthPicker.Value.Year, Me.FromMonthPicker.Value.Month, 1)
+        Dim ToMonth As DateTime = New DateTime(Me.ToMonthPicker.Value.Year, Me.ToMonthPicker.Value.Month, 1)
         ' One month forward and one day back gives the month's last day. A March pick becomes 1
         ' April minus one day, which is 31 March.
         ToMonth = ToMonth.AddMonths(1)
