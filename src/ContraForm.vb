@@ -46,7 +46,7 @@ Public Class ContraForm
         If e.KeyCode = Keys.F3 Then
             ' The sub-head list needs a head account chosen in column 0 and is offered only from
             ' column 1 with F3.
-            If AccountsDataGridView.Rows(AccountsDataGridView.CurrentRow.Index).Cells(0).Value IsNot Nothing Then
+            If AccountsDataGridView.Rows(AccountsDataGridView.CurrentRow.Index).Cells(0).Value IsNot Nothing AndAlso Not IsDBNull(AccountsDataGridView.Rows(AccountsDataGridView.CurrentRow.Index).Cells(0).Value) Then
                 If AccountsDataGridView.CurrentCell.ColumnIndex = 1 Then
                     Dim subList As List(Of SubHeads_Properties) = SubHeadsClass.GetSubHeadsListByHead(Convert.ToInt32(AccountsDataGridView.Rows(AccountsDataGridView.CurrentRow.Index).Cells(0).Value))
                     SubHeadListView.Items.Clear()
@@ -82,7 +82,7 @@ Public Class ContraForm
         ' Entering a debit zeroes the credit (and vice versa at 415), so each row carries one side
         ' only. Without a sub head the typed amount is discarded.
         If e.ColumnIndex = 3 Then
-            If AccountsDataGridView.CurrentRow.Cells(5).Value IsNot Nothing Then
+            If AccountsDataGridView.CurrentRow.Cells(5).Value IsNot Nothing AndAlso Not IsDBNull(AccountsDataGridView.CurrentRow.Cells(5).Value) Then
                 'IF SUB HEAD HAS BEEN SELECTED
                 AccountsDataGridView.CurrentRow.Cells(4).Value = 0
                 ' The grid cannot add rows itself, so a new blank row is appended only when the
@@ -95,10 +95,10 @@ Public Class ContraForm
                 End If
                 AccountsDataGridView.CurrentCell = AccountsDataGridView.Rows(AccountsDataGridView.CurrentRow.Index + 1).Cells(0)
             Else
-                AccountsDataGridView.CurrentRow.Cells(3).Value = Nothing
+                AccountsDataGridView.CurrentRow.Cells(3).Value = DBNull.Value
             End If
         ElseIf e.ColumnIndex = 4 Then
-            If AccountsDataGridView.CurrentRow.Cells(5).Value IsNot Nothing Then
+            If AccountsDataGridView.CurrentRow.Cells(5).Value IsNot Nothing AndAlso Not IsDBNull(AccountsDataGridView.CurrentRow.Cells(5).Value) Then
                 AccountsDataGridView.CurrentRow.Cells(3).Value = 0
                 If AccountsDataGridView.CurrentRow.Index = myAccounts.Rows.Count - 1 Then
                     'ADD THE ROW
@@ -107,7 +107,7 @@ Public Class ContraForm
                 End If
                 AccountsDataGridView.CurrentCell = AccountsDataGridView.Rows(AccountsDataGridView.CurrentRow.Index + 1).Cells(0)
             Else
-                AccountsDataGridView.CurrentRow.Cells(4).Value = Nothing
+                AccountsDataGridView.CurrentRow.Cells(4).Value = DBNull.Value
             End If
         End If
         CalculateTotals()
@@ -185,6 +185,8 @@ Public Class ContraForm
             Dim Credit As Double = 0
 
             For Each r As DataGridViewRow In AccountsDataGridView.Rows
+                Debit = 0
+                Credit = 0
                 ' Rows without a selected sub head are skipped, so the blank trailing row is never
                 ' saved.
                 If Not IsDBNull(r.Cells(5).Value) Then
@@ -235,6 +237,8 @@ Public Class ContraForm
             Dim Credit As Double = 0
 
             For Each r As DataRow In myAccounts.Rows
+                Debit = 0
+                Credit = 0
                 If r.RowState = DataRowState.Added Then
                     If Not IsDBNull(r.Item(5)) Then
                         Dim v As VouchersClass_Properties = New VouchersClass_Properties
