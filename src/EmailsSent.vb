@@ -70,10 +70,9 @@ Public Class EmailsSentClass
 
                 Dim myCmd As New OleDb.OleDbCommand("Insert into EmailsSent(ReportName, tDate, Email, Message) values(@ReportName, @tDate, @Email, @Message)", myCon)
                 myCmd.Parameters.AddWithValue("@ReportName", InsertRecord.ReportName)
-                ' The date is sent as text with the day first. In a custom format "/" is replaced
-                ' by the current culture's date separator, so the text varies with regional
-                ' settings.
-                myCmd.Parameters.AddWithValue("@tDate", InsertRecord.tDate.ToString("dd/MM/yyyy"))
+                ' The date is sent as a typed date value with the time part removed, so it does
+                ' not depend on regional settings.
+                myCmd.Parameters.Add("@tDate", OleDbType.Date).Value = InsertRecord.tDate.Date
                 myCmd.Parameters.AddWithValue("@Email", InsertRecord.Email)
                 myCmd.Parameters.AddWithValue("@Message", InsertRecord.Message)
 
