@@ -8,11 +8,12 @@ Public Class EmployeeAttendanceByIdForm
     End Sub
 
     Private Sub PickButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PickButton.Click
-        Dim frm As New PickEmployeesForm
-        If frm.ShowDialog = Windows.Forms.DialogResult.OK Then
-            EmpIdTextBox.Text = frm.SelectedEmployee.Text
-            EmpIdTextBox.Tag = frm.SelectedEmployee.SubItems(1).Text
-        End If
+        Using frm As New PickEmployeesForm
+            If frm.ShowDialog = Windows.Forms.DialogResult.OK Then
+                EmpIdTextBox.Text = frm.SelectedEmployee.Text
+                EmpIdTextBox.Tag = frm.SelectedEmployee.SubItems(1).Text
+            End If
+        End Using
     End Sub
 
     Private Sub PrintButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PrintButton.Click
