@@ -1,5 +1,6 @@
 Public Class EmployeeAttendanceForm
     Private myAttendanceData As DataTable
+    Private myShownDate As Date
 
     Private Sub EmployeeAttendanceForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Each combo column gets its own GetLeaves result. The cells store the Id and show the
@@ -24,10 +25,12 @@ Public Class EmployeeAttendanceForm
 
     Private Sub ShowButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ShowButton.Click
         If CheckDate() Then Exit Sub
+        If TypeComboBox.Text.Length = 0 Then Exit Sub
         Dim DayClosed As Boolean
         ' The section is passed as its first letter, for example "Primary School" gives "P".
         ' DayClosed decides below whether a whole-day delete is offered.
         myAttendanceData = Employee_AttendanceClass.GetEmployees(tDateTimePicker.Value.Date, TypeComboBox.Text.Substring(0, 1), DayClosed)
+        myShownDate = tDateTimePicker.Value
 
         ' Only the designer columns are used, bound by DataPropertyName, so the returned table
         ' must have those column names.
@@ -35,7 +38,7 @@ Public Class EmployeeAttendanceForm
         EmployeesDataGridView.DataSource = myAttendanceData
 
         If DayClosed Then
-            DeleteButton.Visible = True
+            DeleteButton.Visible = (P_PayrollDelete = "Yes")
         Else
             DeleteButton.Visible = False
         End If
@@ -46,7 +49,7 @@ Public Class EmployeeAttendanceForm
         If myAttendanceData IsNot Nothing AndAlso myAttendanceData.Rows.Count > 0 Then
             Dim newMainClassForSave As New Employee_Attendance_MainClass_Properties
             newMainClassForSave.DayType = "N"
-            newMainClassForSave.tDate = tDateTimePicker.Value
+            newMainClassForSave.tDate = myShownDate
             newMainClassForSave.Remarks = ""
             Employee_AttendanceClass.InsertGroupData(myAttendanceData, newMainClassForSave)
             MessageBox.Show("Data Saved", "", MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -88,7 +91,7 @@ Public Class EmployeeAttendanceForm
         If myAttendanceData.Rows.Count > 0 Then
             If MessageBox.Show("Are you sure you want to delete", "Confirm!", MessageBoxButtons.YesNo, MessageBoxIcon.Warning) = Windows.Forms.DialogResult.Yes Then
                 ' Nothing is reported unless at least one row was deleted.
-                If Employee_AttendanceClass.Delete(tDateTimePicker.Value.Date) > 0 Then
+                If Employee_AttendanceClass.Delete(myShownDate.Date) > 0 Then
                     MessageBox.Show("Data Deleted")
                 End If
             End If
