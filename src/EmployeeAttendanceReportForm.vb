@@ -5,7 +5,8 @@ Public Class EmployeeAttendanceReportForm
 #Region "Methods"
     Private Sub ShowButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ShowButton.Click
         ' The section's first letter ("H", "P", "K" or "A") is passed; with nothing selected, Text
-        ' is empty and Substring throws.
+        ' is empty and nothing is queried.
+        If String.IsNullOrEmpty(EmpTypeComboBox.Text) Then Exit Sub
         myEmployees = Employee_AttendanceClass.GetAttendanceByDateWise(FromDateTimePicker.Value, ToDateTimePicker.Value, EmpTypeComboBox.Text.Substring(0, 1))
         EmployeesDataGridView.AutoGenerateColumns = False
         EmployeesDataGridView.DataSource = myEmployees
@@ -13,6 +14,7 @@ Public Class EmployeeAttendanceReportForm
 
     Private Sub PrintButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PrintButton.Click
         ' Queried again so the printout follows the current pickers even if Show was not clicked.
+        If String.IsNullOrEmpty(EmpTypeComboBox.Text) Then Exit Sub
         myEmployees = Employee_AttendanceClass.GetAttendanceByDateWise(FromDateTimePicker.Value, ToDateTimePicker.Value, EmpTypeComboBox.Text.Substring(0, 1))
 
         If (Not myEmployees Is Nothing) Then
