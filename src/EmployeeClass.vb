@@ -203,8 +203,7 @@ Public Class EmployeeClass
   ''' </summary>
   Public Shared Function Delete(ByVal EmpId As String) As Integer
     Using con As OleDbConnection = ConnectionClass.GetConnection()
-      ' Any failure is caught below with nothing committed, and the function then returns 0, the
-      ' same as for an unknown EmpId.
+      ' Any failure is caught below with nothing committed, and is then passed on to the caller.
       Try
         con.Open()
         Dim trans As OleDbTransaction
@@ -227,6 +226,7 @@ Public Class EmployeeClass
         ' when not.
         Return Convert.ToInt32(ret)
       Catch ex As Exception
+        Throw
       End Try
     End Using
   End Function
