@@ -17,6 +17,11 @@ Public Class EmployeeSalaryForm
             Exit Sub
         End If
 
+        If EmpTypeComboBox.Text = String.Empty Then
+            MessageBox.Show("Select employee type", "Inform!", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Exit Sub
+        End If
+
         ' The staff group is stored as its first letter, for example "High School" gives "H".
         Dim result As Integer = Employee_SalaryClass.Insert(PaymentDateTimePicker.Value.Date, CInt(PaymentMonthComboBox.SelectedValue), PaymentYearDateTimePicker.Value.Year, EmpTypeComboBox.Text.Substring(0, 1))
         ' A zero or negative result shows no message.
@@ -24,7 +29,8 @@ Public Class EmployeeSalaryForm
     End Sub
 
     Private Sub ViewButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ViewButton.Click
-        Dim objproc As New EmployeeSalaryViewForm
-        objproc.ShowDialog()
+        Using objproc As New EmployeeSalaryViewForm
+            objproc.ShowDialog()
+        End Using
     End Sub
 End Class
