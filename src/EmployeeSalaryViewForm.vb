@@ -15,7 +15,8 @@ Public Class EmployeeSalaryViewForm
         ' Keeps only the designer columns, bound by DataPropertyName.
         SalaryDataGridView.AutoGenerateColumns = False
         ' Only the section's first letter is passed: H, P, K or A. With no section picked, Text is
-        ' empty and Substring throws.
+        ' empty and nothing is shown.
+        If EmpTypeComboBox.Text.Length = 0 Then Exit Sub
         SalaryDataGridView.DataSource = Employee_SalaryClass.GetSalaryByMonth(CInt(PaymentMonthComboBox.SelectedValue), PaymentYearDateTimePicker.Value.Year, EmpTypeComboBox.Text.Substring(0, 1))
     End Sub
 
