@@ -67,6 +67,7 @@ Public Class Employee_AttendanceClass
                 ' is disposed only in Finally.
                 Employee_AttendanceClass.Insert(cprop, myCon)
             Next
+            Return MainResult
         Finally
             If Not myCon Is Nothing Then
                 myCon.Dispose()
@@ -111,6 +112,7 @@ Public Class Employee_AttendanceClass
         Catch ex As Exception
             MessageBox.Show(ex.Message)
         End Try
+        Return result
     End Function
 
     ''' <summary>
