@@ -294,9 +294,8 @@ Public Class Employee_AttendanceClass
         Try
             dt = New DataTable()
             Dim DatesNotExists As String = ""
-            ' The text is in day/month/year order, so parsing relies on the current culture
-            ' reading the day first.
-            Dim FromDate As Date = Convert.ToDateTime(1 & "/" & MonthNo & "/" & YearNo)
+            ' The date is built from the year and month numbers.
+            Dim FromDate As Date = New Date(YearNo, MonthNo, 1)
             ' ToDate is the month's last day, e.g. 1 Feb 2024 gives 29 Feb 2024.
             Dim ToDate As Date = FromDate.AddMonths(1)
             ToDate = ToDate.AddDays(-1)

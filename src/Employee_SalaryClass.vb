@@ -9,9 +9,9 @@ Public Class Employee_SalaryClass
             Dim d As Date
             ' d is the first day of the paid month, and LastDate is that month's last day. Adding
             ' one month and stepping back a day covers every month length: for February in a leap
-            ' year, 1 March minus one day gives 29 February. The date text is parsed under the
-            ' current culture.
-            d = Convert.ToDateTime(1 & "/" & PaidMonth & "/" & PaidYear)
+            ' year, 1 March minus one day gives 29 February. The date is built from the year and
+            ' month numbers.
+            d = New Date(PaidYear, PaidMonth, 1)
             Dim LastDate As Date
             LastDate = d.AddMonths(1)
             LastDate = LastDate.AddDays(-1)

@@ -212,8 +212,7 @@ nextfee:
             Dim lastdate As Date
             mstmonth = datein1(0)
             meddmonth = datein1(1)
-            ' Parsing assumes the machine's date settings put the day first.
-            mstdate = "01" & "/" & mstmonth & "/" & meddmonth
+            mstdate = New Date(meddmonth, mstmonth, 1)
             ' The last day is the first of the next month minus one day, e.g. 01/02/2008 gives
             ' 29/02/2008.
             lastdate = mstdate.AddMonths(1)
