@@ -76,7 +76,7 @@ Public Class ExamNamesClass
             Dim cnt As Long = dbCommand.ExecuteNonQuery
             'Modify Grades
             For Each row As DataRow In Grades.Rows
-                row("examId") = InsertRecord.id
+                If row.RowState <> DataRowState.Deleted Then row("examId") = InsertRecord.id
             Next
             Dim adapt_Grades As New OleDb.OleDbDataAdapter("Select * from Grades", DBconnection)
             Dim build_Grades As New OleDb.OleDbCommandBuilder(adapt_Grades)
@@ -175,6 +175,7 @@ Public Class ExamNamesClass
         For i As Integer = 0 To ExamIds.Length - 1
             Placeholders.Add("@id" & i.ToString())
         Next
+        If Placeholders.Count = 0 Then Placeholders.Add("NULL")
         Dim Adp_Exams As New OleDb.OleDbDataAdapter("Select id, examName, maxmarks, 'Edit' as Edit from exam_name_master Where acyear=@acyear and cls=@cls and medium=@medium and id in (" & String.Join(", ", Placeholders) & ") order by orderNo", ConnectionClass.GetConnection)
         Adp_Exams.SelectCommand.Parameters.AddWithValue("@acyear", acadamicyear)
         Adp_Exams.SelectCommand.Parameters.AddWithValue("@cls", ClassId)
