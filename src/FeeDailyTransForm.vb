@@ -198,6 +198,8 @@ Public Class FeeDailyTransForm
                 myDailyFees.Columns("Due").ColumnName = "Old Due"
 
                 DailyFeesDataGridView.DataSource = myDailyFees
+                FillReportColumnColor(DailyFeesDataGridView)
+                FillTotalsRowColor(DailyFeesDataGridView)
 
                 ProgressBar1.Value = 0
 
@@ -213,6 +215,7 @@ Public Class FeeDailyTransForm
                     Next i
                 End If
             End If
+            myRepColsForm.Dispose()
             ReqColumnsCheckBox.Checked = False
         End If
     End Sub
