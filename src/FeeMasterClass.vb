@@ -120,9 +120,9 @@ Public Class FeeMasterClass
                     rValue = cmd.ExecuteNonQuery()
                     cmd = New OleDbCommand("Delete from subheads Where SHNo=@SubHeadId", cn, tn)
                     cmd.Parameters.AddWithValue("@SubHeadId", SHNo)
-                    ' rValue is overwritten here, so the result is the sub-head row count, not
-                    ' the fee row count.
-                    rValue = cmd.ExecuteNonQuery()
+                    ' rValue keeps the fee row count; the sub-head row count is not used for
+                    ' the result.
+                    cmd.ExecuteNonQuery()
                     tn.Commit()
                 End If
                 Return Convert.ToInt32(rValue)
