@@ -7,9 +7,14 @@ Public Class FeeSettingsForm
             If ReceiptNoTextBox.Text = String.Empty Then
                 MessageBox.Show("Starting Receipt No should be filled")
             Else
+                Dim startNo As Integer
+                If Not Integer.TryParse(ReceiptNoTextBox.Text, startNo) Then
+                    MessageBox.Show("Starting Receipt No should be a number")
+                    Return
+                End If
                 Dim myrececiptno As New ReceiptNoClass_Properties
-                ' Text beyond the Int32 range throws here.
-                myrececiptno.feereceiptype = Convert.ToInt32(ReceiptNoTextBox.Text)
+                ' Only text that parses as an Int32 reaches here.
+                myrececiptno.feereceiptype = startNo
                 ' Stores the Format text, not the example; Load reselects by this exact text.
                 myrececiptno.receiptFormat = ReceiptFormatListView.SelectedItems(0).Text
                 Dim RowCount As Integer = ReceiptNoClass.Modify(myrececiptno)
