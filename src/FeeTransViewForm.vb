@@ -117,8 +117,10 @@ Public Class FeeTransViewForm
 
     Private Sub AdminNoTextBox_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles AdminNoTextBox.Leave
 
-        ' Blank input, or a number that is not found, leaves the previous student's Tag, name and
-        ' class in place.
+        ' Blank input, or a number that is not found, leaves the Tag, name and class empty.
+        AdminNoTextBox.Tag = Nothing
+        StudentName = String.Empty
+        ClassSec = String.Empty
         If AdminNoTextBox.Text = String.Empty Then
             Return
         End If
