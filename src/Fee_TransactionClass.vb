@@ -154,7 +154,7 @@ Public Class Fee_TransactionClass
     ''' <summary>
     ''' Removes a receipt and undoes what it settled, all in one transaction. It deletes the
     ''' receipt's fee particulars for that student and its vouchers, and sets its transport months
-    ''' back to Running. Returns 1 on success and -1 after showing the error. An Id with no
+    ''' and extra fees back to Running. Returns 1 on success and -1 after showing the error. An Id with no
     ''' fee_trans_main row leaves ts as Nothing and also ends in the -1 path.
     ''' </summary>
     Public Shared Function Delete(ByVal Id As Integer) As Integer
@@ -166,7 +166,7 @@ Public Class Fee_TransactionClass
         Try
             MyConn.Open()
             Mytrans = MyConn.BeginTransaction()
-            MyCmd = New OleDbCommand("SELECT ID, particularIds, accountIds, transportIds, admin_no from fee_trans_main where id=@id", MyConn, Mytrans)
+            MyCmd = New OleDbCommand("SELECT ID, particularIds, accountIds, transportIds, admin_no, extraIds from fee_trans_main where id=@id", MyConn, Mytrans)
             MyCmd.Parameters.AddWithValue("@id", Id)
             Using myRdr As OleDbDataReader = MyCmd.ExecuteReader()
                 If myRdr.HasRows Then
@@ -176,6 +176,7 @@ Public Class Fee_TransactionClass
                     ts.particularIds = myRdr("particularIds").ToString()
                     ts.accountIds = myRdr("accountIds").ToString()
                     ts.transportIds = myRdr("transportIds").ToString()
+                    ts.extraIds = myRdr("extraIds").ToString()
                     ts.admin_no = myRdr("admin_no").ToString()
                 End If
             End Using
@@ -218,6 +219,13 @@ Public Class Fee_TransactionClass
                 MyCmd = New OleDbCommand("Update transport_fee set status='Running' where ID in (" & transIds & ")", MyConn, Mytrans)
                 MyCmd.ExecuteNonQuery()
             End If
+            For Each s In ts.extraIds.Split(","c)
+                If s <> String.Empty Then
+                    MyCmd = New OleDbCommand("Update extra_fee set status='Running' where ID=@ID", MyConn, Mytrans)
+                    MyCmd.Parameters.AddWithValue("@ID", CInt(s))
+                    MyCmd.ExecuteNonQuery()
+                End If
+            Next
             ' The main row goes last, after the rows its lists point to.
             MyCmd = New OleDbCommand("Delete from fee_trans_main where id=" & Id & "", MyConn, Mytrans)
             MyCmd.ExecuteNonQuery()
@@ -258,6 +266,7 @@ Public Class Fee_TransactionClass
                 End If
             End If
         End While
+        ModDatabase.myReader.Close()
         Dim MyConn As OleDbConnection = ConnectionClass.GetConnection()
         Try
             ' The four branches cover every flag combination, so MyCmd is always set. The feefor
@@ -1290,7 +1299,7 @@ Public Class Fee_TransactionClass
                 End If
                 If ToDate.ToString("MMMM").ToUpper() = mon1 Then Exit For
             Next
-            If Mon.Length > 0 Then Mon = Mon.Substring(0, Mon.Length - 1)
+            If Mon.Length > 0 Then Mon = Mon.Substring(0, Mon.Length - 1) Else Mon = "''"
             ' Expected transport counts every month in range. Received transport counts only
             ' Completed months.
             sql = "Select s.yea, Sum(p.amount) as Fees from ((transport_fee t INNER JOIN pointMaster p ON t.point=p.ID) INNER JOIN Adm_CurrentStudent S ON t.adminNo=s.admin_no) Where t.academicYear=@academicyear and t.tMonth in (" & Mon & ") group by s.yea"
@@ -1494,7 +1503,7 @@ Public Class Fee_TransactionClass
                 If ToDate.ToString("MMMM").ToUpper() = mon1 Then Exit For
             Next
             ' When no month is in range, the list falls back to 'June'.
-            If Mon.Length > 0 Then Mon = Mon.Substring(0, Mon.Length - 1) Else Mon = "June"
+            If Mon.Length > 0 Then Mon = Mon.Substring(0, Mon.Length - 1) Else Mon = "'June'"
 
             MyAdapter = New OleDbDataAdapter("Select t.adminNo, t.tMonth, Sum(p.amount) as Fees from (transport_fee t INNER JOIN pointMaster p ON t.point=p.ID) Where t.academicYear=@academicyear and t.tMonth in (" & Mon & ") and t.status='Running' group by t.adminNo, t.tMonth", MyConn)
             MyAdapter.SelectCommand.Parameters.AddWithValue("@academicyear", AcademicYear)
@@ -1736,7 +1745,7 @@ Public Class Fee_TransactionClass
                 If ToDate.ToString("MMMM").ToUpper() = mon1 Then Exit For
             Next
             ' Same month-range rule as the class dues report, without the June fallback.
-            If Mon.Length > 0 Then Mon = Mon.Substring(0, Mon.Length - 1)
+            If Mon.Length > 0 Then Mon = Mon.Substring(0, Mon.Length - 1) Else Mon = "''"
 
             MyAdapter = New OleDbDataAdapter("Select t.adminNo, t.tMonth, Sum(p.amount) as Fees from (transport_fee t INNER JOIN pointMaster p ON t.point=p.ID) Where t.academicYear=@academicyear and t.tMonth in (" & Mon & ") and t.status='Running' group by t.adminNo, t.tMonth", MyConn)
             MyAdapter.SelectCommand.Parameters.AddWithValue("@academicyear", AcademicYear)
