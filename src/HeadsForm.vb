@@ -20,7 +20,7 @@ Public Class HeadsForm
         Dim Message As String = String.Empty
         If HeadNameTextBox.Text = String.Empty Then
             Message = "Head Name is required."
-        ElseIf OverHeadComboBox.SelectedIndex < 0 Then
+        ElseIf OverHeadComboBox.SelectedIndex < 0 OrElse OverHeadComboBox.Text.Trim() = String.Empty Then
             Message = "Head Type is required."
         End If
         Return Message
@@ -121,6 +121,7 @@ Public Class HeadsForm
             Dim frmSearch As New HeadsSearchForm
             frmSearch.ShowDialog()
             PK_HNo = frmSearch.Pk_HNo
+            frmSearch.Dispose()
             FillSingleRecord()
 
         ElseIf fsButton1.Text = "Clear" Then
