@@ -173,9 +173,9 @@ Public Class IntimationSlips_PDFClass
             Else
                 Dim p2 As New Process()
                 p2.StartInfo.FileName = Application.StartupPath & "\Report.pdf"
-                ' Uses the Printto shell verb for the file type, so printing depends on the
+                ' Uses the Print shell verb for the file type, so printing depends on the
                 ' installed PDF handler registering that verb.
-                p2.StartInfo.Verb = "Printto"
+                p2.StartInfo.Verb = "Print"
                 p2.StartInfo.WindowStyle = ProcessWindowStyle.Hidden
                 p2.StartInfo.CreateNoWindow = True
                 p2.Start()

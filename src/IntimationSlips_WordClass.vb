@@ -127,7 +127,7 @@ Public Class IntimationSlips_WordClass
                     Dim prc As New System.Diagnostics.Process()
                     prc.StartInfo.FileName = Application.StartupPath & "\IntimationSlips.doc"
                     ' The print path uses the shell print verb and keeps its window hidden.
-                    prc.StartInfo.Verb = "Printto"
+                    prc.StartInfo.Verb = "Print"
                     prc.StartInfo.WindowStyle = ProcessWindowStyle.Hidden
                     prc.StartInfo.CreateNoWindow = True
                     prc.Start()

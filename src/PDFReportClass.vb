@@ -200,7 +200,7 @@ Public Class PDFReportClass
         Dim process As New System.Diagnostics.Process()
         process.StartInfo.FileName = System.Windows.Forms.Application.StartupPath & "\Report.pdf"
         ' The shell verb hands the file to whichever program is registered for PDFs.
-        process.StartInfo.Verb = "Printto"
+        process.StartInfo.Verb = "Print"
         process.StartInfo.WindowStyle = Diagnostics.ProcessWindowStyle.Hidden
         process.StartInfo.CreateNoWindow = True
         process.Start()
