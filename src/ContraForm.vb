@@ -317,8 +317,8 @@ Public Class ContraForm
             End If
             Dim ctr As Integer = VouchersClass.Modify_JV(myVouchers)
             If ctr > 0 Then
+                RefreshControls()
                 MessageLabel.Text = "Contra Information Modified"
-                ControlsClass.ClearControls(Me)
             Else
                 MessageLabel.Text = "Invalid Contra Information"
             End If

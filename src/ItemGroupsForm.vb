@@ -45,8 +45,8 @@ Public Class ItemGroupsForm
 
                 result = Item_GroupsClass.Modify(Group)
                 If result > 0 Then
+                    RefreshControls()
                     MessageLabel.Text = "Group Information Modified"
-                    ControlsClass.ClearControls(Me)
                 Else
                     MessageLabel.Text = "Invalid Group Information"
                 End If
@@ -87,6 +87,7 @@ Public Class ItemGroupsForm
             ' A new dialog instance starts with Pk_No at 0, so closing it without choosing gives
             ' 0.
             PK_No = _frmSearch.Pk_No
+            _frmSearch.Dispose()
             FillSingleRecord()
         ElseIf fsButton1.Text = "Clear" Then
             RefreshControls()

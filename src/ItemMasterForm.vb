@@ -145,6 +145,7 @@ Public Class ItemMasterForm
             ' PK_No is taken however the dialog closed. If GetItemById finds nothing, the form
             ' stays in Save mode.
             PK_No = search.Pk_No
+            search.Dispose()
             FillSingleRecord()
         ElseIf (fsButton1.Text = "Clear") Then
             RefreshControls()

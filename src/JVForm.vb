@@ -264,8 +264,8 @@ Public Class JVForm
             Else
                 Dim MyTRansNo As Integer = VouchersClass.Modify_JV(lst)
                 If MyTRansNo > 0 Then
+                    RefreshControls()
                     MessageLabel.Text = "JV Information Modified"
-                    ControlsClass.ClearControls(Me)
                 Else
                     MessageLabel.Text = "Invalid JV Information"
                 End If
