@@ -43,11 +43,13 @@ Public Class ItemMasterForm
 
     End Sub
     ''' <summary>
-    ''' Returns the message for the first empty field, or an empty string when all are filled. The
-    ''' factor combos are not checked because they are disabled and only follow the unit combos.
+    ''' Returns the message for the first empty or non-numeric field, or an empty string when all are
+    ''' valid. The factor combos are not checked because they are disabled and only follow the unit combos.
     ''' </summary>
     Private Function NullCheck() As String
         Dim msg As String = String.Empty
+        Dim num As Double
+        Dim whole As Integer
         If (ItemNameTextBox.Text = String.Empty) Then
             msg = "Item Name is required."
         ElseIf (SalePriceTextBox.Text = String.Empty) Then
@@ -64,6 +66,14 @@ Public Class ItemMasterForm
             msg = "Factor1 Value is required."
         ElseIf (Factor2TextBox.Text = String.Empty) Then
             msg = "Factor2 Value is required."
+        ElseIf (Not Double.TryParse(SalePriceTextBox.Text, num)) Then
+            msg = "Sale Price must be a number."
+        ElseIf (Not Double.TryParse(OPBalTextBox.Text, num)) Then
+            msg = "Opening Balance must be a number."
+        ElseIf (Not Integer.TryParse(Factor1TextBox.Text, whole)) Then
+            msg = "Factor1 Value must be a whole number."
+        ElseIf (Not Integer.TryParse(Factor2TextBox.Text, whole)) Then
+            msg = "Factor2 Value must be a whole number."
         End If
         Return msg
     End Function
@@ -108,8 +118,8 @@ Public Class ItemMasterForm
                 inc.saleFactor = Convert.ToInt32(Factor2TextBox.Text)
                 Dim result As Integer = item_masterClass.Modify(inc)
                 If (result > 0) Then
+                    RefreshControls()
                     MessageLabel.Text = "Item Information Modified"
-                    ControlsClass.ClearControls(Me)
                 Else
                     MessageLabel.Text = "Invalid Item Information"
                 End If
