@@ -418,7 +418,7 @@ Public Class ContraForm
                 ' straight after marks it Modified. The Modify branch of SaveButton_Click
                 ' therefore resends every loaded row as a Modify record, not only the rows the
                 ' user edited.
-                myAccounts.AcceptChanges()
+                dr.AcceptChanges()
                 dr(7) = v.TransNo
 
             Next

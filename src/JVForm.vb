@@ -39,7 +39,7 @@ Public Class JVForm
         If e.KeyCode = Keys.F3 Then
             ' F3 opens the sub-head list only when the current row already has a head chosen in
             ' column 0 and the caret is in the sub-head column.
-            If Not AccountsDataGridView.Rows(AccountsDataGridView.CurrentRow.Index).Cells(0).Value Is Nothing Then
+            If Not AccountsDataGridView.Rows(AccountsDataGridView.CurrentRow.Index).Cells(0).Value Is Nothing AndAlso Not IsDBNull(AccountsDataGridView.Rows(AccountsDataGridView.CurrentRow.Index).Cells(0).Value) Then
                 If AccountsDataGridView.CurrentCell.ColumnIndex = 1 Then
                     Dim skl As List(Of SubHeads_Properties) = SubHeadsClass.GetSubHeadsListByHead(Convert.ToInt32(AccountsDataGridView.Rows(AccountsDataGridView.CurrentRow.Index).Cells(0).Value))
                     SubHeadListView.Items.Clear()
@@ -79,7 +79,7 @@ Public Class JVForm
         If e.ColumnIndex = 3 Then
             ' An amount is kept only when the row has a sub-head id; entering a debit sets the
             ' credit to 0 (and the reverse), so each row carries one side only.
-            If Not AccountsDataGridView.CurrentRow.Cells(5).Value Is Nothing Then
+            If Not AccountsDataGridView.CurrentRow.Cells(5).Value Is Nothing AndAlso Not IsDBNull(AccountsDataGridView.CurrentRow.Cells(5).Value) Then
                 AccountsDataGridView.CurrentRow.Cells(4).Value = 0
                 ' When the last row is edited, a new blank row is appended so the move to Index +
                 ' 1 below always has a target.
@@ -89,11 +89,11 @@ Public Class JVForm
                 End If
                 AccountsDataGridView.CurrentCell = AccountsDataGridView.Rows(AccountsDataGridView.CurrentRow.Index + 1).Cells(0)
             Else
-                AccountsDataGridView.CurrentRow.Cells(3).Value = Nothing
+                AccountsDataGridView.CurrentRow.Cells(3).Value = DBNull.Value
             End If
 
         ElseIf e.ColumnIndex = 4 Then
-            If Not AccountsDataGridView.CurrentRow.Cells(5).Value Is Nothing Then
+            If Not AccountsDataGridView.CurrentRow.Cells(5).Value Is Nothing AndAlso Not IsDBNull(AccountsDataGridView.CurrentRow.Cells(5).Value) Then
                 AccountsDataGridView.CurrentRow.Cells(3).Value = 0
                 If AccountsDataGridView.CurrentRow.Index = myAccounts.Rows.Count - 1 Then
                     Dim myRow As DataRow = myAccounts.NewRow()
@@ -101,7 +101,7 @@ Public Class JVForm
                 End If
                 AccountsDataGridView.CurrentCell = AccountsDataGridView.Rows(AccountsDataGridView.CurrentRow.Index + 1).Cells(0)
             Else
-                AccountsDataGridView.CurrentRow.Cells(4).Value = Nothing
+                AccountsDataGridView.CurrentRow.Cells(4).Value = DBNull.Value
             End If
 
         End If
@@ -171,6 +171,8 @@ Public Class JVForm
                     Dim obj As New VouchersClass_Properties
                     obj.TransType = TransType
                     obj.tDate = TransDateTimePicker.Value
+                    vchrDebit = 0
+                    vchrCredit = 0
                     If Not IsDBNull(row.Cells(3).Value) Then vchrDebit = Convert.ToDouble(row.Cells(3).Value)
                     If Not IsDBNull(row.Cells(4).Value) Then vchrCredit = Convert.ToDouble(row.Cells(4).Value)
                     ' Debit or Credit holds the sub-head id of the side posted, and Amount holds
@@ -204,7 +206,7 @@ Public Class JVForm
             Dim vchrCredit As Double = 0
             For Each row As DataRow In myAccounts.Rows
                 ' Because FillSingleRecord accepted each loaded row, Added here means a line typed
-                ' after loading, and Modified means an edited loaded line.
+                ' after loading, and Modified means a loaded line.
                 If row.RowState = DataRowState.Added Then
                     If Not IsDBNull(row(5)) Then
                         Dim obj As New VouchersClass_Properties
@@ -213,6 +215,8 @@ Public Class JVForm
                         ' rows get its DefaultValue.
                         obj.TransNo = Convert.ToInt32(row("transNo"))
                         obj.tDate = Convert.ToDateTime(TransDateTimePicker.Value)
+                        vchrDebit = 0
+                        vchrCredit = 0
                         If Not IsDBNull(row(3)) Then vchrDebit = Convert.ToDouble(row(3))
                         If Not IsDBNull(row(4)) Then vchrCredit = Convert.ToDouble(row(4))
                         If vchrDebit <> 0 Then
@@ -232,6 +236,8 @@ Public Class JVForm
                         obj.TransType = TransType
                         obj.TransID = Convert.ToInt32(row("transID"))
                         obj.tDate = Convert.ToDateTime(TransDateTimePicker.Value)
+                        vchrDebit = 0
+                        vchrCredit = 0
                         If Not IsDBNull(row(3)) Then vchrDebit = Convert.ToDouble(row(3))
                         If Not IsDBNull(row(4)) Then vchrCredit = Convert.ToDouble(row(4))
                         If vchrDebit <> 0 Then
@@ -313,6 +319,7 @@ Public Class JVForm
             ' PK_JVNo is read even if the dialog is closed without a choice; FillSingleRecord
             ' leaves the form unchanged when no voucher comes back.
             PK_JVNo = SForm.Pk_JVNo
+            SForm.Dispose()
             FillSingleRecord()
         ElseIf SearchButton.Text = "Clear" Then
             RefreshControls()
@@ -366,9 +373,10 @@ Public Class JVForm
                 myRow(6) = vchr.TransID
                 myRow(7) = vchr.TransNo
                 myAccounts.Rows.Add(myRow)
-                ' Accepting each row marks loaded lines Unchanged, so only later edits show up as
-                ' Added, Modified or Deleted.
-                myAccounts.AcceptChanges()
+                ' Accepting the row marks it Unchanged, and assigning TransNo again straight after
+                ' marks it Modified, so Modify resends every loaded line with the voucher's date and
+                ' narration.
+                myRow.AcceptChanges()
                 myRow(7) = vchr.TransNo
             Next
             ' Compute's sum ignores DBNull cells.
