@@ -21,6 +21,7 @@ Public Class LedgerClass
         myReader = myCmd.ExecuteReader
 
         ' Output mode replaces any earlier Report.txt.
+        FileClose(1)
         FileOpen(1, Application.StartupPath & "\Report.txt", OpenMode.Output)
 
         ' Centres the name on a 95-character line: a 25-character name gets 35 spaces.
@@ -58,7 +59,7 @@ Public Class LedgerClass
 
         Do While myReader.Read
 
-            Print(1, myReader("tDate"), SPC(12 - Len(myReader("tDate"))))
+            Print(1, CStr(myReader("tDate")), SPC(12 - Len(CStr(myReader("tDate")))))
             Print(1, myReader("Narration"), SPC(38 - Len(myReader("Narration"))))
             Print(1, myReader("transType"), SPC(13 - Len(myReader("transType"))))
             ' A voucher with this account on both sides shows the amount in both columns.
@@ -77,6 +78,7 @@ Public Class LedgerClass
             End If
 
         Loop
+        myReader.Close()
         'Call Procedure For Calculation Of Closing Balance
         OpeningBalanceCalculate(ToDate.Date, AccNo)
         PrintLine(1, StrDup(91, "-"))
