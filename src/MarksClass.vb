@@ -313,8 +313,10 @@ Public Class MarksClass
             Dim ReturnVal As Object = MyCommand.ExecuteScalar()
             ReturnValue = 0
 
-            MyCommand = New OleDbCommand("select count(*) from exam_trans where examid=" & ReturnVal & "", MyConnection)
-            ReturnValue = MyCommand.ExecuteScalar()
+            If ReturnVal IsNot Nothing Then
+                MyCommand = New OleDbCommand("select count(*) from exam_trans where examid=" & ReturnVal & "", MyConnection)
+                ReturnValue = MyCommand.ExecuteScalar()
+            End If
             If ReturnValue > 0 Then
                 ' Only students with a stored row for this exam appear in this branch.
                 DA = New OleDbDataAdapter("Select s.admin_no, s.admin_no1, s.first_name & ' ' & s.middle_name & ' ' & s.last_name as StudentName, e.marks from exam_trans e INNER JOIN Adm_CurrentStudent s ON s.admin_no=e.idno where e.examid=" & ReturnVal & " order by s.gender, e.id", MyConnection)
@@ -1067,6 +1069,7 @@ Public Class MarksClass
                 dr("ExamName") = ExamRecord("examName")
                 GrandTotal = 0
                 OverallTotal = 0
+                PresentFlag = False
                 Dim thoseWhoseFailedInaSubject As Boolean = False
                 For Each SubjectRecord As DataRow In ds.Tables("Subjects").Rows
                     FoundRecords = dt.Select("examid=" & ExamRecord("id") & " and subjectId=" & SubjectRecord("ID") & "")
@@ -1185,72 +1188,75 @@ Public Class MarksClass
     Public Shared Sub StudentProgress_Report(ByVal Medium As String, ByVal ClassId As String, ByVal ExamName As String, ByVal StudentsData As DataSet, ByVal MaxMarks As Double)
         ' File number 1 is fixed, so no other code may hold file 1 open while this runs.
         FileOpen(1, Application.StartupPath + "\Report.txt", OpenMode.Output)
-        For Each dr As DataRow In StudentsData.Tables("Students").Rows
-            PrintLine(1, SPC(1), SchoolInfo.SchoolName)
-            PrintLine(1, SPC(1), "Progress Card")
-            PrintLine(1)
-            PrintLine(1)
-            Print(1, SPC(1), "Name: ")
-            ' SPC(39 - length) pads the name to a fixed width so the following text lines up; a
-            ' 14-character name gets 25 spaces.
-            PrintLine(1, SPC(1), CStr(dr("StudentName")), SPC(39 - Len(CStr(dr("StudentName")))))
-            Print(1, SPC(1), "Class: ")
-            Print(1, SPC(1), ClassId)
-            Print(1, SPC(1), "-")
-            PrintLine(1, SPC(1), CStr(dr("sec")))
-            Print(1, SPC(1), "Exam: ")
-            PrintLine(1, SPC(1), ExamName, SPC(19 - Len(ExamName)))
-            PrintLine(1, SPC(1), StrDup(48, "-"))
-            Print(1, SPC(1), "SUBJECT                      ")
-            Print(1, SPC(1), "MAX.MARKS")
-            PrintLine(1, SPC(1), "   MARKS")
-            PrintLine(1, SPC(1), StrDup(48, "-"))
-            For Each sr As DataRow In StudentsData.Tables("Subjects").Rows
-                ' The subject name is padded to 31 columns and the maximum to 9. The mark is then
-                ' right-aligned in 7 columns, so "72" gets 5 leading spaces.
-                Print(1, SPC(1), CStr(sr("SUBJECT")), SPC(31 - Len(CStr(sr("SUBJECT")))))
-                Print(1, CStr(MaxMarks), SPC(9 - Len(CStr(MaxMarks))))
-                PrintLine(1, SPC(7 - Len(CStr(dr("S_" & sr("ID"))))), CStr(dr("S_" & sr("ID"))))
-            Next
-            PrintLine(1, SPC(1), StrDup(48, "-"))
-            If Not IsDBNull(dr("Total")) Then
-                Print(1, SPC(1), "Total:", SPC(41 - Len(CStr(dr("Total")))), CStr(dr("Total")))
-            Else
-                Print(1, SPC(1), "Total:")
-
-            End If
-            PrintLine(1)
-            PrintLine(1, SPC(1), StrDup(48, "-"))
-            PrintLine(1)
-            Print(1, SPC(1), "Percentage: ")
-            If Not IsDBNull(dr("Per")) Then
-                Print(1, FormatNumber(dr("Per"), 2), SPC(11 - Len(FormatNumber(dr("Per"), 2))))
-            Else
-                Print(1, SPC(11))
-            End If
-            If Not IsDBNull(dr("Grade")) Then
-                Print(1, "Grade: ")
-                Print(1, CStr(dr("Grade")))
-            Else
-                Print(1, "Grade: ")
-
-            End If
-            Print(1, SPC(7), "Rank: ")
-            If Not IsDBNull(dr("Rank")) Then
-                PrintLine(1, CStr(dr("Rank")), SPC(5 - Len(CStr(dr("Rank")))))
-            Else
+        Try
+            For Each dr As DataRow In StudentsData.Tables("Students").Rows
+                PrintLine(1, SPC(1), SchoolInfo.SchoolName)
+                PrintLine(1, SPC(1), "Progress Card")
                 PrintLine(1)
-            End If
-            PrintLine(1)
-            PrintLine(1)
-            PrintLine(1)
-            PrintLine(1, SPC(1), "PRINCIPAL SIGNATURE")
-            PrintLine(1)
-            PrintLine(1)
-            ' Chr(12) is a form feed, which starts each card on a new printer page.
-            PrintLine(1, Chr(12))
-        Next
-        FileClose(1)
+                PrintLine(1)
+                Print(1, SPC(1), "Name: ")
+                ' SPC(39 - length) pads the name to a fixed width so the following text lines up; a
+                ' 14-character name gets 25 spaces.
+                PrintLine(1, SPC(1), CStr(dr("StudentName")), SPC(39 - Len(CStr(dr("StudentName")))))
+                Print(1, SPC(1), "Class: ")
+                Print(1, SPC(1), ClassId)
+                Print(1, SPC(1), "-")
+                PrintLine(1, SPC(1), CStr(dr("sec")))
+                Print(1, SPC(1), "Exam: ")
+                PrintLine(1, SPC(1), ExamName, SPC(19 - Len(ExamName)))
+                PrintLine(1, SPC(1), StrDup(48, "-"))
+                Print(1, SPC(1), "SUBJECT                      ")
+                Print(1, SPC(1), "MAX.MARKS")
+                PrintLine(1, SPC(1), "   MARKS")
+                PrintLine(1, SPC(1), StrDup(48, "-"))
+                For Each sr As DataRow In StudentsData.Tables("Subjects").Rows
+                    ' The subject name is padded to 31 columns and the maximum to 9. The mark is then
+                    ' right-aligned in 7 columns, so "72" gets 5 leading spaces.
+                    Print(1, SPC(1), CStr(sr("SUBJECT")), SPC(31 - Len(CStr(sr("SUBJECT")))))
+                    Print(1, CStr(MaxMarks), SPC(9 - Len(CStr(MaxMarks))))
+                    PrintLine(1, SPC(7 - Len(CStr(dr("S_" & sr("ID"))))), CStr(dr("S_" & sr("ID"))))
+                Next
+                PrintLine(1, SPC(1), StrDup(48, "-"))
+                If Not IsDBNull(dr("Total")) Then
+                    Print(1, SPC(1), "Total:", SPC(41 - Len(CStr(dr("Total")))), CStr(dr("Total")))
+                Else
+                    Print(1, SPC(1), "Total:")
+
+                End If
+                PrintLine(1)
+                PrintLine(1, SPC(1), StrDup(48, "-"))
+                PrintLine(1)
+                Print(1, SPC(1), "Percentage: ")
+                If Not IsDBNull(dr("Per")) Then
+                    Print(1, FormatNumber(dr("Per"), 2), SPC(11 - Len(FormatNumber(dr("Per"), 2))))
+                Else
+                    Print(1, SPC(11))
+                End If
+                If Not IsDBNull(dr("Grade")) Then
+                    Print(1, "Grade: ")
+                    Print(1, CStr(dr("Grade")))
+                Else
+                    Print(1, "Grade: ")
+
+                End If
+                Print(1, SPC(7), "Rank: ")
+                If Not IsDBNull(dr("Rank")) Then
+                    PrintLine(1, CStr(dr("Rank")), SPC(5 - Len(CStr(dr("Rank")))))
+                Else
+                    PrintLine(1)
+                End If
+                PrintLine(1)
+                PrintLine(1)
+                PrintLine(1)
+                PrintLine(1, SPC(1), "PRINCIPAL SIGNATURE")
+                PrintLine(1)
+                PrintLine(1)
+                ' Chr(12) is a form feed, which starts each card on a new printer page.
+                PrintLine(1, Chr(12))
+            Next
+        Finally
+            FileClose(1)
+        End Try
         ' LaserPrint decides which print routine receives the file.
         If LaserPrint Then
             PrintComLaser("Report.txt")
@@ -1484,7 +1490,7 @@ Public Class MarksClass
                         dr1("Total") = GrandMarks
                         dr1("Per") = Per
                         For Each dr2 As DataRow In ds.Tables("MarksGrade").Rows
-                            If Per >= dr2(0) And Per <= dr2(1) Then
+                            If Per >= dr2(0) And Per <= dr2(1) And Convert.ToInt32(dr2(3)) = Convert.ToInt32(ExamRecord("Id")) Then
                                 dr1("Grade") = dr2(2)
                                 Exit For
                             End If
