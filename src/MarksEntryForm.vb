@@ -287,6 +287,7 @@ GOTO_PART:
                 ' Attendance columns are built and bound but hidden. The summary still reads them.
                 StudentsClassDataGridView.Columns("S_" & rowsub.Item("ID").ToString & "attn").Visible = False
             Next
+            objGraphics.Dispose()
             StudentsClassDataGridView.Columns.Add("Total", "Total")
             StudentsClassDataGridView.Columns("Total").Width = 50
             StudentsClassDataGridView.Columns("Total").DataPropertyName = "Total"
@@ -390,13 +391,13 @@ GOTO_PART:
     Private Sub SaveButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveButton.Click
         Dim result As Integer
 
-        ' The mode is taken from the radio buttons here, while Saving uses _Type.
+        ' The mode is taken from _Type here, as in Saving.
         If myMarksData.HasChanges = True Then
-            If SubjectWiseRadioButton.Checked Then
+            If _Type = STUDENTMANAGEMENTSYSTEM.Saving.Subject Then
                 result = MarksClass.InsertExamBySubject(_ExamId, _SubjectId, myMarksData.Tables("Students"))
-            ElseIf StudentRadioButton.Checked Then
+            ElseIf _Type = STUDENTMANAGEMENTSYSTEM.Saving.Student Then
                 result = MarksClass.InsertExamByStudent(_ExamId, _AdminNo, myMarksData.Tables("Students"))
-            ElseIf ClassRadioButton.Checked Then
+            ElseIf _Type = STUDENTMANAGEMENTSYSTEM.Saving.Clas Then
                 result = MarksClass.InsertExamByClass(_ExamId, myMarksData)
 
             End If
@@ -480,7 +481,7 @@ GOTO_PART:
 
     Private Sub StudentsClassDataGridView_CellBeginEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellCancelEventArgs) Handles StudentsClassDataGridView.CellBeginEdit
         If e.ColumnIndex >= 4 Then
-            If Val(StudentsClassDataGridView.Columns(e.ColumnIndex).Tag) <> 0 Then
+            If Not TypeOf StudentsClassDataGridView.Columns(e.ColumnIndex) Is DataGridViewComboBoxColumn Then
                 If Not IsDBNull(StudentsClassDataGridView.Rows(e.RowIndex).Cells(e.ColumnIndex).Value) Then
                     Marks_Previous = Convert.ToDouble(StudentsClassDataGridView.Rows(e.RowIndex).Cells(e.ColumnIndex).Value)
                 Else
@@ -494,10 +495,8 @@ GOTO_PART:
     Private Sub StudentsClassDataGridView_CellEndEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles StudentsClassDataGridView.CellEndEdit
         If e.ColumnIndex >= 4 Then
             ' Marks columns carry the exam maximum in their Tag, and attendance combo columns
-            ' carry no Tag, so Val gives 0 for them. This check is what tells a marks cell from an
-            ' attendance cell. It holds only while the exam maximum was nonzero when the columns
-            ' were built.
-            If Val(StudentsClassDataGridView.Columns(e.ColumnIndex).Tag) <> 0 Then
+            ' carry no Tag. The column type is what tells a marks cell from an attendance cell.
+            If Not TypeOf StudentsClassDataGridView.Columns(e.ColumnIndex) Is DataGridViewComboBoxColumn Then
                 If Not IsDBNull(StudentsClassDataGridView.Rows(e.RowIndex).Cells(e.ColumnIndex).Value) Then
                     If Convert.ToDouble(StudentsClassDataGridView.Rows(e.RowIndex).Cells(e.ColumnIndex).Value) > MaxMarks Then
                         StudentsClassDataGridView.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = Marks_Previous
@@ -521,7 +520,7 @@ GOTO_PART:
                 ' Total is always the last column.
                 StudentsClassDataGridView.CurrentRow.Cells(StudentsClassDataGridView.Columns.Count - 1).Value = _total
 
-            ElseIf Val(StudentsClassDataGridView.Columns(e.ColumnIndex).Tag) = 0 Then
+            ElseIf TypeOf StudentsClassDataGridView.Columns(e.ColumnIndex) Is DataGridViewComboBoxColumn Then
                 If Not IsDBNull(StudentsClassDataGridView.Rows(e.RowIndex).Cells(e.ColumnIndex).Value) Then
 
                     If StudentsClassDataGridView.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = "A" Then
