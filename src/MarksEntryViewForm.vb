@@ -58,6 +58,7 @@ Public Class MarksEntryViewForm
             Dim sizef As SizeF = gc.MeasureString(MarksViewDataGridView.Columns("S_" & dr("ID").ToString).HeaderText, Me.Font)
             MarksViewDataGridView.Columns("S_" & dr("ID").ToString).Width = Convert.ToInt32(sizef.Width) + 10
         Next
+        gc.Dispose()
 
         Dim dgbc As New DataGridViewButtonColumn
         dgbc.Name = "Details"
