@@ -86,6 +86,8 @@ RemoveColumns:
             MarksGradeDataGridView.Columns("G_" & dr.Item("id").ToString).Width = Convert.ToInt32(headerSize.Width) + 10
         Next
 
+        gfx.Dispose()
+
         MarksGradeDataGridView.Columns.Add("Total", "Total")
         MarksGradeDataGridView.Columns("Total").Width = 50
         MarksGradeDataGridView.Columns("Total").DataPropertyName = "Total"
