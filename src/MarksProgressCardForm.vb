@@ -103,15 +103,16 @@ Public Class MarksProgressCardForm
                 StudentsDataGridView.Columns("Sec").Visible = False
             End If
 
-            Dim gr As Graphics = CreateGraphics()
-            For Each dr As DataRow In st.Tables("Subjects").Rows
-                StudentsDataGridView.Columns.Add("S_" & dr("ID"), dr("SUBJECT"))
-                StudentsDataGridView.Columns.Item("S_" & dr("ID").ToString).DataPropertyName = "S_" & dr("ID")
-                ' Each subject column is as wide as its header text in the form font, plus 10
-                ' pixels.
-                Dim size As SizeF = gr.MeasureString(StudentsDataGridView.Columns.Item("S_" & dr("ID").ToString).HeaderText, Me.Font)
-                StudentsDataGridView.Columns.Item("S_" & dr("ID").ToString).Width = Convert.ToInt32(size.Width) + 10
-            Next
+            Using gr As Graphics = CreateGraphics()
+                For Each dr As DataRow In st.Tables("Subjects").Rows
+                    StudentsDataGridView.Columns.Add("S_" & dr("ID"), dr("SUBJECT"))
+                    StudentsDataGridView.Columns.Item("S_" & dr("ID").ToString).DataPropertyName = "S_" & dr("ID")
+                    ' Each subject column is as wide as its header text in the form font, plus 10
+                    ' pixels.
+                    Dim size As SizeF = gr.MeasureString(StudentsDataGridView.Columns.Item("S_" & dr("ID").ToString).HeaderText, Me.Font)
+                    StudentsDataGridView.Columns.Item("S_" & dr("ID").ToString).Width = Convert.ToInt32(size.Width) + 10
+                Next
+            End Using
             StudentsDataGridView.Columns.Add("Total", "Total")
             StudentsDataGridView.Columns("Total").Width = 50
             StudentsDataGridView.Columns.Item("Total").DataPropertyName = "Total"
