@@ -12,9 +12,8 @@ Public Class MobileSMSClass
                 Dim cmd As New OleDbCommand("Insert into MobileSMS(ReportName, tDate, MobileNo, Message) values(@ReportName, @tDate, @MobileNo, @Message)", con)
                 Dim intRowsAffected As Integer
                 cmd.Parameters.AddWithValue("@ReportName", InsertRecord.ReportName)
-                ' Stored as day first, then month, then a four-digit year, each zero-padded. The
-                ' "/" in a custom format becomes the current culture's date separator.
-                cmd.Parameters.AddWithValue("@tDate", InsertRecord.tDate.ToString("dd/MM/yyyy"))
+                ' Stored as the date alone, with any time of day dropped.
+                cmd.Parameters.AddWithValue("@tDate", InsertRecord.tDate.Date)
                 cmd.Parameters.AddWithValue("@MobileNo", InsertRecord.MobileNo)
                 cmd.Parameters.AddWithValue("@Message", InsertRecord.Message)
                 intRowsAffected = cmd.ExecuteNonQuery
