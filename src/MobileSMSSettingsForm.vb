@@ -20,12 +20,10 @@ Public Class MobileSMSSettingsForm
     End Sub
 
     ''' <summary>
-    ''' Delete is done as Cut and then Clipboard.Clear, so it also wipes whatever the clipboard held
-    ''' before, not just the removed text.
+    ''' Delete removes the selected text directly, leaving the clipboard untouched.
     ''' </summary>
     Private Sub ToolStripButton4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton4.Click
-        RichTextBox1.Cut()
-        Clipboard.Clear()
+        RichTextBox1.SelectedText = ""
     End Sub
 
 
