@@ -37,7 +37,7 @@ Module ModDataGridTableStyles
         For i = 0 To GridDataSet.Tables(StyleMapName).Columns.Count - 1
             Dim ObjtempGridColumnStyle As DataGridViewColumn = GridName.Columns(i)
             ObjtempGridColumnStyle.HeaderText = NameArr1(i)
-            ObjtempGridColumnStyle.Width = WidthArr1(i)
+            If WidthArr1(i) <> 0 Then ObjtempGridColumnStyle.Width = WidthArr1(i)
             ObjtempGridColumnStyle.ReadOnly = ReadOnlyArr1(i)
             ' A width of 0 hides the column instead of leaving a zero-width one.
             If WidthArr1(i) = 0 Then
@@ -56,7 +56,7 @@ Module ModDataGridTableStyles
         For i = 0 To GridDataSet.Tables(StyleMapName).Columns.Count - 1
             Dim ObjtempGridColumnStyle As DataGridViewColumn = GridName.Columns(i)
             ObjtempGridColumnStyle.HeaderText = NameArr(i)
-            ObjtempGridColumnStyle.Width = WidthArr(i)
+            If WidthArr(i) <> 0 Then ObjtempGridColumnStyle.Width = WidthArr(i)
             ObjtempGridColumnStyle.ReadOnly = ReadOnlyArr(i)
             If WidthArr(i) = 0 Then
                 ObjtempGridColumnStyle.Visible = False
@@ -76,8 +76,9 @@ Module ModDataGridTableStyles
             ' TableName.
             DataAdapter.TableMappings.Add("Table", TableName)
             ' Replaces the shared set, so any unsaved edits in the previous m_DataSet are dropped.
-            m_DataSet = New DataSet
-            DataAdapter.Fill(m_DataSet)
+            Dim NewDataSet As New DataSet
+            DataAdapter.Fill(NewDataSet)
+            m_DataSet = NewDataSet
             m_DataSet.AcceptChanges()
             ' Clearing the source first forces the grid to rebind even when the table name is
             ' unchanged.
@@ -253,8 +254,9 @@ Module ModDataGridTableStyles
         DataAdapter.TableMappings.Add("Table", TableName)
         ' Replaces m_DataSet1, so pending edits in the previous set are dropped before
         ' Mod_DataGrid_HasChanges1 can save them.
-        m_DataSet1 = New DataSet
-        DataAdapter.Fill(m_DataSet1)
+        Dim NewDataSet As New DataSet
+        DataAdapter.Fill(NewDataSet)
+        m_DataSet1 = NewDataSet
         m_DataSet1.AcceptChanges()
         GridName.DataSource = Nothing
         GridName.DataSource = m_DataSet1.Tables(TableName)

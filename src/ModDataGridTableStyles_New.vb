@@ -30,8 +30,9 @@ Module ModDataGridTableStyles_New
             ' The filled table is named TableName, which DataMember relies on.
             da.TableMappings.Add("Table", TableName)
             ' A new DataSet replaces the shared one, so any unsaved edits are lost.
-            m_DataSet = New DataSet()
-            da.Fill(m_DataSet)
+            Dim NewDataSet As New DataSet()
+            da.Fill(NewDataSet)
+            m_DataSet = NewDataSet
             m_DataSet.AcceptChanges()
 
             GridName.DataSource = Nothing
@@ -48,8 +49,9 @@ Module ModDataGridTableStyles_New
         Try
             Dim da As New OleDbDataAdapter(SelectQuery, myCon.ConnectionString)
             da.TableMappings.Add("Table", TableName)
-            m_DataSet1 = New DataSet()
-            da.Fill(m_DataSet1)
+            Dim NewDataSet As New DataSet()
+            da.Fill(NewDataSet)
+            m_DataSet1 = NewDataSet
             m_DataSet1.AcceptChanges()
 
             GridName.DataSource = Nothing
@@ -65,8 +67,9 @@ Module ModDataGridTableStyles_New
         Try
             Dim da As New OleDbDataAdapter(SelectQuery, myCon.ConnectionString)
             da.TableMappings.Add("Table", TableName)
-            m_DataSet_New = New DataSet()
-            da.Fill(m_DataSet_New)
+            Dim NewDataSet As New DataSet()
+            da.Fill(NewDataSet)
+            m_DataSet_New = NewDataSet
 
             m_DataSet_New.AcceptChanges()
             GridName.DataSource = Nothing
