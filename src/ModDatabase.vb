@@ -59,7 +59,9 @@ Module ModDatabase
         myReader = myCmd1.ExecuteReader
         Do While myReader.Read()
             ' Returns column 1 of the first matching row.
-            Return myReader(1)
+            Dim strName As String = myReader(1)
+            myReader.Close()
+            Return strName
         Loop
         myReader.Close()
         ' An empty string means no account has this number.
@@ -80,7 +82,8 @@ Module ModDatabase
                 End If
             End While
         Catch ex As Exception
-            MsgBox(ex, MsgBoxStyle.Information)
+            MsgBox(ex.Message, MsgBoxStyle.Information)
+            Throw
         Finally
             myReader.Close()
         End Try
