@@ -20,7 +20,8 @@ Module ModListView
                 End If
             End While
         Catch ex As Exception
-            MsgBox(ex, MsgBoxStyle.Information)
+            MsgBox(ex.Message, MsgBoxStyle.Information)
+            Throw
         Finally
             myReader.Close()
         End Try
