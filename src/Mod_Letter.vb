@@ -89,6 +89,10 @@ Module Mod_Letter
                     ' BonafideCertificate_Report reads this same file.
                     newBitmap.Save(Application.StartupPath & "\logo.jpg", System.Drawing.Imaging.ImageFormat.Jpeg)
                     Doc.PutImage(Application.StartupPath & "\logo.jpg", 90)
+                    g.Dispose()
+                    newBitmap.Dispose()
+                    image.Dispose()
+                    ms.Dispose()
                 End If
             End If
         End If
@@ -200,6 +204,10 @@ Module Mod_Letter
                     g.DrawImage(image, New Rectangle(0, 0, 100, height), New Rectangle(0, 0, image.Width, image.Height), GraphicsUnit.Pixel)
                     newBitmap.Save(Application.StartupPath & "\logo.jpg", System.Drawing.Imaging.ImageFormat.Jpeg)
                     Doc.PutImage(Application.StartupPath & "\logo.jpg", 90)
+                    g.Dispose()
+                    newBitmap.Dispose()
+                    image.Dispose()
+                    ms.Dispose()
                 End If
             End If
         End If
@@ -401,7 +409,9 @@ Module Mod_Letter
         Doc.SetTextAlign(WordTextAlign.Center)
         ' Uses the logo.jpg left by the last TC_Report or TC_Report1 run. It is not regenerated
         ' here from SchoolInfo.Logo.
-        Doc.PutImage(Application.StartupPath & "\logo.jpg", 90)
+        If File.Exists(Application.StartupPath & "\logo.jpg") Then
+            Doc.PutImage(Application.StartupPath & "\logo.jpg", 90)
+        End If
         Doc.WriteLine()
 
         Doc.SetTextAlign(WordTextAlign.Center)
@@ -528,8 +538,8 @@ Module Mod_Letter
             Co(I) = 900
             MaleStart = MaleStart + 900
         Next
-        MyTable.CellRange(0, 0, 1, Strength.Columns.Count).SetFont(TitleFont)
-        MyTable.CellRange(0, 0, 1, Strength.Columns.Count).SetContentAlignment(ContentAlignment.MiddleCenter)
+        MyTable.CellRange(0, 0, 1, Strength.Columns.Count - 1).SetFont(TitleFont)
+        MyTable.CellRange(0, 0, 1, Strength.Columns.Count - 1).SetContentAlignment(ContentAlignment.MiddleCenter)
         MyTable.Rows(0).SetFont(TitleFont)
         MyTable.Rows(1).SetFont(TitleFont)
 
