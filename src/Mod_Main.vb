@@ -67,10 +67,17 @@ Module Mod_Main
         ' that transaction, so it is set on myCmd.
         Dim mytrans As OleDbTransaction
         mytrans = myCon.BeginTransaction()
-        myCmd.Transaction = mytrans
-        myCmd.CommandText = myExecuteQuery
-        myCmd.ExecuteNonQuery()
-        mytrans.Commit()
+        Try
+            myCmd.Transaction = mytrans
+            myCmd.CommandText = myExecuteQuery
+            myCmd.ExecuteNonQuery()
+            mytrans.Commit()
+        Catch
+            mytrans.Rollback()
+            Throw
+        Finally
+            mytrans.Dispose()
+        End Try
     End Sub
 
     ''' <summary>
@@ -489,12 +496,16 @@ Module Mod_Main
         myCmd.Parameters.AddWithValue("?", If(feetype, ""))
         myReader = myCmd.ExecuteReader()
         myCmd.Parameters.Clear()
-        While myReader.Read
-            ' Only the first matching row is returned. Receipt 105 for 250 with remarks "term"
-            ' gives "105*250*term". A remark containing "*" yields extra parts for a caller that
-            ' splits on it. An empty string means no row matched.
-            Return myReader(0) & "*" & myReader(1) & "*" & myReader(2)
-        End While
+        Try
+            While myReader.Read
+                ' Only the first matching row is returned. Receipt 105 for 250 with remarks "term"
+                ' gives "105*250*term". A remark containing "*" yields extra parts for a caller that
+                ' splits on it. An empty string means no row matched.
+                Return myReader(0) & "*" & myReader(1) & "*" & myReader(2)
+            End While
+        Finally
+            myReader.Close()
+        End Try
         Return ""
     End Function
     Public Function feeentry(ByVal rcno As String, ByVal trans As String, ByVal dt As Date, ByVal receiptno As String, ByVal fee As Double, _
