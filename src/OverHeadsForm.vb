@@ -64,8 +64,8 @@ Public Class OverHeadsForm
             End With
             Result = OverHeadsClass.Modify(ObjOverHeads)
             If Result > 0 Then
+                RefreshControls()
                 MessageLabel.Text = "Over Head Information Modified"
-                ControlsClass.ClearControls(Me)
             Else
                 MessageLabel.Text = "Invalid Over Head Information"
             End If
