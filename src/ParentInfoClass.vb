@@ -10,10 +10,10 @@ Public Class ParentInfoClass
             Dim cmd As OleDbCommand
             Dim val, val1 As Object
 
-            ' The existence check keys on InsertRecord.admin_no, while the row written below is
-            ' keyed by the admin_no found through admin_no1.
-            cmd = New OleDbCommand("Select admin_no from ParentInfo Where admin_no=@admin_no", con)
-            cmd.Parameters.AddWithValue("@admin_no", InsertRecord.admin_no)
+            ' The existence check keys on the admin_no found through admin_no1, the same key the
+            ' row written below uses.
+            cmd = New OleDbCommand("Select admin_no from ParentInfo Where admin_no in (select admin_no from Adm_CurrentStudent Where admin_no1=@admin_no1)", con)
+            cmd.Parameters.AddWithValue("@admin_no1", InsertRecord.admin_no1)
             con.Open()
             val = cmd.ExecuteScalar
 
@@ -22,13 +22,16 @@ Public Class ParentInfoClass
             cmd = New OleDbCommand("Select admin_no from Adm_CurrentStudent Where admin_no1=@admin_no1", con)
             cmd.Parameters.AddWithValue("@admin_no1", InsertRecord.admin_no1)
             val1 = cmd.ExecuteScalar
+            If val1 Is Nothing OrElse IsDBNull(val1) Then
+                Return 0
+            End If
 
             ' OLE DB binds parameters by position, not name, so each AddWithValue below must
             ' follow the order of the placeholders in the SQL text.
             If val Is Nothing Then
                 cmd = New OleDbCommand("Insert into ParentInfo(admin_no, fat_Name, fat_Qualification, fat_Occupation, fat_Phone, fat_Mobile, fat_Email, fat_AnnualIncome, mot_Name, mot_Qualification, mot_Occupation, mot_Phone, mot_Mobile, mot_Email, mot_AnnualIncome, gua_Name, gua_Relationship, gua_Qualification, gua_Occupation, gua_Phone, gua_Mobile) values(@admin_no, @fat_Name, @fat_Qualification, @fat_Occupation, @fat_Phone, @fat_Mobile, @fat_Email, @fat_AnnualIncome, @mot_Name, @mot_Qualification, @mot_Occupation, @mot_Phone, @mot_Mobile, @mot_Email, @mot_AnnualIncome, @gua_Name, @gua_Relationship, @gua_Qualification, @gua_Occupation, @gua_Phone, @gua_Mobile)", con)
-                ' If no current student has that admin_no1, val1 is Nothing and Convert.ToInt32
-                ' turns it into 0.
+                ' When no current student has that admin_no1, the function has already returned 0
+                ' above, so val1 holds a real admin_no here.
                 cmd.Parameters.AddWithValue("@admin_no", Convert.ToInt32(val1))
                 cmd.Parameters.AddWithValue("@fat_Name", InsertRecord.fat_Name)
                 cmd.Parameters.AddWithValue("@fat_Qualification", InsertRecord.fat_Qualification)
