@@ -73,7 +73,7 @@ Public Class FeeParticularsClass
             ' Commit happens only at the end. If any statement throws, the Using block disposes
             ' the connection with the transaction uncommitted, so nothing is saved.
             Dim myTrans As OleDbTransaction = myCon.BeginTransaction
-            Dim Cmd As New OleDbCommand("Select count(*) from Adm_classfeemaster Where grp=@grp and classfor=@classfor and medium=@medium and academicyear=@academicyear and feeId=@feeId", myCon, myTrans)
+            Dim Cmd As New OleDbCommand("Select max(instno) from Adm_classfeemaster Where grp=@grp and classfor=@classfor and medium=@medium and academicyear=@academicyear and feeId=@feeId", myCon, myTrans)
             Cmd.Parameters.AddWithValue("@grp", FeeRecords.Item(0).grp)
             Cmd.Parameters.AddWithValue("@classfor", FeeRecords.Item(0).classfor)
             Cmd.Parameters.AddWithValue("@medium", FeeRecords.Item(0).medium)
@@ -81,10 +81,9 @@ Public Class FeeParticularsClass
             Cmd.Parameters.AddWithValue("@feeId", FeeRecords.Item(0).feeId)
             Dim obj As Object = Cmd.ExecuteScalar()
             Dim sTemp As String = ""
-            ' Stored instalments beyond the new count are removed, on the assumption that they are
-            ' numbered from 1 without gaps. Example: 5 stored and 3 passed makes sTemp "4,5,", so
-            ' instalments 4 and 5 are deleted.
-            If Convert.ToInt32(obj) <> 0 Then
+            ' Stored instalments numbered beyond the new count are removed. Example: a highest stored
+            ' instno of 5 and 3 passed makes sTemp "4,5,", so instalments 4 and 5 are deleted.
+            If Not IsDBNull(obj) AndAlso Convert.ToInt32(obj) <> 0 Then
                 If Convert.ToInt32(obj) > FeeRecords.Count = True Then
                     For i As Integer = FeeRecords.Count + 1 To Convert.ToInt32(obj)
                         sTemp &= i & ","

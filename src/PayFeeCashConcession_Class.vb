@@ -23,7 +23,7 @@ Public Class FeeParticularsConcessionClass
 
             ' OLE DB binds parameters by position, not by name, so every AddWithValue sequence
             ' must follow the order of the placeholders in its SQL text.
-            cmd = New OleDbCommand("Select count(*) from Adm_ClassFee_Concession Where grp=@grp and classfor=@classfor and medium=@medium and academicyear=@academicyear and feeId=@feeId and adminNo=@adminNo", conn, tr)
+            cmd = New OleDbCommand("Select max(instno) from Adm_ClassFee_Concession Where grp=@grp and classfor=@classfor and medium=@medium and academicyear=@academicyear and feeId=@feeId and adminNo=@adminNo", conn, tr)
             cmd.Parameters.AddWithValue("@grp", FeeRecords(0).grp)
             cmd.Parameters.AddWithValue("@classfor", FeeRecords(0).classfor)
             cmd.Parameters.AddWithValue("@medium", FeeRecords(0).medium)
@@ -32,10 +32,10 @@ Public Class FeeParticularsConcessionClass
             cmd.Parameters.AddWithValue("@adminNo", FeeRecords(0).adminNo)
             Result = cmd.ExecuteScalar()
             SelectedIDs = ""
-            ' Installment numbers are taken to run 1..n. With 5 stored rows and 3 new records,
-            ' instno 4 and 5 are deleted and 1 to 3 are rewritten below. When the new list is as
-            ' long as the stored rows or longer, nothing is deleted.
-            If Convert.ToInt32(Result) <> 0 Then
+            ' Installment numbers are taken to run 1..n. With a highest stored instno of 5 and 3 new
+            ' records, instno 4 and 5 are deleted and 1 to 3 are rewritten below. When the new list
+            ' is as long as the highest stored instno or longer, nothing is deleted.
+            If Not IsDBNull(Result) AndAlso Convert.ToInt32(Result) <> 0 Then
                 If Convert.ToInt32(Result) > FeeRecords.Count Then
                     For FirstID As Integer = FeeRecords.Count + 1 To Convert.ToInt32(Result)
                         SelectedIDs = SelectedIDs & FirstID & ","
