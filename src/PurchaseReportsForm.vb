@@ -50,7 +50,7 @@ Public Class PurchaseReportsForm
 
     Private Sub ShowButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ShowButton.Click
 
-        If Me.SupplierComboBox.SelectedIndex = -1 Then Exit Sub
+        If Me.SupplierRadioButton.Checked AndAlso Me.SupplierComboBox.SelectedIndex = -1 Then Exit Sub
 
         ' Neither radio button starts checked, so until one is picked this click does nothing.
         If Me.SupplierRadioButton.Checked Then
