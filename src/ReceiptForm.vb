@@ -56,6 +56,8 @@ Public Class ReceiptForm
             ErrString = "Sub Head Account is required."
         ElseIf RecAmountTextBox.Text = String.Empty Then
             ErrString = "Received Amount is required."
+        ElseIf Not Double.TryParse(RecAmountTextBox.Text, Nothing) Then
+            ErrString = "Received Amount must be a number."
         ElseIf NarrationTextBox.Text = String.Empty Then
             ErrString = "Narration is required."
         End If
