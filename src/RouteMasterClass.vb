@@ -31,6 +31,13 @@ Public Class RouteMasterClass
             Con.Open()
             Dim obj As Object = Cmd.ExecuteScalar()
             If obj IsNot Nothing Then
+                Cmd = New OleDbCommand("Select ID from routeMaster Where routeName=@routeName And ID<>@ID", Con)
+                Cmd.Parameters.AddWithValue("@routeName", ModifyRecord.routeName)
+                Cmd.Parameters.AddWithValue("@ID", ModifyRecord.ID)
+                If Cmd.ExecuteScalar() IsNot Nothing Then
+                    MessageBox.Show("Route Name already exists", "", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    Return -1
+                End If
                 ' OleDb binds parameters by position, not by name, so they must be added in
                 ' placeholder order: routeName, then ID.
                 Cmd = New OleDbCommand("Update routeMaster set routeName=@routeName Where ID=@ID", Con)
