@@ -599,6 +599,7 @@ Public Class BaseRender
                             x2 = x
                             f = New Region(New Rectangle(x1, y, x2 - x1, 1))
                             reg.Union(f)
+                            f.Dispose()
                             f = Nothing
                         End If
                     ElseIf Not imgBitmap.GetPixel(x, y).Equals(transColor) Then
@@ -610,6 +611,7 @@ Public Class BaseRender
                             x2 = x
                             f = New Region(New Rectangle(x1, y, x2 - x1, 1))
                             reg.Union(f)
+                            f.Dispose()
                             f = Nothing
                             x1 = -1
                             x2 = -1

@@ -32,6 +32,7 @@ Public Class Clipping
                             EndingX = X
                             Dim rg As New Region(New Rectangle(StartingX, Y, EndingX - StartingX, 1))
                             reg.Union(rg)
+                            rg.Dispose()
                             rg = Nothing
                         End If
                     ElseIf Not imgBitmap.GetPixel(X, Y).Equals(TransparentColor) Then
@@ -40,6 +41,7 @@ Public Class Clipping
                         EndingX = X
                         Dim rg As New Region(New Rectangle(StartingX, Y, EndingX - StartingX, 1))
                         reg.Union(rg)
+                        rg.Dispose()
                         rg = Nothing
                         StartingX = -1
                         EndingX = -1

@@ -45,6 +45,7 @@ Partial Public Class SkinButton
   '目前按鈕狀態
   Private myButtonState As ButtonState = ButtonState.Normal
   Private myButtonText As String
+  Private myDrawFailed As Boolean
 #End Region
 
 #Region "Handle Events"
@@ -121,6 +122,7 @@ Partial Public Class SkinButton
     Dim gMain As Graphics, bmMain As New Bitmap(ButtonSize.Width, ButtonSize.Height)
 
     gMain = Graphics.FromImage(bmMain)
+    myDrawFailed = False
     Try
       Dim rtCaptionLeft As New Rectangle, rtCaptionRight As Rectangle
       Dim myDivNo As Short = 5
@@ -187,8 +189,10 @@ Partial Public Class SkinButton
       End Select
     Catch ex As System.Exception
       ' A drawing error is only shown, and the partly drawn bitmap is still returned.
+      myDrawFailed = True
       MsgBox(ex.Message)
     End Try
+    gMain.Dispose()
     Return bmMain
   End Function
   Public Sub ScanBitmap(ByVal ButtonSize As Size)
@@ -212,11 +216,14 @@ Partial Public Class SkinButton
       ' A cached file of another size is ignored and redrawn, but the new drawing is not saved
       ' over it.
       If imgBitmap.Size <> ButtonSize Then
+        imgBitmap.Dispose()
         imgBitmap = GetFormBitmap(ButtonSize)
       End If
     Else
       imgBitmap = GetFormBitmap(ButtonSize)
-      imgBitmap.Save(System.IO.Path.GetTempPath + "\" + ImgName + ".bmp", System.Drawing.Imaging.ImageFormat.Bmp)
+      If Not myDrawFailed Then
+        imgBitmap.Save(System.IO.Path.GetTempPath + "\" + ImgName + ".bmp", System.Drawing.Imaging.ImageFormat.Bmp)
+      End If
     End If
     If Not imgBitmap Is Nothing Then
       ' The top-left pixel sets the transparent colour, so every frame's corner must hold the
@@ -247,6 +254,7 @@ Partial Public Class SkinButton
               StopCursor = i
               tempReg = New Region(New Rectangle(StartCursor, j, StopCursor - StartCursor, 1))
               reg.Union(tempReg)
+              tempReg.Dispose()
               tempReg = Nothing
             End If
           ElseIf Not imgBitmap.GetPixel(i, j).Equals(bkColor) Then
@@ -256,6 +264,7 @@ Partial Public Class SkinButton
               StopCursor = i
               TransparentRegion = New Region(New Rectangle(StartCursor, j, StopCursor - StartCursor, 1))
               reg.Union(TransparentRegion)
+              TransparentRegion.Dispose()
               TransparentRegion = Nothing
               StartCursor = -1
               StopCursor = -1

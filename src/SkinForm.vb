@@ -389,6 +389,7 @@ Public Class SkinForm
                             ' Region Creation
                             Dim rg As New Region(New Rectangle(StartingX, Y, EndingX - StartingX, 1))
                             reg.Union(rg)
+                            rg.Dispose()
                             rg = Nothing
                         End If
                     Else
@@ -408,6 +409,7 @@ Public Class SkinForm
                                     EndingX = X
                                     Dim rg As New Region(New Rectangle(StartingX, Y, EndingX - StartingX, 1))
                                     reg.Union(rg)
+                                    rg.Dispose()
                                     rg = Nothing
                                     StartingX = -1
                                     EndingX = -1
