@@ -478,7 +478,9 @@ Public Class BaseRender
     Private Sub BaseRender_RenderMenuItemBackground(ByVal sender As Object, ByVal e As System.Windows.Forms.ToolStripItemRenderEventArgs) Handles Me.RenderMenuItemBackground
         ' Filling the item with magenta first leaves the key colour wherever the theme pieces do not
         ' reach. Only the item's own rectangle: Mono does not clip an item's Graphics to the item.
-        e.Graphics.FillRectangle(New SolidBrush(Color.FromArgb(255, 0, 255)), New Rectangle(Point.Empty, e.Item.Size))
+        Using keyBrush As New SolidBrush(Color.FromArgb(255, 0, 255))
+            e.Graphics.FillRectangle(keyBrush, New Rectangle(Point.Empty, e.Item.Size))
+        End Using
         If e.Item.Selected Then
             Dim MiBack As Bitmap
             MiBack = myToolStrip_Menu
@@ -639,7 +641,9 @@ Public Class BaseRender
             TmpImage = myToolStrip_BackGround
             ' The whole bitmap is first filled with the theme's centre colour, so any remainder
             ' narrower than one 5-px tile still gets that colour.
-            MyToolStripGraphic.FillRectangle(New SolidBrush(TmpImage.GetPixel(TmpImage.Width / 2, TmpImage.Height / 2)), 0, 0, ToolStripSize.Width, ToolStripSize.Height)
+            Using bgBrush As New SolidBrush(TmpImage.GetPixel(TmpImage.Width / 2, TmpImage.Height / 2))
+                MyToolStripGraphic.FillRectangle(bgBrush, 0, 0, ToolStripSize.Width, ToolStripSize.Height)
+            End Using
 
             ' The interior is tiled with the 5x5 block just inside the top-left corner. Example:
             ' width 100 with both corner widths 4 leaves 92 px, or 18.4 tiles. 18 tiles cover 90
@@ -710,6 +714,7 @@ Public Class BaseRender
             MsgBox(ex.Message)
         End Try
 
+        MyToolStripGraphic.Dispose()
         Return MyToolStripBitmap
     End Function
 

@@ -137,6 +137,7 @@ Public Class SkinCheckBox
         solidBrush = New SolidBrush(ForeColor)
         ' The caption starts 2 pixels right of the drawn frame.
         e.Graphics.DrawString(Me.Text, Me.Font, solidBrush, s.Width + 2, 0)
+        solidBrush.Dispose()
     End Sub
 
     ''' <summary>
@@ -151,7 +152,7 @@ Public Class SkinCheckBox
         End If
         ' This paints at once through a new Graphics rather than waiting for the next Paint
         ' message.
-        SkinCheckBox_Paint(sender, New PaintEventArgs(CreateGraphics(), New Rectangle(0, 0, Width, Height)))
+        PaintNow(sender)
     End Sub
 
     Private Sub RenleLiaCheckBox_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Enter
@@ -160,7 +161,7 @@ Public Class SkinCheckBox
         Else
             myCheckBoxStyle = CheckBoxState.Focus
         End If
-        SkinCheckBox_Paint(sender, New PaintEventArgs(CreateGraphics(), New Rectangle(0, 0, Width, Height)))
+        PaintNow(sender)
     End Sub
 
     Private Sub RenleLiaCheckBox_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Leave
@@ -169,7 +170,7 @@ Public Class SkinCheckBox
         Else
             myCheckBoxStyle = CheckBoxState.Normal
         End If
-        SkinCheckBox_Paint(sender, New PaintEventArgs(CreateGraphics(), New Rectangle(0, 0, Width, Height)))
+        PaintNow(sender)
     End Sub
 
     Private Sub RenleLiaCheckBox_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.MouseEnter
@@ -178,7 +179,7 @@ Public Class SkinCheckBox
         Else
             myCheckBoxStyle = CheckBoxState.Focus
         End If
-        SkinCheckBox_Paint(sender, New PaintEventArgs(CreateGraphics(), New Rectangle(0, 0, Width, Height)))
+        PaintNow(sender)
     End Sub
 
     Private Sub RenleLiaCheckBox_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.MouseLeave
@@ -187,7 +188,7 @@ Public Class SkinCheckBox
         Else
             myCheckBoxStyle = CheckBoxState.Normal
         End If
-        SkinCheckBox_Paint(sender, New PaintEventArgs(CreateGraphics(), New Rectangle(0, 0, Width, Height)))
+        PaintNow(sender)
     End Sub
 
     ''' <summary>
@@ -200,7 +201,13 @@ Public Class SkinCheckBox
         Else
             myCheckBoxStyle = CheckBoxState.Normal
         End If
-        SkinCheckBox_Paint(sender, New PaintEventArgs(CreateGraphics(), New Rectangle(0, 0, Width, Height)))
+        PaintNow(sender)
+    End Sub
+
+    Private Sub PaintNow(ByVal sender As Object)
+        Using g As Graphics = CreateGraphics()
+            SkinCheckBox_Paint(sender, New PaintEventArgs(g, New Rectangle(0, 0, Width, Height)))
+        End Using
     End Sub
 
 End Class
