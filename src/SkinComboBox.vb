@@ -180,6 +180,7 @@ Inherits ComboBox
                 ' The fill is inset by one pixel on each side. A 120x21 control is filled as
                 ' 118x19 starting at (1,1).
                 g.FillRectangle(grbrush, New Rectangle(1, 1, Me.Width - 2, Me.Height - 2))
+                grbrush.Dispose()
             Case Else
                 Dim grbrush As Drawing2D.LinearGradientBrush
                 If Me.m_bool_FocusGradient = True Then
@@ -189,6 +190,7 @@ Inherits ComboBox
 
                 End If
                 g.FillRectangle(grbrush, New Rectangle(1, 1, Me.Width - 2, Me.Height - 2))
+                grbrush.Dispose()
         End Select
 
     End Function
