@@ -49,7 +49,6 @@ Public Class SkinDateTimePicker
             ' On any of these messages the state is set to focused before the frame is redrawn,
             ' whatever UpdateState would decide.
             Case &H7, &H8, &H7, &H8, &H2A3
-                MyBase.WndProc(m)
                 state = states.focused
                 h = GetWindowDC(m.HWnd)
                 g = Graphics.FromHdc(h)
@@ -390,6 +389,7 @@ Public Class SkinDateTimePicker
                 End If
                 ' Inset by one pixel on each side so the fill stays inside the outer border line.
                 g.FillRectangle(brush, New Rectangle(1, 1, MyBase.Width - 2, MyBase.Height - 2))
+                brush.Dispose()
             Case Else
                 Dim brush As System.Drawing.Drawing2D.LinearGradientBrush
                 If m_bool_FocusGradient = True Then
@@ -398,6 +398,7 @@ Public Class SkinDateTimePicker
                     brush = New System.Drawing.Drawing2D.LinearGradientBrush(MainRect, m_FocusBackColor, m_FocusBackColor, System.Drawing.Drawing2D.LinearGradientMode.Vertical)
                 End If
                 g.FillRectangle(brush, New Rectangle(1, 1, MyBase.Width - 2, MyBase.Height - 2))
+                brush.Dispose()
         End Select
     End Function
     Protected Overrides Sub OnGotFocus(ByVal e As System.EventArgs)
