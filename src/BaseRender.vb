@@ -8,6 +8,7 @@ Public Class BaseRender
 
     Private reg As Region
     Private bm As Bitmap
+    Private myDrawFailed As Boolean
     Private Resources As Resources.ResourceManager
 
     Private myToolStrip_BackGround As Bitmap
@@ -562,10 +563,11 @@ Public Class BaseRender
             End If
         Else
             imgBitmap = GetFormBitmap(TS.Size)
-            ' The bitmap is saved only when no file exists. If GetFormBitmap caught an exception,
-            ' the partly drawn bitmap is cached too. GetFormBitmap fills every pixel, so saving as
-            ' BMP keeps the magenta the scan relies on.
-            imgBitmap.Save(IO.Path.GetTempPath & "\" & TS.Name & ".bmp", Imaging.ImageFormat.Bmp)
+            ' The bitmap is saved only when no file exists and GetFormBitmap caught no exception.
+            ' GetFormBitmap fills every pixel, so saving as BMP keeps the magenta the scan relies on.
+            If Not myDrawFailed Then
+                imgBitmap.Save(IO.Path.GetTempPath & "\" & TS.Name & ".bmp", Imaging.ImageFormat.Bmp)
+            End If
         End If
         If Not imgBitmap Is Nothing Then
             baseScanBitmap(imgBitmap, TransparentColor)
@@ -637,6 +639,7 @@ Public Class BaseRender
         Dim tileY As Integer
         Dim Tmp_y As Integer
         Dim TmpImage As Bitmap
+        myDrawFailed = False
         Try
             TmpImage = myToolStrip_BackGround
             ' The whole bitmap is first filled with the theme's centre colour, so any remainder
@@ -690,7 +693,7 @@ Public Class BaseRender
             Next
             ' A fractional y means a partial span remains after the loop, so one more tile, cut
             ' to the remaining height, covers it.
-            If InStr(y, ".") > 0 Then
+            If y <> Math.Truncate(y) Then
                 MyToolStripGraphic.DrawImage(TmpImage, New Rectangle(0, Tmp_y, myToolStrip_TopLeftWidth, ToolStripSize.Height - myToolStrip_BottomLeftHeight - Tmp_y), _
                                            New Rectangle(0, myToolStrip_TopLeftHeight, myToolStrip_TopLeftWidth, ToolStripSize.Height - myToolStrip_BottomLeftHeight - Tmp_y), _
                                            GraphicsUnit.Pixel)
@@ -703,7 +706,7 @@ Public Class BaseRender
                                            GraphicsUnit.Pixel)
                 Tmp_y = Tmp_y + 5
             Next
-            If InStr(y, ".") > 0 Then
+            If y <> Math.Truncate(y) Then
                 MyToolStripGraphic.DrawImage(TmpImage, New Rectangle(ToolStripSize.Width - myToolStrip_TopRightWidth, Tmp_y, myToolStrip_TopRightWidth, ToolStripSize.Height - myToolStrip_BottomRightHeight - Tmp_y), _
                                            New Rectangle(TmpImage.Width - myToolStrip_TopRightWidth, myToolStrip_TopRightHeight, myToolStrip_TopRightWidth, ToolStripSize.Height - myToolStrip_BottomRightHeight - Tmp_y), _
                                            GraphicsUnit.Pixel)
@@ -711,6 +714,7 @@ Public Class BaseRender
         Catch ex As Exception
             ' Any failure, such as a missing theme image, shows the message and still returns
             ' whatever was drawn so far.
+            myDrawFailed = True
             MsgBox(ex.Message)
         End Try
 

@@ -141,7 +141,7 @@ Partial Public Class SkinButton
             gMain.DrawImage(myButtonBitmap, New Rectangle(nCaptionCur, 0, myMiddleWidth, myButtonBitmap.Height), rtMiddle, GraphicsUnit.Pixel)
             nCaptionCur += myMiddleWidth
           Next
-          If InStr(CStr(temp), ".") > 0 Then
+          If temp <> Math.Truncate(temp) Then
             gMain.DrawImage(myButtonBitmap, New Rectangle(nCaptionCur, 0, myMiddleWidth, myButtonBitmap.Height), rtMiddle, GraphicsUnit.Pixel)
           End If
           ''''draw right
@@ -161,7 +161,7 @@ Partial Public Class SkinButton
             gMain.DrawImage(myButtonBitmap, New Rectangle(nCaptionCur, 0, myMiddleWidth, myButtonBitmap.Height), rtMiddle, GraphicsUnit.Pixel)
             nCaptionCur += myMiddleWidth
           Next
-          If InStr(CStr(temp), ".") > 0 Then
+          If temp <> Math.Truncate(temp) Then
             gMain.DrawImage(myButtonBitmap, New Rectangle(nCaptionCur, 0, myMiddleWidth, myButtonBitmap.Height), rtMiddle, GraphicsUnit.Pixel)
           End If
           rtCaptionRight = New Rectangle(CInt(nCaptionStartX + myButtonBitmap.Width / 5 - myRightWidth), 0, myRightWidth, myButtonBitmap.Height)
@@ -180,7 +180,7 @@ Partial Public Class SkinButton
             gMain.DrawImage(myButtonBitmap, New Rectangle(nCaptionCur, 0, myMiddleWidth, myButtonBitmap.Height), rtMiddle, GraphicsUnit.Pixel)
             nCaptionCur += myMiddleWidth
           Next
-          If InStr(CStr(temp), ".") > 0 Then
+          If temp <> Math.Truncate(temp) Then
             gMain.DrawImage(myButtonBitmap, New Rectangle(nCaptionCur, 0, myMiddleWidth, myButtonBitmap.Height), rtMiddle, GraphicsUnit.Pixel)
           End If
           rtCaptionRight = New Rectangle(CInt(nCaptionStartX + myButtonBitmap.Width / 5 - myRightWidth), 0, myRightWidth, myButtonBitmap.Height)

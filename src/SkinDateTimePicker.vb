@@ -212,8 +212,8 @@ Public Class SkinDateTimePicker
                 Dim From1 As New Rectangle(0, 0, 3, 5)
                 g.DrawImage(myImage, New Rectangle(0, 0, From1.Width, From1.Height), From1, GraphicsUnit.Pixel)  '1 left-up corner
                 ' "/" is floating division. For Width 120 this gives 58.5; the loop limit rounds
-                ' half to even, so 58 two-pixel tiles run from x = 2 to 117, and the dot test
-                ' below adds one at x = 118 to reach the edge.
+                ' half to even, so 58 two-pixel tiles run from x = 2 to 117, and the fraction
+                ' test below adds one at x = 118 to reach the edge.
                 Dim nrofsep = (Width - 3) / 2            '2 buttons-Up line
                 Dim xsep As Integer = 2
                 Dim From1S As New Rectangle(3, 0, 2, 5)
@@ -221,9 +221,9 @@ Public Class SkinDateTimePicker
                     g.DrawImage(myImage, New Rectangle(xsep, 0, 2, 5), From1S, GraphicsUnit.Pixel)
                     xsep = xsep + 2
                 Next
-                ' The extra tile is drawn only when the text of nrofsep contains a dot, which
-                ' happens when Width is even.
-                If InStr(nrofsep, ".") > 0 Then g.DrawImage(myImage, New Rectangle(xsep, 0, 2, 5), From1S, GraphicsUnit.Pixel)
+                ' The extra tile is drawn only when nrofsep has a fraction, which happens when
+                ' Width is even.
+                If nrofsep <> Math.Truncate(nrofsep) Then g.DrawImage(myImage, New Rectangle(xsep, 0, 2, 5), From1S, GraphicsUnit.Pixel)
                 ' Only the left quarter of myImage is used; its last three columns supply the
                 ' right-hand corners and edge. For a 40-pixel-wide bitmap that is x = 7.
                 Dim From2 As New Rectangle(CInt(myImage.Width / 4 - 3), 0, 3, 3)
@@ -238,7 +238,7 @@ Public Class SkinDateTimePicker
                     g.DrawImage(myImage, New Rectangle(xsep, Height - 3, 2, 3), From3S, GraphicsUnit.Pixel)
                     xsep = xsep + 2
                 Next
-                If InStr(nrofsep, ".") > 0 Then g.DrawImage(myImage, New Rectangle(xsep, Height - 3, 2, 3), From3S, GraphicsUnit.Pixel)
+                If nrofsep <> Math.Truncate(nrofsep) Then g.DrawImage(myImage, New Rectangle(xsep, Height - 3, 2, 3), From3S, GraphicsUnit.Pixel)
                 'last + corner
                 Dim From4 As New Rectangle(CInt(myImage.Width / 4 - 3), myImage.Height - 3, 3, 3)
                 g.DrawImage(myImage, New Rectangle(Width - From4.Width, Height - 3, From4.Width, From4.Height), From4, GraphicsUnit.Pixel)
@@ -267,7 +267,7 @@ Public Class SkinDateTimePicker
                     g.DrawImage(myImage, New Rectangle(xsep, 0, 2, 3), From1S, GraphicsUnit.Pixel)
                     xsep = xsep + 2
                 Next
-                If InStr(nrofsep, ".") > 0 Then g.DrawImage(myImage, New Rectangle(xsep, 0, 2, 3), From1S, GraphicsUnit.Pixel)
+                If nrofsep <> Math.Truncate(nrofsep) Then g.DrawImage(myImage, New Rectangle(xsep, 0, 2, 3), From1S, GraphicsUnit.Pixel)
                 ' Stretches the 2×3 top-edge tile into a 5-pixel strip just left of the arrow,
                 ' from y = 3 to Height - 3; the normal state draws no such strip.
                 g.DrawImage(myImage, New Rectangle(CInt(Width - myArrowImage.Width / 5 - 3), 3, 5, Height - 6), From1S, GraphicsUnit.Pixel)
@@ -284,7 +284,7 @@ Public Class SkinDateTimePicker
                     g.DrawImage(myImage, New Rectangle(xsep, Height - 3, 2, 3), From3S, GraphicsUnit.Pixel)
                     xsep = xsep + 2
                 Next
-                If InStr(nrofsep, ".") > 0 Then g.DrawImage(myImage, New Rectangle(xsep, Height - 3, 2, 3), From3S, GraphicsUnit.Pixel)
+                If nrofsep <> Math.Truncate(nrofsep) Then g.DrawImage(myImage, New Rectangle(xsep, Height - 3, 2, 3), From3S, GraphicsUnit.Pixel)
                 'last + corner
                 Dim From4 As New Rectangle(CInt(myImage.Width / 4 - 3), myImage.Height - 3, 3, 3)
                 g.DrawImage(myImage, New Rectangle(Width - From4.Width, Height - 3, From4.Width, From4.Height), From4, GraphicsUnit.Pixel)
@@ -306,7 +306,7 @@ Public Class SkinDateTimePicker
                     g.DrawImage(myImage, New Rectangle(xsep, 0, 2, 3), From1S, GraphicsUnit.Pixel)
                     xsep = xsep + 2
                 Next
-                If InStr(nrofsep, ".") > 0 Then g.DrawImage(myImage, New Rectangle(xsep, 0, 2, 3), From1S, GraphicsUnit.Pixel)
+                If nrofsep <> Math.Truncate(nrofsep) Then g.DrawImage(myImage, New Rectangle(xsep, 0, 2, 3), From1S, GraphicsUnit.Pixel)
                 g.DrawImage(myImage, New Rectangle(CInt(Width - myArrowImage.Width / 5 - 3), 3, 5, Height - 6), From1S, GraphicsUnit.Pixel)
                 Dim From2 As New Rectangle(CInt(myImage.Width / 4 - 3), 0, 3, 3)
                 g.DrawImage(myImage, New Rectangle(Width - From2.Width, 0, From2.Width, From2.Height), From2, GraphicsUnit.Pixel)  '3 rightup corner
@@ -320,7 +320,7 @@ Public Class SkinDateTimePicker
                     g.DrawImage(myImage, New Rectangle(xsep, Height - 3, 2, 3), From3S, GraphicsUnit.Pixel)
                     xsep = xsep + 2
                 Next
-                If InStr(nrofsep, ".") > 0 Then g.DrawImage(myImage, New Rectangle(xsep, Height - 3, 2, 3), From3S, GraphicsUnit.Pixel)
+                If nrofsep <> Math.Truncate(nrofsep) Then g.DrawImage(myImage, New Rectangle(xsep, Height - 3, 2, 3), From3S, GraphicsUnit.Pixel)
                 Dim From4 As New Rectangle(CInt(myImage.Width / 4 - 3), myImage.Height - 3, 3, 3)
                 g.DrawImage(myImage, New Rectangle(Width - From4.Width, Height - 3, From4.Width, From4.Height), From4, GraphicsUnit.Pixel)
                 '4 vertical lines
@@ -341,7 +341,7 @@ Public Class SkinDateTimePicker
                     g.DrawImage(myImage, New Rectangle(xsep, 0, 2, 3), From1S, GraphicsUnit.Pixel)
                     xsep = xsep + 2
                 Next
-                If InStr(nrofsep, ".") > 0 Then g.DrawImage(myImage, New Rectangle(xsep, 0, 2, 3), From1S, GraphicsUnit.Pixel)
+                If nrofsep <> Math.Truncate(nrofsep) Then g.DrawImage(myImage, New Rectangle(xsep, 0, 2, 3), From1S, GraphicsUnit.Pixel)
                 g.DrawImage(myImage, New Rectangle(CInt(Width - myArrowImage.Width / 5 - 3), 3, 5, Height - 6), From1S, GraphicsUnit.Pixel)
                 'first line
                 Dim From2 As New Rectangle(CInt(myImage.Width / 4 - 3), 0, 3, 3)
@@ -356,7 +356,7 @@ Public Class SkinDateTimePicker
                     g.DrawImage(myImage, New Rectangle(xsep, Height - 3, 2, 3), From3S, GraphicsUnit.Pixel)
                     xsep = xsep + 2
                 Next
-                If InStr(nrofsep, ".") > 0 Then g.DrawImage(myImage, New Rectangle(xsep, Height - 3, 2, 3), From3S, GraphicsUnit.Pixel)
+                If nrofsep <> Math.Truncate(nrofsep) Then g.DrawImage(myImage, New Rectangle(xsep, Height - 3, 2, 3), From3S, GraphicsUnit.Pixel)
                 'last + corner
                 Dim From4 As New Rectangle(CInt(myImage.Width / 4 - 3), myImage.Height - 3, 3, 3)
                 g.DrawImage(myImage, New Rectangle(Width - From4.Width, Height - 3, From4.Width, From4.Height), From4, GraphicsUnit.Pixel)

@@ -79,10 +79,11 @@ Public Class SkinForm
     Private SkinDiv As Short = CInt(Resources.GetObject("SkinDiv"))
 
     Private m_SkinApplyAllControls As Boolean = True
+    Private m_SkinDrawFailed As Boolean = False
 
     ''' <summary>
-    ''' The background and region are built once here, for the Size at load time; no other member
-    ''' rebuilds them.
+    ''' The background and region are built here for the Size at load time, and rebuilt when the
+    ''' maximize area is released.
     ''' </summary>
     Protected Overrides Sub OnLoad(ByVal e As System.EventArgs)
         MyBase.OnLoad(e)
@@ -123,21 +124,27 @@ Public Class SkinForm
                 WindowCloseButton.MakeTransparent(Color.FromArgb(255, 0, 255))
                 ' Drawing through CreateGraphics is not kept; the next full paint shows the
                 ' background image again, which holds frame 0.
-                Me.CreateGraphics.DrawImage(WindowCloseButton, New Rectangle(Me.Width - CloseButtonX, CloseButtonY, SpriteSelectR.Width, SpriteSelectR.Height), SpriteSelectR, GraphicsUnit.Pixel)
+                Using Gr As Graphics = Me.CreateGraphics
+                    Gr.DrawImage(WindowCloseButton, New Rectangle(Me.Width - CloseButtonX, CloseButtonY, SpriteSelectR.Width, SpriteSelectR.Height), SpriteSelectR, GraphicsUnit.Pixel)
+                End Using
             End If
         End If
         If WindowMinimizeButton IsNot Nothing And MinimizeBox Then
             If e.X > Me.Width - MinimizeButtonX And e.X < Me.Width - (MinimizeButtonX - WindowMinimizeButton.Width / MinimizeButtonDivNo) And e.Y < MinimizeButtonY + WindowMinimizeButton.Height And e.Y > MinimizeButtonY Then
                 Dim SpriteSelectR As New Rectangle(WindowMinimizeButton.Width / MinimizeButtonDivNo * 2, 0, WindowMinimizeButton.Width / MinimizeButtonDivNo, WindowMinimizeButton.Height)
                 WindowMinimizeButton.MakeTransparent(Color.FromArgb(255, 0, 255))
-                Me.CreateGraphics.DrawImage(WindowMinimizeButton, New Rectangle(Me.Width - MinimizeButtonX, MinimizeButtonY, SpriteSelectR.Width, SpriteSelectR.Height), SpriteSelectR, GraphicsUnit.Pixel)
+                Using Gr As Graphics = Me.CreateGraphics
+                    Gr.DrawImage(WindowMinimizeButton, New Rectangle(Me.Width - MinimizeButtonX, MinimizeButtonY, SpriteSelectR.Width, SpriteSelectR.Height), SpriteSelectR, GraphicsUnit.Pixel)
+                End Using
             End If
         End If
         If WindowMaximizeButton IsNot Nothing And MaximizeBox Then
             If e.X > Me.Width - MaximizeButtonX And e.X < Me.Width - (MaximizeButtonX - WindowMaximizeButton.Width / MaximizeButtonDivNo) And e.Y < MaximizeButtonY + WindowMaximizeButton.Height And e.Y > MaximizeButtonY Then
                 Dim SpriteSelectR As New Rectangle(WindowMaximizeButton.Width / MaximizeButtonDivNo * 2, 0, WindowMaximizeButton.Width / MaximizeButtonDivNo, WindowMaximizeButton.Height)
                 WindowMaximizeButton.MakeTransparent(Color.FromArgb(255, 0, 255))
-                Me.CreateGraphics.DrawImage(WindowMaximizeButton, New Rectangle(Me.Width - MaximizeButtonX, MaximizeButtonY, SpriteSelectR.Width, SpriteSelectR.Height), SpriteSelectR, GraphicsUnit.Pixel)
+                Using Gr As Graphics = Me.CreateGraphics
+                    Gr.DrawImage(WindowMaximizeButton, New Rectangle(Me.Width - MaximizeButtonX, MaximizeButtonY, SpriteSelectR.Width, SpriteSelectR.Height), SpriteSelectR, GraphicsUnit.Pixel)
+                End Using
             End If
         End If
     End Sub
@@ -154,6 +161,9 @@ Public Class SkinForm
             If e.X > Me.Width - MaximizeButtonX And e.X < Me.Width - (MaximizeButtonX - WindowMaximizeButton.Width / MaximizeButtonDivNo) And e.Y < MaximizeButtonY + WindowMaximizeButton.Height And e.Y > MaximizeButtonY Then
                 ' This area only ever sets Maximized; nothing here restores the previous size.
                 Me.WindowState = FormWindowState.Maximized
+                ScanBitmap(Size)
+                ApplyScannedBitmap(Me.BackgroundImage)
+                ApplyScannedBitmapRegion(Me.Region)
             End If
         End If
         If WindowMinimizeButton IsNot Nothing And MinimizeBox Then
@@ -170,33 +180,45 @@ Public Class SkinForm
                 ' 0 outside it.
                 Dim SpriteSelectR As New Rectangle(WindowCloseButton.Width / CloseButtonDivNo, 0, WindowCloseButton.Width / CloseButtonDivNo, WindowCloseButton.Height)
                 WindowCloseButton.MakeTransparent(Color.FromArgb(255, 0, 255))
-                Me.CreateGraphics.DrawImage(WindowCloseButton, New Rectangle(Me.Width - CloseButtonX, CloseButtonY, SpriteSelectR.Width, SpriteSelectR.Height), SpriteSelectR, GraphicsUnit.Pixel)
+                Using Gr As Graphics = Me.CreateGraphics
+                    Gr.DrawImage(WindowCloseButton, New Rectangle(Me.Width - CloseButtonX, CloseButtonY, SpriteSelectR.Width, SpriteSelectR.Height), SpriteSelectR, GraphicsUnit.Pixel)
+                End Using
             Else
                 Dim SpriteSelectR As New Rectangle(0, 0, WindowCloseButton.Width / CloseButtonDivNo, WindowCloseButton.Height)
                 WindowCloseButton.MakeTransparent(Color.FromArgb(255, 0, 255))
-                Me.CreateGraphics.DrawImage(WindowCloseButton, New Rectangle(Me.Width - CloseButtonX, CloseButtonY, SpriteSelectR.Width, SpriteSelectR.Height), SpriteSelectR, GraphicsUnit.Pixel)
+                Using Gr As Graphics = Me.CreateGraphics
+                    Gr.DrawImage(WindowCloseButton, New Rectangle(Me.Width - CloseButtonX, CloseButtonY, SpriteSelectR.Width, SpriteSelectR.Height), SpriteSelectR, GraphicsUnit.Pixel)
+                End Using
             End If
         End If
         If WindowMinimizeButton IsNot Nothing And MinimizeBox Then
             If e.X > Me.Width - MinimizeButtonX And e.X < Me.Width - (MinimizeButtonX - WindowMinimizeButton.Width / MinimizeButtonDivNo) And e.Y < MinimizeButtonY + WindowMinimizeButton.Height And e.Y > MinimizeButtonY Then
                 Dim SpriteSelectR As New Rectangle(WindowMinimizeButton.Width / MinimizeButtonDivNo, 0, WindowMinimizeButton.Width / MinimizeButtonDivNo, WindowMinimizeButton.Height)
                 WindowMinimizeButton.MakeTransparent(Color.FromArgb(255, 0, 255))
-                Me.CreateGraphics.DrawImage(WindowMinimizeButton, New Rectangle(Me.Width - MinimizeButtonX, MinimizeButtonY, SpriteSelectR.Width, SpriteSelectR.Height), SpriteSelectR, GraphicsUnit.Pixel)
+                Using Gr As Graphics = Me.CreateGraphics
+                    Gr.DrawImage(WindowMinimizeButton, New Rectangle(Me.Width - MinimizeButtonX, MinimizeButtonY, SpriteSelectR.Width, SpriteSelectR.Height), SpriteSelectR, GraphicsUnit.Pixel)
+                End Using
             Else
                 Dim SpriteSelectR As New Rectangle(0, 0, WindowMinimizeButton.Width / MinimizeButtonDivNo, WindowMinimizeButton.Height)
                 WindowMinimizeButton.MakeTransparent(Color.FromArgb(255, 0, 255))
-                Me.CreateGraphics.DrawImage(WindowMinimizeButton, New Rectangle(Me.Width - MinimizeButtonX, MinimizeButtonY, SpriteSelectR.Width, SpriteSelectR.Height), SpriteSelectR, GraphicsUnit.Pixel)
+                Using Gr As Graphics = Me.CreateGraphics
+                    Gr.DrawImage(WindowMinimizeButton, New Rectangle(Me.Width - MinimizeButtonX, MinimizeButtonY, SpriteSelectR.Width, SpriteSelectR.Height), SpriteSelectR, GraphicsUnit.Pixel)
+                End Using
             End If
         End If
         If WindowMaximizeButton IsNot Nothing And MaximizeBox Then
             If e.X > Me.Width - MaximizeButtonX And e.X < Me.Width - (MaximizeButtonX - WindowMaximizeButton.Width / MaximizeButtonDivNo) And e.Y < MaximizeButtonY + WindowMaximizeButton.Height And e.Y > MaximizeButtonY Then
                 Dim SpriteSelectR As New Rectangle(WindowMaximizeButton.Width / MaximizeButtonDivNo, 0, WindowMaximizeButton.Width / MaximizeButtonDivNo, WindowMaximizeButton.Height)
                 WindowMaximizeButton.MakeTransparent(Color.FromArgb(255, 0, 255))
-                Me.CreateGraphics.DrawImage(WindowMaximizeButton, New Rectangle(Me.Width - MaximizeButtonX, MaximizeButtonY, SpriteSelectR.Width, SpriteSelectR.Height), SpriteSelectR, GraphicsUnit.Pixel)
+                Using Gr As Graphics = Me.CreateGraphics
+                    Gr.DrawImage(WindowMaximizeButton, New Rectangle(Me.Width - MaximizeButtonX, MaximizeButtonY, SpriteSelectR.Width, SpriteSelectR.Height), SpriteSelectR, GraphicsUnit.Pixel)
+                End Using
             Else
                 Dim SpriteSelectR As New Rectangle(0, 0, WindowMaximizeButton.Width / MaximizeButtonDivNo, WindowMaximizeButton.Height)
                 WindowMaximizeButton.MakeTransparent(Color.FromArgb(255, 0, 255))
-                Me.CreateGraphics.DrawImage(WindowMaximizeButton, New Rectangle(Me.Width - MaximizeButtonX, MaximizeButtonY, SpriteSelectR.Width, SpriteSelectR.Height), SpriteSelectR, GraphicsUnit.Pixel)
+                Using Gr As Graphics = Me.CreateGraphics
+                    Gr.DrawImage(WindowMaximizeButton, New Rectangle(Me.Width - MaximizeButtonX, MaximizeButtonY, SpriteSelectR.Width, SpriteSelectR.Height), SpriteSelectR, GraphicsUnit.Pixel)
+                End Using
             End If
         End If
     End Sub
@@ -212,14 +234,16 @@ Public Class SkinForm
     Public Function GetFormBitmap(ByVal FormSize As Size) As Bitmap
         Dim Bmp As New Bitmap(FormSize.Width, FormSize.Height)
         Dim G As Graphics = Graphics.FromImage(Bmp)
+        m_SkinDrawFailed = False
 
         Try
             'Draw Background
             Dim Rec = New Rectangle(0, 0, FormSize.Width, FormSize.Height)
             ' Both gradient colours are the same pixel, so this is a solid fill in the skin's
             ' background colour.
-            Dim bgBrush As New LinearGradientBrush(Rec, WindowBackColor.GetPixel(0, 0), WindowBackColor.GetPixel(0, 0), LinearGradientMode.Horizontal)
-            G.FillRectangle(bgBrush, 0, 0, FormSize.Width, FormSize.Height)
+            Using bgBrush As New LinearGradientBrush(Rec, WindowBackColor.GetPixel(0, 0), WindowBackColor.GetPixel(0, 0), LinearGradientMode.Horizontal)
+                G.FillRectangle(bgBrush, 0, 0, FormSize.Width, FormSize.Height)
+            End Using
             ' Count of whole background tiles that fit inside the border. Division is
             ' floating-point and the result rounds to Integer, so a partial tile can count as a
             ' whole one.
@@ -240,7 +264,7 @@ Public Class SkinForm
             ' Number of middle tiles needed between the fixed top pieces. For example, width 1000,
             ' fixed pieces totalling 40 and tile width 100 give 9.6.
             Dim RemainingSpace As Double = (FormSize.Width - (TopLeftWidth2 + TopRightWidth2 + WindowRight.Width / SkinDiv)) / TopMiddleWidth
-            Dim X As Integer = TopLeftWidth2
+            Dim X As Integer = cTL1.Width + TopLeftWidth2
             Dim cTM As New Rectangle(TopMiddleX, 0, TopMiddleWidth, WindowTop.Height / SkinDiv)
             ' The Double limit is rounded to Integer, so 9.6 gives 10 passes.
             For a As Integer = 1 To RemainingSpace
@@ -249,7 +273,7 @@ Public Class SkinForm
             Next
             ' Any fractional part adds one more tile; overrun past the gap is covered by the
             ' right-hand pieces drawn after.
-            If InStr(RemainingSpace, ".") > 0 Then
+            If RemainingSpace <> Math.Truncate(RemainingSpace) Then
                 G.DrawImage(WindowTop, New Rectangle(X, 0, TopMiddleWidth, cTM.Height), cTM, GraphicsUnit.Pixel)
             End If
 
@@ -269,7 +293,7 @@ Public Class SkinForm
                 G.DrawImage(WindowLeft, New Rectangle(0, X, cL1.Width, cL1.Height), cL1, GraphicsUnit.Pixel)
                 X += LeftHeight
             Next
-            If InStr(RemainingSpace, ".") > 0 Then
+            If RemainingSpace <> Math.Truncate(RemainingSpace) Then
                 Dim cL1 As New Rectangle(0, LeftY, WindowLeft.Width / SkinDiv, LeftHeight)
                 G.DrawImage(WindowLeft, New Rectangle(0, X, cL1.Width, cL1.Height), cL1, GraphicsUnit.Pixel)
             End If
@@ -281,7 +305,7 @@ Public Class SkinForm
                 G.DrawImage(WindowRight, New Rectangle(FormSize.Width - cR1.Width, X, cR1.Width, cR1.Height), cR1, GraphicsUnit.Pixel)
                 X += RightHeight
             Next
-            If InStr(RemainingSpace, ".") > 0 Then
+            If RemainingSpace <> Math.Truncate(RemainingSpace) Then
                 Dim cR1 As New Rectangle(0, RightY, WindowRight.Width / SkinDiv, RightHeight)
                 G.DrawImage(WindowRight, New Rectangle(FormSize.Width - cR1.Width, X, cR1.Width, cR1.Height), cR1, GraphicsUnit.Pixel)
             End If
@@ -295,12 +319,12 @@ Public Class SkinForm
             G.DrawImage(WindowBottom, New Rectangle(cBL2.Width, FormSize.Height - WindowBottom.Height / SkinDiv, BottomLeftWidth2, cBL1.Height), cBL1, GraphicsUnit.Pixel)
 
             RemainingSpace = (FormSize.Width - (BottomLeftWidth2 + BottomRightWidth2 + WindowRight.Width / SkinDiv)) / BottomMiddleWidth
-            X = BottomLeftWidth2
+            X = cBL2.Width + BottomLeftWidth2
             For a As Integer = 1 To RemainingSpace
                 G.DrawImage(WindowBottom, New Rectangle(X, FormSize.Height - WindowBottom.Height / SkinDiv, BottomMiddleWidth, cBM.Height), cBM, GraphicsUnit.Pixel)
                 X += BottomMiddleWidth
             Next
-            If InStr(RemainingSpace, ".") > 0 Then
+            If RemainingSpace <> Math.Truncate(RemainingSpace) Then
                 G.DrawImage(WindowBottom, New Rectangle(X, FormSize.Height - WindowBottom.Height / SkinDiv, BottomMiddleWidth, cBM.Height), cBM, GraphicsUnit.Pixel)
             End If
 
@@ -325,8 +349,11 @@ Public Class SkinForm
 
         Catch ex As Exception
             ' On any failure the message is shown and the partly drawn bitmap is still returned,
-            ' and ScanBitmap may then cache it.
+            ' but ScanBitmap does not cache it.
+            m_SkinDrawFailed = True
             MsgBox(ex.Message)
+        Finally
+            G.Dispose()
         End Try
         Return Bmp
     End Function
@@ -342,11 +369,14 @@ Public Class SkinForm
             ' A cached file of another size is replaced in memory only; the new bitmap is not
             ' written back.
             If TransparentColor.Size <> formSize Then
+                TransparentColor.Dispose()
                 TransparentColor = Me.GetFormBitmap(formSize)
             End If
         Else
             TransparentColor = GetFormBitmap(formSize)
-            TransparentColor.Save(Path.GetTempPath() + "\" + Me.Name + ".bmp", ImageFormat.Bmp)
+            If Not m_SkinDrawFailed Then
+                TransparentColor.Save(Path.GetTempPath() + "\" + Me.Name + ".bmp", ImageFormat.Bmp)
+            End If
         End If
         If TransparentColor IsNot Nothing Then
             ' The top-left pixel defines the transparent colour, so the composed frame must leave
