@@ -61,7 +61,7 @@ Public Class SkinTabControl
             Next
             ' A fractional count adds one more strip. Any strip running past the span is painted
             ' over by the corner drawn next.
-            If InStr(CStr(WidthOfCentralPortion), ".") > 0 Then
+            If WidthOfCentralPortion <> Math.Floor(WidthOfCentralPortion) Then
                 myGraphics.DrawImage(myTabPaneBitmap, New Rectangle(left, 0, 2, myTabPane_TopLeftWidth), ptdest, GraphicsUnit.Pixel)
             End If
 
@@ -74,41 +74,41 @@ Public Class SkinTabControl
             'Draw Bottom Central Portion
             WidthOfCentralPortion = (TabSize.Width - (myTabPane_BottomLeftWidth + myTabPane_BottomRightWidth)) / 2
             left = myTabPane_BottomLeftWidth
-            ptdest = New Rectangle(myTabPane_BottomLeftWidth, 0, 2, myTabPane_BottomLeftWidth)
+            ptdest = New Rectangle(myTabPane_BottomLeftWidth, myTabPaneBitmap.Height - myTabPane_BottomLeftWidth, 2, myTabPane_BottomLeftWidth)
             For i As Integer = 1 To WidthOfCentralPortion
                 myGraphics.DrawImage(myTabPaneBitmap, New Rectangle(left, TabSize.Height - myTabPane_BottomLeftWidth, 2, myTabPane_BottomLeftWidth), ptdest, GraphicsUnit.Pixel)
                 left += CInt(2)
             Next
-            If InStr(CStr(WidthOfCentralPortion), ".") > 0 Then
+            If WidthOfCentralPortion <> Math.Floor(WidthOfCentralPortion) Then
                 myGraphics.DrawImage(myTabPaneBitmap, New Rectangle(left, TabSize.Height - myTabPane_BottomLeftWidth, 2, myTabPane_BottomLeftWidth), ptdest, GraphicsUnit.Pixel)
             End If
 
             'Draw Bottom Right Corner
-            myGraphics.DrawImage(myTabPaneBitmap, New Rectangle(TabSize.Width - myTabPane_TopRightWidth, TabSize.Height - myTabPane_BottomLeftWidth, myTabPane_BottomRightWidth, myTabPane_BottomRightWidth), New Rectangle(myTabPaneBitmap.Width - myTabPane_BottomRightWidth, myTabPaneBitmap.Height - myTabPane_BottomLeftWidth, myTabPane_BottomRightWidth, myTabPane_BottomRightWidth), GraphicsUnit.Pixel)
+            myGraphics.DrawImage(myTabPaneBitmap, New Rectangle(TabSize.Width - myTabPane_BottomRightWidth, TabSize.Height - myTabPane_BottomRightWidth, myTabPane_BottomRightWidth, myTabPane_BottomRightWidth), New Rectangle(myTabPaneBitmap.Width - myTabPane_BottomRightWidth, myTabPaneBitmap.Height - myTabPane_BottomRightWidth, myTabPane_BottomRightWidth, myTabPane_BottomRightWidth), GraphicsUnit.Pixel)
 
             'Draw Left Center Portion
             WidthOfCentralPortion = (TabSize.Height - (myTabPane_TopLeftWidth + myTabPane_TopRightWidth)) / 2
             left = myTabPane_TopLeftWidth
-            ' Each 2-wide source block is drawn into a strip TopLeftWidth wide and 2 tall, so it
-            ' is scaled rather than copied 1:1.
-            ptdest = New Rectangle(0, myTabPane_TopLeftWidth, 2, myTabPane_TopLeftWidth)
+            ' Each source block TopLeftWidth wide and 2 tall is drawn into a strip of the same
+            ' size, so it is copied 1:1.
+            ptdest = New Rectangle(0, myTabPane_TopLeftWidth, myTabPane_TopLeftWidth, 2)
             For i As Integer = 1 To WidthOfCentralPortion
                 myGraphics.DrawImage(myTabPaneBitmap, New Rectangle(0, left, myTabPane_TopLeftWidth, 2), ptdest, GraphicsUnit.Pixel)
                 left += CInt(2)
             Next
-            If InStr(CStr(WidthOfCentralPortion), ".") > 0 Then
+            If WidthOfCentralPortion <> Math.Floor(WidthOfCentralPortion) Then
                 myGraphics.DrawImage(myTabPaneBitmap, New Rectangle(0, left, myTabPane_TopLeftWidth, 2), ptdest, GraphicsUnit.Pixel)
             End If
 
             'Draw Right Center Portion
             WidthOfCentralPortion = (TabSize.Height - (myTabPane_TopLeftWidth + myTabPane_TopRightWidth)) / 2
             left = myTabPane_TopLeftWidth
-            ptdest = New Rectangle(myTabPaneBitmap.Width - myTabPane_TopRightWidth, myTabPane_TopRightWidth, 2, myTabPane_TopRightWidth)
+            ptdest = New Rectangle(myTabPaneBitmap.Width - myTabPane_TopRightWidth, myTabPane_TopRightWidth, myTabPane_TopRightWidth, 2)
             For i As Integer = 1 To WidthOfCentralPortion
                 myGraphics.DrawImage(myTabPaneBitmap, New Rectangle(TabSize.Width - myTabPane_TopRightWidth, left, myTabPane_TopRightWidth, 2), ptdest, GraphicsUnit.Pixel)
                 left += CInt(2)
             Next
-            If InStr(CStr(WidthOfCentralPortion), ".") > 0 Then
+            If WidthOfCentralPortion <> Math.Floor(WidthOfCentralPortion) Then
                 myGraphics.DrawImage(myTabPaneBitmap, New Rectangle(TabSize.Width - myTabPane_TopRightWidth, left, myTabPane_TopRightWidth, 2), ptdest, GraphicsUnit.Pixel)
             End If
 
@@ -119,6 +119,7 @@ Public Class SkinTabControl
         End Try
 
 
+        myGraphics.Dispose()
         Return myNewTabPaneBitmap
     End Function
 
@@ -158,6 +159,7 @@ Public Class SkinTabControl
                             x1 = x
                             rgn = New Region(New Rectangle(x0, y, (x1 - x0), 1))
                             reg.Union(rgn)
+                            rgn.Dispose()
                             rgn = Nothing
                         End If
                     ElseIf (imgBitmap.GetPixel(x, y) <> c) Then
@@ -168,6 +170,7 @@ Public Class SkinTabControl
                             x1 = x
                             rgn = New Region(New Rectangle(x0, y, (x1 - x0), 1))
                             reg.Union(rgn)
+                            rgn.Dispose()
                             rgn = Nothing
                             ' Resetting x0 lets the next non-key pixel open a new run.
                             x0 = -1
