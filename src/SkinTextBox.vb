@@ -31,6 +31,8 @@ Public Class SkinTextBox
         Catch Ex As Exception
             ' On error the partly drawn bitmap is still returned after the message box.
             MsgBox(Ex.Message)
+        Finally
+            myGraphics.Dispose()
         End Try
 
         Return myNewTextBoxBitmap
@@ -68,6 +70,7 @@ Public Class SkinTextBox
                             x1 = x
                             rgn = New Region(New Rectangle(x0, y, (x1 - x0), 1))
                             reg.Union(rgn)
+                            rgn.Dispose()
                             rgn = Nothing
                         End If
                     ElseIf (imgBitmap.GetPixel(x, y) <> c) Then
@@ -78,6 +81,7 @@ Public Class SkinTextBox
                             x1 = x
                             rgn = New Region(New Rectangle(x0, y, (x1 - x0), 1))
                             reg.Union(rgn)
+                            rgn.Dispose()
                             rgn = Nothing
                             x0 = -1
                             x1 = -1
