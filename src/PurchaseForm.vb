@@ -56,8 +56,8 @@ Public Class PurchaseForm
             myPurchase.Supplier_Id = SupplierComboBox.SelectedValue
             myPurchase.Inv_Date = InvDateTimePicker.Value
             myPurchase.Inv_No = InvNoTextBox.Text
-            myPurchase.Tax = Double.Parse(TaxTextBox.Text)
-            myPurchase.Discount = Double.Parse(DiscountTextBox.Text)
+            myPurchase.Tax = If(TaxTextBox.Text = String.Empty, 0.0, Double.Parse(TaxTextBox.Text))
+            myPurchase.Discount = If(DiscountTextBox.Text = String.Empty, 0.0, Double.Parse(DiscountTextBox.Text))
             myPurchase.Amount = BillAmountTextBox.Text
             ' The supplier's sub-head is debited and the chosen purchase account is credited.
             myPurchase.Debit = SubHeadsClass.GetSubHeadIdBySupplier(System.Convert.ToInt32(SupplierComboBox.SelectedValue))
@@ -66,7 +66,7 @@ Public Class PurchaseForm
             For Each row As DataGridViewRow In ItemsDataGridView.Rows
                 ' Cells are read by position: 0 trans_id, 1 itemCode, 2 qty, 3 rate, 4 amount.
                 ' This follows both the designer column order and the DataTable column order.
-                If Not IsDBNull(row.Cells(1)) Then
+                If Not IsDBNull(row.Cells(1).Value) Then
                     ' Only lines with a nonzero item code are posted.
                     If (row.Cells(1).Value <> 0) Then
                         Dim myItem As New Purchase_DetailsClass_Properties
@@ -92,8 +92,8 @@ Public Class PurchaseForm
             myPurchase.Supplier_Id = SupplierComboBox.SelectedValue
             myPurchase.Inv_Date = InvDateTimePicker.Value
             myPurchase.Inv_No = InvNoTextBox.Text
-            myPurchase.Tax = Double.Parse(TaxTextBox.Text)
-            myPurchase.Discount = Double.Parse(DiscountTextBox.Text)
+            myPurchase.Tax = If(TaxTextBox.Text = String.Empty, 0.0, Double.Parse(TaxTextBox.Text))
+            myPurchase.Discount = If(DiscountTextBox.Text = String.Empty, 0.0, Double.Parse(DiscountTextBox.Text))
             myPurchase.acc_transNo = PK_AccTransNo
             myPurchase.Amount = BillAmountTextBox.Text
             myPurchase.Debit = SubHeadsClass.GetSubHeadIdBySupplier(System.Convert.ToInt32(SupplierComboBox.SelectedValue))
@@ -245,8 +245,8 @@ Public Class PurchaseForm
                 ' Marks each loaded line Unchanged, so Modify sends only the lines the user adds,
                 ' edits or deletes afterwards. Added lines stay Added because AcceptChanges is not
                 ' called again after loading.
-                myItems.AcceptChanges()
                 myRow("trans_id") = detailRecord.Trans_Id
+                myItems.AcceptChanges()
             Next
             ItemsDataGridView.AutoGenerateColumns = False
             ItemsDataGridView.DataSource = myItems
@@ -285,8 +285,8 @@ Public Class PurchaseForm
         For Each row As DataGridViewRow In ItemsDataGridView.Rows
             If Not IsDBNull(row.Cells("amount").Value) Then BillAmount += Convert.ToDouble(row.Cells("amount").Value)
         Next
-        If TaxTextBox.Text <> String.Empty Then TaxAmount = Convert.ToDouble(TaxTextBox.Text)
-        If (DiscountTextBox.Text <> String.Empty) Then DiscountAmount = Convert.ToDouble(DiscountTextBox.Text)
+        If TaxTextBox.Text <> String.Empty Then Double.TryParse(TaxTextBox.Text, TaxAmount)
+        If (DiscountTextBox.Text <> String.Empty) Then Double.TryParse(DiscountTextBox.Text, DiscountAmount)
         ' Bill = sum of line amounts + tax − discount. For example, lines of 50 and 30 with tax 8
         ' and discount 5 give 83. An empty tax or discount box counts as zero.
         BillAmountTextBox.Text = (BillAmount + TaxAmount - DiscountAmount)

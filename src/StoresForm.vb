@@ -53,10 +53,10 @@ Public Class StoresForm
             objStoreUsage.adm_no = AdmNoTextBox.Text
             objStoreUsage.tdate = tDateTimePicker.Value
             objStoreUsage.remarks = RemarksTextBox.Text
-            ' Tax, discount and bill amount must hold numeric text here; Double.Parse throws on
-            ' empty text.
-            objStoreUsage.tax = Double.Parse(TaxTextBox.Text)
-            objStoreUsage.discount = Double.Parse(DiscountTextBox.Text)
+            ' Bill amount must hold numeric text here; Double.Parse throws on empty text. Empty
+            ' tax or discount counts as 0.
+            objStoreUsage.tax = If(TaxTextBox.Text = String.Empty, 0.0, Double.Parse(TaxTextBox.Text))
+            objStoreUsage.discount = If(DiscountTextBox.Text = String.Empty, 0.0, Double.Parse(DiscountTextBox.Text))
             objStoreUsage.bill_amt = Double.Parse(BillAmountTextBox.Text)
             objStoreUsage.Amount = BillAmountTextBox.Text
             ' The ledger account is posted as the debit and the cash account as the credit.
@@ -65,7 +65,7 @@ Public Class StoresForm
 
             Dim objStoresList As New List(Of StoreDetailsClass_Properties)
             For Each drow As DataGridViewRow In ItemsDataGridView.Rows
-                If Not IsDBNull(drow.Cells(1)) Then
+                If Not IsDBNull(drow.Cells(1).Value) Then
                     ' Rows whose item code is 0 are not saved.
                     If drow.Cells(1).Value <> 0 Then
                         objStoresDetails = New StoreDetailsClass_Properties
@@ -99,8 +99,8 @@ Public Class StoresForm
             objStoreUsage.adm_no = AdmNoTextBox.Text
             objStoreUsage.tdate = tDateTimePicker.Value
             objStoreUsage.remarks = RemarksTextBox.Text
-            objStoreUsage.tax = Double.Parse(TaxTextBox.Text)
-            objStoreUsage.discount = Double.Parse(DiscountTextBox.Text)
+            objStoreUsage.tax = If(TaxTextBox.Text = String.Empty, 0.0, Double.Parse(TaxTextBox.Text))
+            objStoreUsage.discount = If(DiscountTextBox.Text = String.Empty, 0.0, Double.Parse(DiscountTextBox.Text))
             objStoreUsage.bill_amt = Double.Parse(BillAmountTextBox.Text)
             ' The accounting transaction number from the loaded record is passed back, so Modify
             ' works on that posting.
@@ -274,9 +274,9 @@ Public Class StoresForm
                 ' Accepting after each add marks loaded rows Unchanged, so Modify sends only rows
                 ' the user adds, edits or deletes; without it every loaded row would go back as
                 ' Added.
-                myItems.AcceptChanges()
                 'for modification
                 row("trans_id") = item.trans_id
+                myItems.AcceptChanges()
             Next
 
             ItemsDataGridView.AutoGenerateColumns = False
@@ -311,10 +311,10 @@ Public Class StoresForm
             End If
         Next
         If TaxTextBox.Text <> String.Empty Then
-            tax = Convert.ToDouble(TaxTextBox.Text)
+            Double.TryParse(TaxTextBox.Text, tax)
         End If
         If DiscountTextBox.Text <> String.Empty Then
-            disc = Convert.ToDouble(DiscountTextBox.Text)
+            Double.TryParse(DiscountTextBox.Text, disc)
         End If
         BillAmountTextBox.Text = amount + tax - disc
     End Sub
