@@ -51,7 +51,12 @@ Public Class SubHeadsForm
                 ' through Convert.ToInt16.
                 sht.OHNo = Convert.ToInt16(Me.OverHeadComboBox.SelectedValue)
                 If Me.OPBalTextBox.Text <> String.Empty Then
-                    sht.OPBal = Convert.ToDouble(Me.OPBalTextBox.Text)
+                    Dim opBal As Double
+                    If Not Double.TryParse(Me.OPBalTextBox.Text, opBal) Then
+                        Me.MessageLabel.Text = "Opening Balance must be a number."
+                        Return
+                    End If
+                    sht.OPBal = opBal
                     sht.OPBalType = Me.OPBalTypeComboBox.Text
                 Else
                     ' An empty type marks a sub-head with no opening balance.
@@ -73,7 +78,12 @@ Public Class SubHeadsForm
                 sht.hId = Convert.ToInt16(Me.HeadComboBox.SelectedValue)
                 sht.OHNo = Convert.ToInt16(Me.OverHeadComboBox.SelectedValue)
                 If Me.OPBalTextBox.Text <> String.Empty Then
-                    sht.OPBal = Convert.ToDouble(Me.OPBalTextBox.Text)
+                    Dim opBal As Double
+                    If Not Double.TryParse(Me.OPBalTextBox.Text, opBal) Then
+                        Me.MessageLabel.Text = "Opening Balance must be a number."
+                        Return
+                    End If
+                    sht.OPBal = opBal
                     sht.OPBalType = Me.OPBalTypeComboBox.Text
                 Else
                     sht.OPBalType = ""
