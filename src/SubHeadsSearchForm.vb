@@ -34,7 +34,7 @@ Public Class SubHeadsSearchForm
     Private Sub editToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles editToolStripMenuItem.Click
         ' With no current row or an empty key cell, Pk_SHNo keeps its old value and the form stays
         ' open.
-        If SubHeadsDataGridView.CurrentRow Is Nothing OrElse SubHeadsDataGridView.CurrentRow.Cells(0).Value Is Nothing Then
+        If SubHeadsDataGridView.CurrentRow Is Nothing OrElse SubHeadsDataGridView.CurrentRow.Cells(0).Value Is Nothing OrElse IsDBNull(SubHeadsDataGridView.CurrentRow.Cells(0).Value) Then
         Else
             Pk_SHNo = Convert.ToInt32(SubHeadsDataGridView.CurrentRow.Cells(0).Value)
             Me.Close()
