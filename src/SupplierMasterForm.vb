@@ -43,11 +43,13 @@ Public Class SupplierMasterForm
             NullCheck = "Head is required."
         ElseIf OPBalTextBox.Text = String.Empty Then
             NullCheck = "Opening Balance is required."
+        ElseIf Not Double.TryParse(OPBalTextBox.Text, New Double) Then
+            NullCheck = "Opening Balance must be a number."
         ElseIf AddressTextBox.Text = String.Empty Then
             NullCheck = "Address is required."
         ElseIf MobileTextBox.Text = String.Empty Then
             NullCheck = "Mobile is required."
-        ElseIf ItemsDataGridView.RowCount = 0 Then
+        ElseIf ItemsDataGridView.RowCount - If(ItemsDataGridView.AllowUserToAddRows, 1, 0) <= 0 Then
             NullCheck = "Items required."
         End If
     End Function
@@ -82,7 +84,7 @@ Public Class SupplierMasterForm
                 Dim item As Supplier_ItemClass_Properties
 
                 For Each row As DataGridViewRow In ItemsDataGridView.Rows
-                    If Not IsDBNull(row.Cells(1)) Then
+                    If Not IsDBNull(row.Cells(1).Value) Then
                         If row.Cells(1).Value <> 0 Then
                             item = New Supplier_ItemClass_Properties
                             item.Item_Code = Convert.ToInt32(row.Cells(1).Value)
@@ -163,8 +165,8 @@ Public Class SupplierMasterForm
                 Dim result As Int32 = Supplier_MasterClass.Modify(sp, Items)
 
                 If result > 0 Then
+                    RefreshControls()
                     MessageLabel.Text = "Supplier Information Modified"
-                    ControlsClass.ClearControls(Me)
                 Else
                     MessageLabel.Text = "Invalid Supplier Information"
 
@@ -209,6 +211,7 @@ Public Class SupplierMasterForm
             Form.ShowDialog()
 
             PK_No = Form.Pk_No
+            Form.Dispose()
 
             ' A zero key counts as no selection, and the form stays in Save mode.
             If PK_No <> Nothing Then
@@ -253,10 +256,10 @@ Public Class SupplierMasterForm
                 row("Id") = obj.ID
                 row("itemCode") = obj.Item_Code
                 myItems.Rows.Add(row)
+                row("Id") = obj.ID
                 ' Accepting changes after each add leaves the loaded rows Unchanged, so the Modify
                 ' branch of the save only sends rows the user has since added, edited or deleted.
                 myItems.AcceptChanges()
-                row("Id") = obj.ID
             Next
 
             ItemsDataGridView.AutoGenerateColumns = False
