@@ -15,7 +15,7 @@ Public Class SupplierMasterSearchForm
     End Sub
 
     Private Sub editToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles editToolStripMenuItem.Click
-        If SuppliersDataGridView.CurrentRow IsNot Nothing AndAlso Not IsDBNull(SuppliersDataGridView.CurrentRow.Cells(1).Value) Then
+        If SuppliersDataGridView.CurrentRow IsNot Nothing AndAlso Not IsDBNull(SuppliersDataGridView.CurrentRow.Cells(0).Value) Then
             Pk_No = Convert.ToInt32(SuppliersDataGridView.CurrentRow.Cells(0).Value)
             Me.Close()
         End If
