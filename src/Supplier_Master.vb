@@ -24,7 +24,7 @@ Public Class Supplier_MasterClass
             con.Open()
             Dim result As Object = cmd.ExecuteScalar
             ' The sub-head is written by SubHeadsClass.Insert before the transaction below begins,
-            ' so a later failure does not undo it.
+            ' so a later failure removes it again in the Catch below.
             con.Close()
             If result Is Nothing Then
                 Dim shdp As SubHeads_Properties = New SubHeads_Properties
@@ -40,43 +40,56 @@ Public Class Supplier_MasterClass
                     con.Open()
                     Dim tran As OleDbTransaction
                     tran = con.BeginTransaction
+                    Try
 
-                    ' The new id is max + 1, read inside the transaction. An empty table gives
-                    ' DBNull and the ids start at 1. For example, if the highest id is 7, the new
-                    ' supplier gets 8.
-                    cmd = New OleDbCommand("Select max(supplier_id) from supplier_master", con, tran)
-                    Dim resultmax As Object = cmd.ExecuteScalar
-                    If IsDBNull(resultmax) Then
-                        supp_id = 1
-                    Else
-                        supp_id = Convert.ToInt32(resultmax) + 1
-                    End If
+                        ' The new id is max + 1, read inside the transaction. An empty table gives
+                        ' DBNull and the ids start at 1. For example, if the highest id is 7, the new
+                        ' supplier gets 8.
+                        cmd = New OleDbCommand("Select max(supplier_id) from supplier_master", con, tran)
+                        Dim resultmax As Object = cmd.ExecuteScalar
+                        If IsDBNull(resultmax) Then
+                            supp_id = 1
+                        Else
+                            supp_id = Convert.ToInt32(resultmax) + 1
+                        End If
 
 
-                    ' GetSupplierById finds the sub-head by matching supplier_Ledger against
-                    ' SHName, so this text must equal the sub-head name.
-                    cmd = New OleDbCommand("Insert into supplier_master(supplier_id, supplier_name, supplier_Ledger, debitor, address, phone, mobile, email) values(@supplier_id, @supplier_name, @supplier_Ledger, @debitor, @address, @phone, @mobile, @email)", con, tran)
-                    cmd.Parameters.AddWithValue("@supplier_id", supp_id)
-                    cmd.Parameters.AddWithValue("@supplier_name", InsertRecord.Supplier_Name)
-                    cmd.Parameters.AddWithValue("@supplier_Ledger", InsertRecord.Supplier_Ledger)
-                    cmd.Parameters.AddWithValue("@debitor", InsertRecord.Debitor)
-                    cmd.Parameters.AddWithValue("@address", InsertRecord.Address)
-                    cmd.Parameters.AddWithValue("@phone", InsertRecord.Phone)
-                    cmd.Parameters.AddWithValue("@mobile", InsertRecord.Mobile)
-                    cmd.Parameters.AddWithValue("@email", InsertRecord.Email)
-                    no_of_records_affected = cmd.ExecuteNonQuery
-
-                    ' Every item is linked to the new id. If the list is empty, the count returned
-                    ' is the one from the supplier insert.
-                    For Each i As Supplier_ItemClass_Properties In myList
-                        cmd = New OleDbCommand("Insert into supplier_item(supplier_id, item_code) values(@supplier_id, @item_code)", con, tran)
+                        ' GetSupplierById finds the sub-head by matching supplier_Ledger against
+                        ' SHName, so this text must equal the sub-head name.
+                        cmd = New OleDbCommand("Insert into supplier_master(supplier_id, supplier_name, supplier_Ledger, debitor, address, phone, mobile, email) values(@supplier_id, @supplier_name, @supplier_Ledger, @debitor, @address, @phone, @mobile, @email)", con, tran)
                         cmd.Parameters.AddWithValue("@supplier_id", supp_id)
-                        cmd.Parameters.AddWithValue("@item_code", i.Item_Code)
+                        cmd.Parameters.AddWithValue("@supplier_name", InsertRecord.Supplier_Name)
+                        cmd.Parameters.AddWithValue("@supplier_Ledger", InsertRecord.Supplier_Ledger)
+                        cmd.Parameters.AddWithValue("@debitor", InsertRecord.Debitor)
+                        cmd.Parameters.AddWithValue("@address", InsertRecord.Address)
+                        cmd.Parameters.AddWithValue("@phone", InsertRecord.Phone)
+                        cmd.Parameters.AddWithValue("@mobile", InsertRecord.Mobile)
+                        cmd.Parameters.AddWithValue("@email", InsertRecord.Email)
                         no_of_records_affected = cmd.ExecuteNonQuery
-                    Next
-                    ' If any insert throws, Commit is skipped and the pending transaction ends
-                    ' when the connection is disposed in Finally.
-                    tran.Commit()
+
+                        ' Every item is linked to the new id. If the list is empty, the count returned
+                        ' is the one from the supplier insert.
+                        For Each i As Supplier_ItemClass_Properties In myList
+                            cmd = New OleDbCommand("Insert into supplier_item(supplier_id, item_code) values(@supplier_id, @item_code)", con, tran)
+                            cmd.Parameters.AddWithValue("@supplier_id", supp_id)
+                            cmd.Parameters.AddWithValue("@item_code", i.Item_Code)
+                            no_of_records_affected = cmd.ExecuteNonQuery
+                        Next
+                        ' If any insert throws, Commit is skipped, the transaction is rolled back
+                        ' and the newest sub-head with this name is deleted.
+                        tran.Commit()
+                    Catch
+                        tran.Rollback()
+                        cmd = New OleDbCommand("Select max(SHNo) from subheads Where SHName=@SHName", con)
+                        cmd.Parameters.AddWithValue("@SHName", shdp.SHName)
+                        Dim shno As Object = cmd.ExecuteScalar
+                        If shno IsNot Nothing AndAlso Not IsDBNull(shno) Then
+                            cmd = New OleDbCommand("Delete from subheads Where SHNo=@SubHeadId", con)
+                            cmd.Parameters.AddWithValue("@SubHeadId", shno)
+                            cmd.ExecuteNonQuery()
+                        End If
+                        Throw
+                    End Try
                     Return no_of_records_affected
                 Else
                     Return -1
