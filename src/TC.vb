@@ -56,13 +56,14 @@ Public Class TC
                 Dim result As Object = myCmd.ExecuteScalar
                 ' ExecuteScalar returns Nothing when no row matches, which clears the father's
                 ' name.
-                If Not result Is Nothing Then
+                If Not result Is Nothing AndAlso Not IsDBNull(result) Then
                     txtparent.Text = CStr(result)
                 Else : txtparent.Text = ""
                 End If
             End If
             If byFlag = False Then
                 MessageLabel.Text = "ADMISION NOT FOUND IN WITHDRAWL OR TRANSFERED LIST"
+                txtadminname.Text = ""
 
             End If
 
