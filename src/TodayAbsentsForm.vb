@@ -37,7 +37,7 @@ Public Class TodayAbsentsForm
             For Each Class_Sec_name As String In SectionComboBox.Items
                 sec &= "'" & Class_Sec_name & "',"
             Next
-            If sec.Length > 0 Then sec &= sec.Substring(0, sec.Length - 1)
+            If sec.Length > 0 Then sec = sec.Substring(0, sec.Length - 1)
         Else
             sec = "'" & SectionComboBox.Text & "'"
         End If
@@ -131,6 +131,7 @@ Public Class TodayAbsentsForm
         ' Printing runs View first, so the report always reflects a fresh query and every row is
         ' re-ticked, whatever was unticked before.
         Call ViewButton_Click(Nothing, Nothing)
+        If ClassComboBox.Text = "" Or SectionComboBox.Text = "" Then Exit Sub
         ' Columns are removed from a copy so the table bound to the grid and shared with the SMS
         ' and e-mail forms keeps them.
         Dim rtable As DataTable = myAbsents.Copy
