@@ -137,4 +137,11 @@ Public Class TodayAbsentsSMSForm
     Private Sub PrintButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PrintButton.Click
         Me.Close()
     End Sub
+
+    Private Sub TodayAbsentsSMSForm_FormClosed(ByVal sender As Object, ByVal e As FormClosedEventArgs) Handles MyBase.FormClosed
+        If (mySMSClass IsNot Nothing) Then
+            mySMSClass.Close()
+            mySMSClass = Nothing
+        End If
+    End Sub
 End Class
