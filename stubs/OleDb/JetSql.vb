@@ -22,7 +22,7 @@ Namespace Global.System.Data.OleDb
         Public ColumnNames As List(Of String)
         Public ColumnExprs As List(Of String)
 
-        Private Shared ReadOnly Tokens As New Regex("\s+|'(?:[^']|'')*'|""(?:[^""]|"""")*""|\[[^\]]*\]|[A-Za-z_]\w*(?:\.(?:\w+|\[[^\]]*\]|\*))*|\d+(?:\.\d+)?|\?|@\w+|<>|<=|>=|.", RegexOptions.Compiled)
+        Private Shared ReadOnly Tokens As New Regex("\s+|'(?:[^']|'')*'|""(?:[^""]|"""")*""|\[[^\]]*\]|[A-Za-z_]\w*(?:\.(?:\w+|\[[^\]]*\]|\*))*|\d+(?:\.\d+)?|\?|@@\w+|@\w+|<>|<=|>=|.", RegexOptions.Compiled)
         Private t As New List(Of String)    ' tokens as written
         Private out As New List(Of String)  ' tokens as sent to SQLite
         Private ReadOnly schema As OleDbConnection
@@ -47,7 +47,10 @@ Namespace Global.System.Data.OleDb
                     ' "text" is a string literal in Access.
                     out(i) = "'" & tok.Substring(1, tok.Length - 2).Replace("""""", """").Replace("'", "''") & "'"
                 End If
-                If tok = "?" OrElse tok.StartsWith("@") Then
+                If tok.Equals("@@IDENTITY", StringComparison.OrdinalIgnoreCase) Then
+                    ' The AutoNumber of the connection's last insert.
+                    out(i) = "last_insert_rowid()"
+                ElseIf tok = "?" OrElse tok.StartsWith("@") Then
                     out(i) = "@p" & ParamNames.Count
                     ParamNames.Add(tok)
                     DateParams.Add(IsDateSlot(i))

@@ -10,6 +10,7 @@ Namespace Global.System.Data.OleDb
         Inherits DbDataAdapter
 
         Friend Event RowUpdating As EventHandler(Of RowUpdatingEventArgs)
+        Public Event RowUpdated As OleDbRowUpdatedEventHandler
 
         Public Sub New()
         End Sub
@@ -38,6 +39,30 @@ Namespace Global.System.Data.OleDb
         Protected Overrides Sub OnRowUpdating(value As RowUpdatingEventArgs)
             RaiseEvent RowUpdating(Me, value)
         End Sub
+
+        Protected Overrides Function CreateRowUpdatedEvent(dataRow As DataRow, command As IDbCommand, statementType As StatementType, tableMapping As DataTableMapping) As RowUpdatedEventArgs
+            Return New OleDbRowUpdatedEventArgs(dataRow, command, statementType, tableMapping)
+        End Function
+
+        Protected Overrides Sub OnRowUpdated(value As RowUpdatedEventArgs)
+            RaiseEvent RowUpdated(Me, CType(value, OleDbRowUpdatedEventArgs))
+        End Sub
+    End Class
+
+    Public Delegate Sub OleDbRowUpdatedEventHandler(sender As Object, e As OleDbRowUpdatedEventArgs)
+
+    Public Class OleDbRowUpdatedEventArgs
+        Inherits RowUpdatedEventArgs
+
+        Public Sub New(dataRow As DataRow, command As IDbCommand, statementType As StatementType, tableMapping As DataTableMapping)
+            MyBase.New(dataRow, command, statementType, tableMapping)
+        End Sub
+
+        Public Shadows ReadOnly Property Command As OleDbCommand
+            Get
+                Return CType(MyBase.Command, OleDbCommand)
+            End Get
+        End Property
     End Class
 
     Public Class OleDbCommandBuilder
