@@ -9,6 +9,8 @@ Public Class UnitsForm
     End Sub
 
     Private Sub SaveButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveButton.Click
+        UnitsDataGridView.EndEdit()
+        UnitsDataGridView.BindingContext(UnitsDataGridView.DataSource).EndCurrentEdit()
         UnitsClass.SaveUnits(myUnits)
     End Sub
 End Class
