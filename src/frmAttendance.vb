@@ -4,6 +4,7 @@ Public Class frmAttendance
 
     Dim myListItems As ListViewItem
     Dim myAttendanceData As DataTable
+    Dim myLoadedDate As Date
 
 
     Private Sub frmFeeTrans_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -45,6 +46,7 @@ Public Class frmAttendance
 
         Dim Entered As Boolean
         myAttendanceData = AttendanceClass.GetStudents(tDateTimePicker.Value.Date, ClassComboBox.Text, SectionComboBox.Text, AcademicYearComboBox.Text, MediumComboBox.Text, Entered)
+        myLoadedDate = tDateTimePicker.Value.Date
 
         ' When attendance already exists and the user answers No, the grid is emptied and the
         ' method exits before sorting.
@@ -112,7 +114,7 @@ Public Class frmAttendance
             AttendanceClass.InsertGroupData(myAttendanceData)
 
             myCmd = New OleDb.OleDbCommand("insert into attreg(tdate,cls,sec) values(?,?,?)", myCon)
-            myCmd.Parameters.AddWithValue("@tdate", CStr(tDateTimePicker.Value.Date))
+            myCmd.Parameters.AddWithValue("@tdate", CStr(myLoadedDate))
             myCmd.Parameters.AddWithValue("@cls", ClassComboBox.Text)
             myCmd.Parameters.AddWithValue("@sec", SectionComboBox.Text)
 
@@ -137,12 +139,12 @@ Public Class frmAttendance
             Exit Sub
         End If
         If myAttendanceData.Rows.Count > 0 Then
-            If MessageBox.Show("Do you want Delete the Attendance for the Date:" & tDateTimePicker.Value.ToString("dd/MMM/yyyy"), "Confirm!", MessageBoxButtons.YesNo, MessageBoxIcon.Warning) = Windows.Forms.DialogResult.Yes Then
+            If MessageBox.Show("Do you want Delete the Attendance for the Date:" & myLoadedDate.ToString("dd/MMM/yyyy"), "Confirm!", MessageBoxButtons.YesNo, MessageBoxIcon.Warning) = Windows.Forms.DialogResult.Yes Then
                 ' The attreg marker is removed only when AttendanceClass.Delete reports rows
                 ' deleted. Otherwise the class stays in the list.
-                If AttendanceClass.Delete(tDateTimePicker.Value.Date, ClassComboBox.Text, SectionComboBox.Text, AcademicYearComboBox.Text) > 0 Then
+                If AttendanceClass.Delete(myLoadedDate, ClassComboBox.Text, SectionComboBox.Text, AcademicYearComboBox.Text) > 0 Then
                     myCmd = New OleDb.OleDbCommand("delete from attreg where tdate=datevalue(?) and cls=? and sec=?", myCon)
-                    myCmd.Parameters.AddWithValue("@tdate", CStr(tDateTimePicker.Value.Date))
+                    myCmd.Parameters.AddWithValue("@tdate", CStr(myLoadedDate))
                     myCmd.Parameters.AddWithValue("@cls", ClassComboBox.Text)
                     myCmd.Parameters.AddWithValue("@sec", SectionComboBox.Text)
 
@@ -197,6 +199,7 @@ Public Class frmAttendance
             ' Class and section come from the clicked item, but medium comes from the current
             ' combo value. Entered is not checked, because a listed class already has attendance.
             myAttendanceData = AttendanceClass.GetStudents(tDateTimePicker.Value.Date, listview1.SelectedItems.Item(0).Text, listview1.SelectedItems.Item(0).SubItems(1).Text, AcademicYearComboBox.Text, MediumComboBox.Text, Entered)
+            myLoadedDate = tDateTimePicker.Value.Date
             StudentsDataGridView.AutoGenerateColumns = False
             StudentsDataGridView.DataSource = myAttendanceData
             DeleteButton.Visible = True
