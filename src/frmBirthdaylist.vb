@@ -22,7 +22,7 @@ Public Class frmBirthdaylist
         If ListView3.Items.Count = 0 Then
             MessageLabel.Text = "No Birth Day Celebrating Students Found For The Selected Date"
         Else
-
+            MessageLabel.Text = ""
         End If
 
     End Sub
