@@ -46,13 +46,14 @@ Public Class frmCalander
         Dim o
         If ListView1.SelectedItems.Count > 0 AndAlso Not IsDBNull(ListView1.SelectedItems(0).Text) Then
             If MsgBox("You Are Going To Delete Record.Do You Want To Continue..?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
-                ' Rows are matched by date alone, not by academic year, so every holiday on that
-                ' date is removed; if more than one row goes, o is not 1 and the list and total
-                ' are not refreshed.
-                myCmd = New OleDb.OleDbCommand("delete from hlist where hdate=datevalue(?)", myCon)
+                ' Rows are matched by date, occasion and academic year, and the list and total are
+                ' refreshed whenever any row is removed.
+                myCmd = New OleDb.OleDbCommand("delete from hlist where hdate=datevalue(?) and occasion=? and acayear=?", myCon)
                 myCmd.Parameters.AddWithValue("@hdate", ListView1.SelectedItems(0).Text)
+                myCmd.Parameters.AddWithValue("@occasion", ListView1.SelectedItems(0).SubItems(1).Text)
+                myCmd.Parameters.AddWithValue("@acayear", cmbacademicyr.Text)
                 o = myCmd.ExecuteNonQuery
-                If o = 1 Then
+                If o > 0 Then
                     Items_Add_Query("select hdate,occasion from hlist where acayear='" & cmbacademicyr.Text & "'", ListView1, 0, ControlNameAddEnum.ListView, 1)
                     txtnoh.Text = Val(ListView1.Items.Count)
                 End If
