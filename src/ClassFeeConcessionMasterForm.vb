@@ -272,6 +272,7 @@ Public Class ClassFeeConcessionMasterForm
         If MyObj.ShowDialog = Windows.Forms.DialogResult.OK Then
             ViewFeeTypeData()
         End If
+        MyObj.Dispose()
     End Sub
 
     Private Sub DeleteToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DeleteToolStripMenuItem.Click

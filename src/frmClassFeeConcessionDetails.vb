@@ -20,6 +20,7 @@ Public Class frmClassFeeConcessionDetails
         If frm.ShowDialog = Windows.Forms.DialogResult.OK Then
             frmClassFeeDetails_Load(Nothing, Nothing)
         End If
+        frm.Dispose()
     End Sub
 
     Private Sub DeleteToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DeleteToolStripMenuItem.Click

@@ -16,6 +16,7 @@ Public Class frmClassFeeDetails
             ' Calling the Load handler fetches the list again after a saved edit.
             frmClassFeeDetails_Load(Nothing, Nothing)
         End If
+        FClass.Dispose()
     End Sub
 
     Private Sub DeleteToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DeleteToolStripMenuItem.Click
@@ -44,7 +45,7 @@ Public Class frmClassFeeDetails
             FParticulars.medium = Medium
             FParticulars.academicyear = acadamicyear
             FParticulars.feeId = FeeId
-            FParticulars.instno = InstsDataGridView.CurrentRow.Cells(0).Value
+            FParticulars.instno = e.Row.Cells(0).Value
             If FeeParticularsClass.DeleteByInstallment(FParticulars) > 0 Then
                 ' Leaving Cancel False lets the grid remove the row itself, and no reload follows.
                 e.Cancel = False
