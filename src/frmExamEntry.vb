@@ -47,8 +47,11 @@ Public Class frmExamEntry
             ' The time part is dropped so the date lines up with DateValue in the duplicate check.
             gp.examdt = CType(Me.dtdoe.Value, Date).Date
             gp.examtype = Me.cmbexam.Text
-            ' CInt rounds and throws on non-numeric text: "72.5" becomes 72, "abc" raises an
-            ' exception.
+            ' CInt rounds: "72.5" becomes 72. Non-numeric text such as "abc" is turned away first.
+            If Not IsNumeric(Me.txtmaxmarks.Text) Then
+                MessageLabel.Text = "Max marks should be a number"
+                Exit Sub
+            End If
             gp.maxmarks = CInt(Me.txtmaxmarks.Text)
 
             Using Connection = ConnectionClass.GetConnection()
@@ -106,7 +109,7 @@ Public Class frmExamEntry
         Using Connection = ConnectionClass.GetConnection()
             Dim cmd As OleDbCommand = New OleDbCommand("Select maxmarks from exam_max_marks Where subject=@subject and examtype=@examtype and medium=@medium", Connection)
             cmd.Parameters.AddWithValue("@subject", cmbsubject.Text)
-            cmd.Parameters.AddWithValue("@examtype", cmbexam.Text)
+            cmd.Parameters.AddWithValue("@examtype", cmbexam.GetItemText(cmbexam.SelectedItem))
             cmd.Parameters.AddWithValue("@medium", cmbmedium.Text)
             Connection.Open()
             Dim Maxmarks As Object = cmd.ExecuteScalar()

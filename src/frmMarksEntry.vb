@@ -55,6 +55,10 @@ Public Class frmMarksEntry
             MessageLabel.Text = "All Fileds should be filled"
             Exit Sub
         End If
+        If Not IsNumeric(txtmaxmarks.Text) Then
+            MessageLabel.Text = "Max marks should be a number"
+            Exit Sub
+        End If
 
 
         Dim PR As New MarksClass_Properties
@@ -80,6 +84,10 @@ Public Class frmMarksEntry
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         If cmbacyr.Text = "" Or CMBCLASS.Text = "" Or cmbexam.Text = "" Or cmbsec.Text = "" Or cmbsubject.Text = "" Or txtmaxmarks.Text = "" Or cmbmedium.Text = "" Then
             MessageLabel.Text = "All Fileds should be filled"
+            Exit Sub
+        End If
+        If Not IsNumeric(txtmaxmarks.Text) Then
+            MessageLabel.Text = "Max marks should be a number"
             Exit Sub
         End If
 
@@ -158,7 +166,7 @@ Public Class frmMarksEntry
             ' the order the placeholders appear in the query.
             Dim c1 As New OleDbCommand("Select maxmarks from exam_max_marks Where subject=@subject and examtype=@examtype and medium=@medium", cn)
             c1.Parameters.AddWithValue("@subject", cmbsubject.Text)
-            c1.Parameters.AddWithValue("@examtype", cmbexam.Text)
+            c1.Parameters.AddWithValue("@examtype", cmbexam.GetItemText(cmbexam.SelectedItem))
             c1.Parameters.AddWithValue("@medium", cmbmedium.Text)
 
             cn.Open()
