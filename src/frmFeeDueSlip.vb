@@ -92,6 +92,7 @@ Public Class frmFeeDueSlip
                 Dt.Rows.Add(drrow)
             End While
             For Each drrow In Dt.Rows
+                myReader.Close()
                 ' The Admission fee is listed only when the student's Admission_For equals the
                 ' selected class.
                 If drrow("feename") = "Admission" Then
@@ -123,7 +124,7 @@ Public Class frmFeeDueSlip
                 myReader.Close()
                 myCmd = New OleDb.OleDbCommand("select Credit,Voch_dt,Voch_No from vocher_trans where Admin_no=? and acadamicyear=? and paycode=? and Sub_Voch_No=1", myCon)
                 myCmd.Parameters.AddWithValue("?", lvitem.Text)
-                myCmd.Parameters.AddWithValue("?", acadamicyear)
+                myCmd.Parameters.AddWithValue("?", cmbacademicyr.Text)
                 myCmd.Parameters.AddWithValue("?", drrow("paycode"))
                 myReader = myCmd.ExecuteReader
                 While myReader.Read
