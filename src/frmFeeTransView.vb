@@ -659,6 +659,7 @@ Public Class frmfeeTransView
             PrintLine(1)
 
         End While
+        myReader.Close()
 
 
         txtt.Text = total2
