@@ -52,8 +52,14 @@ Public Class frmFeeTransportModify
         fees.status = StatusComboBox.Text
         fees.route = CInt(RouteComboBox.SelectedValue)
         fees.point = CInt(PointComboBox.SelectedValue)
-        ' An empty amount throws here.
-        fees.amount = Convert.ToDouble(AmountTextBox.Text)
+        ' An empty or non-numeric amount is rejected before saving.
+        Dim amount As Double
+        If Not Double.TryParse(AmountTextBox.Text, amount) Then
+            MessageBox.Show("Please enter a valid amount.")
+            AmountTextBox.Focus()
+            Return
+        End If
+        fees.amount = amount
         Dim rowsAltered As Integer = Transport_FeeClass.Modify_SingleRecord(fees)
         ' With zero rows changed the dialog stays open.
         If rowsAltered > 0 Then
