@@ -113,7 +113,7 @@ Public Class frmExamEntry
             cmd.Parameters.AddWithValue("@medium", cmbmedium.Text)
             Connection.Open()
             Dim Maxmarks As Object = cmd.ExecuteScalar()
-            If IsNothing(Maxmarks) Then
+            If IsNothing(Maxmarks) OrElse IsDBNull(Maxmarks) Then
                 txtmaxmarks.Text = ""
             Else
                 Me.txtmaxmarks.Text = CStr(Maxmarks)

@@ -91,7 +91,7 @@ Public Class frmMarksEntry
             Exit Sub
         End If
 
-        If StudentsData.Rows.Count = 0 Then
+        If StudentsData Is Nothing OrElse StudentsData.Rows.Count = 0 Then
             MessageLabel.Text = "Invalid Students"
             Exit Sub
         End If
@@ -171,7 +171,7 @@ Public Class frmMarksEntry
 
             cn.Open()
             I = c1.ExecuteScalar
-            If I Is Nothing Then
+            If I Is Nothing OrElse IsDBNull(I) Then
                 txtmaxmarks.Text = ""
             Else
                 txtmaxmarks.Text = CStr(I)
