@@ -221,21 +221,28 @@ Public Class frmProgressView
             Exit Sub
         End If
 
-        ' The subject filter limits these rows, but exam type does not. Their summed maxmarks is
+        ' The subject and exam type filters limit these rows. Their summed maxmarks is
         ' the denominator for every student.
-        myAdapter = New OleDbDataAdapter("Select id, subject, maxmarks from exam_master where examdt between datevalue(""" & dtfr.Value.Date & """) and datevalue(""" & dtto.Value.Date & """) and cls = '" & EscapeSql(CMBCLASS.Text) & "' and sec = '" & EscapeSql(cmbsec.Text) & "' and medium = '" & EscapeSql(cmbmedium.Text) & "' and subject in(" & subjects & ")", myCon)
+        myAdapter = New OleDbDataAdapter("Select id, subject, maxmarks from exam_master where examdt between datevalue(""" & dtfr.Value.Date & """) and datevalue(""" & dtto.Value.Date & """) and cls = '" & EscapeSql(CMBCLASS.Text) & "' and sec = '" & EscapeSql(cmbsec.Text) & "' and medium = '" & EscapeSql(cmbmedium.Text) & "' and examtype=? and subject in(" & subjects & ")", myCon)
+        myAdapter.SelectCommand.Parameters.AddWithValue("?", cmbexam.Text)
         myAdapter.Fill(myDataSet, "ExamIds")
 
-        myAdapter = New OleDbDataAdapter("Select e.idno, e.examid, e.marks, s.first_name & ' ' & s.middle_name & ' ' & s.last_name as StudentName, s.admin_no1 from exam_trans as e INNER JOIN Adm_CurrentStudent as s ON e.idno = s.admin_no where e.examid in (Select id from exam_master where examdt between datevalue(""" & dtfr.Value.Date & """) and datevalue(""" & dtto.Value.Date & """) and medium = '" & EscapeSql(cmbmedium.Text) & "' and subject in(" & subjects & ")) and s.admin_no1 in (Select admin_no1 from Adm_StudentClasses Where academicyear='" & EscapeSql(acadamicyear) & "' and yea='" & EscapeSql(CMBCLASS.Text) & "' and sec = '" & EscapeSql(cmbsec.Text) & "')", myCon)
+        myAdapter = New OleDbDataAdapter("Select e.idno, e.examid, e.marks, s.first_name & ' ' & s.middle_name & ' ' & s.last_name as StudentName, s.admin_no1 from exam_trans as e INNER JOIN Adm_CurrentStudent as s ON e.idno = s.admin_no where e.examid in (Select id from exam_master where examdt between datevalue(""" & dtfr.Value.Date & """) and datevalue(""" & dtto.Value.Date & """) and cls = ? and sec = ? and medium = '" & EscapeSql(cmbmedium.Text) & "' and examtype=? and subject in(" & subjects & ")) and s.admin_no1 in (Select admin_no1 from Adm_StudentClasses Where academicyear='" & EscapeSql(acadamicyear) & "' and yea='" & EscapeSql(CMBCLASS.Text) & "' and sec = '" & EscapeSql(cmbsec.Text) & "')", myCon)
+        myAdapter.SelectCommand.Parameters.AddWithValue("?", CMBCLASS.Text)
+        myAdapter.SelectCommand.Parameters.AddWithValue("?", cmbsec.Text)
+        myAdapter.SelectCommand.Parameters.AddWithValue("?", cmbexam.Text)
         myAdapter.Fill(myDataSet, "StudentMarks")
         Dim r, studentrow(), r2() As DataRow
         For Each r In myDataSet.Tables("StudentMarks").Rows
             studentrow = myDataSet.Tables("Result").Select("SId=" & r.Item(0) & "")
             If studentrow.Length > 0 Then
                 r2 = myDataSet.Tables("ExamIds").Select("id=" & r.Item(1))
-                ' The subject cell keeps the last mark read for that subject, while Total adds
-                ' every mark.
-                studentrow(0).Item(r2(0)(1)) = r.Item(2)
+                ' The subject cell and Total both add every mark read for the student.
+                If IsDBNull(studentrow(0).Item(r2(0)(1))) Then
+                    studentrow(0).Item(r2(0)(1)) = r.Item(2)
+                ElseIf IsDBNull(r.Item(2)) = False Then
+                    studentrow(0).Item(r2(0)(1)) = CDbl(studentrow(0).Item(r2(0)(1))) + Val(r.Item(2))
+                End If
                 studentrow(0).Item("Total") = Val(studentrow(0).Item("Total")) + Val(r.Item(2))
             Else
                 dr = myDataSet.Tables("Result").NewRow
@@ -317,6 +324,9 @@ Public Class frmProgressView
             ' Order matters here: calranking rebuilds myDataSet, and examwise then adds its tables
             ' to it and reads "Result".
             calranking()
+            If Me.myDataSet.Tables.Contains("ExamIds") = False Then
+                Exit Sub
+            End If
             examwise()
             Exit Sub
         ElseIf CheckBox1.Checked = False And CheckBox2.Checked = False Then
@@ -424,7 +434,6 @@ Public Class frmProgressView
                     If grd <> "Fail" Then
                         Print(1, SPC(1), SPC(8 - Len(grd)), grd)
                         PrintLine(1, SPC(1), SPC(6 - Len(CStr(rank))), CStr(rank))
-                        sno = sno + 1
                     Else
                         Print(1, SPC(1), SPC(8 - Len("Fail")), "Fail")
                         PrintLine(1, SPC(1), SPC(6 - Len("-")), "-")
@@ -432,6 +441,7 @@ Public Class frmProgressView
                 Else
                     PrintLine(1, SPC(1), "Absent")
                 End If
+                sno = sno + 1
             Next
             Print(1, SPC(1), StrDup(83, "-"))
             PrintLine(1)
@@ -460,7 +470,9 @@ Public Class frmProgressView
         While myReader.Read
             If stuid = myReader(0) Then
                 rank = rnk
-                tot = myReader(1)
+                If IsDBNull(myReader(1)) = False Then
+                    tot = myReader(1)
+                End If
                 Exit Sub
             End If
             rnk = rnk + 1
