@@ -144,6 +144,7 @@ Public Class frmStufeeTransView
             End If
 nextfee:
         End While
+        myReader.Close()
         ' For example, unpaid instalments of 1500 and 2500 show 4000.
         Label3.Text = "OUT STANDING DUE AS ON DATE: " & tot
     End Sub
@@ -436,6 +437,7 @@ nextfee:
             txtmedium.Text = myReader(4)
             fl = True
         End While
+        myReader.Close()
         If fl = False Then
             MessageLabel.Text = "Invalid Admission Name"
         End If
