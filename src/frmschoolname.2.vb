@@ -48,7 +48,10 @@ Partial Public Class frmschoolname
                 ' Subjects already assigned to the class are taken out of the pick list so they
                 ' cannot be moved in a second time.
                 For Each dr As DataRow In mySubjects.Rows
-                    Dim li As ListViewItem = ClassSubjectsListView.FindItemWithText(dr.Item("subject").ToString)
+                    Dim li As ListViewItem = Nothing
+                    If ClassSubjectsListView.Items.Count > 0 Then
+                        li = ClassSubjectsListView.FindItemWithText(dr.Item("subject").ToString, False, 0, False)
+                    End If
                     If Not li Is Nothing Then
                         li.Remove()
                     End If
@@ -368,11 +371,15 @@ Partial Public Class frmschoolname
     Private Sub BrowseLinkLabel_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles BrowseLinkLabel.LinkClicked
         If OpenFileDialog1.ShowDialog = Windows.Forms.DialogResult.Cancel Then Exit Sub
         ' A Bitmap built from a file keeps that file open for as long as the image exists.
+        Dim oldImage As Image = LogoPictureBox.Image
         LogoPictureBox.Image = New Bitmap(OpenFileDialog1.FileName)
+        If oldImage IsNot Nothing Then oldImage.Dispose()
     End Sub
 
     Private Sub DeleteLinkLabel_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles DeleteLinkLabel.LinkClicked
+        Dim oldImage As Image = LogoPictureBox.Image
         LogoPictureBox.Image = Nothing
+        If oldImage IsNot Nothing Then oldImage.Dispose()
     End Sub
 
     Private Sub SaveSubjectButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveSubjectButton.Click
@@ -458,7 +465,12 @@ Partial Public Class frmschoolname
         myD.acyear = Mod_Main.acadamicyear
         myD.examName = ExamNameTextBox.Text
         myD.medium = MediumComboBox.Text
-        myD.maxmarks = Convert.ToDouble(MaxMarksTextBox.Text)
+        Dim maxMarksValue As Double
+        If Not Double.TryParse(MaxMarksTextBox.Text, maxMarksValue) Then
+            System.Windows.Forms.MessageBox.Show("Max.Marks should be a number")
+            Exit Sub
+        End If
+        myD.maxmarks = maxMarksValue
 
 
         ' The comparison includes the "&" mnemonic marker, so the button text must stay exactly
