@@ -32,25 +32,33 @@ Partial Public Class frmschoolname
 
     Private Sub ButSave_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButSave.Click
 
-        myCmd = New OleDbCommand("delete from schoolname", myCon)
-        myCmd.ExecuteNonQuery()
-        Dim ms As New IO.MemoryStream()
-        Dim x As New BinaryFormatter()
-        If (LogoPictureBox.Image Is Nothing) Then
-        Else
-            x.Serialize(ms, LogoPictureBox.Image)
-        End If
+        Dim intselect As Integer
+        Dim tran As OleDbTransaction = myCon.BeginTransaction()
+        Try
+            myCmd = New OleDbCommand("delete from schoolname", myCon, tran)
+            myCmd.ExecuteNonQuery()
+            Dim ms As New IO.MemoryStream()
+            Dim x As New BinaryFormatter()
+            If (LogoPictureBox.Image Is Nothing) Then
+            Else
+                x.Serialize(ms, LogoPictureBox.Image)
+            End If
 
-        Dim arrImag() As Byte = ms.ToArray
-        myCmd = New OleDbCommand("insert into schoolname(schname,address1,address2,cityortown,phonenum,email,logo) values(@schname,@address1,@address2,@cityortown,@phonenum,@email,@logo)", myCon)
-        myCmd.Parameters.AddWithValue("@schname", txtSCHOOL.Text)
-        myCmd.Parameters.AddWithValue("@address1", txtadd.Text)
-        myCmd.Parameters.AddWithValue("@address2", txtadd1.Text)
-        myCmd.Parameters.AddWithValue("@cityortown", txtplace.Text)
-        myCmd.Parameters.AddWithValue("@phonenum", txtphone.Text)
-        myCmd.Parameters.AddWithValue("@email", txtemail.Text)
-        myCmd.Parameters.AddWithValue("@logo", arrImag)
-        Dim intselect = myCmd.ExecuteNonQuery()
+            Dim arrImag() As Byte = ms.ToArray
+            myCmd = New OleDbCommand("insert into schoolname(schname,address1,address2,cityortown,phonenum,email,logo) values(@schname,@address1,@address2,@cityortown,@phonenum,@email,@logo)", myCon, tran)
+            myCmd.Parameters.AddWithValue("@schname", txtSCHOOL.Text)
+            myCmd.Parameters.AddWithValue("@address1", txtadd.Text)
+            myCmd.Parameters.AddWithValue("@address2", txtadd1.Text)
+            myCmd.Parameters.AddWithValue("@cityortown", txtplace.Text)
+            myCmd.Parameters.AddWithValue("@phonenum", txtphone.Text)
+            myCmd.Parameters.AddWithValue("@email", txtemail.Text)
+            myCmd.Parameters.AddWithValue("@logo", arrImag)
+            intselect = myCmd.ExecuteNonQuery()
+            If intselect = 1 Then tran.Commit() Else tran.Rollback()
+        Catch
+            tran.Rollback()
+            Throw
+        End Try
         If intselect = 1 Then
             MessageLabel.Text = "Data Saved Successfully"
             SchoolInfoClass.GetSchool()
