@@ -4,12 +4,12 @@ Public Class ClassWiseStrengthForm
     End Sub
 
     Private Sub ShowButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ShowButton.Click
-        Dim temp As String = ""
+        Dim classList As String = ""
         For Each StrVal As String In ClassesCheckedListBox.CheckedItems
-            temp += "'" + StrVal.Replace("'", "''") + "',"
+            classList += "'" + StrVal.Replace("'", "''") + "',"
         Next
-        If temp.Length > 0 Then
-            temp = temp.Substring(0, temp.Length - 1)
+        If classList.Length > 0 Then
+            classList = classList.Substring(0, classList.Length - 1)
         Else
             MessageBox.Show("No Class selected")
             Exit Sub
@@ -18,11 +18,11 @@ Public Class ClassWiseStrengthForm
         ' Caste category is checked by default, so the Else branch covers only the religion
         ' choice.
         If CasteCategoryRadioButton.Checked Then
-            Dt = StudentAdminClass.GetStrengthByClasses(acadamicyear, temp)
+            Dt = StudentAdminClass.GetStrengthByClasses(acadamicyear, classList)
         ElseIf GenderRadioButton.Checked Then
-            Dt = StudentAdminClass.GetStrengthByGender(acadamicyear, temp)
+            Dt = StudentAdminClass.GetStrengthByGender(acadamicyear, classList)
         Else
-            Dt = StudentAdminClass.GetStrengthByReligion(acadamicyear, temp)
+            Dt = StudentAdminClass.GetStrengthByReligion(acadamicyear, classList)
         End If
 
 
@@ -37,23 +37,23 @@ Public Class ClassWiseStrengthForm
     End Sub
 
     Private Sub PrintButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PrintButton.Click
-        Dim temp As String = ""
+        Dim classList As String = ""
         For Each StrVal As String In ClassesCheckedListBox.CheckedItems
-            temp += "'" + StrVal.Replace("'", "''") + "',"
+            classList += "'" + StrVal.Replace("'", "''") + "',"
         Next
-        If temp.Length > 0 Then
-            temp = temp.Substring(0, temp.Length - 1)
+        If classList.Length > 0 Then
+            classList = classList.Substring(0, classList.Length - 1)
         Else
             MessageBox.Show("No Class selected")
             Exit Sub
         End If
         Dim Dt As DataTable
         If CasteCategoryRadioButton.Checked Then
-            Dt = StudentAdminClass.GetStrengthByClasses(acadamicyear, temp)
+            Dt = StudentAdminClass.GetStrengthByClasses(acadamicyear, classList)
         ElseIf GenderRadioButton.Checked Then
-            Dt = StudentAdminClass.GetStrengthByGender(acadamicyear, temp)
+            Dt = StudentAdminClass.GetStrengthByGender(acadamicyear, classList)
         Else
-            Dt = StudentAdminClass.GetStrengthByReligion(acadamicyear, temp)
+            Dt = StudentAdminClass.GetStrengthByReligion(acadamicyear, classList)
         End If
 
         ClassesDataGridView.AutoGenerateColumns = True

@@ -73,7 +73,7 @@ Public Class TC
 
     End Sub
 
-    Private Sub callerfunn()
+    Private Sub CheckClassAndSection()
         On Error GoTo errhand
         If cmbclass.Text = "" Or cmbsec.Text = "" Then
             MessageLabel.Text = "Please Select Class And Section"

@@ -19,7 +19,7 @@ Public Class frmAttendance
         ' early September of the previous year.
         tDateTimePicker.MaxDate = Date.Now
         tDateTimePicker.MinDate = Date.Now.AddDays(-180)
-        listview_fun()
+        FillSavedClassesList()
         ' Index 2 is "Roll No". Setting SelectedIndex in code does not raise
         ' SelectionChangeCommitted, so the grid is sorted only when Butview_Click calls the
         ' handler after a load.
@@ -120,14 +120,14 @@ Public Class frmAttendance
 
             myCmd.ExecuteNonQuery()
             MessageBox.Show("Data Saved", "", MessageBoxButtons.OK, MessageBoxIcon.Information)
-            listview_fun()
+            FillSavedClassesList()
         Else
             MessageBox.Show("No Data Found", "", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End If
 
 
     End Sub
-    Private Sub listview_fun()
+    Private Sub FillSavedClassesList()
         ' The group by lists each class and section once, even when repeated saves have added more
         ' than one attreg row for the date.
         Items_Add_Query("select cls,sec from attreg where tdate=datevalue(""" & tDateTimePicker.Value.Date & """) group by cls,sec", listview1, 0, ControlNameAddEnum.ListView, 1)
@@ -150,7 +150,7 @@ Public Class frmAttendance
 
                     myCmd.ExecuteNonQuery()
                     MessageBox.Show("Data Deleted")
-                    listview_fun()
+                    FillSavedClassesList()
 
                     StudentsDataGridView.AutoGenerateColumns = False
                     StudentsDataGridView.DataSource = Nothing
@@ -186,7 +186,7 @@ Public Class frmAttendance
     ''' for the earlier date.
     ''' </summary>
     Private Sub tDateTimePicker_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tDateTimePicker.ValueChanged
-        listview_fun()
+        FillSavedClassesList()
     End Sub
 
     Private Sub listview1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles listview1.Click

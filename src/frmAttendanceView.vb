@@ -1,7 +1,7 @@
 Public Class frmAttendanceView
     Private TOT As Double = 0
     Dim myListItems As ListViewItem
-    Private Sub fun()
+    Private Sub ShowClassAttendance()
         Dim hdates As Int16
         Dim sundays As Int16
         ListView3.Items.Clear()
@@ -16,8 +16,8 @@ Public Class frmAttendanceView
         ' Holidays are counted from hlist over the same inclusive range. A holiday that falls on a
         ' Sunday is subtracted twice, once here and once in the Sunday count.
         myCmd = New OleDb.OleDbCommand("select count(*) from hlist where hdate between datevalue(""" & dtfr.Value.Date & """) and datevalue(""" & dtto.Value.Date & """)", myCon)
-        Dim sunbillable
-        sunbillable = myCmd.ExecuteScalar
+        Dim holidayCount
+        holidayCount = myCmd.ExecuteScalar
         ' Walks every date in the range and counts those whose weekday name is "Sunday".
         For x As Integer = 0 To hdates - 1
             If WeekdayName(Weekday(dtfr.Value.AddDays(x), FirstDayOfWeek.Sunday), False, FirstDayOfWeek.Sunday) = "Sunday" Then
@@ -49,7 +49,7 @@ Public Class frmAttendanceView
         myReader = myCmd.ExecuteReader()
         Do While (myReader.Read())
             Dim vs As Int16 = 0
-            Dim abc As Double = 0
+            Dim absentDays As Double = 0
             ' Filters the absence rows in memory for this one student. admin_no is put in the
             ' filter without quotes, so it must be numeric for the expression to parse.
             Dim dayabs As DataRow() = ds.Tables("absents").Select("adminno=" & myReader.Item("admin_no") & "")
@@ -57,27 +57,27 @@ Public Class frmAttendanceView
                 ' "DAY" removes a whole day and "AM" or "PM" removes half a day. Any other value
                 ' in the absent column removes nothing.
                 If CStr(dayabs(j)(2)) = "DAY" Then
-                    abc = abc + 1
+                    absentDays = absentDays + 1
                 ElseIf CStr(dayabs(j)(2)) = "PM" Or CStr(dayabs(j)(2)) = "AM" Then
-                    abc = abc + 0.5
+                    absentDays = absentDays + 0.5
                 End If
             Next
             Dim lviw As ListViewItem
             lviw = ListView3.Items.Add(myReader.Item(0))
             lviw.SubItems.Add(myReader.Item(1))
             Dim presentdays As Double
-            presentdays = hdates - Val(sunbillable) - abc - sundays
+            presentdays = hdates - Val(holidayCount) - absentDays - sundays
             lviw.SubItems.Add(presentdays)
             ' The division is in Double, so a range with no working days gives NaN or infinity
             ' instead of raising an error.
-            lviw.SubItems.Add(presentdays / ((hdates - Val(sunbillable)) - sundays) * 100)
+            lviw.SubItems.Add(presentdays / ((hdates - Val(holidayCount)) - sundays) * 100)
         Loop
         ListView3.Visible = True
         ListView1.Visible = False
-        Label5.Text = "Total Working Days: " & hdates - sunbillable - sundays
+        Label5.Text = "Total Working Days: " & hdates - holidayCount - sundays
         Label5.Visible = True
     End Sub
-    Private Sub callerfunn()
+    Private Sub SearchStudentsByName()
         On Error GoTo errl
         ' Searching by name only works after all four class fields have been chosen, because they
         ' narrow the query.
@@ -99,7 +99,7 @@ errl:
     Private Sub lstItems_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles lstItems.KeyPress
         If e.KeyChar = ControlChars.Cr Then
             If lstItems.Items.Count > 0 Then
-                ' The sub-item indexes follow the column order of the search query in callerfunn:
+                ' The sub-item indexes follow the column order of the search query in SearchStudentsByName:
                 ' name, admin_no1, grp, yea, sec, medium, admin_no.
                 txtadminname.Text = lstItems.SelectedItems(0).Text
                 txtadmin.Text = lstItems.SelectedItems(0).SubItems(1).Text
@@ -107,7 +107,7 @@ errl:
                 cmbclass.Text = lstItems.SelectedItems(0).SubItems(3).Text
                 cmbsec.Text = lstItems.SelectedItems(0).SubItems(4).Text
                 cmbmedium.Text = lstItems.SelectedItems(0).SubItems(5).Text
-                ' The Tag keeps admin_no, which is the key used for attendance.adminno in fun1.
+                ' The Tag keeps admin_no, which is the key used for attendance.adminno in ShowStudentAttendance.
                 ' The text box shows admin_no1 instead.
                 txtadmin.Tag = lstItems.SelectedItems(0).SubItems(6).Text
                 lstItems.Visible = False
@@ -126,7 +126,7 @@ errl:
     End Sub
     Private Sub txtadminname_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtadminname.KeyDown
         If e.KeyValue = 13 Then
-            Call callerfunn()
+            Call SearchStudentsByName()
             lstItems.Focus()
             If lstItems.Items.Count > 0 Then
                 lstItems.Items(0).Selected = True
@@ -250,7 +250,7 @@ errl:
                 myCmd = New OleDb.OleDbCommand("delete from attendance where id=" & ListView3.SelectedItems(0).SubItems(3).Text & "", myCon)
                 Dim i As Object = myCmd.ExecuteNonQuery
                 If i = 1 Then
-                    fun()
+                    ShowClassAttendance()
                 End If
             End If
         End If
@@ -270,20 +270,20 @@ errl:
                 MessageLabel.Text = "Please Fill Student"
                 Exit Sub
             End If
-            fun1()
+            ShowStudentAttendance()
         Else
-            fun()
+            ShowClassAttendance()
         End If
     End Sub
-    Private Sub fun1()
+    Private Sub ShowStudentAttendance()
         Dim sundays As Int16
         ListView1.Items.Clear()
-        Dim Presentcount As Double = 0
+        Dim absentDays As Double = 0
         Dim hdates As Int16
         hdates = DateDiff(DateInterval.Day, dtfr.Value.Date, dtto.Value.Date) + 1
         myCmd = New OleDb.OleDbCommand("select count(*) from hlist where hdate between datevalue(""" & dtfr.Value.Date & """) and datevalue(""" & dtto.Value.Date & """)", myCon)
-        Dim sunbillable
-        sunbillable = myCmd.ExecuteScalar
+        Dim holidayCount
+        holidayCount = myCmd.ExecuteScalar
         For x As Integer = 0 To hdates - 1
             If WeekdayName(Weekday(dtfr.Value.AddDays(x), FirstDayOfWeek.Sunday), False, FirstDayOfWeek.Sunday) = "Sunday" Then
                 sundays = sundays + 1
@@ -301,15 +301,15 @@ errl:
                     If myReader.Item(1) = "DAY" Then
                         lviw.SubItems.Add("Absent")
                         lviw.SubItems.Add("Absent")
-                        Presentcount += 1
+                        absentDays += 1
                     ElseIf myReader.Item(1) = "AM" Then
                         lviw.SubItems.Add("Absent")
                         lviw.SubItems.Add("Present")
-                        Presentcount += 0.5
+                        absentDays += 0.5
                     ElseIf myReader.Item(1) = "PM" Then
                         lviw.SubItems.Add("Present")
                         lviw.SubItems.Add("Absent")
-                        Presentcount += 0.5
+                        absentDays += 0.5
                     End If
                 Next
             End If
@@ -317,11 +317,11 @@ errl:
         Loop
         ListView3.Visible = False
         ListView1.Visible = True
-        Label5.Text = "Working Days: " & hdates - sunbillable - sundays
-        ' Example: 24 working days and Presentcount 3.5 give 20.5 present days.
-        Label7.Text = "Present Days: " & hdates - sunbillable - sundays - Presentcount
+        Label5.Text = "Working Days: " & hdates - holidayCount - sundays
+        ' Example: 24 working days and absentDays 3.5 give 20.5 present days.
+        Label7.Text = "Present Days: " & hdates - holidayCount - sundays - absentDays
         ' The divisor is zero when every date in the range is a Sunday or a listed holiday.
-        Label9.Text = "Percentage  : " & FormatNumber((hdates - sunbillable - sundays - Presentcount) / (hdates - sunbillable - sundays) * 100, 2)
+        Label9.Text = "Percentage  : " & FormatNumber((hdates - holidayCount - sundays - absentDays) / (hdates - holidayCount - sundays) * 100, 2)
         Label5.Visible = True
         Label7.Visible = True
         Label9.Visible = True
@@ -352,13 +352,13 @@ errl:
                 MessageLabel.Text = "Please Show the Attendance Before Print"
                 Exit Sub
             End If
-            print1()
+            PrintStudentAttendance()
         Else
-            PRINT2()
+            PrintClassAttendance()
         End If
     End Sub
 
-    Private Sub PRINT2()
+    Private Sub PrintClassAttendance()
         ' FileClose with no arguments closes every file opened with FileOpen, so file number 1 is
         ' free to reuse below.
         FileClose()
@@ -396,7 +396,7 @@ errl:
         PrintLine(1)
         PrintLine(1, SPC(3), "From    :", SPC(1), CStr(dtfr.Value.Date))
         Print(1, SPC(3), "To      :", SPC(1), CStr(dtto.Value.Date))
-        ' Reuses the working-days text that fun set, so the class view must have been shown before
+        ' Reuses the working-days text that ShowClassAttendance set, so the class view must have been shown before
         ' printing.
         PrintLine(1, SPC(4), Label5.Text)
         PrintLine(1)
@@ -430,7 +430,7 @@ errl:
             PrintCom("report.txt")
         End If
     End Sub
-    Private Sub print1()
+    Private Sub PrintStudentAttendance()
         FileClose()
         Dim i As Int16
         Dim schname As String
@@ -487,7 +487,7 @@ errl:
         PrintLine(1)
         Print(1, SPC(1), StrDup(25, "-"))
         PrintLine(1)
-        ' The totals come from the labels that fun1 filled, so the printout matches what is shown
+        ' The totals come from the labels that ShowStudentAttendance filled, so the printout matches what is shown
         ' on screen.
         PrintLine(1, SPC(1), Label5.Text)
         PrintLine(1, SPC(1), Label7.Text)

@@ -7,7 +7,7 @@ Public Class frmfeeTransView
     ''' Writes Report.txt for the daily report across all heads from the rows now in ListView3. It
     ''' must run after the list is filled and txtt holds the total.
     ''' </summary>
-    Private Sub printa()
+    Private Sub WriteDailyAllHeadsReport()
 
         ' FileClose with no arguments closes every file opened with FileOpen, so file number 1 is
         ' free for Report.txt.
@@ -96,7 +96,7 @@ Public Class frmfeeTransView
     ''' <summary>
     ''' Daily report for one head. The fee head column is left out, so lines are 73 wide.
     ''' </summary>
-    Private Sub printb()
+    Private Sub WriteDailyHeadReport()
         FileClose()
         Dim I As Short
         Dim schName As String = ""
@@ -167,7 +167,7 @@ Public Class frmfeeTransView
     ''' <summary>
     ''' Date range report across all heads, with a date column in front.
     ''' </summary>
-    Private Sub printc()
+    Private Sub WriteRangeAllHeadsReport()
         FileClose()
         Dim I As Short
         Dim schName As String = ""
@@ -242,7 +242,7 @@ Public Class frmfeeTransView
     ''' <summary>
     ''' Date range report for one head, without the fee head column.
     ''' </summary>
-    Private Sub printd()
+    Private Sub WriteRangeHeadReport()
 
         FileClose()
         Dim I As Short
@@ -386,16 +386,16 @@ Public Class frmfeeTransView
 
     ''' <summary>
     ''' Clears the list, runs the query for the chosen report and head, totals column 7 into txtt,
-    ''' and writes the matching Report.txt. The summary report is built by ok instead.
+    ''' and writes the matching Report.txt. The summary report is built by ShowDailySummary instead.
     ''' </summary>
-    Private Sub datatabcode()
+    Private Sub ShowReport()
         Dim total As Double
         Dim total1 As Double
         Dim total2 As Double
         Dim total3 As Double
         Dim total4 As Double
         ListView3.Items.Clear()
-        Call CLEARTEXT()
+        Call ResetReportColumns()
         txtt.Text = ""
         Label5.Text = ""
         Label5.Visible = False
@@ -418,7 +418,7 @@ Public Class frmfeeTransView
             ' The Double total is stored as text; the print routines read it back with Val for the
             ' grand total line.
             txtt.Text = total
-            Call printa()
+            Call WriteDailyAllHeadsReport()
         ElseIf ListBox1.Text = "Daily Fee " And Not cmbaccounts.Text = "All Heads" Then
 
 
@@ -433,7 +433,7 @@ Public Class frmfeeTransView
                 total1 = total1 + Val(list.SubItems(7).Text)
             Next
             txtt.Text = total1
-            Call printb()
+            Call WriteDailyHeadReport()
         ElseIf ListBox1.Text = "Fee Between Dates" And cmbaccounts.Text = "All Heads" Then
             ' BETWEEN includes both ends, so equal from and to dates give one day, and a to date
             ' before the from date gives no rows.
@@ -445,7 +445,7 @@ Public Class frmfeeTransView
                 total2 = total2 + Val(list.SubItems(7).Text)
             Next
             txtt.Text = total2
-            Call printc()
+            Call WriteRangeAllHeadsReport()
         ElseIf ListBox1.Text = "Fee Between Dates" And Not cmbaccounts.Text = "All Heads" Then
             ' With no head chosen, the run stops before the query and Report.txt is not rewritten.
             If cmbaccounts.Text = "" Then MessageLabel.Text = "Please Select Fee Head " : Exit Sub
@@ -457,9 +457,9 @@ Public Class frmfeeTransView
                 total3 = total3 + Val(list.SubItems(7).Text)
             Next
             txtt.Text = total3
-            Call printd()
+            Call WriteRangeHeadReport()
         ElseIf ListBox1.Text = "Daily Fee Summary" Then
-            Call ok()
+            Call ShowDailySummary()
         ElseIf ListBox1.Text = "Student Fee Statement" Then
             ' An empty admin number ends the run with the list cleared, and any earlier Report.txt
             ' is left as it was.
@@ -501,7 +501,7 @@ Public Class frmfeeTransView
         Me.Close()
     End Sub
 
-    Private Sub CLEARTEXT()
+    Private Sub ResetReportColumns()
         ' Runs before each report because the summary renames columns 7 and 8, and each report
         ' hides or shows its own columns.
         ListView3.Columns(0).Text = "DATE"
@@ -530,7 +530,7 @@ Public Class frmfeeTransView
     ''' printer, so the printout matches the screen.
     ''' </summary>
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
-        datatabcode()
+        ShowReport()
         If LaserPrint = True Then
             PrintComLaser("Report.txt")
         Else
@@ -550,7 +550,7 @@ Public Class frmfeeTransView
     ''' <summary>
     ''' Builds the daily summary, one row per receipt, directly into ListView3 and Report.txt.
     ''' </summary>
-    Private Sub ok()
+    Private Sub ShowDailySummary()
 
         Dim da As New OleDbDataAdapter
         Dim ds As New DataSet
@@ -614,7 +614,7 @@ Public Class frmfeeTransView
         Dim strsql As String = "select Vocher_Trans.Voch_No,Vocher_Trans.Admin_no,adm_currentstudent.studentname,adm_currentstudent.grp,Vocher_Trans.classfor,Vocher_Trans.sectionfor from Vocher_Trans INNER JOIN adm_currentstudent ON Vocher_Trans.Admin_no=adm_currentstudent.Admin_no where Vocher_Trans.Sub_Voch_No=1 and Voch_Dt = datevalue(""" & CStr(dtfr.Value.Date) & """) group by Vocher_Trans.voch_dt,Vocher_Trans.Voch_No,Vocher_Trans.Admin_no,adm_currentstudent.studentname,adm_currentstudent.grp,Vocher_Trans.classfor,Vocher_Trans.sectionfor"
         myCmd = New OleDbCommand(strsql, myCon)
         myReader = myCmd.ExecuteReader
-        ' These renames and widths stay in place after this report; CLEARTEXT restores them at the
+        ' These renames and widths stay in place after this report; ResetReportColumns restores them at the
         ' start of the next run.
         ListView3.Columns(8).Text = "PAID"
         ListView3.Columns(7).Text = "RECEIPT"
@@ -755,7 +755,7 @@ Public Class frmfeeTransView
     End Sub
 
     Private Sub ButSearch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButSearch.Click
-        datatabcode()
+        ShowReport()
     End Sub
 
     Private Sub DELETETHERECEIPTToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DELETETHERECEIPTToolStripMenuItem.Click
@@ -774,7 +774,7 @@ Public Class frmfeeTransView
                         ' The list is refreshed only when a row was deleted. This re-runs the
                         ' current report and rewrites Report.txt.
                         If count >= 1 Then
-                            datatabcode()
+                            ShowReport()
                         End If
                     End If
                 End If

@@ -20,16 +20,16 @@ Public Class frmMarksView
             ' Column 5 holds the section. It only has data in class-wise mode, so a width of 0
             ' hides it otherwise.
             ListView3.Columns(5).Width = 50
-            fun1()
+            ShowClassRanking()
         Else
             ListView3.Columns(5).Width = 0
-            fun()
+            ShowSectionRanking()
         End If
     End Sub
 
-    Private Sub fun()
+    Private Sub ShowSectionRanking()
         Dim exam As String
-        Dim temp As Double
+        Dim previousMarks As Double
         ListView3.Items.Clear()
         Dim pass, fail As Int16
         Dim count As Integer
@@ -74,7 +74,7 @@ Public Class frmMarksView
                 ' row's marks differ from the previous row's, and ties share a rank. For example,
                 ' marks 90, 90, 85 out of 100 give ranks 1, 1, 2. Failing rows never advance the
                 ' rank.
-                If temp <> Val(myReader(2)) And found = False Then
+                If previousMarks <> Val(myReader(2)) And found = False Then
                     count = count + 1
                 End If
                 If found = False Then
@@ -89,10 +89,10 @@ Public Class frmMarksView
                 i.SubItems.Add("")
                 i.SubItems.Add("Fail")
             End If
-            ' temp is only updated from non-null marks, so a null-mark row does not affect the tie
+            ' previousMarks is only updated from non-null marks, so a null-mark row does not affect the tie
             ' comparison for the next row.
             If Not IsDBNull(myReader(2)) Then
-                temp = Val(myReader(2))
+                previousMarks = Val(myReader(2))
             End If
         End While
         myReader.Close()
@@ -120,9 +120,9 @@ Public Class frmMarksView
 
 
     '''''''''''''''''Display Full Class Wise Student Result by Caluculate Dummy dbtable'''''
-    Private Sub fun1()
+    Private Sub ShowClassRanking()
         Dim exam As String
-        Dim temp As Double
+        Dim previousMarks As Double
         ListView3.Items.Clear()
         Dim pass, fail As Int16
         Dim count As Integer
@@ -193,11 +193,11 @@ Public Class frmMarksView
                     found = True
                 End If
             Else
-                ' A null mark shows "Fail" and is left out of the rank comparison, as in fun.
+                ' A null mark shows "Fail" and is left out of the rank comparison, as in ShowSectionRanking.
                 i.SubItems.Add("")
                 found = True
             End If
-            If found = False AndAlso temp <> Val(myReader(2)) Then
+            If found = False AndAlso previousMarks <> Val(myReader(2)) Then
                 count = count + 1
             End If
             If found = False Then
@@ -213,7 +213,7 @@ Public Class frmMarksView
             End If
             ' This seventh subitem has no column header, so it is stored but not shown.
             i.SubItems.Add(myReader(4))
-            If Not IsDBNull(myReader(2)) Then temp = Val(myReader(2))
+            If Not IsDBNull(myReader(2)) Then previousMarks = Val(myReader(2))
         End While
         myReader.Close()
         If ListView3.Items.Count > 0 Then
@@ -243,7 +243,7 @@ Public Class frmMarksView
     End Sub
 
     ''' <summary>
-    ''' classwise reads subitem 5, the section, which only fun1 fills. The "All" check keeps it from
+    ''' classwise reads subitem 5, the section, which only ShowClassRanking fills. The "All" check keeps it from
     ''' running on section-wise rows.
     ''' </summary>
     Private Sub ButPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButPrint.Click

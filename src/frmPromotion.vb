@@ -131,13 +131,13 @@ Public Class frmPromotion
     Private Sub cmbcc_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbcc.SelectedIndexChanged
         If cmbcc.Text = "Yearly Promotion" Then
             clear()
-            vistrue()
+            ShowTargetFields()
         ElseIf cmbcc.Text = "Course Completed" Then
             clear()
-            visfalse()
+            HideTargetFields()
         End If
     End Sub
-    Private Sub vistrue()
+    Private Sub ShowTargetFields()
         Me.Label13.Visible = True
         Me.Label10.Visible = True
         Me.Label8.Visible = True
@@ -145,7 +145,7 @@ Public Class frmPromotion
         Me.cmbsec2.Visible = True
         Me.cmbclass2.Visible = True
     End Sub
-    Private Sub visfalse()
+    Private Sub HideTargetFields()
         Me.Label13.Visible = False
         Me.Label10.Visible = False
         Me.Label8.Visible = False
@@ -173,7 +173,7 @@ Public Class frmPromotion
     Private Sub cmbacademicyr_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbacademicyr.SelectedIndexChanged
         ' Any change to the source selection clears both lists, so they never show students for an
         ' older selection; SHOW has to be pressed again.
-        Onchg()
+        ClearStudentLists()
         ' An empty year stops here, before the split, which needs both parts.
         If cmbacademicyr.Text = String.Empty Then Exit Sub
         Dim str As String = cmbacademicyr.Text
@@ -199,24 +199,24 @@ Public Class frmPromotion
             Return NewYear.ToString
         End If
     End Function
-    Private Sub Onchg()
+    Private Sub ClearStudentLists()
         ListView1.Items.Clear()
         ListView2.Items.Clear()
     End Sub
     Private Sub cmbgrp_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Onchg()
+        ClearStudentLists()
     End Sub
 
     Private Sub cmbsec_SelectedIndexChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbsec.SelectedIndexChanged
-        Onchg()
+        ClearStudentLists()
     End Sub
 
     Private Sub cmbmedium_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbmedium.SelectedIndexChanged
-        Onchg()
+        ClearStudentLists()
     End Sub
 
     Private Sub CMBCLASS_SelectedIndexChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CMBCLASS.SelectedIndexChanged
-        Onchg()
+        ClearStudentLists()
     End Sub
 
     Private Sub cmbclass2_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbclass2.SelectedIndexChanged

@@ -18,14 +18,14 @@ Public Class frmStufeeTransView
             Exit Sub
         Else
             If CheckBox1.Checked = True Then
-                feefun()
+                ShowFees()
             End If
 
             If CheckBox2.Checked = True Then
-                attnfun()
+                ShowAttendance()
             End If
             If CheckBox3.Checked = True Then
-                marksfun()
+                ShowMarks()
             End If
         End If
 
@@ -45,14 +45,14 @@ Public Class frmStufeeTransView
         cmbacademicyr.Text = acadamicyear
     End Sub
     'fees view of the students
-    Private Sub feefun()
-        Dim stype As String
+    Private Sub ShowFees()
+        Dim studentType As String
         If txtadmin.Text = "" Then
             MessageLabel.Text = "Please Fill Admin number"
             Exit Sub
         End If
         ListView3.Items.Clear()
-        Dim survey As Object
+        Dim matchCount As Object
         Dim tot As Double
         tot = 0
         ' Group, class and medium are filled by txtadmin_Leave, so the pupil must be looked up
@@ -61,17 +61,17 @@ Public Class frmStufeeTransView
             MessageLabel.Text = "Please Fill All Required Fields"
             Exit Sub
         End If
-        stype = ""
+        studentType = ""
         myCmd = New OleDb.OleDbCommand("select count(*) from Adm_CurrentStudent where admin_no1=? and yea=? and Admission_For=?", myCon)
         myCmd.Parameters.AddWithValue("@admin", txtadmin.Text)
         myCmd.Parameters.AddWithValue("@yea", txtyear.Text)
         myCmd.Parameters.AddWithValue("@admfor", txtyear.Text)
-        survey = myCmd.ExecuteScalar
+        matchCount = myCmd.ExecuteScalar
         ' A matching current-student row marks the pupil as New, otherwise Old.
-        If survey > 0 Then
-            stype = "New"
+        If matchCount > 0 Then
+            studentType = "New"
         Else
-            stype = "Old"
+            studentType = "Old"
         End If
         myReader.Close()
         ' Only instalments due today or earlier are listed; today's date is written into the SQL
@@ -82,16 +82,16 @@ Public Class frmStufeeTransView
         myCmd.Parameters.AddWithValue("@academicyear", cmbacademicyr.Text)
         myReader = myCmd.ExecuteReader()
         While myReader.Read()
-            survey = 0
+            matchCount = 0
             myCmd = New OleDb.OleDbCommand("select count(*) from Vocher_Trans where paycode=" & myReader(0) & " and Admin_no=?", myCon)
             myCmd.Parameters.AddWithValue("@admin", txtadmin.Text)
-            survey = myCmd.ExecuteScalar
+            matchCount = myCmd.ExecuteScalar
             'provision for transport and admission
-            If survey = 0 Then
+            If matchCount = 0 Then
                 ' ADMISSION applies only to New pupils, TRANSPORT only when transport is 'Yes' for
                 ' the chosen year, and other fees follow feefor in adm_feemaster.
                 If myReader(2) = "ADMISSION" Then
-                    If stype = "New" Then
+                    If studentType = "New" Then
                     Else
                         GoTo nextfee
                     End If
@@ -121,11 +121,11 @@ Public Class frmStufeeTransView
                     If stype1 = "All" Then
 
                     ElseIf stype1 = "Old Admission" Then
-                        If stype = "New" Then
+                        If studentType = "New" Then
                             GoTo nextfee
                         End If
                     ElseIf stype1 = "New Admission" Then
-                        If stype = "Old" Then
+                        If studentType = "Old" Then
                             GoTo nextfee
                         End If
                     End If
@@ -149,7 +149,7 @@ nextfee:
         Label3.Text = "OUT STANDING DUE AS ON DATE: " & tot
     End Sub
     'attendance view of the students
-    Private Sub attnfun()
+    Private Sub ShowAttendance()
         ListView1.Items.Clear()
         myCmd = New OleDb.OleDbCommand("select STDATE from academic where ACADEMIC=?", myCon)
         myCmd.Parameters.AddWithValue("@academic", cmbacademicyr.Text)
@@ -283,7 +283,7 @@ nextfee:
         Next
     End Sub
     'mark view of students
-    Private Sub marksfun()
+    Private Sub ShowMarks()
         Dim sdate As Date
         Dim grstotsub As Double
         grstotsub = 0

@@ -47,7 +47,7 @@ Public Class frmWithDrawal
             myCmd.ExecuteNonQuery()
             ' The clear empties the list, so the reload has to come after it.
             ButClear_Click(sender, e)
-            Call display1()
+            Call FillWithdrawalList()
         Else
             MessageLabel.Text = "Transaction Failed"
             Exit Sub
@@ -57,7 +57,7 @@ Errhand:
         MessageLabel.Text = Err.Description
     End Sub
 
-    Private Sub display1()
+    Private Sub FillWithdrawalList()
 
         ' The select's column order fixes the sub-item indices read back in the Details and Delete
         ' handlers: 0 date, 1 admission number, 3 name, 4 class, 5 section, 6 TC number, 7
@@ -77,7 +77,7 @@ Errhand:
         myCmd.Parameters.AddWithValue("@admin_no", txtadmin.Text)
         affectedrows = myCmd.ExecuteNonQuery
         If affectedrows = 1 Then
-            Call display1()
+            Call FillWithdrawalList()
             ButClear_Click(sender, e)
             ButSave.Visible = True
             ButEdit.Visible = False
@@ -124,7 +124,7 @@ Errhand:
                 myCmd.Parameters.AddWithValue("@admin_no1", txtadmin.Text)
                 myCmd.ExecuteNonQuery()
                 ButClear_Click(sender, e)
-                Call display1()
+                Call FillWithdrawalList()
             Else
                 Exit Sub
             End If
@@ -215,10 +215,10 @@ Errhand:
     End Sub
 
     Private Sub ButPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButPrint.Click
-        ok()
+        PrintWithdrawalStatement()
     End Sub
 
-    Private Sub ok()
+    Private Sub PrintWithdrawalStatement()
         ' FileClose with no arguments closes every open file, so file number 1 is free to reuse.
         FileClose()
         ' Output mode replaces Report.txt on every print.
@@ -256,7 +256,7 @@ Errhand:
         s = 0
         count = 1
         myReader.Close()
-        ' This select has no tcno, so indices here differ from display1: 3 name, 4 class, 5
+        ' This select has no tcno, so indices here differ from FillWithdrawalList: 3 name, 4 class, 5
         ' section, 6 remarks. The grp column is fetched but not printed.
         myCmd = New OleDbCommand("select issuedt,admin_no,grp,studentname,classfor,secfor,remarks from withdrawal where issuedt between Datevalue(?) and Datevalue(?) order by issuedt", myCon)
         ' The dates go in as text in the current culture and are turned back into dates by
@@ -288,7 +288,7 @@ Errhand:
 
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        Call display1()
+        Call FillWithdrawalList()
     End Sub
 
     Private Sub PickButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PickButton.Click
