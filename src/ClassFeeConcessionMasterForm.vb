@@ -62,7 +62,7 @@ Public Class ClassFeeConcessionMasterForm
     Private Sub ClassFeeConcessionMasterForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' The SHNo values listed here must match the accountId values stored in myAccounts, or the
         ' cells show no name.
-        Dim mySHList As List(Of SubHeads_Properties) = SubHeadsClass.GetSubHeadsListByOverHead(37)
+        Dim mySHList As List(Of SubHeads_Properties) = SubHeadsClass.GetSubHeadsListByHead(37)
         AccountNameComboBox.DataSource = mySHList
         AccountNameComboBox.DisplayMember = "SHName"
         AccountNameComboBox.ValueMember = "SHNo"

@@ -5,7 +5,7 @@ Public Class CommonClass
 
     ''' <summary>
     ''' heads.HId of the Cash and Bank heads (HeadsClass.GetHeadsBankCashList: HId in (12, 10)),
-    ''' whose ledgers SubHeadsClass.GetSubHeadsListByOverHead lists.
+    ''' whose ledgers SubHeadsClass.GetSubHeadsListByHead lists.
     ''' </summary>
     Public Const CashAccNo As Integer = 12
     Public Const BankAccNo As Integer = 10

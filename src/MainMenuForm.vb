@@ -188,7 +188,7 @@ Public Class MainMenuForm
             StoreUsageClass.StoresStock(Id, Name, CDate(FromText), CDate(ToText), StatusLabel, StatusProgressBar)
             Exit Sub
         End If
-        For Each Account As SubHeads_Properties In SubHeadsClass.GetSubHeadsListByOverHead(30)
+        For Each Account As SubHeads_Properties In SubHeadsClass.GetSubHeadsListByHead(30)
             If UCase(Account.SHName) = UCase(Name) Then Id = Account.SHNo
         Next
         If Report = "Stores By Date" Then StoreUsageClass.StoresDateWiseItem(Id, Name, CDate(FromText), CDate(ToText), StatusLabel, StatusProgressBar)

@@ -30,7 +30,7 @@ Public Class PaymentForm
             ChqDDNoTextBox.Enabled = False
             ChqDDDateTimePicker.Enabled = False
             DrawBankTextBox.Enabled = False
-            PaymentAccComboBox.DataSource = SubHeadsClass.GetSubHeadsListByOverHead(CommonClass.CashAccNo)
+            PaymentAccComboBox.DataSource = SubHeadsClass.GetSubHeadsListByHead(CommonClass.CashAccNo)
             PaymentAccComboBox.DisplayMember = "SHName"
             PaymentAccComboBox.ValueMember = "SHNo"
             PaymentAccLabel.Text = "Cash:"
@@ -38,7 +38,7 @@ Public Class PaymentForm
             ChqDDNoTextBox.Enabled = True
             ChqDDDateTimePicker.Enabled = True
             DrawBankTextBox.Enabled = True
-            PaymentAccComboBox.DataSource = SubHeadsClass.GetSubHeadsListByOverHead(CommonClass.BankAccNo)
+            PaymentAccComboBox.DataSource = SubHeadsClass.GetSubHeadsListByHead(CommonClass.BankAccNo)
             PaymentAccComboBox.DisplayMember = "SHName"
             PaymentAccComboBox.ValueMember = "SHNo"
             PaymentAccLabel.Text = "Bank:"

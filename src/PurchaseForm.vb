@@ -6,7 +6,7 @@ Public Class PurchaseForm
         RefreshControls()
         ' The purchase accounts are the sub-heads under overhead 26. The chosen one is saved as
         ' Credit.
-        Dim dtSubheads As List(Of SubHeads_Properties) = SubHeadsClass.GetSubHeadsListByOverHead(26)
+        Dim dtSubheads As List(Of SubHeads_Properties) = SubHeadsClass.GetSubHeadsListByHead(26)
         PurchaseComboBox.DataSource = dtSubheads
         PurchaseComboBox.DisplayMember = "SHName"
         PurchaseComboBox.ValueMember = "SHNo"

@@ -33,7 +33,7 @@ Public Class PurchaseReportsForm
 
 
         '..Load Sub Heads. 
-        Dim lstPurchseSubHeads As List(Of SubHeads_Properties) = SubHeadsClass.GetSubHeadsListByOverHead(26)
+        Dim lstPurchseSubHeads As List(Of SubHeads_Properties) = SubHeadsClass.GetSubHeadsListByHead(26)
         Dim objSH As New SubHeads_Properties
         objSH.SHNo = -1
         objSH.SHName = "All"

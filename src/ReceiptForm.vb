@@ -26,7 +26,7 @@ Public Class ReceiptForm
             ChqDDDateTimePicker.Enabled = False
             DrawBankTextBox.Enabled = False
             'Cash Head
-            ReceiptAccComboBox.DataSource = SubHeadsClass.GetSubHeadsListByOverHead(CommonClass.CashAccNo)
+            ReceiptAccComboBox.DataSource = SubHeadsClass.GetSubHeadsListByHead(CommonClass.CashAccNo)
             ReceiptAccComboBox.DisplayMember = "SHName"
             ReceiptAccComboBox.ValueMember = "SHNo"
             ReceiptAccLabel.Text = "Cash:"
@@ -37,7 +37,7 @@ Public Class ReceiptForm
             ChqDDDateTimePicker.Enabled = True
             DrawBankTextBox.Enabled = True
             'Bank Head
-            ReceiptAccComboBox.DataSource = SubHeadsClass.GetSubHeadsListByOverHead(CommonClass.BankAccNo)
+            ReceiptAccComboBox.DataSource = SubHeadsClass.GetSubHeadsListByHead(CommonClass.BankAccNo)
             ReceiptAccComboBox.DisplayMember = "SHName"
             ReceiptAccComboBox.ValueMember = "SHNo"
             ReceiptAccLabel.Text = "Bank:"

@@ -7,12 +7,12 @@ Public Class StoresForm
     Private Sub StoresForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         RefreshControls()
         Dim SubHeadsList As List(Of SubHeads_Properties)
-        Dim PurchaseAccount As List(Of SubHeads_Properties) = SubHeadsClass.GetSubHeadsListByOverHead(30)
+        Dim PurchaseAccount As List(Of SubHeads_Properties) = SubHeadsClass.GetSubHeadsListByHead(30)
         LedgerAccountComboBox.DataSource = PurchaseAccount
         LedgerAccountComboBox.DisplayMember = "SHName"
         LedgerAccountComboBox.ValueMember = "SHNo"
 
-        SubHeadsList = SubHeadsClass.GetSubHeadsListByOverHead(12)
+        SubHeadsList = SubHeadsClass.GetSubHeadsListByHead(12)
         CashAccountComboBox.DataSource = SubHeadsList
         CashAccountComboBox.DisplayMember = "SHName"
         CashAccountComboBox.ValueMember = "SHNo"

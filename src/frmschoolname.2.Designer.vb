@@ -32,7 +32,7 @@ Partial Class frmschoolname
     Friend WithEvents Label15 As System.Windows.Forms.Label
     Friend WithEvents ClassComboBox As System.Windows.Forms.ComboBox
     Friend WithEvents Label20 As System.Windows.Forms.Label
-    Friend WithEvents SaveExamTypesButton As System.Windows.Forms.Button
+    Friend WithEvents SaveExamNamesButton As System.Windows.Forms.Button
     Friend WithEvents GradesDataGridView As System.Windows.Forms.DataGridView
     Friend WithEvents DataGridViewTextBoxColumn1 As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents DataGridViewTextBoxColumn2 As System.Windows.Forms.DataGridViewTextBoxColumn

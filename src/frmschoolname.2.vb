@@ -183,7 +183,7 @@ Partial Public Class frmschoolname
     End Sub
 
     Private Sub Button8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button8.Click
-        If Not myLogins.HasChanges Then
+        If Not myMarkGrades.HasChanges Then
             MessageLabel.Text = "Invalid Changes"
             Exit Sub
         End If
@@ -193,7 +193,7 @@ Partial Public Class frmschoolname
         ' Creating the builder attaches generated insert, update and delete commands to the
         ' adapter. It must exist before Update runs.
         Dim cmd As New OleDbCommandBuilder(myAdapter)
-        myAdapter.Update(myLogins.Tables(0))
+        myAdapter.Update(myMarkGrades.Tables(0))
 
         MessageLabel.Text = "Grades Data Saved Successfully"
 
@@ -439,7 +439,7 @@ Partial Public Class frmschoolname
         YearETComboBox_SelectionChangeCommitted(Nothing, Nothing)
     End Sub
 
-    Private Sub SaveExamTypesButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveExamTypesButton.Click
+    Private Sub SaveExamNamesButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveExamNamesButton.Click
         If MediumComboBox.SelectedIndex < 0 Then
             System.Windows.Forms.MessageBox.Show("Medium should be selected")
             Exit Sub
@@ -475,7 +475,7 @@ Partial Public Class frmschoolname
 
         ' The comparison includes the "&" mnemonic marker, so the button text must stay exactly
         ' "&Save" for insert mode.
-        If SaveExamTypesButton.Text = "&Save" Then
+        If SaveExamNamesButton.Text = "&Save" Then
             Dim gg As Integer
 
             gg = ExamNamesClass.Insert(myD, myGrades)
@@ -524,7 +524,7 @@ Partial Public Class frmschoolname
                 GradesDataGridView.AutoGenerateColumns = False
                 GradesDataGridView.DataSource = myGrades
                 ExamNameTextBox.Focus()
-                SaveExamTypesButton.Text = "&Save"
+                SaveExamNamesButton.Text = "&Save"
                 ExamsDeleteButton.Visible = False
                 CopyToLabel.Visible = True
                 SaveAsClasses2ListView.Visible = True
@@ -591,7 +591,7 @@ Partial Public Class frmschoolname
         GradesDataGridView.DataSource = myGrades
 
         ' In modify mode the copy-to list is hidden, because copies are made only on insert.
-        SaveExamTypesButton.Text = "&Modify"
+        SaveExamNamesButton.Text = "&Modify"
         ExamsDeleteButton.Visible = True
         CopyToLabel.Visible = False
         SaveAsClasses2ListView.Visible = False
@@ -606,7 +606,7 @@ Partial Public Class frmschoolname
         ' This reloads the exam list and copy targets, or does nothing when no class is selected.
         ClassComboBox_SelectionChangeCommitted(Nothing, Nothing)
         ExamNameTextBox.Focus()
-        SaveExamTypesButton.Text = "&Save"
+        SaveExamNamesButton.Text = "&Save"
         ExamsDeleteButton.Visible = False
         CopyToLabel.Visible = True
         SaveAsClasses2ListView.Visible = True

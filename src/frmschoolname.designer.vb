@@ -149,7 +149,7 @@ Partial Class frmschoolname
         Me.MaxMarks1 = New System.Windows.Forms.DataGridViewTextBoxColumn
         Me.EditBut = New System.Windows.Forms.DataGridViewButtonColumn
         Me.ClearExamNamesButton = New System.Windows.Forms.Button
-        Me.SaveExamTypesButton = New System.Windows.Forms.Button
+        Me.SaveExamNamesButton = New System.Windows.Forms.Button
         Me.GradesDataGridView = New System.Windows.Forms.DataGridView
         Me.DataGridViewTextBoxColumn1 = New System.Windows.Forms.DataGridViewTextBoxColumn
         Me.DataGridViewTextBoxColumn2 = New System.Windows.Forms.DataGridViewTextBoxColumn
@@ -1022,7 +1022,7 @@ Partial Class frmschoolname
         Me.TabPage7.Controls.Add(Me.GradesDataGridView)
         Me.TabPage7.Controls.Add(Me.CopyToLabel)
         Me.TabPage7.Controls.Add(Me.SaveAsClasses2ListView)
-        Me.TabPage7.Controls.Add(Me.SaveExamTypesButton)
+        Me.TabPage7.Controls.Add(Me.SaveExamNamesButton)
         Me.TabPage7.Controls.Add(Me.ClearExamNamesButton)
         Me.TabPage7.Controls.Add(Me.ExamsDeleteButton)
         Me.TabPage7.Controls.Add(Me.ExamsDataGridView)
@@ -1589,14 +1589,14 @@ Partial Class frmschoolname
         Me.ClearExamNamesButton.Text = "Clear"
         Me.ClearExamNamesButton.UseVisualStyleBackColor = True
         '
-        'SaveExamTypesButton
+        'SaveExamNamesButton
         '
-        Me.SaveExamTypesButton.Location = New System.Drawing.Point(10, 330)
-        Me.SaveExamTypesButton.Name = "SaveExamTypesButton"
-        Me.SaveExamTypesButton.Size = New System.Drawing.Size(63, 23)
-        Me.SaveExamTypesButton.TabIndex = 11
-        Me.SaveExamTypesButton.Text = "&Save"
-        Me.SaveExamTypesButton.UseVisualStyleBackColor = True
+        Me.SaveExamNamesButton.Location = New System.Drawing.Point(10, 330)
+        Me.SaveExamNamesButton.Name = "SaveExamNamesButton"
+        Me.SaveExamNamesButton.Size = New System.Drawing.Size(63, 23)
+        Me.SaveExamNamesButton.TabIndex = 11
+        Me.SaveExamNamesButton.Text = "&Save"
+        Me.SaveExamNamesButton.UseVisualStyleBackColor = True
         '
         'GradesDataGridView
         '

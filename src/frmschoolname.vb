@@ -25,7 +25,7 @@ Partial Public Class frmschoolname
     Friend WithEvents ShortName1 As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents DataGridViewTextBoxColumn3 As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents DataGridViewTextBoxColumn5 As System.Windows.Forms.DataGridViewTextBoxColumn
-    Dim myCls, mySec, myLogins, mySubjectLists As DataSet
+    Dim myCls, mySec, myMarkGrades, mySubjectLists As DataSet
     Dim myAdapter As OleDbDataAdapter
     Dim myGrades As DataTable
     Dim ExamPKId, pk_et_id As Integer
@@ -119,8 +119,8 @@ Partial Public Class frmschoolname
                 If bytes.Length > 0 Then
                     Dim image As System.Drawing.Image
                     Dim imgStream As New IO.MemoryStream(bytes, True)
-                    Dim frm As New BinaryFormatter
-                    image = frm.Deserialize(imgStream)
+                    Dim formatter As New BinaryFormatter
+                    image = formatter.Deserialize(imgStream)
                     LogoPictureBox.Image = image
                 End If
             End If
@@ -135,11 +135,11 @@ Partial Public Class frmschoolname
         For y As Integer = 2021 To Today.Year + 1
             txtacdyr.Items.Add(y & "-" & Format((y + 1) Mod 100, "00"))
         Next
-        myLogins = New DataSet
+        myMarkGrades = New DataSet
         myAdapter = New OleDbDataAdapter("Select * from marksgrade", myCon)
-        myAdapter.Fill(myLogins)
+        myAdapter.Fill(myMarkGrades)
         MarksGradeDataGridView.AutoGenerateColumns = False
-        MarksGradeDataGridView.DataSource = myLogins.Tables(0)
+        MarksGradeDataGridView.DataSource = myMarkGrades.Tables(0)
 
         YearETComboBox.Items.Add(acadamicyear)
         YearETComboBox.Text = acadamicyear

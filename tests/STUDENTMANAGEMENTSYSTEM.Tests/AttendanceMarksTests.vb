@@ -265,7 +265,7 @@ Public Class AttendanceMarksTests
                 Next
             End If
             s.SaveAsClasses2ListView.Items.Cast(Of ListViewItem)().Single(Function(i) i.Text = "VII").Checked = (exam = "Unit Test 1")
-            s.SaveExamTypesButton.PerformClick()
+            s.SaveExamNamesButton.PerformClick()
         Next
         s.Close()
         Return menu

@@ -40,7 +40,7 @@ Public Class FeeSetupTests
         Assert.Equal("Fee Information Saved", f.MessageLabel.Text)
         Dim fee As FeeMasterClass_Properties = FeeMasterClass.GetFeeList().Single()
         Assert.Equal({"Tuition", "All", "Tuition Fee"}, {fee.FeeName, fee.FeeFor, fee.printName})
-        Assert.Equal(fee.SHNo, SubHeadsClass.GetSubHeadsListByOverHead(37).Single().SHNo)
+        Assert.Equal(fee.SHNo, SubHeadsClass.GetSubHeadsListByHead(37).Single().SHNo)
         Assert.NotEqual(0, fee.SHNo)
 
         f.FeeHeadsDataGridView.CurrentCell = f.FeeHeadsDataGridView.Rows(0).Cells(0)
@@ -55,7 +55,7 @@ Public Class FeeSetupTests
         f.ClearButton.PerformClick()
         Assert.Equal("Fee Information Deleted", f.MessageLabel.Text)
         Assert.Empty(FeeMasterClass.GetFeeList())
-        Assert.Empty(SubHeadsClass.GetSubHeadsListByOverHead(37))
+        Assert.Empty(SubHeadsClass.GetSubHeadsListByHead(37))
     End Sub
 
     <Fact>
