@@ -246,7 +246,7 @@ Public Class ContraForm
                         ' "transNo" finds the TransNo column because DataTable column lookup
                         ' ignores case when only one column matches.
                         v.TransNo = Convert.ToInt32(r("transNo"))
-                        v.tDate = Convert.ToDateTime(TransDateTimePicker.Value)
+                        v.tDate = TransDateTimePicker.Value
 
                         If Not IsDBNull(r.Item(3)) Then
                             Debit = Convert.ToDouble(r.Item(3))
@@ -275,7 +275,7 @@ Public Class ContraForm
                         Dim v As VouchersClass_Properties = New VouchersClass_Properties
                         v.TransType = TransType
                         v.TransID = Convert.ToInt32(r("transID"))
-                        v.tDate = Convert.ToDateTime(TransDateTimePicker.Value)
+                        v.tDate = TransDateTimePicker.Value
 
                         If Not IsDBNull(r.Item(3)) Then
                             Debit = Convert.ToDouble(r.Item(3))

@@ -142,8 +142,7 @@ Public Class Employee_SalaryClass
             myCmd.Parameters.AddWithValue("@OtherDeduction", InsertRecord.OtherDeduction)
             myCmd.Parameters.AddWithValue("@LOP", InsertRecord.LOP)
             myCmd.Parameters.AddWithValue("@IncrementAmount", InsertRecord.IncrementAmount)
-            Dim RecordAffected As Integer = myCmd.ExecuteNonQuery()
-            Return RecordAffected
+            Return myCmd.ExecuteNonQuery()
         Else
             ' The WHERE parameters come last because OleDb fills placeholders in order. Moving
             ' them earlier would bind the wrong values.
@@ -165,8 +164,7 @@ Public Class Employee_SalaryClass
             myCmd.Parameters.AddWithValue("@EmpId", InsertRecord.EmpId)
             myCmd.Parameters.AddWithValue("@tMonth", InsertRecord.tMonth)
             myCmd.Parameters.AddWithValue("@tYear", InsertRecord.tYear)
-            Dim RecordAffected As Integer = myCmd.ExecuteNonQuery()
-            Return RecordAffected
+            Return myCmd.ExecuteNonQuery()
         End If
     End Function
 
@@ -181,8 +179,7 @@ Public Class Employee_SalaryClass
             myCmd.Parameters.AddWithValue("@tMonth", PaidMonth)
             myCmd.Parameters.AddWithValue("@tYear", PaidYear)
             myCmd.Parameters.AddWithValue("@Type", EmpType)
-            Dim RecordAffected As Integer = myCmd.ExecuteNonQuery()
-            Return RecordAffected
+            Return myCmd.ExecuteNonQuery()
         End Using
     End Function
 

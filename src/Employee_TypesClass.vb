@@ -21,8 +21,7 @@ Public Class Employee_TypesClass
         If Types.HasChanges = True Then
             Dim Adapt_Types As New OleDbDataAdapter("Select * from Employee_Types", ConnectionClass.GetConnection)
             Dim Build_Types As New OleDbCommandBuilder(Adapt_Types)
-            Dim save As Integer = Adapt_Types.Update(Types.Tables(0))
-            Return save
+            Return Adapt_Types.Update(Types.Tables(0))
         Else
             Return 0
         End If

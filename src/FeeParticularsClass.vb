@@ -204,8 +204,7 @@ Public Class FeeParticularsClass
             Cmd.Parameters.AddWithValue("@duedt", ModifyRecord.duedt)
             Cmd.Parameters.AddWithValue("@Id", ModifyRecord.ID)
             myCon.Open()
-            Dim returnValue As Integer = Cmd.ExecuteNonQuery
-            Return returnValue
+            Return Cmd.ExecuteNonQuery
         End Using
     End Function
 

@@ -107,11 +107,11 @@ Public Class FeeTransViewForm
 
         If AdmPick.ShowDialog = DialogResult.OK Then
             AdminNoTextBox.Text = AdmPick.StudentsSelected.Text
-            StudentName = AdmPick.StudentsSelected.SubItems(1).Text.ToString
+            StudentName = AdmPick.StudentsSelected.SubItems(1).Text
             ' These SubItems positions must match the columns of the pick list.
-            AdminNoTextBox.Tag = AdmPick.StudentsSelected.SubItems(2).Text.ToString
-            ClassSec = AdmPick.StudentsSelected.SubItems(4).Text.ToString & "/" & _
-            AdmPick.StudentsSelected.SubItems(5).Text.ToString
+            AdminNoTextBox.Tag = AdmPick.StudentsSelected.SubItems(2).Text
+            ClassSec = AdmPick.StudentsSelected.SubItems(4).Text & "/" & _
+            AdmPick.StudentsSelected.SubItems(5).Text
         End If
     End Sub
 

@@ -214,7 +214,7 @@ Public Class JVForm
                         ' transNo resolves to the TransNo column by case-insensitive lookup; new
                         ' rows get its DefaultValue.
                         obj.TransNo = Convert.ToInt32(row("transNo"))
-                        obj.tDate = Convert.ToDateTime(TransDateTimePicker.Value)
+                        obj.tDate = TransDateTimePicker.Value
                         vchrDebit = 0
                         vchrCredit = 0
                         If Not IsDBNull(row(3)) Then vchrDebit = Convert.ToDouble(row(3))
@@ -235,7 +235,7 @@ Public Class JVForm
                         Dim obj As New VouchersClass_Properties
                         obj.TransType = TransType
                         obj.TransID = Convert.ToInt32(row("transID"))
-                        obj.tDate = Convert.ToDateTime(TransDateTimePicker.Value)
+                        obj.tDate = TransDateTimePicker.Value
                         vchrDebit = 0
                         vchrCredit = 0
                         If Not IsDBNull(row(3)) Then vchrDebit = Convert.ToDouble(row(3))

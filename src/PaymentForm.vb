@@ -68,7 +68,7 @@ Public Class PaymentForm
         Else
             Dim vInfo As New VouchersClass_Properties
             vInfo.TransType = TransType
-            vInfo.tDate = Convert.ToDateTime(TransDateTimePicker.Value)
+            vInfo.tDate = TransDateTimePicker.Value
             ' A payment debits the chosen sub head and credits the cash or bank account picked in
             ' PaymentAccComboBox.
             vInfo.Debit = Convert.ToInt32(SubHeadComboBox.SelectedValue)

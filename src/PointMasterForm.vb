@@ -74,8 +74,7 @@ Public Class PointMasterForm
         If ClearButton.Text = "Clear" Then
             RefreshControls()
         ElseIf ClearButton.Text = "Delete" Then
-            Dim a As Integer = PointMasterClass.Delete(PK_No)
-            If a > 0 Then
+            If PointMasterClass.Delete(PK_No) > 0 Then
                 MessageLabel.Text = "Point Information Deleted"
                 RefreshControls()
             Else

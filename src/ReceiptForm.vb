@@ -73,7 +73,7 @@ Public Class ReceiptForm
             Dim VoucherObj As New VouchersClass_Properties()
             VoucherObj.TransNo = Convert.ToInt32(ReceiptNoTextBox.Text)
             VoucherObj.TransType = TransType
-            VoucherObj.tDate = Convert.ToDateTime(TransDateTimePicker.Value)
+            VoucherObj.tDate = TransDateTimePicker.Value
             ' A receipt debits the cash or bank account and credits the chosen sub-head. In Cash
             ' mode the account combobox is hidden but still bound to the cash accounts, so its
             ' selected value is used.

@@ -57,7 +57,7 @@ Public Class SkinTabControl
             ' gives 42.
             For i As Integer = 1 To WidthOfCentralPortion
                 myGraphics.DrawImage(myTabPaneBitmap, New Rectangle(left, 0, 2, myTabPane_TopLeftWidth), ptdest, GraphicsUnit.Pixel)
-                left += CInt(2)
+                left += 2
             Next
             ' A fractional count adds one more strip. Any strip running past the span is painted
             ' over by the corner drawn next.
@@ -77,7 +77,7 @@ Public Class SkinTabControl
             ptdest = New Rectangle(myTabPane_BottomLeftWidth, myTabPaneBitmap.Height - myTabPane_BottomLeftWidth, 2, myTabPane_BottomLeftWidth)
             For i As Integer = 1 To WidthOfCentralPortion
                 myGraphics.DrawImage(myTabPaneBitmap, New Rectangle(left, TabSize.Height - myTabPane_BottomLeftWidth, 2, myTabPane_BottomLeftWidth), ptdest, GraphicsUnit.Pixel)
-                left += CInt(2)
+                left += 2
             Next
             If WidthOfCentralPortion <> Math.Floor(WidthOfCentralPortion) Then
                 myGraphics.DrawImage(myTabPaneBitmap, New Rectangle(left, TabSize.Height - myTabPane_BottomLeftWidth, 2, myTabPane_BottomLeftWidth), ptdest, GraphicsUnit.Pixel)
@@ -94,7 +94,7 @@ Public Class SkinTabControl
             ptdest = New Rectangle(0, myTabPane_TopLeftWidth, myTabPane_TopLeftWidth, 2)
             For i As Integer = 1 To WidthOfCentralPortion
                 myGraphics.DrawImage(myTabPaneBitmap, New Rectangle(0, left, myTabPane_TopLeftWidth, 2), ptdest, GraphicsUnit.Pixel)
-                left += CInt(2)
+                left += 2
             Next
             If WidthOfCentralPortion <> Math.Floor(WidthOfCentralPortion) Then
                 myGraphics.DrawImage(myTabPaneBitmap, New Rectangle(0, left, myTabPane_TopLeftWidth, 2), ptdest, GraphicsUnit.Pixel)
@@ -106,7 +106,7 @@ Public Class SkinTabControl
             ptdest = New Rectangle(myTabPaneBitmap.Width - myTabPane_TopRightWidth, myTabPane_TopRightWidth, myTabPane_TopRightWidth, 2)
             For i As Integer = 1 To WidthOfCentralPortion
                 myGraphics.DrawImage(myTabPaneBitmap, New Rectangle(TabSize.Width - myTabPane_TopRightWidth, left, myTabPane_TopRightWidth, 2), ptdest, GraphicsUnit.Pixel)
-                left += CInt(2)
+                left += 2
             Next
             If WidthOfCentralPortion <> Math.Floor(WidthOfCentralPortion) Then
                 myGraphics.DrawImage(myTabPaneBitmap, New Rectangle(TabSize.Width - myTabPane_TopRightWidth, left, myTabPane_TopRightWidth, 2), ptdest, GraphicsUnit.Pixel)

@@ -12,7 +12,7 @@ Public Class StoresForm
         LedgerAccountComboBox.DisplayMember = "SHName"
         LedgerAccountComboBox.ValueMember = "SHNo"
 
-        SubHeadsList = SubHeadsClass.GetSubHeadsListByHead(12)
+        SubHeadsList = SubHeadsClass.GetSubHeadsListByHead(CommonClass.CashAccNo)
         CashAccountComboBox.DataSource = SubHeadsList
         CashAccountComboBox.DisplayMember = "SHName"
         CashAccountComboBox.ValueMember = "SHNo"

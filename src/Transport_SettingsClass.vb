@@ -40,7 +40,7 @@ Public Class Transport_SettingsClass
     Public Shared Function GetMonthsByAcademicYears(ByVal AcademicYear As String) As String()
         Using Connection As OleDbConnection = ConnectionClass.GetConnection()
             ' These defaults apply when the year has no settings row, giving April through March.
-            Dim StartMonth As String = "April"
+            Dim StartMonth As String = CommonClass.Transport_StartMonth
             Dim EndMonth As String = "March"
             Dim Command As OleDbCommand = New OleDbCommand("Select StartMonth, EndMonth from transport_settings where AcademicYear=@AcademicYear", Connection)
             Command.Parameters.AddWithValue("@AcademicYear", AcademicYear)

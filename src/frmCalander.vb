@@ -22,7 +22,7 @@ Public Class frmCalander
                 txtoccasion.Text = ""
                 Items_Add_Query("select hdate,occasion from hlist where acayear='" & cmbacademicyr.Text & "'", ListView1, 0, ControlNameAddEnum.ListView, 1)
             End If
-            txtnoh.Text = Val(ListView1.Items.Count)
+            txtnoh.Text = ListView1.Items.Count
         End If
 
     End Sub
@@ -33,7 +33,7 @@ Public Class frmCalander
         Else
             Items_Add_Query("select hdate,occasion from hlist where acayear='" & cmbacademicyr.Text & "'", ListView1, 0, ControlNameAddEnum.ListView, 1)
 
-            txtnoh.Text = Val(ListView1.Items.Count)
+            txtnoh.Text = ListView1.Items.Count
         End If
     End Sub
 
@@ -55,7 +55,7 @@ Public Class frmCalander
                 o = myCmd.ExecuteNonQuery
                 If o > 0 Then
                     Items_Add_Query("select hdate,occasion from hlist where acayear='" & cmbacademicyr.Text & "'", ListView1, 0, ControlNameAddEnum.ListView, 1)
-                    txtnoh.Text = Val(ListView1.Items.Count)
+                    txtnoh.Text = ListView1.Items.Count
                 End If
             End If
         End If

@@ -45,7 +45,7 @@ Public Class frmExamEntry
             gp.subject = Me.cmbsubject.Text
             gp.medium = Me.cmbmedium.Text
             ' The time part is dropped so the date lines up with DateValue in the duplicate check.
-            gp.examdt = CType(Me.dtdoe.Value, Date).Date
+            gp.examdt = Me.dtdoe.Value.Date
             gp.examtype = Me.cmbexam.Text
             ' CInt rounds: "72.5" becomes 72. Non-numeric text such as "abc" is turned away first.
             If Not IsNumeric(Me.txtmaxmarks.Text) Then

@@ -194,7 +194,7 @@ Public Class frmPromotion
     Private Function SecondYear(ByVal Year As Integer) As String
         Dim NewYear As Integer = Year + 1
         If NewYear.ToString.Length = 1 Then
-            Return CStr(0) & NewYear.ToString
+            Return "0" & NewYear.ToString
         Else
             Return NewYear.ToString
         End If

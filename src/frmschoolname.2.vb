@@ -536,9 +536,7 @@ Partial Public Class frmschoolname
             End If
         Else
             myD.id = ExamPKId
-            Dim w As Integer
-            w = ExamNamesClass.Modify(myD, myGrades)
-            If w > 0 Then
+            If ExamNamesClass.Modify(myD, myGrades) > 0 Then
                 ClearExamNamesButton_Click(Nothing, Nothing)
             End If
         End If
