@@ -1,4 +1,3 @@
-Imports BL
 Imports System.Runtime.Serialization.Formatters.Binary
 Imports System.IO
 Partial Public Class EmployeeEntryForm

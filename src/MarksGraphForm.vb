@@ -1,4 +1,3 @@
-Imports SMS_ClassLibrary.Sql
 Imports ZedGraph
 Imports System.Drawing
 ''' <summary>

@@ -878,7 +878,7 @@ INSERT INTO subheads (SHNo, SHName, HNo, OHNo, OPBal, OPBalType) VALUES
     (36, 'Fee Dues', 38, 1, 0, 'Dr');
 INSERT INTO subheads (SHName, HNo, OHNo, OPBal, OPBalType) VALUES ('Bank', 10, 1, 0, 'Dr');
 
--- Tables of the program's own classes written from their callers (helper "own"):
+-- Tables of the program's own classes written from their callers:
 -- AttendanceClass (student daily AM/PM attendance), ColumnsClass (chosen report columns),
 -- ComPortSettingsClass (serial port of each SMS modem/phone).
 CREATE TABLE Student_Attendance (

@@ -1,5 +1,4 @@
 Imports System.Data.OleDb
-Imports SMS
 
 Public Class frmMarksView
     Public examid As Integer

@@ -398,7 +398,7 @@ Public Class FeesTests
         Assert.Contains("Ravi", doc)
     End Sub
 
-    ' The old-style fee screens read the receipts and class fees through the names SMGS.sql joins (issue 23).
+    ' The old-style fee screens read the receipts and class fees through the names SMGS.sql joins.
 
     <Fact>
     Public Sub FeeCollectionsShowTheReceipts()
@@ -447,7 +447,7 @@ Public Class FeesTests
         Next
     End Sub
 
-    ' Plain slips of the fee screens (issue 23, items 1 to 8).
+    ' Plain slips of the fee screens.
 
     <Fact>
     Public Sub StudentReceiptsPrintTotalsTheAmounts()
