@@ -56,6 +56,16 @@ Public Class FeeSetupTests
         Assert.Equal("Fee Information Deleted", f.MessageLabel.Text)
         Assert.Empty(FeeMasterClass.GetFeeList())
         Assert.Empty(SubHeadsClass.GetSubHeadsListByHead(37))
+
+        ' A fee head named like the Bank ledger is saved without a ledger of its own; it is still deleted.
+        f.FeeNameTextBox.Text = "Bank"
+        Assert.Equal({"Sub Head Name already exists"}, Answering(Sub() f.SaveButton.PerformClick()))
+        Assert.Equal(0, FeeMasterClass.GetFeeList().Single().SHNo)
+        f.FeeHeadsDataGridView.CurrentCell = f.FeeHeadsDataGridView.Rows(0).Cells(0)
+        f.fsButton1.PerformClick()
+        f.ClearButton.PerformClick()
+        Assert.Equal("Fee Information Deleted", f.MessageLabel.Text)
+        Assert.Empty(FeeMasterClass.GetFeeList())
     End Sub
 
     <Fact>

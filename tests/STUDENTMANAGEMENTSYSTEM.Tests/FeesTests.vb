@@ -375,6 +375,9 @@ Public Class FeesTests
         Assert.Equal(0, Extra_FeeClass.GetFeeDueExtraMonths(S1, Year, New Date(2026, 7, 31)).Rows.Count)
         Assert.Equal(350.0, CDbl(Fee_TransactionClass.GetPaidListByStudent(S1, Year).Tables("FeeTransactions").Rows(0)("Amount")))
         Assert.Equal(-1, Extra_FeeClass.Delete_ExtraFeeByStudent(S1, Year))
+        ' Deleting the receipt in Student Receipts makes the extra fee due again.
+        StudentReceipts(menu).DELETEToolStripMenuItem.PerformClick()
+        Assert.Equal("Running", Extra_FeeClass.GetExtraFeeMonths("S1", Year).Rows(0)("status"))
     End Sub
 
     <Fact>
