@@ -104,6 +104,15 @@ Public Class AttendanceMarksTests
         Yes(Sub() f.DeleteButton.PerformClick())
         Assert.Equal(0, f.listview1.Items.Count)
         Assert.Equal(0, AttendanceClass.GetAttendanceByClass(Day3, "VI", "A", acadamicyear, False).Rows.Count)
+
+        ' Delete takes the day shown, though the picker has since moved to another saved day.
+        MarkDay(menu, Day1, {}, {}) : MarkDay(menu, Day2, {}, {})
+        f.tDateTimePicker.Value = Day2
+        Yes(Sub() Pick(f.SectionComboBox, "A"))
+        f.tDateTimePicker.Value = Day1
+        Yes(Sub() f.DeleteButton.PerformClick())
+        Assert.Equal(0, AttendanceClass.GetAttendanceByClass(Day2, "VI", "A", acadamicyear, False).Rows.Count)
+        Assert.Equal(4, AttendanceClass.GetAttendanceByClass(Day1, "VI", "A", acadamicyear, False).Rows.Count)
     End Sub
 
     <Fact>
@@ -531,6 +540,23 @@ Public Class AttendanceMarksTests
         Dim lines() As String = report.Split(ControlChars.Lf)
         Assert.Contains(lines, Function(l) l.Contains("Mathematics") AndAlso l.Contains(" 90 ") AndAlso l.TrimEnd().EndsWith("A      1"))
         Assert.Contains(lines, Function(l) l.Contains("Mathematics") AndAlso l.Contains(" 30 ") AndAlso l.Contains("Fail"))
+
+        ' Exam-wise for Term: a Mathematics exam of another type in the range counts neither in
+        ' max marks nor in the mark, so Babu (60 and 70 of 100) passes and is ranked second.
+        s = OpenFromMenu(Of frmschoolname)(menu, "Setup", "Settings")
+        s.TabControl1.SelectedIndex = 6 : s.ExamTypeTextBox.Text = "Half Yearly"
+        Raise(s.Button12, "OnClick", EventArgs.Empty)
+        s.Close()
+        Dim ex As frmExamEntry = OpenFromMenu(Of frmExamEntry)(menu, "Marks", "Exam Entry")
+        ex.cmbmedium.Text = "English" : ex.CMBCLASS.Text = "VI" : ex.cmbsec.Text = "A"
+        Raise(ex.cmbsubject, "OnClick", EventArgs.Empty)
+        ex.cmbsubject.Text = "Mathematics" : Pick(ex.cmbexam, "Half Yearly")
+        ex.dtdoe.Value = Day2 : ex.txtmaxmarks.Text = "100"
+        Dialogs(Sub(d) d.DialogResult = DialogResult.OK, Sub() ex.Butshow.PerformClick())
+        pv.CheckBox1.Checked = True : pv.cmbexam.Text = "Term"
+        pv.ButpROGRESS.PerformClick()
+        Dim babu As String = IO.File.ReadAllText(AppFile("Report.txt")).Split(Chr(12)).Single(Function(p) p.Contains("Babu"))
+        Assert.Contains("Rank: 2", babu)
     End Sub
 
     ''' <summary>Runs the action, typing the texts into the input boxes it asks, in order.</summary>
