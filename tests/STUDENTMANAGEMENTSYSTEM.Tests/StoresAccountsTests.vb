@@ -277,6 +277,12 @@ Public Class StoresAccountsTests
         table.Rows(1).Delete()
         form.SaveButton.PerformClick()
         Assert.Equal("Pieces", String.Join(",", UnitsClass.GetUnits().Tables(0).AsEnumerable().Select(Function(r) r("UnitName"))))
+        ' A unit added and saved can be changed and saved again on the same form.
+        table.Rows.Add(DBNull.Value, "Kg")
+        form.SaveButton.PerformClick()
+        table.Rows(1)("UnitName") = "Kgs"
+        form.SaveButton.PerformClick()
+        Assert.Equal("Pieces,Kgs", String.Join(",", UnitsClass.GetUnits().Tables(0).AsEnumerable().Select(Function(r) r("UnitName"))))
     End Sub
 
     <Fact>
@@ -338,6 +344,14 @@ Public Class StoresAccountsTests
         SetText(form, "SupplierNameTextBox", "Sri Traders", "AddressTextBox", "x", "MobileTextBox", "9800000001", "OPBalTextBox", "0")
         AddRows(form, New Object() {DBNull.Value, code})
         Assert.Equal({"Supplier already exists"}, Answering(Sub() Click(form, "SaveButton")))
+        ' After a change is saved, the next supplier typed is a new one and the changed one stays.
+        Search(Of SupplierMasterSearchForm)(form, "fsButton1", "SuppliersDataGridView", 1, "Sri Traders")
+        SetText(form, "AddressTextBox", "2 Market Road")
+        Assert.Equal("Supplier Information Modified", Click(form, "SaveButton"))
+        SetText(form, "SupplierNameTextBox", "Ravi Stores", "AddressTextBox", "3 Mill Road", "MobileTextBox", "9800000002", "OPBalTextBox", "0", "OPBalTypeComboBox", "Cr")
+        Ctl(Of GridFix.EntryGrid)(form, "ItemsDataGridView").Rows.Add(DBNull.Value, code)
+        Assert.Equal("Supplier Information Saved", Click(form, "SaveButton"))
+        Assert.Equal("Sri Traders,2 Market Road;Ravi Stores,3 Mill Road", String.Join(";", Sql("Select supplier_name, address from supplier_master order by supplier_id").ExecuteReader().Cast(Of Common.DbDataRecord).Select(Function(r) r(0) & "," & r(1))))
     End Sub
 
     <Fact>
@@ -507,6 +521,12 @@ Public Class StoresAccountsTests
         Search(Of OverHeadsSearchForm)(over, "fsButton1", "OverHeadsDataGridView", 2, "Fixed Assets")
         SetText(over, "OverHeadNameTextBox", "Current Assets")
         Assert.Equal("Over Head Information Modified", Click(over, "SaveButton"))
+        ' The next over head typed is a new one; the changed one stays (and is found below).
+        SetText(over, "OverHeadNameTextBox", "Investments")
+        Pick(over, "OverHeadComboBox", 3)
+        Assert.Equal("Over Head Information Saved", Click(over, "SaveButton"))
+        Search(Of OverHeadsSearchForm)(over, "fsButton1", "OverHeadsDataGridView", 2, "Investments")
+        Click(over, "ClearButton")
         Search(Of OverHeadsSearchForm)(over, "fsButton1", "OverHeadsDataGridView", 2, "Current Assets")
         Click(over, "ClearButton")
         Assert.Equal(4, OverHeadsClass.GetOverHeadsList().Count)
@@ -626,6 +646,15 @@ Public Class StoresAccountsTests
         Search(Of JV_SearchForm)(jv, "SearchButton", "JVDataGridView", 1, "1")
         Click(jv, "ClearButton")
         Assert.Equal(0L, Convert.ToInt64(Value("Select count(*) from Vouchers")))
+        ' A last line given a ledger but no amount posts no amount, not the amount of the line before.
+        jv = OpenFromMenu(Of JVForm)(menu, "Accounts", "Journal")
+        VoucherLine(jv, -1, 26, "Electricity", 3, 75)
+        VoucherLine(jv, -1, 31, "Outstanding Bills", 4, 75)
+        Dim picked As DataRow = CType(Ctl(Of GridFix.EntryGrid)(jv, "AccountsDataGridView").DataSource, DataTable).Rows(2)
+        picked("HeadAccount") = 26 : picked("SubHeadAccount") = "Electricity" : picked("SubHeadId") = Value("Select SHNo from subheads where SHName='Electricity'")
+        SetText(jv, "NarrationTextBox", "July bill")
+        Assert.Equal("JV Information Saved", Click(jv, "SaveButton"))
+        Assert.Equal(150.0, Convert.ToDouble(Value("Select sum(amount) from Vouchers where transType='JV'")))
     End Sub
 
     <Fact>
