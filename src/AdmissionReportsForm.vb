@@ -64,6 +64,8 @@ Public Class AdmissionReportsForm
         Else
             myCriteria = myCriteria & "and Gender='" & GenderComboBox.Text.Replace("'", "''") & "'"
         End If
+        ReportFieldsDataGridView.EndEdit()
+        ReportFieldsDataGridView.BindingContext(ReportFieldsDataGridView.DataSource).EndCurrentEdit()
         ' The field choices are saved before the query runs, so they persist even if no students
         ' match.
         Report_ColsClass.SaveReportColumns(myReportColumns)

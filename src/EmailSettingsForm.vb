@@ -2,6 +2,8 @@ Public Class EmailSettingsForm
     Private Emails As DataSet
 
     Private Sub SavePhoneButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SavePhoneButton.Click
+        EmailsDataGridView.EndEdit()
+        EmailsDataGridView.BindingContext(EmailsDataGridView.DataSource).EndCurrentEdit()
         ' Nothing is shown when the save count is zero.
         If EmailsClass.SaveEmails(Emails) > 0 Then
             MessageBox.Show("Data Saved")

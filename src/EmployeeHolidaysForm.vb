@@ -1,6 +1,8 @@
 Public Class EmployeeHolidaysForm
 
     Private Sub SaveButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveButton.Click
+        HolidaysDataGridView.EndEdit()
+        HolidaysDataGridView.BindingContext(HolidaysDataGridView.DataSource).EndCurrentEdit()
         ' The form closes only when SaveUnits reports at least one saved row; otherwise it stays
         ' open with the edits.
         If (Employee_HolidaysClass.SaveUnits() > 0) Then Me.Close()

@@ -13,6 +13,8 @@ Public Class ReligionForm
     End Sub
 
     Private Sub ShowButton_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ShowButton.Click
+        ReligionDataGridView.EndEdit()
+        ReligionDataGridView.BindingContext(ReligionDataGridView.DataSource).EndCurrentEdit()
         ' A zero result shows nothing, leaving any earlier message.
         If ReligionClass.SaveReligions(ReligionsData) > 0 Then
             MessageLabel.Text = "Data Saved"

@@ -183,6 +183,8 @@ Partial Public Class frmschoolname
     End Sub
 
     Private Sub Button8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button8.Click
+        MarksGradeDataGridView.EndEdit()
+        MarksGradeDataGridView.BindingContext(MarksGradeDataGridView.DataSource).EndCurrentEdit()
         If Not myMarkGrades.HasChanges Then
             MessageLabel.Text = "Invalid Changes"
             Exit Sub
@@ -383,6 +385,8 @@ Partial Public Class frmschoolname
     End Sub
 
     Private Sub SaveSubjectButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveSubjectButton.Click
+        SubjectListDataGridView.EndEdit()
+        SubjectListDataGridView.BindingContext(SubjectListDataGridView.DataSource).EndCurrentEdit()
 
         If SubjectListClass.SaveSubjectLists(mySubjectLists) > 0 Then
             MessageLabel.Text = "Data Saved"

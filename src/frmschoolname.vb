@@ -161,6 +161,8 @@ Partial Public Class frmschoolname
     End Sub
 
     Private Sub Button3_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button3.Click
+        ClassDataGridView.EndEdit()
+        ClassDataGridView.BindingContext(ClassDataGridView.DataSource).EndCurrentEdit()
 
         If ClsClass.SaveClasses(myCls) > 0 Then
             MessageLabel.Text = "Data saved"
@@ -183,6 +185,8 @@ Partial Public Class frmschoolname
     End Sub
 
     Private Sub Button4_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button4.Click
+        SectionDataGridView.EndEdit()
+        SectionDataGridView.BindingContext(SectionDataGridView.DataSource).EndCurrentEdit()
         If ClsClass.SaveSections(mySec) > 0 Then
             MessageLabel.Text = "Data saved"
         End If
