@@ -22,9 +22,7 @@ Public Class EmailsClass
 
         Dim myAdapter As New OleDbDataAdapter("Select * from Emails", ConnectionClass.GetConnection)
         Dim myBuilder As New OleDbCommandBuilder(myAdapter)
-        AddHandler myAdapter.RowUpdated, Sub(sender As Object, e As OleDbRowUpdatedEventArgs)
-                                             If e.Status = UpdateStatus.Continue AndAlso e.StatementType = StatementType.Insert Then e.Row("Id") = New OleDbCommand("SELECT @@IDENTITY", e.Command.Connection).ExecuteScalar()
-                                         End Sub
+        ConnectionClass.ReadBackNewIds(myAdapter, "Id")
         Dim intresult As Integer
         intresult = myAdapter.Update(Emails.Tables(0))
         Return intresult

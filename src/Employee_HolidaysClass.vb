@@ -27,9 +27,7 @@ Public Class Employee_HolidaysClass
             'Get Changes
             Dim unitAdapter As OleDbDataAdapter = New OleDbDataAdapter("Select * from Employee_Holidays", ConnectionClass.GetConnection)
             Dim cbuilder As OleDbCommandBuilder = New OleDbCommandBuilder(unitAdapter)
-            AddHandler unitAdapter.RowUpdated, Sub(sender As Object, e As OleDbRowUpdatedEventArgs)
-                                                   If e.Status = UpdateStatus.Continue AndAlso e.StatementType = StatementType.Insert Then e.Row("Id") = New OleDbCommand("SELECT @@IDENTITY", e.Command.Connection).ExecuteScalar()
-                                               End Sub
+            ConnectionClass.ReadBackNewIds(unitAdapter, "Id")
             'Update Changes
             unitAdapter.Update(Employee_Holidays)
             Return 1

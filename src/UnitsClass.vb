@@ -14,18 +14,7 @@ Public Class UnitsClass
         If Units.HasChanges() Then
             Dim DataAdapter As OleDbDataAdapter = New OleDbDataAdapter("Select * from Units", ConnectionClass.GetConnection())
             Dim CommandBuilder As OleDbCommandBuilder = New OleDbCommandBuilder(DataAdapter)
-            Dim Schema As DataTable = New DataTable()
-            DataAdapter.FillSchema(Schema, SchemaType.Source)
-            Dim IdName As String = Nothing
-            For Each Column As DataColumn In Schema.Columns
-                If Column.AutoIncrement Then IdName = Column.ColumnName
-            Next
-            AddHandler DataAdapter.RowUpdated, Sub(sender As Object, e As OleDbRowUpdatedEventArgs)
-                                                   If IdName IsNot Nothing AndAlso e.Status = UpdateStatus.Continue AndAlso e.StatementType = StatementType.Insert Then
-                                                       Dim IdCommand As OleDbCommand = New OleDbCommand("SELECT @@IDENTITY", e.Command.Connection, e.Command.Transaction)
-                                                       e.Row(IdName) = IdCommand.ExecuteScalar()
-                                                   End If
-                                               End Sub
+            ConnectionClass.ReadBackNewIds(DataAdapter, "ID")
             DataAdapter.Update(Units)
             Return 1
         Else
