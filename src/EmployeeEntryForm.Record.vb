@@ -326,6 +326,7 @@ Partial Public Class EmployeeEntryForm
                     Dim Reference_Image As Image
                     BLOBStream = New System.IO.MemoryStream(Imagelocal, True)
                     BLOBbf = New BinaryFormatter
+                    BLOBbf.Binder = New ImageOnlyBinder()
                     Anyobject = BLOBbf.Deserialize(BLOBStream)
                     Reference_Image = Anyobject
                     picPhoto.Image = Reference_Image

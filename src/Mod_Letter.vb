@@ -8,10 +8,10 @@ Module Mod_Letter
 
     ''' <summary>
     ''' Resolves only types that are Image or derive from it. Any other type named in the stream
-    ''' throws SerializationException, so a logo blob holding anything else fails to load instead of
-    ''' being built.
+    ''' throws SerializationException, so a logo or photo blob holding anything else fails to load
+    ''' instead of being built.
     ''' </summary>
-    Private Class ImageOnlyBinder
+    Friend Class ImageOnlyBinder
         Inherits SerializationBinder
 
         Public Overrides Function BindToType(ByVal assemblyName As String, ByVal typeName As String) As Type

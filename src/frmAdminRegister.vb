@@ -134,6 +134,7 @@ Public Class frmAdminRegister
         MobileTextBox.Text = s.Mobile : EmailTextBox.Text = s.Email : PreSchoolTextBox.Text = s.pre_school
         If Not s.Photo Is Nothing AndAlso s.Photo.Length > 0 Then
             Dim bf As New BinaryFormatter
+            bf.Binder = New ImageOnlyBinder()
             picPhoto.Image = bf.Deserialize(New MemoryStream(s.Photo, True))
         End If
         Dim p As ParentInfoClass_Properties = ParentInfoClass.GetParentByAdmNo(s.admin_no1)

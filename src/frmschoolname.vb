@@ -120,6 +120,7 @@ Partial Public Class frmschoolname
                     Dim image As System.Drawing.Image
                     Dim imgStream As New IO.MemoryStream(bytes, True)
                     Dim formatter As New BinaryFormatter
+                    formatter.Binder = New ImageOnlyBinder()
                     image = formatter.Deserialize(imgStream)
                     LogoPictureBox.Image = image
                 End If

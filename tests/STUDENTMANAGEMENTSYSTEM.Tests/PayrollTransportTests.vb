@@ -213,6 +213,14 @@ Public Class PayrollTransportTests
         Dim photos As DataTable = Query("Select EmpId, Photo from Employees order by EmpId")
         Assert.NotEmpty(CType(photos.Rows(0)("Photo"), Byte()))
         Assert.Empty(CType(photos.Rows(1)("Photo"), Byte()))
+        ' The stored photo is shown again when the employee is found.
+        OnDialog(Of EmployeesSearchForm)(Sub() f.SearchButton.PerformClick(),
+                                          Sub(s)
+                                              s.TypeComboBox.SelectedIndex = 0
+                                              s.EmployeesDataGridView.CurrentCell = s.EmployeesDataGridView.Rows(0).Cells(0)
+                                              s.editToolStripMenuItem.PerformClick()
+                                          End Sub)
+        Assert.Equal(New Drawing.Size(4, 4), f.picPhoto.Image.Size)
     End Sub
 
     <Fact>
