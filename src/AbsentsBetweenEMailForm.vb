@@ -112,7 +112,7 @@ Public Class AbsentsBetweenEMailForm
             SmtpMail = New SmtpClient()
             SmtpMail.Credentials = New System.Net.NetworkCredential(EmailId, Password)
             If Port <> 0 Then
-                SmtpMail.Port = 587
+                SmtpMail.Port = Port
                 SmtpMail.EnableSsl = True
             End If
             SmtpMail.Host = Host

@@ -107,7 +107,7 @@ Public Class AttendanceBetweenEMailForm
             SmtpMail.Credentials = New System.Net.NetworkCredential(EmailId, Password)
             ' Any nonzero stored port selects 587 with SSL. Zero leaves the client defaults.
             If Port <> 0 Then
-                SmtpMail.Port = 587
+                SmtpMail.Port = Port
                 SmtpMail.EnableSsl = True
             End If
             SmtpMail.Host = Host

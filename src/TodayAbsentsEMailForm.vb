@@ -102,7 +102,7 @@ Public Class TodayAbsentsEMailForm
             ' Any nonzero stored port selects port 587 with SSL; zero leaves the client's default
             ' port and no SSL.
             If Port <> 0 Then
-                myMailClient.Port = 587
+                myMailClient.Port = Port
                 myMailClient.EnableSsl = True
             End If
             myMailClient.Host = Host
