@@ -17,6 +17,8 @@ Module ModDatabase
     Public Function Max_VocherNo(ByVal AccType As String) As String
         myCmd = New OleDbCommand("Select max(Voch_No) from Vocher_Trans where Trans_Type=@AccountType and Comp_No=@CompanyNo", myCon)
         myCmd.Parameters.AddWithValue("@AccountType", AccType)
+        ' The school is the one company: every Vocher_Trans row has Comp_No 1.
+        myCmd.Parameters.AddWithValue("@CompanyNo", 1)
         myReader = myCmd.ExecuteReader
         myReader.Read()
         If IsDBNull(myReader(0)) = False Then
