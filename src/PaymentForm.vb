@@ -52,6 +52,8 @@ Public Class PaymentForm
         Dim msg As String = String.Empty
         If PaidAmountTextBox.Text = String.Empty Then
             msg = "Paid Amount is required."
+        ElseIf Not Double.TryParse(PaidAmountTextBox.Text, Nothing) Then
+            msg = "Paid Amount must be a number."
         ElseIf HeadComboBox.SelectedIndex < 0 Then
             msg = "Head Account is required."
         ElseIf SubHeadComboBox.SelectedIndex < 0 Then
@@ -167,6 +169,9 @@ Public Class PaymentForm
             PaymentAccComboBox.SelectedValue = vInfo.Credit
             ModeofPaymentComboBox.Text = vInfo.PaymentMode
             ModeofPaymentComboBox_SelectionChangeCommitted(Nothing, Nothing)
+            ' Set again because the mode handler just above rebinds PaymentAccComboBox's
+            ' DataSource, which drops the value chosen earlier.
+            PaymentAccComboBox.SelectedValue = vInfo.Credit
             ChqDDNoTextBox.Text = vInfo.ChqDDNo
             DrawBankTextBox.Text = vInfo.BankName
             NarrationTextBox.Text = vInfo.Narration

@@ -594,10 +594,14 @@ Public Class StoresAccountsTests
     Public Sub PaymentAfterAChequePaymentIsInCashWithTheNextNumber()
         Dim menu As MainMenuForm = StartAsAdmin()
         AddLedger(menu, "Electricity", 26, "0", "Dr")
+        AddLedger(menu, "City Bank", 10, "0", "Dr")
         Dim form As PaymentForm = OpenFromMenu(Of PaymentForm)(menu, "Accounts", "Payment")
         Pick(form, "ModeofPaymentComboBox", "Cheque")
         Pick(form, "HeadComboBox", 26) : Pick(form, "SubHeadComboBox", "Electricity")
-        SetText(form, "PaidAmountTextBox", "120", "NarrationTextBox", "June bill", "ChqDDNoTextBox", "456", "DrawBankTextBox", "State Bank")
+        Pick(form, "PaymentAccComboBox", "City Bank")
+        SetText(form, "PaidAmountTextBox", "12o", "NarrationTextBox", "June bill", "ChqDDNoTextBox", "456", "DrawBankTextBox", "State Bank")
+        Assert.Equal("Paid Amount must be a number.", Click(form, "SaveButton"))
+        SetText(form, "PaidAmountTextBox", "120")
         Assert.Equal("Payment Information Saved", Click(form, "SaveButton"))
         Assert.Equal("2", Ctl(Of TextBox)(form, "VoucherNoTextBox").Text)
         Pick(form, "HeadComboBox", 26) : Pick(form, "SubHeadComboBox", "Electricity")
@@ -605,6 +609,11 @@ Public Class StoresAccountsTests
         Assert.Equal("Payment Information Saved", Click(form, "SaveButton"))
         Assert.Equal("Cash", Value("Select paymentMode from Vouchers where transType='Payment' and transNo=2"))
         Assert.Equal("Cash", Value("Select SHName from subheads where SHNo=(Select credit from Vouchers where transType='Payment' and transNo=2)"))
+        ' The cheque payment, found again, shows and keeps the bank it was paid from.
+        Search(Of PaymentSearchForm)(form, "SearchButton", "PaymentDataGridView", 3, "1")
+        Assert.Equal("City Bank", Ctl(Of ComboBox)(form, "PaymentAccComboBox").Text)
+        Click(form, "SaveButton")
+        Assert.Equal("City Bank", Value("Select SHName from subheads where SHNo=(Select credit from Vouchers where transType='Payment' and transNo=1)"))
     End Sub
 
     <Fact>
