@@ -85,9 +85,10 @@ Public Class SectionRollNoAllotmentForm
         If Val(StudentsDataGridView.Rows(e.RowIndex).Cells("rollNo").Value) = 0 Then Exit Sub
 
         ' The filter is built from the raw cell text, so only numeric entries make a valid
-        ' expression; any row already holding this number counts as a clash.
+        ' expression; any other row already holding this number counts as a clash.
         Dim dr() As DataRow = myStudents.Select("rollNo=" & StudentsDataGridView.Rows(e.RowIndex).Cells("rollNo").Value & "")
-        If dr.Length > 0 Then
+        Dim EditedRow As DataRow = CType(StudentsDataGridView.Rows(e.RowIndex).DataBoundItem, DataRowView).Row
+        If dr.Any(Function(r) r IsNot EditedRow) Then
             MessageBox.Show("Roll No already exists")
             StudentsDataGridView.Rows(e.RowIndex).Cells("rollNo").Value = DBNull.Value
         End If
@@ -113,6 +114,7 @@ Public Class SectionRollNoAllotmentForm
 
     Private Sub ApplyButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ApplyButton.Click
         If StartingNoTextBox.Text = String.Empty Then MessageBox.Show("Starting Roll No is required") : Exit Sub
+        If Not Integer.TryParse(StartingNoTextBox.Text, Nothing) Then MessageBox.Show("Starting Roll No must be a number") : Exit Sub
         If myStudents Is Nothing Then Exit Sub
         Dim myRows() As DataRow
         If Me.SortComboBox.Text = "Admin No" Then

@@ -125,6 +125,8 @@ Public Class StudentsTests
         Assert.Equal(2, t.Rows.Count)
         f.StartingNoTextBox.Text = ""
         Assert.Equal(New String() {"Starting Roll No is required"}, Answering(Sub() f.ApplyButton.PerformClick()))
+        f.StartingNoTextBox.Text = "5a"
+        Assert.Equal(New String() {"Starting Roll No must be a number"}, Answering(Sub() f.ApplyButton.PerformClick()))
         f.StartingNoTextBox.Text = "5"
         sortBox.Text = "Admin No"
         f.ApplyButton.PerformClick()
@@ -135,6 +137,14 @@ Public Class StudentsTests
         f.ApplyButton.PerformClick()
         Assert.Equal(1, CInt(t.Select("admin_no1='2'")(0)("rollNo")))
         Assert.Equal(2, CInt(t.Select("admin_no1='1'")(0)("rollNo")))
+        ' A roll number edited and left as it was is no clash; another row's number is.
+        With f.StudentsDataGridView
+            .Rows(0).Cells("rollNo").Value = .Rows(0).Cells("rollNo").Value
+            Assert.Empty(Answering(Sub() Raise(f.StudentsDataGridView, "OnCellEndEdit", New DataGridViewCellEventArgs(4, 0))))
+            .Rows(0).Cells("rollNo").Value = .Rows(1).Cells("rollNo").Value
+            Assert.Equal(New String() {"Roll No already exists"}, Answering(Sub() Raise(f.StudentsDataGridView, "OnCellEndEdit", New DataGridViewCellEventArgs(4, 0))))
+            Assert.Equal(DBNull.Value, .Rows(0).Cells("rollNo").Value)
+        End With
         Assert.Equal(New String() {"You can not save trail version."}, Answering(Sub() f.SaveButton.PerformClick()))
         ' Whole class by section: every student of class I.
         f.SectionRadioButton.Checked = True
