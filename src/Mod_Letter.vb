@@ -294,7 +294,7 @@ Module Mod_Letter
         WriteWordTabSpace(Doc, 3)
         Doc.Write(": ")
         Doc.SetFont(SubTitleLargeFont)
-        Doc.WriteLine(TCClass.LClass)
+        Doc.WriteLine(TCClass.JClass)
         Doc.SetFont(TextFont)
         Doc.WriteTabSpace()
         Doc.WriteLine("first admitted.")

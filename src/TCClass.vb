@@ -100,7 +100,7 @@ Public Class TCClass
         AddPDFColumn(table, Row_Font, "7.", False)
         AddPDFColumn(table, Row_Font, "Class in which the pupil was first admitted", False)
         AddPDFColumn(table, Row_Font, ":", False)
-        AddPDFColumn(table, Header_Font, TCC.LClass, False)
+        AddPDFColumn(table, Header_Font, TCC.JClass, False)
 
         AddPDFColumn(table, Row_Font, "8.", False)
         AddPDFColumn(table, Row_Font, "Whether qualified for promotion or not", False)

@@ -299,6 +299,7 @@ Public Class StudentsTests
     Public Sub TransferCertificateIsIssuedToAnInactiveStudentOnceANumber()
         Dim menu As MainMenuForm = School()
         PromotionClass.InsertCompletedStudents(New List(Of StudentAdminClass_Properties) From {New StudentAdminClass_Properties With {.admin_no1 = "4", .status = "C"}})
+        Sql("update adm_currentstudent set Admission_For='I' where admin_no1='4'").ExecuteNonQuery()
         Dim f As TC = OpenFromMenu(Of TC)(menu, "Certificates", "Transfer Certificate")
         Picking("4", "II", Sub() f.PickButton.PerformClick())
         Assert.Equal("Deepak  K", f.txtadminname.Text)
@@ -307,6 +308,8 @@ Public Class StudentsTests
         f.txtTCNo.Text = "T1"
         f.Butprint.PerformClick()
         Assert.DoesNotContain("Duplicate", PdfText())
+        ' The class first admitted to is the admission class (I), not the present one (II).
+        Assert.Matches("first admitted\)Tj[^(]*\(:\)Tj[^(]*\(I\)Tj", PdfText())
         f.txtTCNo.Text = "T2"
         f.Butprint.PerformClick()
         Assert.Contains("TC CERTIFICATE \(Duplicate\)", PdfText())
