@@ -49,7 +49,7 @@ Public Class Study
         myCmd = New OleDbCommand("select fat_Name from ParentInfo Where admin_no=?", myCon)
         myCmd.Parameters.AddWithValue("?", StudentAdminClass.GetAdminNoByAdmNo(txtadmin.Text))
         pn = myCmd.ExecuteScalar
-        If Not pn Is Nothing Then
+        If Not pn Is Nothing AndAlso Not IsDBNull(pn) Then
             txtparent.Text = pn
         Else
             txtparent.Text = ""

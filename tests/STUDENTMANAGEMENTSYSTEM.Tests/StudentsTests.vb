@@ -466,6 +466,13 @@ Public Class StudentsTests
         f.txtadmin.Text = "3"
         Raise(f.txtadmin, "OnLeave")
         Assert.Equal("Mohan Das", f.txtparent.Text)
+        ' A father's name stored as null is shown as none.
+        Sql("update ParentInfo set fat_Name=null where admin_no=(select admin_no from adm_currentstudent where admin_no1='2')").ExecuteNonQuery()
+        f.ButClear.PerformClick()
+        f.txtadmin.Text = "2"
+        Raise(f.txtadmin, "OnLeave")
+        Assert.Equal("Anil  K", f.txtadminname.Text)
+        Assert.Equal("", f.txtparent.Text)
         PromotionClass.InsertCompletedStudents(New List(Of StudentAdminClass_Properties) From {New StudentAdminClass_Properties With {.admin_no1 = "4", .status = "C"}})
         Dim t As TC = OpenFromMenu(Of TC)(menu, "Certificates", "Transfer Certificate")
         t.txtadmin.Text = "4"
