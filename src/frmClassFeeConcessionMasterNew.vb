@@ -257,6 +257,9 @@ Public Class frmClassFeeConcessionMasterNew
             For Each myfee As FeeMasterClass_Properties In FeesList
                 If (IsDBNull(FeesData_PaymentType.Rows(0)(myfee.FeeName)) Or IsDBNull(FeesData_FeeAnnum.Rows(0)(myfee.FeeName)) Or IsDBNull(FeesData_Accounts.Rows(0)(myfee.FeeName)) Or IsDBNull(FeesData_DueDate.Rows(0)(myfee.FeeName))) Then
                 Else
+                    ' Each fee is inserted on its own, so the lists hold this fee's rows only.
+                    myFeeParticulars.Clear()
+                    myFeeAccounts.Clear()
                     PaymentType = CStr(FeesData_PaymentType.Rows(0)(myfee.FeeName))
                     TotalAmount = CDbl(FeesData_FeeAnnum.Rows(0)(myfee.FeeName))
                     MyFeeAccountsText = CStr(FeesData_Accounts.Rows(0)(myfee.FeeName))

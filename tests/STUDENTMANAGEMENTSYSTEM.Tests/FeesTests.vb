@@ -118,14 +118,19 @@ Public Class FeesTests
         Return menu
     End Function
 
-    ''' <summary>S2's (or the given student's) own fee structure through frmClassFeeConcessionMasterNew: Tuition by quarter, 2400 a year.</summary>
-    Private Function StudentStructure(ByVal menu As MainMenuForm, Optional ByVal admNo As String = "S2") As frmClassFeeConcessionMasterNew
+    ''' <summary>S2's (or the given student's) own fee structure through frmClassFeeConcessionMasterNew: Tuition by quarter, 2400 a year; with library, also Library by quarter, 1500 a year from 01/07/2026.</summary>
+    Private Function StudentStructure(ByVal menu As MainMenuForm, Optional ByVal admNo As String = "S2", Optional ByVal library As Boolean = False) As frmClassFeeConcessionMasterNew
         Dim f As frmClassFeeConcessionMasterNew = OpenFromMenu(Of frmClassFeeConcessionMasterNew)(menu, "Fees", "Student Fee Structure")
         f.AdminNoTextBox.Text = admNo
         Raise(f.AdminNoTextBox, "OnLeave")
         CType(f.FeeParticularsDataGridView.DataSource, DataTable).Rows(0)("Tuition") = "Quarter"
         CType(f.FeeParticulars_FeeAnumDataGridView.DataSource, DataTable).Rows(0)("Tuition") = 2400
         CType(f.FeeParticulars_DueDateDataGridView.DataSource, DataTable).Rows(0)("Tuition") = New Date(2026, 6, 1)
+        If library Then
+            CType(f.FeeParticularsDataGridView.DataSource, DataTable).Rows(0)("Library") = "Quarter"
+            CType(f.FeeParticulars_FeeAnumDataGridView.DataSource, DataTable).Rows(0)("Library") = 1500
+            CType(f.FeeParticulars_DueDateDataGridView.DataSource, DataTable).Rows(0)("Library") = New Date(2026, 7, 1)
+        End If
         f.SaveButton.PerformClick()
         Return f
     End Function
@@ -142,15 +147,20 @@ Public Class FeesTests
 
     <Fact>
     Public Sub StudentFeeStructureSavesInstalmentsAndAccount()
-        Dim f As frmClassFeeConcessionMasterNew = StudentStructure(Setup())
+        Dim f As frmClassFeeConcessionMasterNew = StudentStructure(Setup(), library:=True)
         Assert.Equal("Fee Details Saved", f.MessageLabel.Text)
         Assert.Equal("I", f.ClassComboBox.Text)
-        Assert.Equal("2400", f.TotalFeesTextBox.Text)
+        Assert.Equal("3900", f.TotalFeesTextBox.Text)
         Assert.Equal("Quarter", CType(f.FeeParticularsDataGridView.DataSource, DataTable).Rows(0)("Tuition"))
         Dim insts As DataTable = Table("Select instno, duedt, amt from Adm_ClassFee_Concession where adminNo=" & S2 & " and feeId=" & TuitionId & " order by instno")
         Assert.Equal({New Date(2026, 6, 1), New Date(2026, 10, 1), New Date(2027, 2, 1)}, insts.Rows.Cast(Of DataRow)().Select(Function(r) CDate(r("duedt"))).ToArray())
         Assert.All(insts.Rows.Cast(Of DataRow)(), Sub(r) Assert.Equal(800.0, CDbl(r("amt"))))
         Assert.Equal(TuitionLedger, CInt(Scalar("Select accountId from FeeMasterAccounts_Concession where adminNo=" & S2 & " and feeId=" & TuitionId)))
+        ' Library, now paid once, keeps one instalment, though Tuition is saved before it.
+        CType(f.FeeParticularsDataGridView.DataSource, DataTable).Rows(0)("Library") = "Annual"
+        f.SaveButton.PerformClick()
+        Assert.Equal(1, CInt(Scalar("Select count(*) from Adm_ClassFee_Concession where adminNo=" & S2 & " and feeId=" & LibraryId)))
+        Assert.Equal(3, CInt(Scalar("Select count(*) from Adm_ClassFee_Concession where adminNo=" & S2 & " and feeId=" & TuitionId)))
     End Sub
 
     <Fact>
