@@ -124,16 +124,16 @@ Public Class PDFReportClass
                 Else
                     Dim RCell As PdfPCell
                     Select Case DataColumn.DataType.ToString
-                        Case "Int16", "Int32", "Int64", "Integer", "Long", "System.Int16", "System.Int32", "System.Int64", "System.Integer", "System.Long"
+                        Case "Int16", "Int32", "Int64", "Integer", "Long", "System.Int16", "System.Int32", "System.Int64", "System.Integer", "System.Long", "System.Byte"
                             RCell = New PdfPCell(New Phrase(DataRow(DataColumn.ColumnName), FontFactory.GetFont("Helvetica", 8, Font.NORMAL)))
                             RCell.HorizontalAlignment = PdfPCell.ALIGN_RIGHT
-                        Case "Double", "Decimal", "System.Double", "System.Decimal"
+                        Case "Double", "Decimal", "System.Double", "System.Decimal", "System.Single"
                             ' Two decimals with digit grouping off, so 1234.5 prints as "1234.50".
                             RCell = New PdfPCell(New Phrase(FormatNumber(DataRow(DataColumn.ColumnName), 2, TriState.UseDefault, TriState.UseDefault, TriState.False), FontFactory.GetFont("Helvetica", 8, Font.NORMAL)))
                             RCell.HorizontalAlignment = PdfPCell.ALIGN_RIGHT
-                        Case "String", "Date", "DateTime", "System.String", "System.DateTime"
-                            ' With Option Strict Off, the date or string converts implicitly to
-                            ' text for the phrase.
+                        Case "String", "Date", "DateTime", "System.String", "System.DateTime", "System.Boolean"
+                            ' With Option Strict Off, the date, string or Boolean converts
+                            ' implicitly to text for the phrase.
                             RCell = New PdfPCell(New Phrase(DataRow(DataColumn.ColumnName), FontFactory.GetFont("Helvetica", 8, Font.NORMAL)))
                             RCell.HorizontalAlignment = PdfPCell.ALIGN_LEFT
                     End Select
