@@ -63,8 +63,9 @@ Public Class clsZip
             MessageBox.Show("Invalid BackUp File", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Return False
         End Try
-        sDirInZip = Path.GetDirectoryName(objZipEntry.Name)
-        sFileInZip = Path.GetFileName(objZipEntry.Name)
+        ' An empty archive has no entry, and then no name, so it is refused below as well.
+        sDirInZip = Path.GetDirectoryName(objZipEntry?.Name)
+        sFileInZip = Path.GetFileName(objZipEntry?.Name)
         ' Only the first entry is checked, and the name must match exactly, case included.
         If sFileInZip = "SMGS.mdb" Then
             Directory.CreateDirectory(sDirName)

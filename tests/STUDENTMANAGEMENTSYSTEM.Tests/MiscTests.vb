@@ -220,7 +220,10 @@ Public Class MiscTests
         Directory.CreateDirectory(Path.Combine(dir, "txt"))
         File.Copy(Path.Combine(dir, "notes.txt"), Path.Combine(dir, "txt", "notes.txt"))
         clsZip.ZipIT(Path.Combine(dir, "txt"), Path.Combine(dir, "other.zip"))
-        For Each other As String In {"other.zip", "notes.txt"}
+        Directory.CreateDirectory(Path.Combine(dir, "none"))
+        clsZip.ZipIT(Path.Combine(dir, "none"), Path.Combine(dir, "empty.zip"))
+        File.WriteAllBytes(Path.Combine(dir, "empty.bak"), New Byte() {})
+        For Each other As String In {"other.zip", "notes.txt", "empty.zip", "empty.bak"}
             Dim result As Boolean = True
             Assert.Equal({"Invalid BackUp File"}, Answering(Sub() result = clsZip.UnzipIT(Path.Combine(dir, other), Application.StartupPath + "\")).ToArray())
             Assert.False(result)
