@@ -281,6 +281,8 @@ errl:
         Dim absentDays As Double = 0
         Dim hdates As Int16
         hdates = DateDiff(DateInterval.Day, dtfr.Value.Date, dtto.Value.Date) + 1
+        ' The admission number lookup leaves its reader open on the shared connection.
+        myReader.Close()
         myCmd = New OleDb.OleDbCommand("select count(*) from hlist where hdate between datevalue(""" & dtfr.Value.Date & """) and datevalue(""" & dtto.Value.Date & """)", myCon)
         Dim holidayCount
         holidayCount = myCmd.ExecuteScalar
