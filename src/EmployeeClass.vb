@@ -298,12 +298,13 @@ Public Class EmployeeClass
 
           Experiences = New DataTable
           Dim a_dr As OleDbDataAdapter
-          a_dr = New OleDbDataAdapter("Select * from Employees_Experience Where EmpId=@EmpId", con)
+          ' The reader still holds con, so the adapters fill through connections of their own.
+          a_dr = New OleDbDataAdapter("Select * from Employees_Experience Where EmpId=@EmpId", ConnectionClass.GetConnection())
           a_dr.SelectCommand.Parameters.AddWithValue("@EmpId", EmpId)
           a_dr.Fill(Experiences)
 
           Salary_Increments = New DataTable
-          a_dr = New OleDbDataAdapter("Select * from Salary_Increment Where EmpId=@EmpId", con)
+          a_dr = New OleDbDataAdapter("Select * from Salary_Increment Where EmpId=@EmpId", ConnectionClass.GetConnection())
           a_dr.SelectCommand.Parameters.AddWithValue("@EmpId", EmpId)
           a_dr.Fill(Salary_Increments)
 
