@@ -59,6 +59,16 @@ Public Class PayrollTransportTests
         f.BasicTextBox.Text = basic : f.HRATextBox.Text = hra : f.ProfTaxTextBox.Text = profTax : f.CLTextBox.Text = "2"
     End Sub
 
+    ''' <summary>Search, then Edit on the first employee listed under the first type.</summary>
+    Private Shared Sub FindFirstEmployee(ByVal f As EmployeeEntryForm)
+        OnDialog(Of EmployeesSearchForm)(Sub() f.SearchButton.PerformClick(),
+                                          Sub(s)
+                                              s.TypeComboBox.SelectedIndex = 0
+                                              s.EmployeesDataGridView.CurrentCell = s.EmployeesDataGridView.Rows(0).Cells(0)
+                                              s.editToolStripMenuItem.PerformClick()
+                                          End Sub)
+    End Sub
+
     ''' <summary>E1 (12000 earnings, 200 deductions, an increment of 500) and E2 (9000), both High School.</summary>
     Private Shared Function StartWithTwoEmployees() As MainMenuForm
         Dim menu As MainMenuForm = StartAsAdmin()
@@ -114,12 +124,7 @@ Public Class PayrollTransportTests
         Assert.Equal("E1", Query("Select EmpId from Employees_Experience").Rows(0)(0))
         Assert.Equal(11800.0, Query("Select PayPerMonth from Employees Where EmpId='E1'").Rows(0)(0))
 
-        OnDialog(Of EmployeesSearchForm)(Sub() f.SearchButton.PerformClick(),
-                                          Sub(s)
-                                              s.TypeComboBox.SelectedIndex = 0
-                                              s.EmployeesDataGridView.CurrentCell = s.EmployeesDataGridView.Rows(0).Cells(0)
-                                              s.editToolStripMenuItem.PerformClick()
-                                          End Sub)
+        FindFirstEmployee(f)
         Assert.Equal("Anil", f.NameTextBox.Text)
         Assert.Equal("Unmarried", f.MaritalStatusComboBox.Text)
         Assert.Equal("10000", f.BasicTextBox.Text)
@@ -131,12 +136,7 @@ Public Class PayrollTransportTests
         f.SaveButton.PerformClick()
         Assert.Equal(12300.0, Query("Select PayPerMonth from Employees Where EmpId='E1'").Rows(0)(0))
 
-        OnDialog(Of EmployeesSearchForm)(Sub() f.SearchButton.PerformClick(),
-                                          Sub(s)
-                                              s.TypeComboBox.SelectedIndex = 0
-                                              s.EmployeesDataGridView.CurrentCell = s.EmployeesDataGridView.Rows(0).Cells(0)
-                                              s.editToolStripMenuItem.PerformClick()
-                                          End Sub)
+        FindFirstEmployee(f)
         Assert.Equal({"Are you sure you want to delete"}, Answering(Sub() f.ClearButton.PerformClick(), DialogResult.Yes))
         Assert.Equal(0, Query("Select * from Employees Where EmpId='E1'").Rows.Count)
         Assert.Equal(0, Query("Select * from Employees_Experience").Rows.Count)
@@ -214,12 +214,7 @@ Public Class PayrollTransportTests
         Assert.NotEmpty(CType(photos.Rows(0)("Photo"), Byte()))
         Assert.Empty(CType(photos.Rows(1)("Photo"), Byte()))
         ' The stored photo is shown again when the employee is found.
-        OnDialog(Of EmployeesSearchForm)(Sub() f.SearchButton.PerformClick(),
-                                          Sub(s)
-                                              s.TypeComboBox.SelectedIndex = 0
-                                              s.EmployeesDataGridView.CurrentCell = s.EmployeesDataGridView.Rows(0).Cells(0)
-                                              s.editToolStripMenuItem.PerformClick()
-                                          End Sub)
+        FindFirstEmployee(f)
         Assert.Equal(New Drawing.Size(4, 4), f.picPhoto.Image.Size)
     End Sub
 
