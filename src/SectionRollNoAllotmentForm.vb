@@ -50,17 +50,18 @@ Public Class SectionRollNoAllotmentForm
 
     Private Sub PrintButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PrintButton.Click
         If Not myStudents Is Nothing Then
-            ' The print layout changes myStudents itself. It drops three columns and renames by
-            ' position, so "rollNo" disappears until ShowButton_Click reloads the table below.
-            myStudents.Columns.Remove("Gender")
-            myStudents.Columns.Remove("grp")
-            myStudents.Columns.Remove("yea")
+            ' The print layout is made on a copy, so the grid keeps myStudents with its unsaved
+            ' sections and roll numbers. It drops three columns and renames by position.
+            Dim PrintStudents As DataTable = myStudents.Copy()
+            PrintStudents.Columns.Remove("Gender")
+            PrintStudents.Columns.Remove("grp")
+            PrintStudents.Columns.Remove("yea")
 
-            myStudents.Columns(2).ColumnName = "Section"
-            myStudents.Columns(3).ColumnName = "Roll No"
+            PrintStudents.Columns(2).ColumnName = "Section"
+            PrintStudents.Columns(3).ColumnName = "Roll No"
 
             '-- Prepare column width structure...
-            Dim ColWidth(myStudents.Columns.Count - 1) As Integer
+            Dim ColWidth(PrintStudents.Columns.Count - 1) As Integer
             ' Only the first four widths are set; any further columns keep the default 0.
             ColWidth(0) = 10
             ColWidth(1) = 30
@@ -70,9 +71,7 @@ Public Class SectionRollNoAllotmentForm
             '-- Define title line for each page (Optional)...
             Dim title() As String = {"Academic Year: " & Me.AcademicYearComboBox.Text, "Class: " & Me.ClassComboBox.Text & "/" & Me.SectionComboBox.Text}
             '-- Print DataTable...
-            DataTablePrint.FilePrint(myStudents, SchoolInfo.SchoolName, ColWidth, DataTablePrint.Align.Left, "Student Section & RollNos", title, 60, 2, 2, 1, 1, "-"c, False, "")
-            '-- Refresh datagridview
-            ShowButton_Click(Nothing, Nothing)
+            DataTablePrint.FilePrint(PrintStudents, SchoolInfo.SchoolName, ColWidth, DataTablePrint.Align.Left, "Student Section & RollNos", title, 60, 2, 2, 1, 1, "-"c, False, "")
         End If
     End Sub
 

@@ -422,7 +422,11 @@ Public Class StudentsTests
         Find(Of ComboBox)(f, "ClassComboBox").Text = "I"
         Find(Of ComboBox)(f, "SectionComboBox").Text = "A"
         Raise(Find(Of ComboBox)(f, "SectionComboBox"), "OnSelectionChangeCommitted")
+        f.StartingNoTextBox.Text = "7"
+        f.ApplyButton.PerformClick()
         f.PrintButton.PerformClick()
+        ' The numbers allotted and not yet saved stay in the grid after the print.
+        Assert.Equal({7, 8}, CType(f.StudentsDataGridView.DataSource, DataTable).Rows.Cast(Of DataRow)().Select(Function(r) CInt(r("rollNo"))).OrderBy(Function(n) n).ToArray())
         Dim lines() As String = File.ReadAllLines(AppFile("Report.txt"))
         Dim head As String = lines.First(Function(l) l.Contains("Roll No"))
         Dim asha As String = lines.First(Function(l) l.Contains("Asha"))
