@@ -108,6 +108,9 @@ Public Class ClassWiseStudentDuesForm
             For i As Integer = 3 To myFeeData.Columns.Count - 1
                 myFeeData.Columns(i).AutoIncrementSeed = myFeeData.Columns(i).Caption.Length
             Next
+            ' The totals row holds 'Totals:' in StudentName, so it is found before that column may
+            ' be removed.
+            Dim TotalsRow As DataRow = myFeeData.Select("StudentName='Totals:'")(0)
 
             If SelectedColumns.Length > 0 Then
                 Dim removed As Boolean
@@ -132,8 +135,7 @@ Public Class ClassWiseStudentDuesForm
                     ' columns.
                     SpaceWidth(i) = CInt(myFeeData.Columns(i).AutoIncrementSeed)
                 Next
-                ' The totals row holds 'Totals:' in StudentName.
-                myFeeData.Select("StudentName='Totals:'")(0).Delete()
+                TotalsRow.Delete()
                 myFeeData.AcceptChanges()
 
                 ' Totals are recomputed from column 2 onward; the first two columns get no total.
@@ -189,15 +191,14 @@ Public Class ClassWiseStudentDuesForm
 
                 Dim ColWidth() As Single = {16, 2, 26, 12, 10, 2, 32}
                 Dim RowWidth(myFeeData.Columns.Count - 1) As Single
-                ' Each column gets an equal share of 100, and StudentName gets a second share. For
-                ' example, 8 columns give 12.5 each and 25 for StudentName. StudentName must
-                ' survive the column removal, or .Ordinal throws.
+                ' Each column gets an equal share of 100, and StudentName, when chosen, gets a second
+                ' share. For example, 8 columns give 12.5 each and 25 for StudentName.
                 Dim spacewidth As Single = CSng(100 / myFeeData.Columns.Count)
 
                 For i As Integer = 0 To myFeeData.Columns.Count - 1
                     RowWidth(i) = spacewidth
                 Next
-                RowWidth(myFeeData.Columns("StudentName").Ordinal) = RowWidth(myFeeData.Columns("StudentName").Ordinal) + spacewidth
+                If myFeeData.Columns.Contains("StudentName") Then RowWidth(myFeeData.Columns("StudentName").Ordinal) = RowWidth(myFeeData.Columns("StudentName").Ordinal) + spacewidth
                 PDFReportClass.GenerateReport(myFeeData, "Dues Statement", RowWidth, ColWidth, RptHdr, Nothing, Nothing, "A4")
             End If
             ' The printed table lost columns and its totals row, so the grid is reloaded from

@@ -101,6 +101,9 @@ Public Class FeeDailyTransForm
                 myDailyFees.Columns(i).AutoIncrementSeed = myDailyFees.Columns(i).Caption.Length
             Next
 
+            ' The totals row holds "Totals:" in StudentName, so it is found before that column may
+            ' be removed.
+            Dim TotalsRow As DataRow = myDailyFees.Select("StudentName='Totals:'")(0)
             If SelectedColumns IsNot Nothing AndAlso SelectedColumns.Length > 0 Then
                 ' Removal runs backwards so the remaining indexes stay valid.
                 For idx As Integer = myDailyFees.Columns.Count - 1 To 0 Step -1
@@ -122,9 +125,8 @@ Public Class FeeDailyTransForm
                 For i As Integer = 0 To myDailyFees.Columns.Count - 1
                     ColumnClmWidths(i) = CInt(myDailyFees.Columns(i).AutoIncrementSeed)
                 Next i
-                ' A row whose Student Name is "Totals:" must exist. It is removed, and the text
-                ' printer totals columns from index 3 on.
-                myDailyFees.Select("[Student Name]='Totals:'")(0).Delete()
+                ' The totals row is removed, and the text printer totals columns from index 3 on.
+                TotalsRow.Delete()
                 myDailyFees.AcceptChanges()
                 For i As Int16 = 3 To myDailyFees.Columns.Count - 1
                     DataTablePrint.Col_Total(i)

@@ -493,6 +493,11 @@ Public Class FeesTests
         f.ShowButton.PerformClick()
         f.PrintButton.PerformClick()
         Assert.Contains("Student Name", IO.File.ReadAllText(AppFile("Report.txt")))
+        ColumnsClass.Insert_Modify(New Columns_Properties With {.ReportName = "DailyFeeStatement", .Columns = "AdminNo,Amount,"})
+        f.ShowButton.PerformClick()
+        IO.File.Delete(AppFile("Report.txt"))
+        f.PrintButton.PerformClick()
+        Assert.Matches("S2\s+800", IO.File.ReadAllText(AppFile("Report.txt")))
     End Sub
 
     <Fact>
@@ -504,6 +509,11 @@ Public Class FeesTests
         f.ShowButton.PerformClick()
         f.PrintButton.PerformClick()
         Assert.Contains("Dues Statement", IO.File.ReadAllText(AppFile("Report.txt")))
+        ' A saved choice without the name column, which holds the totals row's label.
+        ColumnsClass.Insert_Modify(New Columns_Properties With {.ReportName = "DuesStatement", .Columns = "AdminNo,Total Fee,"})
+        IO.File.Delete(AppFile("Report.txt"))
+        f.PrintButton.PerformClick()
+        Assert.Matches("Total Fee[\s\S]*S2\s+3600", IO.File.ReadAllText(AppFile("Report.txt")))
     End Sub
 
     <Fact>
