@@ -320,10 +320,11 @@ Public Class DataTablePrint
                                 ' stripped name equals another column's name, the rename throws
                                 ' and the Catch below ends the report.
                                 Table.Columns(TC).ColumnName = ColName
-                                ' A Sum over a column whose values are all DBNull yields DBNull,
-                                ' which the branch without a decimals setting prints as blanks.
+                                ' A Sum over no rows, or over a column whose values are all DBNull,
+                                ' yields DBNull, which is printed as blanks with or without a
+                                ' decimals setting.
                                 Dim Value As Object = Table.Compute("Sum(" & ColName & ")", "")
-                                If m_Col_Decimals.ContainsKey(TC) Then
+                                If m_Col_Decimals.ContainsKey(TC) AndAlso Not IsDBNull(Value) Then
                                     NoofDecimals = m_Col_Decimals.Item(TC)
                                     Print(1, SPC(ColSizes(TC) - Len(FormatNumber(Value, NoofDecimals, , , TriState.False))))
                                     Print(1, FormatNumber(Value, NoofDecimals, , , TriState.False))
@@ -607,7 +608,7 @@ Public Class DataTablePrint
                                 ' after the call.
                                 Table.Columns(TC).ColumnName = ColName
                                 Dim Value As Object = Table.Compute("Sum(" & ColName & ")", "")
-                                If m_Col_Decimals.ContainsKey(TC) Then
+                                If m_Col_Decimals.ContainsKey(TC) AndAlso Not IsDBNull(Value) Then
                                     NoofDecimals = m_Col_Decimals.Item(TC)
                                     Print(1, SPC(ColSizes(TC) - Len(FormatNumber(Value, NoofDecimals, , , TriState.False))))
                                     Print(1, FormatNumber(Value, NoofDecimals, , , TriState.False))

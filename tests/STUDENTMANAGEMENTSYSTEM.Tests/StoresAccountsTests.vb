@@ -681,10 +681,12 @@ Public Class StoresAccountsTests
     End Sub
 
     <Fact>
-    Public Sub DayBookPrintOfADayWithoutVouchersTellsWhyInTheStatusBar()
+    Public Sub DayBookPrintOfADayWithoutVouchersIsWrittenWithBlankTotals()
         Dim menu As MainMenuForm = StartAsAdmin()
+        IO.File.Delete(AppFile("Report.txt"))
         Ctl(Of Button)(OpenFromMenu(Of DayBookForm)(menu, "Accounts", "Day Book"), "PrintButton").PerformClick()
-        Assert.NotEqual("", menu.StatusLabel.Text)
+        Assert.Equal("", menu.StatusLabel.Text)
+        Assert.Matches("Credit\s+-+\s+-+\s+-+\s*$", IO.File.ReadAllText(AppFile("Report.txt")))
     End Sub
 
     <Fact>
