@@ -198,7 +198,7 @@ Public Class frmClassFeeConcessionMasterNew
                 FeesData_PaymentType.Rows(0)(Counter) = PaymentType
                 FeesData_FeeAnnum.Rows(0)(Counter) = FeeAmount
                 FeesData_Accounts.Rows(0)(Counter) = MyFeeAccounts
-                FeesData_DueDate.Rows(0)(Counter) = Convert.ToDateTime(dr(0).Item("duedt")).ToString("dd/MM/yyyy")
+                FeesData_DueDate.Rows(0)(Counter) = Convert.ToDateTime(dr(0).Item("duedt"))
                 FeesData_Details.Rows(0)(Counter) = "..."
                 TotalFees = TotalFees + FeeAmount
             Else
@@ -301,9 +301,10 @@ Public Class frmClassFeeConcessionMasterNew
                         myFeeParticulars.Add(MyFeeParticular)
                     Next
 
-                    ' An account row is written only when the account text holds a single id. The
-                    ' id must parse as an integer, otherwise Convert.ToInt32 throws.
-                    If Not MyFeeAccountsText.Contains(",") Then
+                    ' An account row is written only when the account text holds a single id; an
+                    ' empty text (a fee with no account row) writes none. The id must parse as an
+                    ' integer, otherwise Convert.ToInt32 throws.
+                    If MyFeeAccountsText <> "" And Not MyFeeAccountsText.Contains(",") Then
                         Dim MyFeeAccount As New FeeParticularsConcessionAccountsClass_Properties
                         MyFeeAccount.grp = "No"
                         MyFeeAccount.classfor = ClassComboBox.Text

@@ -84,8 +84,9 @@ Public Class frmClassFeeMaster
                         myFeeParticulars.Add(MyFeeParticular)
                     Next
 
-                    ' An account row is written only when the account text holds a single id.
-                    If Not MyFeeAccountsText.Contains(",") Then
+                    ' An account row is written only when the account text holds a single id, not
+                    ' when it is empty.
+                    If MyFeeAccountsText <> "" And Not MyFeeAccountsText.Contains(",") Then
                         Dim MyFeeAccount As New FeeParticularsAccountsClass_Properties
                         MyFeeAccount.grp = "No"
                         MyFeeAccount.classfor = ClassComboBox.Text
