@@ -362,8 +362,8 @@ a:
             ' rather than what the grid shows.
             If myDataSet IsNot Nothing Then sectionwiseprint()
         ElseIf cmbreptype.Text = "Total Dues Summary" Then
-            ' The summary is not rebuilt here. It prints the SummaryFinal left by the last Show,
-            ' so Show must have run with "Total Dues Summary" first.
+            ' As above, the summary is rebuilt before printing.
+            duessummary()
             duessummaryprint()
         ElseIf cmbreptype.Text = "Collected Fee SectionWise" Then
 

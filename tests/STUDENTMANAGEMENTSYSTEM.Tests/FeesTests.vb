@@ -454,6 +454,11 @@ Public Class FeesTests
         f.Button1.PerformClick()
         Dim s1 As DataRow = CType(f.DataGridView1.DataSource, DataTable).Select("AdmNo='S1'")(0)
         Assert.Equal({1000.0, 0.0, 1000.0}, {CDbl(s1("Tuition")), CDbl(s1("Library")), CDbl(s1("TOTAL"))})
+        ' The summary printed with no Show of its own is built for the print.
+        f.cmbreptype.Text = "Total Dues Summary"
+        IO.File.Delete(AppFile("Report.txt"))
+        f.Button3.PerformClick()
+        Assert.Contains("GROUP", IO.File.ReadAllText(AppFile("Report.txt")))
     End Sub
 
     <Fact>
