@@ -18,9 +18,9 @@ Public Class frmAttendanceView
         myCmd = New OleDb.OleDbCommand("select count(*) from hlist where hdate between datevalue(""" & dtfr.Value.Date & """) and datevalue(""" & dtto.Value.Date & """)", myCon)
         Dim holidayCount
         holidayCount = myCmd.ExecuteScalar
-        ' Walks every date in the range and counts those whose weekday name is "Sunday".
+        ' Walks every date in the range and counts its Sundays.
         For x As Integer = 0 To hdates - 1
-            If WeekdayName(Weekday(dtfr.Value.AddDays(x), FirstDayOfWeek.Sunday), False, FirstDayOfWeek.Sunday) = "Sunday" Then
+            If dtfr.Value.AddDays(x).DayOfWeek = DayOfWeek.Sunday Then
                 sundays = sundays + 1
             End If
         Next
@@ -287,7 +287,7 @@ errl:
         Dim holidayCount
         holidayCount = myCmd.ExecuteScalar
         For x As Integer = 0 To hdates - 1
-            If WeekdayName(Weekday(dtfr.Value.AddDays(x), FirstDayOfWeek.Sunday), False, FirstDayOfWeek.Sunday) = "Sunday" Then
+            If dtfr.Value.AddDays(x).DayOfWeek = DayOfWeek.Sunday Then
                 sundays = sundays + 1
             End If
         Next

@@ -233,7 +233,7 @@ nextfee:
             Dim ctr As Integer
             For ctr = 0 To wkdays - 1
                 Dim week As String
-                week = WeekdayName(Weekday(mstdate.AddDays(ctr), vbSunday), False, FirstDayOfWeek.Sunday)
+                week = mstdate.AddDays(ctr).DayOfWeek.ToString()
                 If week = "Sunday" Then
                     leavecnt = leavecnt + 1
                 End If

@@ -231,6 +231,21 @@ Public Class AttendanceMarksTests
         f.dtfr.Value = New Date(2026, 12, 11) : f.dtto.Value = New Date(2026, 12, 12)
         f.Butview.PerformClick()
         Assert.Equal("Total Working Days: 2", f.Label5.Text)
+        ' A Sunday is left out where the culture names the days in another language.
+        Dim culture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("fr-FR")
+        Try
+            f.dtto.Value = New Date(2026, 12, 13)
+            f.Butview.PerformClick()
+            Assert.Equal("Total Working Days: 2", f.Label5.Text)
+            f.CheckBox1.Checked = True
+            f.txtadmin.Text = "103"
+            Raise(f.txtadmin, "OnLeave", EventArgs.Empty)
+            f.Butview.PerformClick()
+            Assert.Equal("Working Days: 2", f.Label5.Text)
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+        End Try
     End Sub
 
     ''' <summary>
