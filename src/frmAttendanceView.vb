@@ -142,6 +142,7 @@ errl:
             Exit Sub
         End If
         txtadminname.Text = ""
+        txtadmin.Tag = Nothing
         Dim flag As Boolean
         flag = False
         myReader.Close()
@@ -259,14 +260,14 @@ errl:
 
     Private Sub Butview_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Butview.Click
         ' Both views need all four class fields. The single-student view also needs an admission
-        ' number, and its Tag must have been set by a lookup.
+        ' number that a lookup found (its Tag).
         If cmbclass.Text = "" Or cmbsec.Text = "" Or cmbgrp.Text = "" Or cmbmedium.Text = "" Then
             MessageLabel.Text = "Please Select Medium,Group,Year And Section"
             cmbmedium.Focus()
             Exit Sub
         End If
         If CheckBox1.Checked = True Then
-            If txtadmin.Text = "" Then
+            If txtadmin.Text = "" Or txtadmin.Tag Is Nothing Then
                 MessageLabel.Text = "Please Fill Student"
                 Exit Sub
             End If

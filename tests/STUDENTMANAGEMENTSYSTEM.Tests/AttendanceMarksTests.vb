@@ -214,6 +214,13 @@ Public Class AttendanceMarksTests
         f.Butview.PerformClick()
         Assert.Equal("Present Days: 2.5", f.Label7.Text)
         Assert.Equal("Percentage  : 83.33", f.Label9.Text)
+        ' A number that finds no student shows no earlier student's days.
+        f.txtadmin.Text = "999"
+        Raise(f.txtadmin, "OnLeave", EventArgs.Empty)
+        f.ListView1.Items.Clear()
+        f.Butview.PerformClick()
+        Assert.Equal("Please Fill Student", f.MessageLabel.Text)
+        Assert.Empty(f.ListView1.Items)
     End Sub
 
     <Fact>
