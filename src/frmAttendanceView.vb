@@ -246,7 +246,7 @@ errl:
 
     Private Sub DeleteToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles DeleteToolStripMenuItem.Click
         myReader.Close()
-        If Not IsDBNull(ListView3.SelectedItems(0).Text) Then
+        If ListView3.SelectedItems.Count > 0 Then
             If MsgBox("You Are Going To Delete Record.Do You Want To Continue..?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                 myCmd = New OleDb.OleDbCommand("delete from attendance where id=" & ListView3.SelectedItems(0).SubItems(3).Text & "", myCon)
                 Dim i As Object = myCmd.ExecuteNonQuery
