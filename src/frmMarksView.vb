@@ -166,7 +166,9 @@ Public Class frmMarksView
         Next
         j = 0
         myReader.Close()
-        myCmd = New OleDbCommand("Select s.admin_no1, s.first_name & ' ' & s.middle_name & ' ' & s.last_name as StudentName, e.marks, c.sec, e.idno from ((exam_trans_dummy e INNER JOIN Adm_CurrentStudent s ON e.idno=s.admin_no) INNER JOIN Adm_StudentClasses c ON s.admin_no1=c.admin_no1) order by e.marks desc", myCon)
+        myCmd = New OleDbCommand("Select s.admin_no1, s.first_name & ' ' & s.middle_name & ' ' & s.last_name as StudentName, e.marks, c.sec, e.idno from ((exam_trans_dummy e INNER JOIN Adm_CurrentStudent s ON e.idno=s.admin_no) INNER JOIN Adm_StudentClasses c ON s.admin_no1=c.admin_no1) where c.academicyear=? order by e.marks desc", myCon)
+        ' Only the class row of the login year, as in the Absent count below.
+        myCmd.Parameters.AddWithValue("?", If(acadamicyear, ""))
         myReader = myCmd.ExecuteReader()
         While (myReader.Read())
             i = ListView3.Items.Add(myReader(0))

@@ -516,6 +516,8 @@ Public Class AttendanceMarksTests
         Next
         me1.Button2.PerformClick()
         me1.Butshow.PerformClick()
+        ' Esha's class of the year before is not ranked with this year's.
+        Sql("insert into Adm_StudentClasses(admin_no1, academicyear, grp, yea, sec) values('105', '2025-26', 'No', 'V', 'A')").ExecuteNonQuery()
         For Each item As ToolStripMenuItem In {me1.SectionWiseRankingToolStripMenuItem, me1.ClassWiseRankingToolStripMenuItem}
             Dim ranks As String = Nothing
             Dialogs(Sub(f)
