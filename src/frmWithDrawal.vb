@@ -208,6 +208,7 @@ Errhand:
                         txtsec.Text = myReader(2)
                     End If
                 End While
+                myReader.Close()
             End If
 
         End If
