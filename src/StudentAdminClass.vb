@@ -867,7 +867,7 @@ Public Class StudentAdminClass
             myCmd.Parameters.AddWithValue("@admin_no1", AdmNo)
             myConn.Open()
             Dim objEmail As Object = myCmd.ExecuteScalar
-            Return objEmail.ToString
+            Return Convert.ToString(objEmail)
         End Using
     End Function
 
