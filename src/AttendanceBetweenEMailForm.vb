@@ -105,7 +105,7 @@ Public Class AttendanceBetweenEMailForm
             mailMessage.Priority = MailPriority.High
             Dim SmtpMail As New SmtpClient
             SmtpMail.Credentials = New System.Net.NetworkCredential(EmailId, Password)
-            ' Any nonzero stored port selects 587 with SSL. Zero leaves the client defaults.
+            ' Any nonzero stored port is used, with SSL. Zero leaves the client defaults.
             If Port <> 0 Then
                 SmtpMail.Port = Port
                 SmtpMail.EnableSsl = True

@@ -99,8 +99,8 @@ Public Class TodayAbsentsEMailForm
 
             Dim myMailClient As SmtpClient = New SmtpClient
             myMailClient.Credentials = New System.Net.NetworkCredential(EmailId, Password)
-            ' Any nonzero stored port selects port 587 with SSL; zero leaves the client's default
-            ' port and no SSL.
+            ' Any nonzero stored port is used, with SSL; zero leaves the client's default port and no
+            ' SSL.
             If Port <> 0 Then
                 myMailClient.Port = Port
                 myMailClient.EnableSsl = True
