@@ -239,20 +239,16 @@ Public Class AttendanceMarksTests
         f.Butview.PerformClick()
         Assert.Equal("Total Working Days: 2", f.Label5.Text)
         ' A Sunday is left out where the culture names the days in another language.
-        Dim culture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
-        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("fr-FR")
-        Try
-            f.dtto.Value = New Date(2026, 12, 13)
-            f.Butview.PerformClick()
-            Assert.Equal("Total Working Days: 2", f.Label5.Text)
-            f.CheckBox1.Checked = True
-            f.txtadmin.Text = "103"
-            Raise(f.txtadmin, "OnLeave", EventArgs.Empty)
-            f.Butview.PerformClick()
-            Assert.Equal("Working Days: 2", f.Label5.Text)
-        Finally
-            Threading.Thread.CurrentThread.CurrentCulture = culture
-        End Try
+        InCulture("fr-FR", Sub()
+                               f.dtto.Value = New Date(2026, 12, 13)
+                               f.Butview.PerformClick()
+                               Assert.Equal("Total Working Days: 2", f.Label5.Text)
+                               f.CheckBox1.Checked = True
+                               f.txtadmin.Text = "103"
+                               Raise(f.txtadmin, "OnLeave", EventArgs.Empty)
+                               f.Butview.PerformClick()
+                               Assert.Equal("Working Days: 2", f.Label5.Text)
+                           End Sub)
     End Sub
 
     ''' <summary>

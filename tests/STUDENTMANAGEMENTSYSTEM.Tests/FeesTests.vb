@@ -162,14 +162,10 @@ Public Class FeesTests
         Assert.Equal(1, CInt(Scalar("Select count(*) from Adm_ClassFee_Concession where adminNo=" & S2 & " and feeId=" & LibraryId)))
         Assert.Equal(3, CInt(Scalar("Select count(*) from Adm_ClassFee_Concession where adminNo=" & S2 & " and feeId=" & TuitionId)))
         ' Read back on a month-first machine, Library's due date is still 1 July.
-        Dim culture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
-        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-US")
-        Try
-            Raise(f.AdminNoTextBox, "OnLeave")
-            Assert.Equal(New Date(2026, 7, 1), CType(f.FeeParticulars_DueDateDataGridView.DataSource, DataTable).Rows(0)("Library"))
-        Finally
-            Threading.Thread.CurrentThread.CurrentCulture = culture
-        End Try
+        InCulture("en-US", Sub()
+                               Raise(f.AdminNoTextBox, "OnLeave")
+                               Assert.Equal(New Date(2026, 7, 1), CType(f.FeeParticulars_DueDateDataGridView.DataSource, DataTable).Rows(0)("Library"))
+                           End Sub)
         ' A fee whose instalments have no account row is saved again without one.
         Sql("delete from FeeMasterAccounts_Concession where adminNo=? and feeId=?", S2, LibraryId).ExecuteNonQuery()
         Raise(f.AdminNoTextBox, "OnLeave")

@@ -514,14 +514,10 @@ Public Class StudentsTests
         Assert.Equal("0.5", f.ListView1.Items.Cast(Of ListViewItem)().First(Function(i) i.Text = "JUNE/26").SubItems(3).Text)
         Assert.Equal("64", f.ListView2.Items(0).SubItems(3).Text)
         ' June's four Sundays are left out where the culture names the days in another language.
-        Dim culture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
-        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("fr-FR")
-        Try
-            f.Button4.PerformClick()
-            Assert.Equal("26", f.ListView1.Items.Cast(Of ListViewItem)().First(Function(i) i.Text = "JUNE/26").SubItems(1).Text)
-        Finally
-            Threading.Thread.CurrentThread.CurrentCulture = culture
-        End Try
+        InCulture("fr-FR", Sub()
+                               f.Button4.PerformClick()
+                               Assert.Equal("26", f.ListView1.Items.Cast(Of ListViewItem)().First(Function(i) i.Text = "JUNE/26").SubItems(1).Text)
+                           End Sub)
     End Sub
 
     <Fact>

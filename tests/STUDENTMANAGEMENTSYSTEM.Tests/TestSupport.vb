@@ -111,6 +111,17 @@ Module TestSupport
         target.GetType().GetMethod(method, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic, Nothing, {args.GetType()}, Nothing).Invoke(target, {args})
     End Sub
 
+    ''' <summary>Runs the action with the thread's culture set to the named one (a machine of that culture), then puts the culture back.</summary>
+    Public Sub InCulture(ByVal name As String, ByVal action As Action)
+        Dim culture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo(name)
+        Try
+            action()
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+        End Try
+    End Sub
+
     ''' <summary>Runs the action; each modal window that opens meanwhile (picker, input box, message box) is handed to answer once.</summary>
     Public Sub Dialogs(ByVal answer As Action(Of Form), ByVal action As Action)
         Dim before As Form() = Application.OpenForms.Cast(Of Form)().ToArray()
